@@ -1,0 +1,47 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class mse_control_SoundButton
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl1 remplace la méthode Dispose pour nettoyer la liste des composants.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requise par le Concepteur Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'REMARQUE : la procédure suivante est requise par le Concepteur Windows Form
+    'Elle peut être modifiée à l'aide du Concepteur Windows Form.  
+    'Ne la modifiez pas à l'aide de l'éditeur de code.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.TimerAnimationPulse = New System.Windows.Forms.Timer(Me.components)
+        Me.SuspendLayout()
+        '
+        'TimerAnimationPulse
+        '
+        Me.TimerAnimationPulse.Interval = 30
+        '
+        'mse_control_SoundButton
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.DoubleBuffered = True
+        Me.Name = "mse_control_SoundButton"
+        Me.Size = New System.Drawing.Size(35, 35)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents TimerAnimationPulse As System.Windows.Forms.Timer
+End Class

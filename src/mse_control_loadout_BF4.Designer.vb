@@ -1,0 +1,80 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class mse_control_loadout_BF4
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblSelect = New mseLabel()
+        Me.lblWeaponName = New mseLabel()
+        Me.SuspendLayout()
+        '
+        'lblSelect
+        '
+        Me.lblSelect.BackColor = System.Drawing.Color.Transparent
+        Me.lblSelect.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblSelect.Font = New System.Drawing.Font("Vermin Vibes", 9.0!)
+        Me.lblSelect.ForeColor = System.Drawing.Color.White
+        Me.lblSelect.Glow = 9
+        Me.lblSelect.GlowColor = System.Drawing.Color.RoyalBlue
+        Me.lblSelect.Location = New System.Drawing.Point(20, 80)
+        Me.lblSelect.Name = "lblSelect"
+        Me.lblSelect.ShadowColor = System.Drawing.Color.Black
+        Me.lblSelect.ShadowOffset = New System.Drawing.Point(4, 4)
+        Me.lblSelect.ShadowState = True
+        Me.lblSelect.Size = New System.Drawing.Size(120, 16)
+        Me.lblSelect.TabIndex = 120
+        Me.lblSelect.Text = "Select"
+        '
+        'lblWeaponName
+        '
+        Me.lblWeaponName.BackColor = System.Drawing.Color.Transparent
+        Me.lblWeaponName.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblWeaponName.Font = New System.Drawing.Font("Vermin Vibes", 9.0!)
+        Me.lblWeaponName.ForeColor = System.Drawing.Color.White
+        Me.lblWeaponName.Glow = 9
+        Me.lblWeaponName.GlowColor = System.Drawing.Color.RoyalBlue
+        Me.lblWeaponName.Location = New System.Drawing.Point(30, 15)
+        Me.lblWeaponName.Name = "lblWeaponName"
+        Me.lblWeaponName.ShadowColor = System.Drawing.Color.Black
+        Me.lblWeaponName.ShadowOffset = New System.Drawing.Point(4, 4)
+        Me.lblWeaponName.ShadowState = True
+        Me.lblWeaponName.Size = New System.Drawing.Size(100, 25)
+        Me.lblWeaponName.TabIndex = 118
+        Me.lblWeaponName.Text = "weapon name"
+        '
+        'mse_control_loadout
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.ControlDarkDark
+        Me.Controls.Add(Me.lblSelect)
+        Me.Controls.Add(Me.lblWeaponName)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.DoubleBuffered = True
+        Me.Name = "mse_control_loadout"
+        Me.Size = New System.Drawing.Size(160, 110)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents lblWeaponName As mseLabel
+    Friend WithEvents lblSelect As mseLabel
+End Class

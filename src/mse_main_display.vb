@@ -1,0 +1,3 @@
+Public Class mse_main_display
+
+End Class
