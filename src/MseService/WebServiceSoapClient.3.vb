@@ -4,8 +4,6 @@ Option Explicit On
 
 Namespace MseService
     
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
     Partial Public Class WebServiceSoapClient
         Inherits System.ServiceModel.ClientBase(Of DORMELIO.MseService.WebServiceSoap)
         Implements DORMELIO.MseService.WebServiceSoap

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace RenvobexService
+Namespace MseService
     
     ''' <summary>
     ''' Holds one user's per-action key, colour and colour-on settings as a WCF data contract, and
@@ -17,9 +17,9 @@ Namespace RenvobexService
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexPUBGKeyBindingDto", [Namespace]:="http://tempuri.org/"),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="msePUBGKeyBindingDto", [Namespace]:="http://tempuri.org/"),  _
      System.SerializableAttribute()>  _
-    Public Class renvobexPUBGKeyBindingDto
+    Public Class msePUBGKeyBindingDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         

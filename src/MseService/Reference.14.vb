@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace RenvobexService
+Namespace MseService
     
     ''' <summary>
     ''' Holds one user's repeated-jump macro settings. Every property setter stores the value and
@@ -14,8 +14,8 @@ Namespace RenvobexService
     <System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexPUBGBunnyHopDto", [Namespace]:="http://tempuri.org/")>  _
-    Public Class renvobexPUBGBunnyHopDto
+     System.Runtime.Serialization.DataContractAttribute(Name:="msePUBGBunnyHopDto", [Namespace]:="http://tempuri.org/")>  _
+    Public Class msePUBGBunnyHopDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         
@@ -259,13 +259,13 @@ Namespace RenvobexService
     End Class
     
     '''<summary>
-    '''renvobexPUBGTurnMacroDto
+    '''msePUBGTurnMacroDto
     '''</summary>
     <System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexPUBGTurnMacroDto", [Namespace]:="http://tempuri.org/")>  _
-    Public Class renvobexPUBGTurnMacroDto
+     System.Runtime.Serialization.DataContractAttribute(Name:="msePUBGTurnMacroDto", [Namespace]:="http://tempuri.org/")>  _
+    Public Class msePUBGTurnMacroDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         

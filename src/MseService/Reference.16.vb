@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace RenvobexService
+Namespace MseService
     
     ''' <summary>
     ''' Defines two WCF data contracts that carry one user's stored settings between client and
@@ -16,9 +16,9 @@ Namespace RenvobexService
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexBF4UserOptionDto", [Namespace]:="http://tempuri.org/"),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="mseBF4UserOptionDto", [Namespace]:="http://tempuri.org/"),  _
      System.SerializableAttribute()>  _
-    Public Class renvobexBF4UserOptionDto
+    Public Class mseBF4UserOptionDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         
@@ -859,9 +859,9 @@ Namespace RenvobexService
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexBF4ReviveMacroDto", [Namespace]:="http://tempuri.org/"),  _
+     System.Runtime.Serialization.DataContractAttribute(Name:="mseBF4ReviveMacroDto", [Namespace]:="http://tempuri.org/"),  _
      System.SerializableAttribute()>  _
-    Public Class renvobexBF4ReviveMacroDto
+    Public Class mseBF4ReviveMacroDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         

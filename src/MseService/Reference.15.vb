@@ -1,4 +1,4 @@
-Namespace RenvobexService
+Namespace MseService
 
     ''' <summary>
     ''' Data contract for one profile record exchanged with the service, with IExtensibleDataObject
@@ -8,8 +8,8 @@ Namespace RenvobexService
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
      System.Serializable(),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexPUBGProfileDto", [Namespace]:="http://tempuri.org/")>  _
-    Public Class renvobexPUBGProfileDto
+     System.Runtime.Serialization.DataContractAttribute(Name:="msePUBGProfileDto", [Namespace]:="http://tempuri.org/")>  _
+    Public Class msePUBGProfileDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
 
@@ -213,15 +213,15 @@ Namespace RenvobexService
     End Class
 
     ''' <summary>
-    ''' Serialized as an ArrayOfRenvobexBF4MacroDto element containing one renvobexBF4MacroDto
+    ''' Serialized as an ArrayOfMseBF4MacroDto element containing one mseBF4MacroDto
     ''' element per entry, in list order. An empty list becomes an empty element. Inheriting List(Of
     ''' T) gives callers all the ordinary list operations.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
      System.Serializable(),  _
-     System.Runtime.Serialization.CollectionDataContractAttribute(Name:="ArrayOfRenvobexBF4MacroDto", [Namespace]:="http://tempuri.org/", ItemName:="renvobexBF4MacroDto")>  _
-    Public Class ArrayOfRenvobexBF4MacroDto
-        Inherits System.Collections.Generic.List(Of renvobexBF4MacroDto)
+     System.Runtime.Serialization.CollectionDataContractAttribute(Name:="ArrayOfMseBF4MacroDto", [Namespace]:="http://tempuri.org/", ItemName:="mseBF4MacroDto")>  _
+    Public Class ArrayOfMseBF4MacroDto
+        Inherits System.Collections.Generic.List(Of mseBF4MacroDto)
     End Class
 End Namespace

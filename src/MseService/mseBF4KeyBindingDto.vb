@@ -4,7 +4,7 @@ Option Explicit On
 Imports System
 Imports System.Runtime.Serialization
 
-Namespace RenvobexService
+Namespace MseService
     
     ''' <summary>
     ''' Carries one user's saved layout between the desktop app and a WCF service: for every in-game
@@ -21,8 +21,8 @@ Namespace RenvobexService
     <System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute(Name:="renvobexBF4KeyBindingDto", [Namespace]:="http://tempuri.org/")>  _
-    Public Class renvobexBF4KeyBindingDto
+     System.Runtime.Serialization.DataContractAttribute(Name:="mseBF4KeyBindingDto", [Namespace]:="http://tempuri.org/")>  _
+    Public Class mseBF4KeyBindingDto
         Inherits Object
         Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
         
