@@ -67,7 +67,7 @@ Partial Public Class mse_main_Live_CSGO
 
             ' When the Chroma SDK is not initialized the whole body is skipped, so this method
             ' lights no keyboard, mouse or pad.
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
                 Dim MyRazerKey As New mse_core_razer
                 Dim helper As New Mse_LocalDB.mse_SkinProvider
                 Dim rgb As UInt32
@@ -467,7 +467,7 @@ Partial Public Class mse_main_Live_CSGO
     ''' </summary>
     Private Sub InitLightForMouseRazer()
         Try
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
                 Dim MyRazerKey As New mse_core_razer
                 Dim helper As New Mse_LocalDB.mse_SkinProvider
                 Dim mouse As Corale.Colore.Core.IMouse

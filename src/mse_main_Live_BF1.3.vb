@@ -73,7 +73,7 @@ Partial Public Class mse_main_Live_BF1
                 resultcolor = color.R * &H10000 + color.G * &H100 + color.B
                 ' The True flag has Colore clear the custom grid before setting the logo, so the
                 ' board starts blank. Every later call passes False to keep the keys already lit.
-                CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), True)
+                CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), True)
                 ' Sleeping after each key makes the keys light up one by one as an animation.
                 Threading.Thread.Sleep(speedRazerAnimation)
 
@@ -88,7 +88,7 @@ Partial Public Class mse_main_Live_BF1
                         keyboarmodel = helper.getRazerKey(profiles.Class_Key)
                         color = skin.ColorFromHSV(profiles.Class_Color + 180, 1, 1)
                         resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                        CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                        CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                         Threading.Thread.Sleep(speedRazerAnimation)
                     End If
                 Next
@@ -104,7 +104,7 @@ Partial Public Class mse_main_Live_BF1
                     ' profile loop passed.
                     color = skin.ColorFromHSV(_selectedprofile.Class_Color + 360, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -116,7 +116,7 @@ Partial Public Class mse_main_Live_BF1
                         keyboarmodel = helper.getRazerKey(loadout.Loadout_Key)
                         color = skin.ColorFromHSV(loadout.Loadout_Primary_Color + 180, 1, 1)
                         resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                        CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                        CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                         Threading.Thread.Sleep(speedRazerAnimation)
                     End If
                 Next
@@ -129,7 +129,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Foward_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Foward_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -138,7 +138,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Backward_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Backward_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -148,7 +148,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.StrafeLeft_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.StrafeLeft_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -158,7 +158,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.StrafeRight_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.StrafeRight_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -171,7 +171,7 @@ Partial Public Class mse_main_Live_BF1
                     ' do.
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 360, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -181,7 +181,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Secondary_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -190,7 +190,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.GadgetOne_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -200,7 +200,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.GadgetTwo_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -210,7 +210,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -220,7 +220,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Knife_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -232,7 +232,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_Aim_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_Aim_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -242,7 +242,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_Autoburst1_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_Autoburst1_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -252,7 +252,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_Autoburst2_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_Autoburst2_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -262,7 +262,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_Expert_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_Expert_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -272,7 +272,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_Normal_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_Normal_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -282,7 +282,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_NormalBurst_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_NormalBurst_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -292,7 +292,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Macro_OneKeyStart_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Macro_OneKeyStart_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -303,7 +303,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1UserOptions.Keyboard_FireButton_Key)
                     color = skin.ColorFromHSV(_mseBF1UserOptions.Keyboard_FireButton_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -315,7 +315,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1AutoSpotMacro.AutoSpot_Key)
                     color = skin.ColorFromHSV(_mseBF1AutoSpotMacro.Autospot_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -325,7 +325,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1ReviveMacro.Revive_Key)
                     color = skin.ColorFromHSV(_mseBF1ReviveMacro.Revive_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -335,7 +335,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1TurnMacro.Turn_Key)
                     color = skin.ColorFromHSV(_mseBF1TurnMacro.Turn_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -347,7 +347,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key2)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color2 + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -357,7 +357,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Knife_Key2)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Knife_Color2 + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -367,7 +367,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Crouch_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Crouch_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -377,7 +377,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Prone_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Prone_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -387,7 +387,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Reload_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Reload_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -397,7 +397,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.FireMode_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.FireMode_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -406,7 +406,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.GasMask_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.GasMask_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -416,7 +416,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.EAction_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.EAction_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -426,7 +426,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.ScoreBoard_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.ScoreBoard_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -436,7 +436,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Menu_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Menu_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -446,7 +446,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.MapZoom_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.MapZoom_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -456,7 +456,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.FullMap_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.FullMap_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -466,7 +466,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.SteadyScope_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.SteadyScope_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -475,7 +475,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Jump_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Jump_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -486,7 +486,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Debug_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Debug_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -495,7 +495,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Debug_Modifier_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Debug_Modifier_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -505,7 +505,7 @@ Partial Public Class mse_main_Live_BF1
                     keyboarmodel = helper.getRazerKey(_mseBF1KeyBinding.Debug_Close_Key)
                     color = skin.ColorFromHSV(_mseBF1KeyBinding.Debug_Close_Color + 180, 1, 1)
                     resultcolor = color.R * &H10000 + color.G * &H100 + color.B
-                    CurrentKeyboard.SetKey(keyboarmodel, Core.Color.FromRgb(resultcolor), False)
+                    CurrentKeyboard.SetKey(keyboarmodel, Corale.Colore.Core.Color.FromRgb(resultcolor), False)
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
 
@@ -561,7 +561,7 @@ Partial Public Class mse_main_Live_BF1
                 resultcolor = color.R * &H10000 + color.G * &H100 + color.B
                 ' True clears the mouse's custom LEDs before the top one is set, leaving only this
                 ' LED lit.
-                CurrentMouse.SetLed(mouse, Core.Color.FromRgb(resultcolor), True)
+                CurrentMouse.SetLed(mouse, Corale.Colore.Core.Color.FromRgb(resultcolor), True)
                 Threading.Thread.Sleep(speedRazerAnimation)
 
                 CurrentMouse = Nothing

@@ -354,7 +354,7 @@ Partial Public Class mse_main_Live_BF1
                 Dim c2 As UInt32
                 Dim ccc As System.Drawing.Color
                 Dim key As Corale.Colore.Razer.Keyboard.Key
-                Dim n_color As Core.Color
+                Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If _oldProfile.Class_Color_ON = True Then
                     key = m_helper.getRazerKey(_oldProfile.Class_Key)
@@ -362,7 +362,7 @@ Partial Public Class mse_main_Live_BF1
                     ' Packs the channels as RRGGBB for Core.Color.FromRgb. For example, R=255,
                     ' G=128, B=0 gives 16711680+32768+0 = 16744448, which is 0xFF8000.
                     c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                    n_color = Core.Color.FromRgb(c2)
+                    n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     keyboardRz.SetKey(key, n_color)
                 End If
                 ' Local references are dropped and the helpers disposed only inside the
@@ -392,14 +392,14 @@ Partial Public Class mse_main_Live_BF1
                 Dim c2 As UInt32
                 Dim ccc As System.Drawing.Color
                 Dim key_Active As Corale.Colore.Razer.Keyboard.Key
-                Dim n_color As Core.Color
+                Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If OldSkiPosition = 1 Then
                     If _mseBF1KeyBinding.Primary_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Primary_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 2 Then
@@ -407,7 +407,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Secondary_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 3 Then
@@ -415,7 +415,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetOne_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 4 Then
@@ -423,7 +423,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetTwo_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 5 Then
@@ -431,7 +431,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 6 Then
@@ -439,7 +439,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Knife_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 180, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 End If
@@ -450,7 +450,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Primary_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 2 Then
@@ -458,7 +458,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Secondary_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 3 Then
@@ -466,7 +466,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetOne_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 4 Then
@@ -474,7 +474,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetTwo_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 5 Then
@@ -482,7 +482,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 6 Then
@@ -490,7 +490,7 @@ Partial Public Class mse_main_Live_BF1
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Knife_Key)
                         ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 360, 1, 1)
                         c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                        n_color = Core.Color.FromRgb(c2)
+                        n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 End If
@@ -533,8 +533,8 @@ Partial Public Class mse_main_Live_BF1
                     _lightCrossOne_d1 = 360
                     _lightCrossOne_d2 = 180
                 End If
-                Dim n_color As Core.Color
-                Dim n_color2 As Core.Color
+                Dim n_color As Corale.Colore.Core.Color
+                Dim n_color2 As Corale.Colore.Core.Color
 
                 Dim mouseRz = Chroma.Instance.Mouse
                 Dim color_Active As System.Drawing.Color
@@ -562,7 +562,7 @@ Partial Public Class mse_main_Live_BF1
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
                     ccc = color_Active
                     c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                    n_color = Core.Color.FromRgb(c2)
+                    n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Left1, n_color)
                     Threading.Thread.Sleep(speedRazerAnimation)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Left2, n_color)
@@ -583,7 +583,7 @@ Partial Public Class mse_main_Live_BF1
                 If _selectedLoadout.Loadout_Secondary_Color_ON = True Then
                     ccc = color_Active2
                     c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                    n_color2 = Core.Color.FromRgb(c2)
+                    n_color2 = Corale.Colore.Core.Color.FromRgb(c2)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Right1, n_color2)
                     Threading.Thread.Sleep(speedRazerAnimation)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Right2, n_color2)
@@ -624,7 +624,7 @@ Partial Public Class mse_main_Live_BF1
 
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
-                Dim n_color As Core.Color
+                Dim n_color As Corale.Colore.Core.Color
                 Dim ccc As System.Drawing.Color
                 Dim _lightCrossOne_d1 As Integer = 180
 
@@ -649,7 +649,7 @@ Partial Public Class mse_main_Live_BF1
 
                 ccc = color_Active
                 Dim c2 As UInt32 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                n_color = Core.Color.FromRgb(c2)
+                n_color = Corale.Colore.Core.Color.FromRgb(c2)
                 ' SetAll paints every pad LED the same colour, so no sweep takes place here.
                 PAdRz.SetAll(n_color)
                 Threading.Thread.Sleep(speedRazerAnimation)
@@ -675,13 +675,13 @@ Partial Public Class mse_main_Live_BF1
                 Dim c2 As UInt32
                 Dim ccc As System.Drawing.Color
                 Dim key As Corale.Colore.Razer.Keyboard.Key
-                Dim n_color As Core.Color
+                Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
                     key = m_helper.getRazerKey(_selectedLoadout.Loadout_Key)
                     ccc = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
                     c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
-                    n_color = Core.Color.FromRgb(c2)
+                    n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     keyboardRz.SetKey(key, n_color)
                 End If
                 keyboardRz = Nothing

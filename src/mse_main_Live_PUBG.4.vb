@@ -26,7 +26,7 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightRazerMouseEnableLoadoutKey()
         Try
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
                 Dim h As New mse_core_razer
                 Dim rgb16 As UInt32
                 Dim sp As New mse_SkinProvider
@@ -35,7 +35,7 @@ Partial Public Class mse_main_Live_PUBG
                 ' reached by adding 0 to 6 to these bases.
                 Dim mMacro_loadout_Primary_Color As Razer.Mouse.Led = 4
                 Dim mMacro_loadout_Secondary_Color As Razer.Mouse.Led = 11
-                With Core.Chroma.Instance.Mouse
+                With Corale.Colore.Core.Chroma.Instance.Mouse
                     If _selectedLoadout.Loadout_Primary_Color_ON Then
                         ' The enable path adds 360 to the primary value and 180 to the secondary;
                         ' the disable routine swaps these offsets, so the two calls give each
@@ -105,14 +105,14 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightRazerMouseDisableLoadoutKey()
         Try
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
                 Dim h As New mse_core_razer
                 Dim rgb16 As UInt32
                 Dim sp As New mse_SkinProvider
                 Dim skincolor As System.Drawing.Color
                 Dim mMacro_loadout_Primary_Color As Razer.Mouse.Led = 4
                 Dim mMacro_loadout_Secondary_Color As Razer.Mouse.Led = 11
-                With Core.Chroma.Instance.Mouse
+                With Corale.Colore.Core.Chroma.Instance.Mouse
                     If _selectedLoadout.Loadout_Primary_Color_ON Then
                         ' 180 here against 360 when enabling; the secondary group below takes 360
                         ' against 180.
@@ -171,13 +171,13 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightRazerPadEnableLoadoutKey()
         Try
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
 
                 Dim h As New mse_core_razer
-                Dim rgb16 As Core.Color
+                Dim rgb16 As Corale.Colore.Core.Color
                 Dim sp As New mse_SkinProvider
                 Dim skincolor As System.Drawing.Color
-                With Core.Chroma.Instance.Mousepad
+                With Corale.Colore.Core.Chroma.Instance.Mousepad
                     ' The same +360 offset as the mouse primary enable sweep, so pad and mouse
                     ' primary LEDs get the same input.
                     skincolor = sp.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1.0, 1.0)
@@ -199,13 +199,13 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightRazerPadDisableLoadoutKey()
         Try
-            If Core.Chroma.Instance.Initialized Then
+            If Corale.Colore.Core.Chroma.Instance.Initialized Then
 
                 Dim h As New mse_core_razer
-                Dim rgb16 As Core.Color
+                Dim rgb16 As Corale.Colore.Core.Color
                 Dim sp As New mse_SkinProvider
                 Dim skincolor As System.Drawing.Color
-                With Core.Chroma.Instance.Mousepad
+                With Corale.Colore.Core.Chroma.Instance.Mousepad
                     skincolor = sp.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1.0, 1.0)
                     rgb16 = (skincolor.R * 65536) + (skincolor.G * 256) + skincolor.B
                     .SetAll(Color.FromRgb(rgb16))
@@ -288,14 +288,14 @@ Partial Public Class mse_main_Live_PUBG
     Private Sub enableClassKey(_profile As msePUBGProfileDto)
         Try
             If _modeKeyboard = ModeDevice.Razer Then
-                If Core.Chroma.Instance.Initialized Then
+                If Corale.Colore.Core.Chroma.Instance.Initialized Then
 
                     Dim h As New mse_core_razer
                     Dim rgb16 As UInt32
                     Dim sp As New mse_SkinProvider
                     Dim skincolor As System.Drawing.Color
                     Dim RazerKey As Razer.Keyboard.Key
-                    With Core.Chroma.Instance.Keyboard
+                    With Corale.Colore.Core.Chroma.Instance.Keyboard
                         If _profile.Class_Color_ON Then
                             ' Maps the profile's Class_Key to a Razer key through mse_core_razer,
                             ' and only that one key is coloured; the rest of the keyboard is left
@@ -319,7 +319,7 @@ Partial Public Class mse_main_Live_PUBG
             ' whole profile state in one pass; with all three groups on, this takes fifteen
             ' Sleeps.
             If _modeMouse = ModeDevice.Razer Then
-                If Core.Chroma.Instance.Initialized Then
+                If Corale.Colore.Core.Chroma.Instance.Initialized Then
 
                     Dim h As New mse_core_razer
                     Dim rgb16 As UInt32
@@ -330,7 +330,7 @@ Partial Public Class mse_main_Live_PUBG
                     Dim mMacro_Class_Color As Razer.Mouse.Led = 1
                     Dim mMacro_loadout_Primary_Color As Razer.Mouse.Led = 4
                     Dim mMacro_loadout_Secondary_Color As Razer.Mouse.Led = 11
-                    With Core.Chroma.Instance.Mouse
+                    With Corale.Colore.Core.Chroma.Instance.Mouse
                         'Scroll Color
                         If _selectedprofile.Class_Color_ON Then
                             ' Reads _selectedprofile rather than the _profile argument, so this
@@ -410,13 +410,13 @@ Partial Public Class mse_main_Live_PUBG
             ' elsewhere; it uses the loadout primary value with +360, like
             ' LightRazerPadEnableLoadoutKey, not the class colour.
             If _modePad = ModeDevice.Razer Then
-                If Core.Chroma.Instance.Initialized Then
+                If Corale.Colore.Core.Chroma.Instance.Initialized Then
 
                     Dim h As New mse_core_razer
                     Dim rgb16 As UInt32
                     Dim sp As New mse_SkinProvider
                     Dim skincolor As System.Drawing.Color
-                    With Core.Chroma.Instance.Mousepad
+                    With Corale.Colore.Core.Chroma.Instance.Mousepad
                         skincolor = sp.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1.0, 1.0)
                         rgb16 = (skincolor.R * 65536) + (skincolor.G * 256) + skincolor.B
                         .SetAll(Color.FromRgb(rgb16))
