@@ -229,7 +229,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
     ''' </summary>
     Private _mse_skin_type As Mse_LocalDB.mse_Type_Skin = mse_skin_subscription
 
-    Public Property mse_skin_type As Mse_LocalDB.mse_Type_Skin
+    Public Property mse_skin_type As Mse_LocalDB.mse_Type_Skin Implements mse_interface_common_controlButton.mse_skin_type
         Get
             Return _mse_skin_type
         End Get
@@ -242,7 +242,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
 
     Private _mse_skin_subscription As Mse_LocalDB.mse_Skin_Subscription = Mse_LocalDB.mse_Skin_Subscription.clean_white
 
-    Public Property mse_skin_subscription As Mse_LocalDB.mse_Skin_Subscription
+    Public Property mse_skin_subscription As Mse_LocalDB.mse_Skin_Subscription Implements mse_interface_common_controlButton.mse_skin_subscription
         Get
             Return _mse_skin_subscription
         End Get
@@ -255,7 +255,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
     ''' </summary>
     Private _mse_skin_Custom As New Point(0, 0)
 
-    Public Property mse_skin_Custom As Point
+    Public Property mse_skin_Custom As Point Implements mse_interface_common_controlButton.mse_skin_Custom
         Get
             Return _mse_skin_Custom
         End Get
@@ -269,7 +269,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
     ''' Copied into _InitialColor by SetSkinImages and used as the shadow's light value when the
     ''' button is not pressed.
     ''' </summary>
-    Public Property mse_light_color As Integer
+    Public Property mse_light_color As Integer Implements mse_interface_common_controlButton.mse_light_color
         Get
             Return _mse_light_color
         End Get
@@ -279,7 +279,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
     End Property
     Private _mse_light_intensity As Integer = -1
 
-    Public Property mse_light_intensity As Integer
+    Public Property mse_light_intensity As Integer Implements mse_interface_common_controlButton.mse_light_intensity
         Get
             Return _mse_light_intensity
         End Get
@@ -330,7 +330,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
     ''' <summary>
     ''' richiama l'animazione
     ''' </summary>
-    Public Sub PlayAnimation(ByVal _mode As AnimationMode, Optional ByVal _interval As Integer = 30)
+    Public Sub PlayAnimation(ByVal _mode As AnimationMode, Optional ByVal _interval As Integer = 30) Implements mse_interface_common_controlButton.PlayAnimation
         Try
             ' Each call resets the interval, undoing the 50 ms that the slow phases set, and
             ' replaces the mode, so leaving during a fade in reverses it from the current opacity.

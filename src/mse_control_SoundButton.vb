@@ -281,7 +281,7 @@ Public Class mse_control_SoundButton
     ''' Only records the mode and interval and starts the timer; the fading itself happens in the
     ''' tick handler.
     ''' </summary>
-    Public Sub PlayAnimation(ByVal _mode As AnimationMode, Optional ByVal _interval As Integer = 30)
+    Public Sub PlayAnimation(ByVal _mode As AnimationMode, Optional ByVal _interval As Integer = 30) Implements mse_interface_common_controlButton.PlayAnimation
         Try
             TimerAnimationPulse.Interval = _interval
             _animationmode = _mode

@@ -80,19 +80,19 @@ Public Class mse_control_keylabel
     ''' keytype, not typeKey, is what lbl_Change_Click passes to the keyboard dialog as its key
     ''' type.
     ''' </summary>
-    Private _keytype As Mse_LocalDB.enumTypeKey
+    Private _keytype As enumTypeKey
 
-    Public Property keytype() As Mse_LocalDB.enumTypeKey
+    Public Property keytype() As enumTypeKey
         Get
             Return _keytype
         End Get
-        Set(ByVal value As Mse_LocalDB.enumTypeKey)
+        Set(ByVal value As enumTypeKey)
             _keytype = value
         End Set
     End Property
 
 
-    Private _typeKey As enumTypeKey = Mse_LocalDB.enumTypeKey.loadout
+    Private _typeKey As enumTypeKey = enumTypeKey.loadout
 
     Public Property typeKey() As enumTypeKey
         Get

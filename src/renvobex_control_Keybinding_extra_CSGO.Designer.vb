@@ -22,15 +22,15 @@ Partial Class renvobex_control_Keybinding_extra_CSGO
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.all_color = New DORMELIO.renvobex_small_colorpicker()
-        Me.turn_color = New DORMELIO.renvobex_small_colorpicker()
-        Me.turn_key = New DORMELIO.renvobex_control_keylabel()
-        Me.lbl_extra_text = New DORMELIO.renvobexLabel()
-        Me.lbl_turn_text = New DORMELIO.renvobexLabel()
-        Me.lbl_clickAll = New DORMELIO.renvobexLabel()
-        Me.bunnyhop_color = New DORMELIO.renvobex_small_colorpicker()
-        Me.bunnyhop_key = New DORMELIO.renvobex_control_keylabel()
-        Me.lbl_BunnyHop_text = New DORMELIO.renvobexLabel()
+        Me.all_color = New DORMELIO.mse_small_colorpicker()
+        Me.turn_color = New DORMELIO.mse_small_colorpicker()
+        Me.turn_key = New DORMELIO.mse_control_keylabel()
+        Me.lbl_extra_text = New DORMELIO.mseLabel()
+        Me.lbl_turn_text = New DORMELIO.mseLabel()
+        Me.lbl_clickAll = New DORMELIO.mseLabel()
+        Me.bunnyhop_color = New DORMELIO.mse_small_colorpicker()
+        Me.bunnyhop_key = New DORMELIO.mse_control_keylabel()
+        Me.lbl_BunnyHop_text = New DORMELIO.mseLabel()
         Me.SuspendLayout()
         '
         'all_color
@@ -185,14 +185,14 @@ Partial Class renvobex_control_Keybinding_extra_CSGO
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents all_color As renvobex_small_colorpicker
-    Friend WithEvents lbl_clickAll As renvobexLabel
-    Friend WithEvents turn_key As renvobex_control_keylabel
-    Friend WithEvents turn_color As renvobex_small_colorpicker
-    Friend WithEvents lbl_extra_text As renvobexLabel
-    Friend WithEvents lbl_turn_text As renvobexLabel
-    Friend WithEvents bunnyhop_color As renvobex_small_colorpicker
-    Friend WithEvents bunnyhop_key As renvobex_control_keylabel
-    Friend WithEvents lbl_BunnyHop_text As renvobexLabel
+    Friend WithEvents all_color As mse_small_colorpicker
+    Friend WithEvents lbl_clickAll As mseLabel
+    Friend WithEvents turn_key As mse_control_keylabel
+    Friend WithEvents turn_color As mse_small_colorpicker
+    Friend WithEvents lbl_extra_text As mseLabel
+    Friend WithEvents lbl_turn_text As mseLabel
+    Friend WithEvents bunnyhop_color As mse_small_colorpicker
+    Friend WithEvents bunnyhop_key As mse_control_keylabel
+    Friend WithEvents lbl_BunnyHop_text As mseLabel
 
 End Class

@@ -1,13 +1,13 @@
-Imports Renvobex_LocalDB
+Imports Mse_LocalDB
 
 Public Class renvobex_control_Keybinding_extra_CSGO
 
 #Region "EVENTS"
 
-    Public Event value_changed(ByVal sender As renvobex_small_colorpicker)
+    Public Event value_changed(ByVal sender As mse_small_colorpicker)
     Public Event Key_Changed(ByVal _key As Keys)
-    Public Event Capture_Start(ByVal sender As renvobex_control_keylabel)
-    Public Event Capture_End(ByVal sender As renvobex_control_keylabel)
+    Public Event Capture_Start(ByVal sender As mse_control_keylabel)
+    Public Event Capture_End(ByVal sender As mse_control_keylabel)
 
 
 #End Region
@@ -91,11 +91,11 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     ''' </summary>
     Private Sub SetSkinImages()
         Try
-            Dim SkinProvider As New Renvobex_LocalDB.renvobex_SkinProvider
+            Dim SkinProvider As New Mse_LocalDB.mse_SkinProvider
 
             Dim localfilter As New OpacityFilter
             localfilter.opacityvalue = 0.2F
-            _renvobex_control_Background = SkinProvider.GetBackGround(renvobex_BackGround.LightShine)
+            _renvobex_control_Background = SkinProvider.GetBackGround(mse_BackGround.LightShine)
             _renvobex_control_ShadowBlack = SkinProvider.GetSkinextraShadowBlack()
             _renvobex_control_ShadowColor = _
                 localfilter.ExecuteFilter(SkinProvider.GetSkinextraShadowColor(DirectCast(ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Skin_LightColor))
@@ -200,7 +200,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     ''' The three capture and key handlers serve both key labels and forward the child's event only
     ''' outside loading. Even during loading they still repaint.
     ''' </summary>
-    Private Sub keylabel_Capture_Start(ByVal sender As renvobex_control_keylabel) Handles turn_key.Capture_Start, bunnyhop_key.Capture_Start
+    Private Sub keylabel_Capture_Start(ByVal sender As mse_control_keylabel) Handles turn_key.Capture_Start, bunnyhop_key.Capture_Start
         Try
             If Not _loading Then RaiseEvent Capture_Start(sender)
             Me.Invalidate()
@@ -209,7 +209,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
         End Try
     End Sub
 
-    Private Sub keylabel_Capture_End(ByVal sender As renvobex_control_keylabel) Handles turn_key.Capture_End, bunnyhop_key.Capture_End
+    Private Sub keylabel_Capture_End(ByVal sender As mse_control_keylabel) Handles turn_key.Capture_End, bunnyhop_key.Capture_End
         Try
             If Not _loading Then RaiseEvent Capture_End(sender)
             ' Clearing hover here means the panel shows the black shadow after a capture until the
@@ -234,7 +234,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     ''' <summary>
     ''' A two-click confirm that uses the label text as its state. The first click only changes the
     ''' text. The second copies all_color's value and on-state into every direct child whose type is
-    ''' exactly renvobex_small_colorpicker, then resets the text. Subclasses fail the exact type
+    ''' exactly mse_small_colorpicker, then resets the text. Subclasses fail the exact type
     ''' test. all_color itself matches and gets its own values back.
     ''' </summary>
     Private Sub lbl_clickAll_Click(sender As Object, e As EventArgs) Handles lbl_clickAll.Click
@@ -246,11 +246,11 @@ Public Class renvobex_control_Keybinding_extra_CSGO
             ElseIf lbl_clickAll.Text.ToUpper = "ARE YOU SURE?" Then
 
                 For Each ctrl As Object In Me.Controls
-                    If GetType(renvobex_small_colorpicker) Is ctrl.GetType Then
+                    If GetType(mse_small_colorpicker) Is ctrl.GetType Then
                         If Not ctrl Is sender Then
-                            DirectCast(ctrl, renvobex_small_colorpicker).numericValue = Me.all_color.numericValue
-                            DirectCast(ctrl, renvobex_small_colorpicker)._stateON = Me.all_color._stateON
-                            DirectCast(ctrl, renvobex_small_colorpicker).CheckStateON()
+                            DirectCast(ctrl, mse_small_colorpicker).numericValue = Me.all_color.numericValue
+                            DirectCast(ctrl, mse_small_colorpicker)._stateON = Me.all_color._stateON
+                            DirectCast(ctrl, mse_small_colorpicker).CheckStateON()
                         End If
                     End If
                 Next
@@ -300,7 +300,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
         End Try
     End Sub
 
-    Private Sub color_value_changed(sender As renvobex_small_colorpicker) Handles turn_color.Value_Changed, bunnyhop_color.Value_Changed
+    Private Sub color_value_changed(sender As mse_small_colorpicker) Handles turn_color.Value_Changed, bunnyhop_color.Value_Changed
         Try
             If Not _loading Then RaiseEvent value_changed(sender)
         Catch ex As Exception

@@ -22,19 +22,19 @@ Partial Class renvobex_main_support
     'Ne la modifiez pas à l'aide de l'éditeur de code.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lbl_website = New DORMELIO.renvobexLabel()
-        Me.lbl_youtube = New DORMELIO.renvobexLabel()
-        Me.lbl_email = New DORMELIO.renvobexLabel()
-        Me.link_youtube = New DORMELIO.renvobexLabel()
-        Me.link_website = New DORMELIO.renvobexLabel()
-        Me.link_email = New DORMELIO.renvobexLabel()
-        Me.lbl_support = New DORMELIO.renvobexLabel()
-        Me.lbl_manuals = New DORMELIO.renvobexLabel()
-        Me.link_support = New DORMELIO.renvobexLabel()
-        Me.link_manuals = New DORMELIO.renvobexLabel()
-        Me.lbl_general = New DORMELIO.renvobexLabel()
-        Me.link_general = New DORMELIO.renvobexLabel()
-        Me.Renvobex_control_Logo1 = New DORMELIO.renvobex_control_Logo()
+        Me.lbl_website = New DORMELIO.mseLabel()
+        Me.lbl_youtube = New DORMELIO.mseLabel()
+        Me.lbl_email = New DORMELIO.mseLabel()
+        Me.link_youtube = New DORMELIO.mseLabel()
+        Me.link_website = New DORMELIO.mseLabel()
+        Me.link_email = New DORMELIO.mseLabel()
+        Me.lbl_support = New DORMELIO.mseLabel()
+        Me.lbl_manuals = New DORMELIO.mseLabel()
+        Me.link_support = New DORMELIO.mseLabel()
+        Me.link_manuals = New DORMELIO.mseLabel()
+        Me.lbl_general = New DORMELIO.mseLabel()
+        Me.link_general = New DORMELIO.mseLabel()
+        Me.Renvobex_control_Logo1 = New DORMELIO.mse_control_Logo()
         Me.SuspendLayout()
         '
         'lbl_website
@@ -247,7 +247,7 @@ Partial Class renvobex_main_support
         Me.Renvobex_control_Logo1.clientUserSubscription = 1
         Me.Renvobex_control_Logo1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Renvobex_control_Logo1.Location = New System.Drawing.Point(32, 33)
-        Me.Renvobex_control_Logo1.LogoImage = Renvobex_LocalDB.renvobex_Logo.Logo_RENVOBEX_Mini
+        Me.Renvobex_control_Logo1.LogoImage = Mse_LocalDB.mse_Logo.Logo_RENVOBEX_Mini
         Me.Renvobex_control_Logo1.Name = "Renvobex_control_Logo1"
         Me.Renvobex_control_Logo1.Opacity = 1.0!
         Me.Renvobex_control_Logo1.Size = New System.Drawing.Size(231, 73)
@@ -277,17 +277,17 @@ Partial Class renvobex_main_support
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Renvobex_control_Logo1 As DORMELIO.renvobex_control_Logo
-    Friend WithEvents lbl_general As DORMELIO.renvobexLabel
-    Friend WithEvents link_general As DORMELIO.renvobexLabel
-    Friend WithEvents link_support As DORMELIO.renvobexLabel
-    Friend WithEvents lbl_support As DORMELIO.renvobexLabel
-    Friend WithEvents link_manuals As DORMELIO.renvobexLabel
-    Friend WithEvents lbl_manuals As DORMELIO.renvobexLabel
-    Friend WithEvents link_email As DORMELIO.renvobexLabel
-    Friend WithEvents lbl_email As DORMELIO.renvobexLabel
-    Friend WithEvents link_website As DORMELIO.renvobexLabel
-    Friend WithEvents lbl_website As DORMELIO.renvobexLabel
-    Friend WithEvents link_youtube As DORMELIO.renvobexLabel
-    Friend WithEvents lbl_youtube As DORMELIO.renvobexLabel
+    Friend WithEvents Renvobex_control_Logo1 As DORMELIO.mse_control_Logo
+    Friend WithEvents lbl_general As DORMELIO.mseLabel
+    Friend WithEvents link_general As DORMELIO.mseLabel
+    Friend WithEvents link_support As DORMELIO.mseLabel
+    Friend WithEvents lbl_support As DORMELIO.mseLabel
+    Friend WithEvents link_manuals As DORMELIO.mseLabel
+    Friend WithEvents lbl_manuals As DORMELIO.mseLabel
+    Friend WithEvents link_email As DORMELIO.mseLabel
+    Friend WithEvents lbl_email As DORMELIO.mseLabel
+    Friend WithEvents link_website As DORMELIO.mseLabel
+    Friend WithEvents lbl_website As DORMELIO.mseLabel
+    Friend WithEvents link_youtube As DORMELIO.mseLabel
+    Friend WithEvents lbl_youtube As DORMELIO.mseLabel
 End Class

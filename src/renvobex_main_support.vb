@@ -1,6 +1,6 @@
 Imports System.ServiceModel
 Imports System.Windows.Forms
-Imports Renvobex_LocalDB
+Imports Mse_LocalDB
 
 Public Class renvobex_main_support
 
@@ -95,11 +95,11 @@ Public Class renvobex_main_support
         Try
             ' Hover raises the glow from the designer value of 9 to 12. This runs before the sound
             ' check, so the glow still changes if the cast below throws.
-            DirectCast(sender, renvobexLabel).Glow = 12
+            DirectCast(sender, mseLabel).Glow = 12
             ' The sound plays only when the first entry of the user's settings has Sound_Interface
             ' set. If the host form is not renvobex_Main_1024, the cast throws and the sound is
             ' skipped silently.
-            If (DirectCast(ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Sound_Interface) Then Renvobex_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
+            If (DirectCast(ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Sound_Interface) Then Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
 
         Catch ex As Exception
 
@@ -109,7 +109,7 @@ Public Class renvobex_main_support
     Private Sub _value_MouseLeave(sender As Object, e As EventArgs) Handles link_general.MouseLeave, link_manuals.MouseLeave, link_support.MouseLeave, link_email.MouseLeave, link_website.MouseLeave, link_youtube.MouseLeave
         Try
             ' Restores the glow of 9 that the designer gives every link, undoing the hover value.
-            DirectCast(sender, renvobexLabel).Glow = 9
+            DirectCast(sender, mseLabel).Glow = 9
         Catch ex As Exception
 
         End Try

@@ -243,6 +243,7 @@ Namespace MseService
     
     <System.Runtime.Serialization.DataContractAttribute(Name:="mseCSGOProfileDto", [Namespace]:="http://tempuri.org/")>  _
     Public Class mseCSGOProfileDto
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Id As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Class_Color As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Class_Color_ON As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Class_Id As Integer
