@@ -61,7 +61,7 @@ Partial Public Class mse_Main_1024
 
 #End Region
 
-    Public Property clientUser As mseUserDto
+    Public Property clientUser As mseUserDto Implements mse_interface_common_form.clientUser
         Get
             Return _clientuser
         End Get
@@ -70,7 +70,7 @@ Partial Public Class mse_Main_1024
         End Set
     End Property
 
-    Public Property mse_skin_type As mse_Type_Skin
+    Public Property mse_skin_type As mse_Type_Skin Implements mse_interface_common_form.mse_skin_type
         Get
             Return _mse_skin_type
         End Get
@@ -79,7 +79,7 @@ Partial Public Class mse_Main_1024
         End Set
     End Property
 
-    Public Property mse_skin_subscription As mse_Skin_Subscription
+    Public Property mse_skin_subscription As mse_Skin_Subscription Implements mse_interface_common_form.mse_skin_subscription
         Get
             Return _mse_skin_subscription
         End Get
@@ -88,7 +88,7 @@ Partial Public Class mse_Main_1024
         End Set
     End Property
 
-    Public Property mse_skin_Custom As Point
+    Public Property mse_skin_Custom As Point Implements mse_interface_common_form.mse_skin_Custom
         Get
             Return _mse_skin_Custom
         End Get
@@ -97,7 +97,7 @@ Partial Public Class mse_Main_1024
         End Set
     End Property
 
-    Public Property mse_light_color As Integer
+    Public Property mse_light_color As Integer Implements mse_interface_common_form.mse_light_color
         Get
             Return _mse_light_color
         End Get
@@ -106,7 +106,7 @@ Partial Public Class mse_Main_1024
         End Set
     End Property
 
-    Public Property mse_light_intensity As Integer
+    Public Property mse_light_intensity As Integer Implements mse_interface_common_form.mse_light_intensity
         Get
             Return _mse_light_intensity
         End Get

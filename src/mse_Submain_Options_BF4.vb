@@ -298,7 +298,52 @@ Public Class mse_submain_Options_BF4
 
             Dim Client_mse_service As New WebServiceSoapClient
 
-            With Me.Mse_control_UserOptions_BF41
+            ReadUserOptions(Me.Mse_control_UserOptions_BF41, _mseBF4UserOptions)
+
+            ReadTurnMacro(Me.Mse_control_AutoTurn_BF41, _mseBF4TurnMacro, _mseBF4UserOptions)
+
+            ReadAutoSpotMacro(Me.Mse_control_AutoSpot_BF41, _mseBF4AutoSpotMacro)
+
+            ReadReviveMacro(Me.Mse_control_Revive_BF41, _mseBF4ReviveMacro)
+
+
+            ' Nested so the updates run in a fixed order and stop at the first that returns False;
+            ' only when all four succeed is the save button hidden. For example, if the auto-spot
+            ' update fails, revive and turn are never sent, while the user-options update has
+            ' already gone through.
+            If Client_mse_service.UpdatemseBF4UserOption(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4UserOptions) Then
+                If Client_mse_service.UpdatemseBF4AutoSpotMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4AutoSpotMacro) Then
+                    If Client_mse_service.UpdatemseBF4ReviveMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4ReviveMacro) Then
+                        If Client_mse_service.UpdatemseBF4TurnMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4TurnMacro) Then
+                            Me.button_save.Visible = False
+                        End If
+                    End If
+                End If
+
+            End If
+
+            ' Still visible means some update returned False; the ERROR caption also makes the
+            ' next click skip saving until MouseLeave restores SAVE.
+            If Me.button_save.Visible = True Then
+
+                Me.button_save.Text = "ERROR"
+
+            End If
+
+            Client_mse_service.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies what the panel shows into the one-key start, the weapon taken at start and the light
+    ''' effects; the live window's dialogs use it too.
+    ''' </summary>
+    Public Shared Sub ReadUserOptions(ByVal _control As mse_control_UserOptions_BF4, ByVal _mseBF4UserOptions As MseService.mseBF4UserOptionDto)
+        With _control
 
                 _mseBF4UserOptions.Macro_OneKeyStart_Enabled = .oks_enabled.Text.ToLower
                 _mseBF4UserOptions.Macro_OneKeyNormal = .okn_Enabled.Text.ToString.ToLower
@@ -325,9 +370,15 @@ Public Class mse_submain_Options_BF4
 
                 _mseBF4UserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
 
-            End With
+        End With
+    End Sub
 
-            With Me.Mse_control_AutoTurn_BF41
+    ''' <summary>
+    ''' Copies what the panel shows into the turn macro, and the aim mode and sniper assault of the
+    ''' user options; the live window's dialogs use it too.
+    ''' </summary>
+    Public Shared Sub ReadTurnMacro(ByVal _control As mse_control_AutoTurn_BF4, ByVal _mseBF4TurnMacro As MseService.mseBF4TurnMacroDto, ByVal _mseBF4UserOptions As MseService.mseBF4UserOptionDto)
+        With _control
 
                 _mseBF4TurnMacro.Turn_isEnabled = .autoturn_isenabled.Text.ToLower
 
@@ -380,9 +431,14 @@ Public Class mse_submain_Options_BF4
                 _mseBF4UserOptions.SniperAssult_isEnabled = .sniperassault_value.Text.ToString.ToLower
                 _mseBF4UserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
 
-            End With
+        End With
+    End Sub
 
-            With Me.Mse_control_AutoSpot_BF41
+    ''' <summary>
+    ''' Copies what the panel shows into the auto-spot macro; the live window's dialogs use it too.
+    ''' </summary>
+    Public Shared Sub ReadAutoSpotMacro(ByVal _control As mse_control_AutoSpot_BF4, ByVal _mseBF4AutoSpotMacro As MseService.mseBF4AutoSpotMacroDto)
+        With _control
 
                 _mseBF4AutoSpotMacro.Autospot_isEnabled = .autospot_enabled.Text.ToLower
                 _mseBF4AutoSpotMacro.AutoSpot_Delay_ms = .autospot_delay_ms.numericValue
@@ -404,9 +460,14 @@ Public Class mse_submain_Options_BF4
 
                 End Select
 
-            End With
+        End With
+    End Sub
 
-            With Me.Mse_control_Revive_BF41
+    ''' <summary>
+    ''' Copies what the panel shows into the revive macro; the live window's dialogs use it too.
+    ''' </summary>
+    Public Shared Sub ReadReviveMacro(ByVal _control As mse_control_Revive_BF4, ByVal _mseBF4ReviveMacro As MseService.mseBF4ReviveMacroDto)
+        With _control
 
                 _mseBF4ReviveMacro.Revive_isEnabled = .revive_enabled.Text.ToLower
                 _mseBF4ReviveMacro.Revive_Time_ms = .revive_time_ms.numericValue
@@ -431,38 +492,7 @@ Public Class mse_submain_Options_BF4
                 End Select
 
 
-            End With
-
-
-            ' Nested so the updates run in a fixed order and stop at the first that returns False;
-            ' only when all four succeed is the save button hidden. For example, if the auto-spot
-            ' update fails, revive and turn are never sent, while the user-options update has
-            ' already gone through.
-            If Client_mse_service.UpdatemseBF4UserOption(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4UserOptions) Then
-                If Client_mse_service.UpdatemseBF4AutoSpotMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4AutoSpotMacro) Then
-                    If Client_mse_service.UpdatemseBF4ReviveMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4ReviveMacro) Then
-                        If Client_mse_service.UpdatemseBF4TurnMacro(CType(Me.ParentForm, mse_Main_1024).clientUser, Me._mseBF4TurnMacro) Then
-                            Me.button_save.Visible = False
-                        End If
-                    End If
-                End If
-
-            End If
-
-            ' Still visible means some update returned False; the ERROR caption also makes the
-            ' next click skip saving until MouseLeave restores SAVE.
-            If Me.button_save.Visible = True Then
-
-                Me.button_save.Text = "ERROR"
-
-            End If
-
-            Client_mse_service.Close()
-
-        Catch ex As Exception
-
-        End Try
-
+        End With
     End Sub
 
     ''' <summary>

@@ -208,6 +208,10 @@ Public Class mse_anchorTuning_Options_BF1
                         ' write me a sniperassault_Led config
                         Dim c As mse_control_AutoTurn_BF1 = DirectCast(oControl, mse_control_AutoTurn_BF1)
                         AddHandler c.Value_Changed, AddressOf Value_Changed
+                    ElseIf senderLive.Name = _localMain.btnTuning.Name Or senderLive.Name = _localMain.aimmode_led.Name Then
+                        ' write me the loadout's macro: one of the macro controls, each with its own event type
+                        Dim c As EventInfo = oControl.GetType().GetEvent("Value_Changed")
+                        c.AddEventHandler(oControl, [Delegate].CreateDelegate(c.EventHandlerType, Me, "Value_Changed"))
                     End If
                     ' Kept so that lbl_Accept_Click can read the panel's fields without searching
                     ' Controls again.
@@ -562,6 +566,12 @@ Public Class mse_anchorTuning_Options_BF1
                 ' Nothing. Example: the turn save succeeds and the options save returns Nothing,
                 ' so ERROR is shown and the window stays open.
                 lbl_Accept.Visible = _localMain._mseBF1UserOptions Is Nothing Or _localMain._mseBF1TurnMacro Is Nothing
+
+            ElseIf senderLive.Name = _localMain.btnTuning.Name Or senderLive.Name = _localMain.aimmode_led.Name Then
+                ' write me the loadout's macro, for the weapon the control shows
+                mse_core_LiveMacros.StoreMacroControl(_maincontrol, _localMain._selectedLoadout, If(_maincontrol._isPrimary, "Primary_", "Secondary_"))
+                _localMain._selectedLoadout = DBOptionsService.LiveUpdatemseBF1Macro(clientuser, _localMain._selectedLoadout)
+                lbl_Accept.Visible = _localMain._selectedLoadout Is Nothing
 
             End If
 

@@ -140,13 +140,13 @@ Public Class mse_anchorTuning_Options_BF3
     ''' that matches senderLive.
     ''' </summary>
     Dim _maincontrol As Object = Nothing
-    Dim _localMain As mse_main_Live_BF3 = Nothing
+    Protected _localMain As mse_main_Live_BF3 = Nothing
     ''' <summary>
     ''' Runs after the caller has set Owner and senderLive. The owner must be mse_main_Live_BF3 and
     ''' senderLive must be non-null. Otherwise the exception is swallowed and the slide-in animation
     ''' never starts.
     ''' </summary>
-    Private Sub mse_anchorTuning_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Protected Overridable Sub mse_anchorTuning_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
             _localMain = CType(Me.Owner, mse_main_Live_BF3)
             For Each ctrl As Control In Me.Controls
@@ -389,7 +389,7 @@ Public Class mse_anchorTuning_Options_BF3
     ''' service, and stores what the service returns. A Nothing result marks failure: Accept stays
     ''' visible, its text becomes ERROR, and the form stays open.
     ''' </summary>
-    Private Sub lbl_Accept_Click(sender As Object, e As EventArgs) Handles lbl_Accept.Click
+    Protected Overridable Sub lbl_Accept_Click(sender As Object, e As EventArgs) Handles lbl_Accept.Click
         Try
             Dim serviceClient As New MseService.WebServiceSoapClient
 

@@ -55,7 +55,7 @@ Public Class mse_control_Autoburst1_BF3
     ''' True while this class sets picker values itself. Both change handlers check it, so loads and
     ''' mirrored copies are not reported as user edits.
     ''' </summary>
-    Private _loading As Boolean = False
+    Protected _loading As Boolean = False
     Public _localMacro As mseBF3MacroDto
     ''' <summary>
     ''' This flag chooses whether LoadAutoburst1Macro reads the Primary_ or the Secondary_ fields of
@@ -223,7 +223,7 @@ Public Class mse_control_Autoburst1_BF3
 
 #Region "Load Macro Data"
 
-    Public Sub LoadAutoburst1Macro()
+    Public Overridable Sub LoadAutoburst1Macro()
         Try
 
             ' Setting numericValue below may raise the pickers' Value_Changed. _loading keeps

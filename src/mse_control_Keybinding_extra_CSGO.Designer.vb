@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class renvobex_control_Keybinding_extra_CSGO
+Partial Class mse_control_Keybinding_extra_CSGO
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.
@@ -165,7 +165,7 @@ Partial Class renvobex_control_Keybinding_extra_CSGO
         Me.lbl_BunnyHop_text.Text = "BunnyHop"
         Me.lbl_BunnyHop_text.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'renvobex_control_Keybinding_extra_CSGO
+        'mse_control_Keybinding_extra_CSGO
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -180,7 +180,7 @@ Partial Class renvobex_control_Keybinding_extra_CSGO
         Me.Controls.Add(Me.all_color)
         Me.Controls.Add(Me.lbl_clickAll)
         Me.DoubleBuffered = True
-        Me.Name = "renvobex_control_Keybinding_extra_CSGO"
+        Me.Name = "mse_control_Keybinding_extra_CSGO"
         Me.Size = New System.Drawing.Size(425, 250)
         Me.ResumeLayout(False)
 

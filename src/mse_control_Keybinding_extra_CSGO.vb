@@ -1,6 +1,6 @@
 Imports Mse_LocalDB
 
-Public Class renvobex_control_Keybinding_extra_CSGO
+Public Class mse_control_Keybinding_extra_CSGO
 
 #Region "EVENTS"
 
@@ -14,14 +14,14 @@ Public Class renvobex_control_Keybinding_extra_CSGO
 
 #Region "CONTROL STYLE"
 
-    Dim _renvobex_control_Background As Image = Nothing
-    Dim _renvobex_control_ShadowBlack As Image = Nothing
-    Dim _renvobex_control_ShadowColor As Image = Nothing
-    Public _renvobex_lightON As Boolean = False
-    Public _renvobex_TopRight_Corner As Image = Nothing
-    Public _renvobex_TopLeft_Corner As Image = Nothing
-    Public _renvobex_BottomRight_Corner As Image = Nothing
-    Public _renvobex_BottomLeft_Corner As Image = Nothing
+    Dim _mse_control_Background As Image = Nothing
+    Dim _mse_control_ShadowBlack As Image = Nothing
+    Dim _mse_control_ShadowColor As Image = Nothing
+    Public _mse_lightON As Boolean = False
+    Public _mse_TopRight_Corner As Image = Nothing
+    Public _mse_TopLeft_Corner As Image = Nothing
+    Public _mse_BottomRight_Corner As Image = Nothing
+    Public _mse_BottomLeft_Corner As Image = Nothing
     Dim _marginCorner_small As Integer = 6
     Dim _marginCorner_large As Integer = 14
     Dim _cornerWidth As Integer = 20
@@ -64,14 +64,14 @@ Public Class renvobex_control_Keybinding_extra_CSGO
         InitializeComponent()
         Me.SetStyle(CType(0, ControlStyles), True)
         Me.UpdateStyles()
-        Init_renvobex_control()
+        Init_mse_control()
 
     End Sub
     ''' <summary>
     ''' The assignment is wrapped because a control may reject a transparent BackColor. If that
     ''' happens, the failure is ignored and the designer colour stays.
     ''' </summary>
-    Private Sub Init_renvobex_control()
+    Private Sub Init_mse_control()
         Try
             Me.BackColor = Color.Transparent
         Catch ex As Exception
@@ -84,7 +84,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
 #Region "CONTROL DESIGN DRAWING"
 
     ''' <summary>
-    ''' Needs ParentForm to be a renvobex_Main_1024, since the coloured shadow takes the user's
+    ''' Needs ParentForm to be an mse_Main_1024, since the coloured shadow takes the user's
     ''' Skin_LightColor from it. The background and black shadow are assigned first, so if that cast
     ''' fails they are kept while the coloured shadow stays Nothing. Only the coloured shadow goes
     ''' through the filter at 0.2 opacity.
@@ -95,10 +95,10 @@ Public Class renvobex_control_Keybinding_extra_CSGO
 
             Dim localfilter As New OpacityFilter
             localfilter.opacityvalue = 0.2F
-            _renvobex_control_Background = SkinProvider.GetBackGround(mse_BackGround.LightShine)
-            _renvobex_control_ShadowBlack = SkinProvider.GetSkinextraShadowBlack()
-            _renvobex_control_ShadowColor = _
-                localfilter.ExecuteFilter(SkinProvider.GetSkinextraShadowColor(DirectCast(ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Skin_LightColor))
+            _mse_control_Background = SkinProvider.GetBackGround(mse_BackGround.LightShine)
+            _mse_control_ShadowBlack = SkinProvider.GetSkinextraShadowBlack()
+            _mse_control_ShadowColor = _
+                localfilter.ExecuteFilter(SkinProvider.GetSkinextraShadowColor(DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
             localfilter.Dispose()
             localfilter = Nothing
 
@@ -122,22 +122,22 @@ Public Class renvobex_control_Keybinding_extra_CSGO
             With e.Graphics
                 .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                 .CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
-                Dim renvobex_Client_Area As New Rectangle(0, 0, _renvobex_control_Background.Width, _renvobex_control_Background.Height)
+                Dim mse_Client_Area As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
 
                 ' The hover or black shadow is drawn before the background, so the background
                 ' paints over it.
                 If _hover Then
-                    .DrawImage(_renvobex_control_ShadowColor, renvobex_Client_Area)
+                    .DrawImage(_mse_control_ShadowColor, mse_Client_Area)
                 Else
-                    .DrawImage(_renvobex_control_ShadowBlack, renvobex_Client_Area)
+                    .DrawImage(_mse_control_ShadowBlack, mse_Client_Area)
                 End If
 
-                .DrawImage(_renvobex_control_Background, renvobex_Client_Area)
-                .DrawImage(_renvobex_TopLeft_Corner, renvobex_Client_Area.Left + _marginCorner_small, renvobex_Client_Area.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
-                .DrawImage(_renvobex_TopRight_Corner, renvobex_Client_Area.Right - _cornerWidth - _marginCorner_large, renvobex_Client_Area.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
-                .DrawImage(_renvobex_BottomLeft_Corner, renvobex_Client_Area.Left + _marginCorner_small, renvobex_Client_Area.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
-                .DrawImage(_renvobex_BottomRight_Corner, renvobex_Client_Area.Right - _cornerWidth - _marginCorner_large, renvobex_Client_Area.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
+                .DrawImage(_mse_control_Background, mse_Client_Area)
+                .DrawImage(_mse_TopLeft_Corner, mse_Client_Area.Left + _marginCorner_small, mse_Client_Area.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
+                .DrawImage(_mse_TopRight_Corner, mse_Client_Area.Right - _cornerWidth - _marginCorner_large, mse_Client_Area.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
+                .DrawImage(_mse_BottomLeft_Corner, mse_Client_Area.Left + _marginCorner_small, mse_Client_Area.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
+                .DrawImage(_mse_BottomRight_Corner, mse_Client_Area.Right - _cornerWidth - _marginCorner_large, mse_Client_Area.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
             End With
         Catch ex As Exception
 
@@ -165,27 +165,27 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     End Sub
 
     ''' <summary>
-    ''' Parent must be a renvobex_submain_KeySubMacro_CSGO, which supplies the two macro objects.
+    ''' Parent must be an mse_submain_KeySubMacro_CSGO, which supplies the two macro objects.
     ''' Otherwise the cast throws, the error is swallowed, and no picker or key changes.
     ''' </summary>
     Public Sub LoadKeyBinding_extra()
         Try
             _loading = True
-            Dim _renvobexCSGOBunnyHopMacro = DirectCast(Parent, renvobex_submain_KeySubMacro_CSGO)._renvobexCSGOBunnyHopMacro  'renvobexCSGOBunnyHopDto
-            Dim _renvobexCSGOTurnMacro = DirectCast(Parent, renvobex_submain_KeySubMacro_CSGO)._renvobexCSGOTurnMacro  'renvobexCSGOTurnMacroDto
+            Dim _mseCSGOBunnyHopMacro = DirectCast(Parent, mse_submain_KeySubMacro_CSGO)._mseCSGOBunnyHopMacro  'mseCSGOBunnyHopDto
+            Dim _mseCSGOTurnMacro = DirectCast(Parent, mse_submain_KeySubMacro_CSGO)._mseCSGOTurnMacro  'mseCSGOTurnMacroDto
 
-            Me.bunnyhop_color.numericValue = _renvobexCSGOBunnyHopMacro.BunnyHop_Color
-            Me.bunnyhop_color._stateON = _renvobexCSGOBunnyHopMacro.BunnyHop_Color_ON
+            Me.bunnyhop_color.numericValue = _mseCSGOBunnyHopMacro.BunnyHop_Color
+            Me.bunnyhop_color._stateON = _mseCSGOBunnyHopMacro.BunnyHop_Color_ON
             ' CheckStateON is called after both numericValue and _stateON are set, so the picker
             ' refreshes with the pair it was just given.
             Me.bunnyhop_color.CheckStateON()
-            Me.bunnyhop_key.key = _renvobexCSGOBunnyHopMacro.BunnyHop_Key
+            Me.bunnyhop_key.key = _mseCSGOBunnyHopMacro.BunnyHop_Key
 
 
-            Me.turn_color.numericValue = _renvobexCSGOTurnMacro.Turn_Color
-            Me.turn_color._stateON = _renvobexCSGOTurnMacro.Turn_Color_ON
+            Me.turn_color.numericValue = _mseCSGOTurnMacro.Turn_Color
+            Me.turn_color._stateON = _mseCSGOTurnMacro.Turn_Color_ON
             Me.turn_color.CheckStateON()
-            Me.turn_key.key = _renvobexCSGOTurnMacro.Turn_Key
+            Me.turn_key.key = _mseCSGOTurnMacro.Turn_Key
 
             _loading = False
         Catch ex As Exception
@@ -195,7 +195,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
 
 #End Region
 
-#Region "MOUSE ENTER LEAVE PAINT RENVOBEX_CONTROL"
+#Region "MOUSE ENTER LEAVE PAINT MSE_CONTROL"
     ''' <summary>
     ''' The three capture and key handlers serve both key labels and forward the child's event only
     ''' outside loading. Even during loading they still repaint.
@@ -276,11 +276,11 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     ''' The guard plays the hover sound once per visit. Without it, moving back from a child control
     ''' would replay the sound; MouseLeave keeps _hover True for such moves.
     ''' </summary>
-    Private Sub renvobex_control_Keybinding_wasd_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
+    Private Sub mse_control_Keybinding_wasd_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
         Try
             If Not _hover Then
                 _hover = True
-                If DirectCast(Me.ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("hover", False)
+                If DirectCast(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("hover", False)
                 Me.Invalidate()
             End If
         Catch ex As Exception
@@ -288,7 +288,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
         End Try
     End Sub
 
-    Private Sub renvobex_control_Keybinding_wasd_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_Keybinding_wasd_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child control. The panel keeps
             ' its hover state while the cursor point is still inside the display rectangle.
@@ -313,7 +313,7 @@ Public Class renvobex_control_Keybinding_extra_CSGO
     ''' child. Nested controls are not reached. Each child has its own Try, so one failure does not
     ''' stop the others.
     ''' </summary>
-    Private Sub renvobex_control_Keybinding_extra_CSGO_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub mse_control_Keybinding_extra_CSGO_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Dim pi As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Me.Controls

@@ -500,6 +500,29 @@ Public Class mse_main_Configure_BF1
 
 				' The keyboard's InitClientValues runs before any AddHighLightedKey call.
 				.InitClientValues()
+				AddHighLightedKeys(Me.Mse_control_Keyboard1, _mseBF1Profiles, _loadoutmacros, _mseBF1KeyBinding, _mseBF1UserOptions, _mseBF1AutoSpotMacro, _mseBF1ReviveMacro, _mseBF1TurnMacro)
+
+				' The finished HighLightedKey is handed to this control and to both key labels, so
+				' the class and loadout panels read the keyboard's highlights.
+				Me._HighLightedKey = .HighLightedKey
+				Me.Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
+				Me.Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
+
+			End With
+
+		Catch ex As Exception
+
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Adds to the keyboard the keys listed above, each with its colour, on state and keyType. The
+	''' live window's key window shows the same keys.
+	''' </summary>
+	Public Shared Sub AddHighLightedKeys(ByVal _keyboard As mse_control_Keyboard, ByVal _mseBF1Profiles As MseService.ArrayOfMseBF1ProfileDto, ByVal _loadoutmacros As List(Of MseService.mseBF1MacroDto),
+										 ByVal _mseBF1KeyBinding As MseService.mseBF1KeyBindingDto, ByVal _mseBF1UserOptions As MseService.mseBF1UserOptionDto, ByVal _mseBF1AutoSpotMacro As MseService.mseBF1AutoSpotMacroDto,
+										 ByVal _mseBF1ReviveMacro As MseService.mseBF1ReviveMacroDto, ByVal _mseBF1TurnMacro As MseService.mseBF1TurnMacroDto)
+		With _keyboard
 
 				' Each profile contributes its class key tagged as loadout. Each macro of the
 				' selected profile contributes its loadout key tagged as macro.
@@ -790,18 +813,7 @@ Public Class mse_main_Configure_BF1
 				_p._stateON = _mseBF1KeyBinding.Debug_Close_Color_ON
 				_p.keyType = enumTypeKey.debug
 				.AddHighLightedKey(_p)
-
-				' The finished HighLightedKey is handed to this control and to both key labels, so
-				' the class and loadout panels read the keyboard's highlights.
-				Me._HighLightedKey = .HighLightedKey
-				Me.Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
-				Me.Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
-
-			End With
-
-		Catch ex As Exception
-
-		End Try
+		End With
 	End Sub
 
 	''' <summary>

@@ -569,11 +569,39 @@ Public Class mse_main_Configure_BF4
     Public Sub LoadKeyboardControl()
         Try
 
-            Dim mseKeyboard As mseKeyboard_Key
-
             With Mse_control_Keyboard1
 
                 .InitClientValues()
+                AddHighLightedKeys(Mse_control_Keyboard1, _mseBF4Profiles, _loadoutmacros, _mseBF4KeyBinding, _mseBF4UserOptions, _mseBF4AutoSpotMacro, _mseBF4ReviveMacro, _mseBF4TurnMacro)
+
+                ' Once every key is added, the keyboard's list is kept here and handed to the key
+                ' labels of the class and loadout panels.
+                _HighLightedKey = .HighLightedKey
+
+                'selectedloadout
+                Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
+                Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
+
+            End With
+
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds to the keyboard one key per profile class and one per loadout macro, then the
+    ''' bindings grouped as wasd, ski, submacro, action and debug, each with its colour and on
+    ''' state. The live window's keyboard shows the same keys.
+    ''' </summary>
+    Public Shared Sub AddHighLightedKeys(ByVal _keyboard As mse_control_Keyboard, ByVal _mseBF4Profiles As MseService.ArrayOfMseBF4ProfileDto, ByVal _loadoutmacros As Object,
+                                         ByVal _mseBF4KeyBinding As MseService.mseBF4KeyBindingDto, ByVal _mseBF4UserOptions As MseService.mseBF4UserOptionDto,
+                                         ByVal _mseBF4AutoSpotMacro As MseService.mseBF4AutoSpotMacroDto, ByVal _mseBF4ReviveMacro As MseService.mseBF4ReviveMacroDto,
+                                         ByVal _mseBF4TurnMacro As MseService.mseBF4TurnMacroDto)
+        Dim mseKeyboard As mseKeyboard_Key
+
+        With _keyboard
 
                 ' Class keys from every profile are added, not only the selected class, and they
                 ' are tagged as loadout.
@@ -890,20 +918,7 @@ Public Class mse_main_Configure_BF4
                 mseKeyboard.keyType = enumTypeKey.debug
                 .AddHighLightedKey(mseKeyboard)
 
-                ' Once every key is added, the keyboard's list is kept here and handed to the key
-                ' labels of the class and loadout panels.
-                _HighLightedKey = .HighLightedKey
-
-                'selectedloadout
-                Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
-                Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
-
-            End With
-
-
-        Catch ex As Exception
-
-        End Try
+        End With
     End Sub
 
 

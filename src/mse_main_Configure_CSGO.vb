@@ -728,13 +728,36 @@ Public Class mse_main_Configure_CSGO
     Public Sub LoadKeyboardControl()
         Try
             With Me.Mse_control_Keyboard1
-                Dim _tKey As mseKeyboard_Key
-                ' Called before any keys are added, and every AddHighLightedKey call below goes to
-                ' this keyboard control.
+                ' Called before any keys are added, and every AddHighLightedKey call goes to this
+                ' keyboard control.
                 Call .InitClientValues()
+                AddHighLightedKeys(Me.Mse_control_Keyboard1, Me._mseCSGOProfiles, Me._loadoutmacros, Me._mseCSGOKeyBinding, Me._mseCSGOUserOptions, Me._mseCSGOBunnyhopMacro, Me._mseCSGOTurnMacro)
+
+                ' Runs only when every key was added. It then hands the keyboard's HighLightedKey to
+                ' this control and to the key labels on the class and loadout panels.
+                Me._HighLightedKey = .HighLightedKey
+                Me.mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
+                Me.Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
+
+            End With
+
+        Catch ex As Exception
+            Dim _ex As Exception = ex
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds the keys to the keyboard in that order; the Sub Macros page and the live window's key
+    ''' window show the same keys.
+    ''' </summary>
+    Public Shared Sub AddHighLightedKeys(ByVal _keyboard As mse_control_Keyboard, ByVal _mseCSGOProfiles As MseService.ArrayOfMseCSGOProfileDto, ByVal _loadoutmacros As Object,
+                                         ByVal _mseCSGOKeyBinding As MseService.mseCSGOKeyBindingDto, ByVal _mseCSGOUserOptions As MseService.mseCSGOUserOptionDto,
+                                         ByVal _mseCSGOBunnyhopMacro As MseService.mseCSGOBunnyHopDto, ByVal _mseCSGOTurnMacro As MseService.mseCSGOTurnMacroDto)
+        With _keyboard
+                Dim _tKey As mseKeyboard_Key
                 ' Every profile is included, not only the selected one, and each class key is
                 ' tagged with the loadout category.
-                For Each profile_key In Me._mseCSGOProfiles
+                For Each profile_key In _mseCSGOProfiles
                     _tKey = New mseKeyboard_Key
                     _tKey.msekeyCode = CType(profile_key.Class_Key, Keys)
                     _tKey.keycolor = profile_key.Class_Color
@@ -743,9 +766,9 @@ Public Class mse_main_Configure_CSGO
                     Call .AddHighLightedKey(_tKey)
                 Next
 
-                ' Only the selected profile's macros are added here, since SelectClass filtered
-                ' _loadoutmacros to that profile.
-                For Each macro In Me._loadoutmacros
+                ' The loadout macros given; this page gives the selected profile's, since
+                ' SelectClass filtered _loadoutmacros to that profile.
+                For Each macro In _loadoutmacros
                     _tKey = New mseKeyboard_Key
                     _tKey.msekeyCode = CType(macro.Loadout_Key, Keys)
                     _tKey.keycolor = macro.Loadout_Primary_Color
@@ -758,60 +781,60 @@ Public Class mse_main_Configure_CSGO
                 _tKey = New mseKeyboard_Key
                 ' The four movement bindings are tagged wasd. Foward_Key is a field of the service
                 ' DTO, used as it stands.
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Foward_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Foward_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Foward_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Foward_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Foward_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Foward_Color_ON
                 _tKey.keyType = enumTypeKey.wasd
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Backward_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Backward_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Backward_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Backward_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Backward_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Backward_Color_ON
                 _tKey.keyType = enumTypeKey.wasd
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.StrafeLeft_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.StrafeLeft_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.StrafeLeft_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.StrafeLeft_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.StrafeLeft_Color
+                _tKey._stateON = _mseCSGOKeyBinding.StrafeLeft_Color_ON
                 _tKey.keyType = enumTypeKey.wasd
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.StrafeRight_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.StrafeRight_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.StrafeRight_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.StrafeRight_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.StrafeRight_Color
+                _tKey._stateON = _mseCSGOKeyBinding.StrafeRight_Color_ON
                 _tKey.keyType = enumTypeKey.wasd
                 Call .AddHighLightedKey(_tKey)
 
                 'ski
                 _tKey = New mseKeyboard_Key
                 ' The primary, secondary, grenade and knife bindings are tagged ski.
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Primary_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Primary_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Primary_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Primary_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Primary_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Primary_Color_ON
                 _tKey.keyType = enumTypeKey.ski
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Secondary_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Secondary_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Secondary_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Secondary_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Secondary_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Secondary_Color_ON
                 _tKey.keyType = enumTypeKey.ski
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Grenade_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Grenade_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Grenade_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Grenade_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Grenade_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Grenade_Color_ON
                 _tKey.keyType = enumTypeKey.ski
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Knife_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Knife_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Knife_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Knife_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Knife_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Knife_Color_ON
                 _tKey.keyType = enumTypeKey.ski
                 Call .AddHighLightedKey(_tKey)
 
@@ -819,74 +842,74 @@ Public Class mse_main_Configure_CSGO
                 _tKey = New mseKeyboard_Key
                 ' These sub-macro and fire-button keys come from the user options DTO. The
                 ' bunny-hop and turn keys below come from the DTOs filled by LoadSubMacros.
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_Aim_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_Aim_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_Aim_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_Aim_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_Aim_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_Aim_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_Autoburst1_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_Autoburst1_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_Autoburst1_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_Autoburst1_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_Autoburst1_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_Autoburst1_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_Autoburst2_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_Autoburst2_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_Autoburst2_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_Autoburst2_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_Autoburst2_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_Autoburst2_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_Expert_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_Expert_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_Expert_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_Expert_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_Expert_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_Expert_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_Normal_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_Normal_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_Normal_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_Normal_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_Normal_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_Normal_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_NormalBurst_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_NormalBurst_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_NormalBurst_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_NormalBurst_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_NormalBurst_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_NormalBurst_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Macro_OneKeyStart_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Macro_OneKeyStart_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Macro_OneKeyStart_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Macro_OneKeyStart_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Macro_OneKeyStart_Color
+                _tKey._stateON = _mseCSGOUserOptions.Macro_OneKeyStart_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOUserOptions.Keyboard_FireButton_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOUserOptions.Keyboard_FireButton_Color
-                _tKey._stateON = Me._mseCSGOUserOptions.Keyboard_FireButton_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOUserOptions.Keyboard_FireButton_Key, Keys)
+                _tKey.keycolor = _mseCSGOUserOptions.Keyboard_FireButton_Color
+                _tKey._stateON = _mseCSGOUserOptions.Keyboard_FireButton_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 ' If LoadSubMacros failed, this DTO is Nothing, and both this key and every key
                 ' after it are skipped.
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOBunnyhopMacro.BunnyHop_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOBunnyhopMacro.BunnyHop_Color
-                _tKey._stateON = Me._mseCSGOBunnyhopMacro.BunnyHop_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOBunnyhopMacro.BunnyHop_Key, Keys)
+                _tKey.keycolor = _mseCSGOBunnyhopMacro.BunnyHop_Color
+                _tKey._stateON = _mseCSGOBunnyhopMacro.BunnyHop_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOTurnMacro.Turn_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOTurnMacro.Turn_Color
-                _tKey._stateON = Me._mseCSGOTurnMacro.Turn_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOTurnMacro.Turn_Key, Keys)
+                _tKey.keycolor = _mseCSGOTurnMacro.Turn_Color
+                _tKey._stateON = _mseCSGOTurnMacro.Turn_Color_ON
                 _tKey.keyType = enumTypeKey.submacro
                 Call .AddHighLightedKey(_tKey)
 
@@ -894,95 +917,84 @@ Public Class mse_main_Configure_CSGO
                 _tKey = New mseKeyboard_Key
                 ' Crouch, reload, E action, scoreboard, menu, switch, walk and jump are tagged
                 ' action.
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Crouch_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Crouch_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Crouch_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Crouch_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Crouch_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Crouch_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Reload_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Reload_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Reload_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Reload_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Reload_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Reload_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.EAction_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.EAction_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.EAction_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.EAction_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.EAction_Color
+                _tKey._stateON = _mseCSGOKeyBinding.EAction_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.ScoreBoard_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.ScoreBoard_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Scoreboard_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.ScoreBoard_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.ScoreBoard_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Scoreboard_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Menu_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Menu_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Menu_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Menu_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Menu_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Menu_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Switch_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Switch_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Switch_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Switch_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Switch_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Switch_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Walk_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Walk_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Walk_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Walk_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Walk_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Walk_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Jump_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Jump_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Jump_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Jump_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Jump_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Jump_Color_ON
                 _tKey.keyType = enumTypeKey.action
                 Call .AddHighLightedKey(_tKey)
                 'debug
                 _tKey = New mseKeyboard_Key
                 ' The debug key, its modifier and its close key are tagged debug.
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Debug_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Debug_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Debug_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Debug_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Debug_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Debug_Color_ON
                 _tKey.keyType = enumTypeKey.debug
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Debug_Modifier_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Debug_Modifier_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Debug_Modifier_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Debug_Modifier_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Debug_Modifier_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Debug_Modifier_Color_ON
                 _tKey.keyType = enumTypeKey.debug
                 Call .AddHighLightedKey(_tKey)
 
                 _tKey = New mseKeyboard_Key
-                _tKey.msekeyCode = CType(Me._mseCSGOKeyBinding.Debug_Close_Key, Keys)
-                _tKey.keycolor = Me._mseCSGOKeyBinding.Debug_Close_Color
-                _tKey._stateON = Me._mseCSGOKeyBinding.Debug_Close_Color_ON
+                _tKey.msekeyCode = CType(_mseCSGOKeyBinding.Debug_Close_Key, Keys)
+                _tKey.keycolor = _mseCSGOKeyBinding.Debug_Close_Color
+                _tKey._stateON = _mseCSGOKeyBinding.Debug_Close_Color_ON
                 _tKey.keyType = enumTypeKey.debug
                 Call .AddHighLightedKey(_tKey)
 
-                ' Runs only when every key above was added. It then hands the keyboard's
-                ' HighLightedKey to this control and to the key labels on the class and loadout
-                ' panels.
-                Me._HighLightedKey = .HighLightedKey
-                Me.mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
-                Me.Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
-
-            End With
-
-        Catch ex As Exception
-            Dim _ex As Exception = ex
-        End Try
+        End With
     End Sub
 
 #End Region

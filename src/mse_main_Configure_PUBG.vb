@@ -477,7 +477,28 @@ Public Class mse_main_Configure_PUBG
         Try
             With Mse_control_Keyboard1
                 .InitClientValues()
+                AddHighLightedKeys(Mse_control_Keyboard1, _msePUBGProfiles, _loadoutmacros, _msePUBGKeyBinding, _msePUBGUserOptions, _msePUBGBunnyhopMacro, _msePUBGTurnMacro)
 
+                ' Read after every key has been added, so the field and both labels get the
+                ' complete highlight set.
+                _HighLightedKey = .HighLightedKey
+
+                Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
+                Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
+            End With
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Hands every bound PUBG key to _target.AddHighLightedKey, each tagged with its category type:
+    ''' the on-screen keyboard here and in the live window's key window, and the key-binding page.
+    ''' </summary>
+    Public Shared Sub AddHighLightedKeys(ByVal _target As Object, ByVal _msePUBGProfiles As MseService.ArrayOfMsePUBGProfileDto, ByVal _loadoutmacros As Object,
+                                         ByVal _msePUBGKeyBinding As MseService.msePUBGKeyBindingDto, ByVal _msePUBGUserOptions As MseService.msePUBGUserOptionDto,
+                                         ByVal _msePUBGBunnyhopMacro As MseService.msePUBGBunnyHopDto, ByVal _msePUBGTurnMacro As MseService.msePUBGTurnMacroDto)
+            With _target
                 ' Covers every profile, not only the selected one, so every class key is
                 ' highlighted under the loadout type.
                 For Each _profile As MseService.msePUBGProfileDto In _msePUBGProfiles
@@ -803,17 +824,7 @@ Public Class mse_main_Configure_PUBG
                     .keyType = enumTypeKey.debug
                 End With
                 .AddHighLightedKey(_mseKeyboard_actions)
-
-                ' Read after every key has been added, so the field and both labels get the
-                ' complete highlight set.
-                _HighLightedKey = .HighLightedKey
-
-                Mse_control_selectedclass1.lbl_class_key._KeyHighlighted = .HighLightedKey
-                Mse_control_selectedloadout1.lbl_loadout_key._KeyHighlighted = .HighLightedKey
             End With
-        Catch ex As Exception
-
-        End Try
     End Sub
 #Region "Fade In Out Selected Class Location"
     ''' <summary>

@@ -633,7 +633,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _clientuser As MseService.mseUserDto
-    Public Property clientUser() As MseService.mseUserDto
+    Public Property clientUser() As MseService.mseUserDto Implements mse_interface_common_form.clientUser
         Get
             Return _clientuser
         End Get
@@ -644,7 +644,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _msegame As MseService.mseGameDto
-    Public Property mseGame() As MseService.mseGameDto
+    Public Property mseGame() As MseService.mseGameDto Implements mse_interface_common_form.mseGame
         Get
             Return _msegame
         End Get
@@ -655,7 +655,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _mse_skin_type As mse_Type_Skin
-    Public Property mse_skin_type() As mse_Type_Skin
+    Public Property mse_skin_type() As mse_Type_Skin Implements mse_interface_common_form.mse_skin_type
         Get
             Return _mse_skin_type
         End Get
@@ -666,7 +666,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _mse_skin_subscription As mse_Skin_Subscription
-    Public Property mse_skin_subscription() As mse_Skin_Subscription
+    Public Property mse_skin_subscription() As mse_Skin_Subscription Implements mse_interface_common_form.mse_skin_subscription
         Get
             Return _mse_skin_subscription
         End Get
@@ -677,7 +677,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _mse_skin_Custom As Point
-    Public Property mse_skin_Custom() As Point
+    Public Property mse_skin_Custom() As Point Implements mse_interface_common_form.mse_skin_Custom
         Get
             Return _mse_skin_Custom
         End Get
@@ -688,7 +688,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _mse_light_color As Integer
-    Public Property mse_light_color() As Integer
+    Public Property mse_light_color() As Integer Implements mse_interface_common_form.mse_light_color
         Get
             Return _mse_light_color
         End Get
@@ -699,7 +699,7 @@ Partial Public Class mse_main_Live_BF1
 
 
     Private _mse_light_intensity As Integer
-    Public Property mse_light_intensity() As Integer
+    Public Property mse_light_intensity() As Integer Implements mse_interface_common_form.mse_light_intensity
         Get
             Return _mse_light_intensity
         End Get

@@ -57,7 +57,7 @@ Partial Public Class mse_main_Live_BF1
     ''' are swallowed, so if a call fails partway, the fields assigned before it keep the new colour
     ''' and the rest keep the old one.
     ''' </summary>
-    Private Sub ApplyColor(ByVal _color As Integer)
+    Private Sub ApplyColor(ByVal _color As Integer) Implements mse_interface_common_form.ApplyColor
         Try
             'Update Skin object
             Dim temp_provider As New mse_SkinProvider

@@ -17,7 +17,7 @@ Partial Public Class mse_main_Live_BF3
     ''' every stored colour here, it is shifted by 180 and passed to ColorFromHSV as the hue, with
     ''' saturation and value fixed at 1.
     ''' </summary>
-    Public Property mse_light_color() As Integer
+    Public Property mse_light_color() As Integer Implements mse_interface_common_form.mse_light_color
 
     ''' <summary>
     ''' Delay in milliseconds after each Razer key or LED write, so the keys light up one after

@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class mse_main_Live_BF3
     Inherits System.Windows.Forms.Form
+
+    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
 
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     'Può essere modificata in Progettazione Windows Form.  
@@ -613,4 +629,37 @@ Partial Class mse_main_Live_BF3
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents lbl_smoothlevel As DORMELIO.mseLabel
+    Friend WithEvents lbl_MagSize_value As DORMELIO.mseLabel
+    Friend WithEvents lbl_MagSize_text As DORMELIO.mseLabel
+    Friend WithEvents MseLabel1 As DORMELIO.mseLabel
+    Friend WithEvents lbl_rpm_value As DORMELIO.mseLabel
+    Friend WithEvents lbl_rpm_title As DORMELIO.mseLabel
+    Friend WithEvents lbl_Key_class As DORMELIO.mseLabel
+    Friend WithEvents lbl_key_title As DORMELIO.mseLabel
+    Friend WithEvents lbl_modemacro As DORMELIO.mseLabel
+    Friend WithEvents lbl_Class_name As DORMELIO.mseLabel
+    Friend WithEvents Mse_Main_Logo As DORMELIO.mse_control_Logo
+    Friend WithEvents Mse_control_MinimizeButton1 As DORMELIO.mse_control_MinimizeButton
+    Friend WithEvents Mse_control_CloseButton1 As DORMELIO.mse_control_CloseButton
+    Friend WithEvents aimmode_led As DORMELIO.mseLabel
+    Friend WithEvents btnTuning As DORMELIO.mseLabel
+    Friend WithEvents revive_led As DORMELIO.mseLabel
+    Friend WithEvents primary_led As DORMELIO.mseLabel
+    Friend WithEvents sniperassault_led As DORMELIO.mseLabel
+    Friend WithEvents turnmacro_led As DORMELIO.mseLabel
+    Friend WithEvents autospot_led As DORMELIO.mseLabel
+    Friend WithEvents lbl_macro_status As DORMELIO.mseLabel
+    Friend WithEvents ski_6_led As DORMELIO.mseLabel
+    Friend WithEvents ski_5_led As DORMELIO.mseLabel
+    Friend WithEvents ski_4_led As DORMELIO.mseLabel
+    Friend WithEvents ski_3_led As DORMELIO.mseLabel
+    Friend WithEvents ski_2_led As DORMELIO.mseLabel
+    Friend WithEvents lbl_game_short As DORMELIO.mseLabel
+    Friend WithEvents expert_led As DORMELIO.mseLabel
+    Friend WithEvents smwi_led As DORMELIO.mseLabel
+    Friend WithEvents ski_1_led As DORMELIO.mseLabel
+    Friend WithEvents ski_led As DORMELIO.mseLabel
+    Friend WithEvents rec_led As DORMELIO.mseLabel
 End Class

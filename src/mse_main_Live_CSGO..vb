@@ -65,7 +65,7 @@ Partial Public Class mse_main_Live_CSGO
     ''' Replaces all seven _mse_skin_* image fields using the same _color, so the background, metal
     ''' lights and neon always share one colour after a successful call.
     ''' </summary>
-    Private Sub ApplyColor(ByVal _color As Int32)
+    Private Sub ApplyColor(ByVal _color As Int32) Implements mse_interface_common_form.ApplyColor
 
 
         ' Errors are swallowed, so if a skin call throws partway through, the fields already

@@ -392,7 +392,7 @@ Partial Public Class mse_main_Live_CSGO
         End Get
     End Property
 
-    Public Property clientUser As MseService.mseUserDto
+    Public Property clientUser As MseService.mseUserDto Implements mse_interface_common_form.clientUser
         Get
             Return _clientuser
         End Get
@@ -401,7 +401,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mseGame As MseService.mseGameDto
+    Public Property mseGame As MseService.mseGameDto Implements mse_interface_common_form.mseGame
         Get
             Return _msegame
         End Get
@@ -410,7 +410,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mse_skin_type As Mse_LocalDB.mse_Type_Skin
+    Public Property mse_skin_type As Mse_LocalDB.mse_Type_Skin Implements mse_interface_common_form.mse_skin_type
         Get
             Return _mse_skin_type
         End Get
@@ -419,7 +419,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mse_skin_subscription As Mse_LocalDB.mse_Skin_Subscription
+    Public Property mse_skin_subscription As Mse_LocalDB.mse_Skin_Subscription Implements mse_interface_common_form.mse_skin_subscription
         Get
             Return _mse_skin_subscription
         End Get
@@ -428,7 +428,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mse_skin_Custom As System.Drawing.Point
+    Public Property mse_skin_Custom As System.Drawing.Point Implements mse_interface_common_form.mse_skin_Custom
         Get
             Return _mse_skin_Custom
         End Get
@@ -437,7 +437,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mse_light_color As Integer
+    Public Property mse_light_color As Integer Implements mse_interface_common_form.mse_light_color
         Get
             Return _mse_light_color
         End Get
@@ -446,7 +446,7 @@ Partial Public Class mse_main_Live_CSGO
         End Set
     End Property
 
-    Public Property mse_light_intensity As Integer
+    Public Property mse_light_intensity As Integer Implements mse_interface_common_form.mse_light_intensity
         Get
             Return _mse_light_intensity
         End Get

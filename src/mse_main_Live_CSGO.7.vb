@@ -1,64 +1,22 @@
 Imports System.ServiceModel
-Imports Renvobex_LocalDB
-Imports Renvobex.Net.XInputWrapper
+Imports Mse_LocalDB
+Imports Mse.Net.XInputWrapper
 Imports Corale.Colore.Core
 Imports Corale.Colore.Razer.Keyboard
 
-Partial Public Class renvobex_main_Live_CSGO
+''' <summary>
+''' Drives the loadout and class colours onto Razer and Logitech keyboards, mice and mousepads
+''' for the current profile and loadout. The dispatcher methods (EnableLoadoutKey,
+''' DisableLoadoutKey, DisableClassKey, CheckLedSkiPosition) pick a worker by the per-device
+''' ModeDevice fields and start it on the shared tRazer, tLogitech or tLogitechLCD thread. Any
+''' worker still alive on that thread is interrupted first. The workers build colours from hue
+''' values in _selectedLoadout and _selectedprofile, paint LEDs one at a time and sleep between
+''' steps, which gives the animation. The sleeps use speedLogitechAnimation or
+''' speedRazerAnimation as milliseconds. enableClassKey does the same painting directly on the
+''' calling thread.
+''' </summary>
+Partial Public Class mse_main_Live_CSGO
     Inherits System.Windows.Forms.Form
-
-    ''' <summary>
-    ''' Drives the loadout and class colours onto Razer and Logitech keyboards, mice and mousepads
-    ''' for the current profile and loadout. The dispatcher methods (EnableLoadoutKey,
-    ''' DisableLoadoutKey, DisableClassKey, CheckLedSkiPosition) pick a worker by the per-device
-    ''' ModeDevice fields and start it on the shared tRazer, tLogitech or tLogitechLCD thread. Any
-    ''' worker still alive on that thread is interrupted first. The workers build colours from hue
-    ''' values in _selectedLoadout and _selectedprofile, paint LEDs one at a time and sleep between
-    ''' steps, which gives the animation. The sleeps use speedLogitechAnimation or
-    ''' speedRazerAnimation as milliseconds. enableClassKey does the same painting directly on the
-    ''' calling thread.
-    ''' </summary>
-    Dim speedLogitechAnimation As Integer
-
-    ''' <summary>
-    ''' Delay in milliseconds after each Razer LED step. With 50, a full mouse run of 14 strips
-    ''' takes 700 ms, and 750 ms once the pad step is added.
-    ''' </summary>
-    Dim speedRazerAnimation As Integer
-
-    ''' <summary>
-    ''' Holds at most one live worker per brand. Every dispatcher interrupts the previous worker on
-    ''' a field before it replaces the field, so a new animation cuts off an older one instead of
-    ''' running beside it. The dispatchers read IsAlive without a Nothing check, so these fields
-    ''' must already hold a Thread before any dispatcher runs.
-    ''' </summary>
-    Dim tLogitech As Threading.Thread
-    Dim tRazer As Threading.Thread
-    Dim tLogitechLCD As Threading.Thread
-
-    ''' <summary>
-    ''' Picks which brand's code path runs for each device type. The dispatchers also compare them
-    ''' with each other so that two devices of the same brand never compete for one thread field.
-    ''' </summary>
-    Dim _modeKeyboard As ModeDevice
-    Dim _modeMouse As ModeDevice
-    Dim _modePad As ModeDevice
-
-    ''' <summary>
-    ''' Read step by step by the background workers, so assigning a new loadout while a worker is
-    ''' running changes the colours of that worker's remaining steps.
-    ''' </summary>
-    Public _selectedLoadout As RenvobexService.renvobexCSGOMacroDto
-    ''' <summary>
-    ''' When True, Logitech keyboard loadout changes also start an LCD worker on tLogitechLCD.
-    ''' </summary>
-    Public _localActiveLCD As Boolean
-    ''' <summary>
-    ''' Source of the class hue for the mouse and Logitech paths, which read this field rather than
-    ''' a parameter.
-    ''' </summary>
-    Public _selectedprofile As RenvobexService.renvobexCSGOProfileDto
-
 
     ''' <summary>
     ''' Worker for tRazer that sweeps the primary loadout colour over mouse strips 1 to 7 and the
@@ -73,10 +31,10 @@ Partial Public Class renvobex_main_Live_CSGO
             ' Mouse painting is skipped when the Chroma SDK is not initialised. The pad call below
             ' sits outside this test and makes its own check.
             If Chroma.Instance.Initialized Then
-                Dim renvobex_core_razer As New renvobex_core_razer
-                With renvobex_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
+                With mse_core_razer_class
                     Dim razerColor As UInteger
-                    Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim _skin As New Mse_LocalDB.mse_SkinProvider
                     Dim oColor As System.Drawing.Color
                     Dim _razerMouse As Corale.Colore.Core.IMouse
                     _razerMouse = Corale.Colore.Core.Chroma.Instance.Mouse
@@ -133,13 +91,13 @@ Partial Public Class renvobex_main_Live_CSGO
 
                     End If
 
-                    ' Releases the per-call helpers. A new renvobex_core_razer and skin provider
+                    ' Releases the per-call helpers. A new mse_core_razer_class and skin provider
                     ' are built on every run, so nothing carries over between workers.
                     _razerMouse = Nothing
                     _skin.Dispose()
                     _skin = Nothing
-                    renvobex_core_razer.Dispose()
-                    renvobex_core_razer = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End With
             End If
 
@@ -164,10 +122,10 @@ Partial Public Class renvobex_main_Live_CSGO
     Private Sub LightRazerMouseDisableLoadoutKey()
         Try
             If Chroma.Instance.Initialized Then
-                Dim renvobex_core_razer As New renvobex_core_razer
-                With renvobex_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
+                With mse_core_razer_class
                     Dim razerColor As UInteger
-                    Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim _skin As New Mse_LocalDB.mse_SkinProvider
                     Dim oColor As System.Drawing.Color
                     Dim _razerMouse As Corale.Colore.Core.IMouse
                     _razerMouse = Corale.Colore.Core.Chroma.Instance.Mouse
@@ -216,8 +174,8 @@ Partial Public Class renvobex_main_Live_CSGO
                     _razerMouse = Nothing
                     _skin.Dispose()
                     _skin = Nothing
-                    renvobex_core_razer.Dispose()
-                    renvobex_core_razer = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End With
             End If
 
@@ -238,10 +196,10 @@ Partial Public Class renvobex_main_Live_CSGO
     Private Sub LightRazerPadEnableLoadoutKey()
         Try
             If Chroma.Instance.Initialized Then
-                Dim renvobex_core_razer As New renvobex_core_razer
-                With renvobex_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
+                With mse_core_razer_class
                     Dim razerColor As Corale.Colore.Core.Color
-                    Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim _skin As New Mse_LocalDB.mse_SkinProvider
                     Dim oColor As System.Drawing.Color
                     Dim _razerPad As Corale.Colore.Core.IMousepad
                     _razerPad = Corale.Colore.Core.Chroma.Instance.Mousepad
@@ -257,8 +215,8 @@ Partial Public Class renvobex_main_Live_CSGO
                     _razerPad = Nothing
                     _skin.Dispose()
                     _skin = Nothing
-                    renvobex_core_razer.Dispose()
-                    renvobex_core_razer = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End With
             End If
 
@@ -274,10 +232,10 @@ Partial Public Class renvobex_main_Live_CSGO
     Private Sub LightRazerPadDisableLoadoutKey()
         Try
             If Chroma.Instance.Initialized Then
-                Dim renvobex_core_razer As New renvobex_core_razer
-                With renvobex_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
+                With mse_core_razer_class
                     Dim razerColor As Corale.Colore.Core.Color
-                    Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim _skin As New Mse_LocalDB.mse_SkinProvider
                     Dim oColor As System.Drawing.Color
                     Dim _razerPad As Corale.Colore.Core.IMousepad
                     _razerPad = Corale.Colore.Core.Chroma.Instance.Mousepad
@@ -288,8 +246,8 @@ Partial Public Class renvobex_main_Live_CSGO
                     _razerPad = Nothing
                     _skin.Dispose()
                     _skin = Nothing
-                    renvobex_core_razer.Dispose()
-                    renvobex_core_razer = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End With
             End If
 
@@ -307,18 +265,18 @@ Partial Public Class renvobex_main_Live_CSGO
         Try
             ' In the nested With blocks, a leading dot binds to the innermost object. Inside the
             ' inner block, .ColorFromHSV and the first .Dispose belong to the skin provider, and
-            ' the outer .Dispose belongs to the renvobex_core_helper.
-            With New renvobex_core_helper
-                With New Renvobex_LocalDB.renvobex_SkinProvider
+            ' the outer .Dispose belongs to the mse_core_helper.
+            With New mse_core_helper
+                With New Mse_LocalDB.mse_SkinProvider
                     Dim oColor As System.Drawing.Color
                     oColor = .ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
                     ' Setting the target device comes before the lighting call because the
                     ' Logitech SDK applies LogiLedSetLighting to the devices currently targeted.
-                    renvobex_core_Logitech.LogiLedSetTargetDevice(3)
+                    mse_core_Logitech.LogiLedSetTargetDevice(3)
                     ' The Logitech SDK takes percentages from 0 to 100, so each byte is scaled
                     ' with integer division, which truncates. For example, 255 gives 100, 128
                     ' gives 12800 \ 255 = 50, and 2 gives 0.
-                    renvobex_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
+                    mse_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
                     System.Threading.Thread.Sleep(Me.speedLogitechAnimation)
                     .Dispose()
                 End With
@@ -342,13 +300,13 @@ Partial Public Class renvobex_main_Live_CSGO
             ' evaluates both sides, so a Nothing _selectedLoadout throws and the Catch swallows
             ' it.
             If _modeKeyboard <> ModeDevice.Logitech And _selectedLoadout.Loadout_Primary_Color_ON Then
-                With New renvobex_core_helper
-                    With New Renvobex_LocalDB.renvobex_SkinProvider
+                With New mse_core_helper
+                    With New Mse_LocalDB.mse_SkinProvider
                         Dim oColor As System.Drawing.Color
                         oColor = .ColorFromHSV(_selectedprofile.Class_Color + 180, 1, 1)
 
-                        renvobex_core_Logitech.LogiLedSetTargetDevice(3)
-                        renvobex_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
+                        mse_core_Logitech.LogiLedSetTargetDevice(3)
+                        mse_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
                         System.Threading.Thread.Sleep(Me.speedLogitechAnimation)
                         .Dispose()
                     End With
@@ -367,14 +325,14 @@ Partial Public Class renvobex_main_Live_CSGO
     ''' keyboard key comes first, then the mouse, then the pad. Each device section is chosen by its
     ''' own ModeDevice field. The Sleeps here block whichever thread calls this method.
     ''' </summary>
-    Private Sub enableClassKey(_profile As RenvobexService.renvobexCSGOProfileDto)
+    Private Sub enableClassKey(_profile As MseService.mseCSGOProfileDto)
         Try
             ' The keyboard section reads the class key and hue from the _profile argument.
             If _modeKeyboard = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim renvobex_core_razer As New renvobex_core_razer
-                    With renvobex_core_razer
-                        Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim mse_core_razer_class As New mse_core_razer
+                    With mse_core_razer_class
+                        Dim _skin As New Mse_LocalDB.mse_SkinProvider
                         Dim oColor As System.Drawing.Color
                         Dim razerColor As UInteger
                         Dim _razerKeyboard As Corale.Colore.Core.IKeyboard
@@ -383,7 +341,7 @@ Partial Public Class renvobex_main_Live_CSGO
                         If _profile.Class_Color_ON Then
                             ' getRazerKey turns the profile's Class_Key value into the Razer key
                             ' that receives the colour.
-                            _razerKey = renvobex_core_razer.getRazerKey(_profile.Class_Key)
+                            _razerKey = mse_core_razer_class.getRazerKey(_profile.Class_Key)
                             oColor = _skin.ColorFromHSV(_profile.Class_Color + 360, 1, 1)
                             razerColor = oColor.R * 65536 + oColor.G * 256 + oColor.B
                             ' Only that single key is set, and False keeps the rest of the
@@ -393,8 +351,8 @@ Partial Public Class renvobex_main_Live_CSGO
                         _razerKeyboard = Nothing
                         _skin.Dispose()
                         _skin = Nothing
-                        renvobex_core_razer.Dispose()
-                        renvobex_core_razer = Nothing
+                        mse_core_razer_class.Dispose()
+                        mse_core_razer_class = Nothing
                     End With
                 End If
             ElseIf _modeKeyboard = ModeDevice.Logitech Then
@@ -406,9 +364,9 @@ Partial Public Class renvobex_main_Live_CSGO
             ' It reads the class values from the _selectedprofile field.
             If _modeMouse = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim renvobex_core_razer As New renvobex_core_razer
-                    With renvobex_core_razer
-                        Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                    Dim mse_core_razer_class As New mse_core_razer
+                    With mse_core_razer_class
+                        Dim _skin As New Mse_LocalDB.mse_SkinProvider
                         Dim oColor As System.Drawing.Color
                         Dim razerColor As UInteger
                         Dim _razerMouse As Corale.Colore.Core.IMouse
@@ -469,16 +427,16 @@ Partial Public Class renvobex_main_Live_CSGO
                         _razerMouse = Nothing
                         _skin.Dispose()
                         _skin = Nothing
-                        renvobex_core_razer.Dispose()
-                        renvobex_core_razer = Nothing
+                        mse_core_razer_class.Dispose()
+                        mse_core_razer_class = Nothing
                     End With
                 End If
             ElseIf _modeMouse = ModeDevice.Logitech Then
                 ' Logitech mouse branch. The mouse gets the class colour only when the keyboard is
                 ' not Logitech, which leaves Logitech lighting to the keyboard path when both
                 ' devices are Logitech.
-                With New renvobex_core_helper
-                    With New Renvobex_LocalDB.renvobex_SkinProvider
+                With New mse_core_helper
+                    With New Mse_LocalDB.mse_SkinProvider
                         ' And evaluates both operands, so _selectedprofile is read even when the
                         ' keyboard is Logitech.
                         If _selectedprofile.Class_Color_ON And _modeKeyboard <> ModeDevice.Logitech Then
@@ -486,8 +444,8 @@ Partial Public Class renvobex_main_Live_CSGO
                             Dim oColor As System.Drawing.Color
                             oColor = .ColorFromHSV(_selectedprofile.Class_Color + 180, 1, 1)
 
-                            renvobex_core_Logitech.LogiLedSetTargetDevice(3)
-                            renvobex_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
+                            mse_core_Logitech.LogiLedSetTargetDevice(3)
+                            mse_core_Logitech.LogiLedSetLighting(oColor.R * 100 \ 255, oColor.G * 100 \ 255, oColor.B * 100 \ 255)
                             System.Threading.Thread.Sleep(Me.speedLogitechAnimation)
 
                         End If
@@ -501,10 +459,10 @@ Partial Public Class renvobex_main_Live_CSGO
             ' ON check, just as in LightRazerPadEnableLoadoutKey.
             If _modePad = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim renvobex_core_razer As New renvobex_core_razer
-                    With renvobex_core_razer
+                    Dim mse_core_razer_class As New mse_core_razer
+                    With mse_core_razer_class
                         Dim razerColor As UInteger
-                        Dim _skin As New Renvobex_LocalDB.renvobex_SkinProvider
+                        Dim _skin As New Mse_LocalDB.mse_SkinProvider
                         Dim oColor As System.Drawing.Color
                         Dim _razerPad As Corale.Colore.Core.IMousepad
                         _razerPad = Corale.Colore.Core.Chroma.Instance.Mousepad
@@ -515,8 +473,8 @@ Partial Public Class renvobex_main_Live_CSGO
                         _razerPad = Nothing
                         _skin.Dispose()
                         _skin = Nothing
-                        renvobex_core_razer.Dispose()
-                        renvobex_core_razer = Nothing
+                        mse_core_razer_class.Dispose()
+                        mse_core_razer_class = Nothing
                     End With
                 End If
             End If
@@ -531,7 +489,7 @@ Partial Public Class renvobex_main_Live_CSGO
     ''' Starts the class-off worker only for the keyboard brand, on that brand's shared thread.
     ''' Mouse and pad get no class-off worker from this method.
     ''' </summary>
-    Private Sub DisableClassKey(_profile As RenvobexService.renvobexCSGOProfileDto)
+    Private Sub DisableClassKey(_profile As MseService.mseCSGOProfileDto)
         Try
             If _modeKeyboard = ModeDevice.Razer Then
                 ' Interrupting makes the old worker stop at its next Sleep. There is no Join, so

@@ -434,6 +434,14 @@ CType(ParentForm, mse_Main_1024).clientUser.Email.ToString
         Catch ex As Exception
         End Try
     End Sub
+    ''' <summary>
+    ''' Keeps the user's login for the next start, or forgets it, through the login window's writer.
+    ''' </summary>
+    Private Sub SaveLogin_RemeberME(ByVal _remember As Boolean)
+        With CType(ParentForm, mse_Main_1024).clientUser
+            mse_Login.SaveLogin(_remember, .UserName, .UserPassword)
+        End With
+    End Sub
     Private Sub Mse_txtCustomUsername_SaveValue() Handles Mse_txtCustomUsername.SaveValue
         Try
             If Not _loading Then

@@ -570,6 +570,16 @@ Public Class mse_main_options_skins
     End Sub
 
     ''' <summary>
+    ''' The options sub-menu above this page took its light colour when it opened; the saved one
+    ''' replaces it, as the main window's InitClientValues does for the main menu.
+    ''' </summary>
+    Private Sub SaveSettings()
+        With DirectCast(Me.ParentForm, mse_Main_1024)
+            ._local_subMenu_Options.mse_light_color = .clientUser.mseUserSettings(0).Skin_LightColor
+        End With
+    End Sub
+
+    ''' <summary>
     ''' Raises the glow to 12 on hover and plays the hover sound when interface sounds are on in the
     ''' user's settings.
     ''' </summary>

@@ -83,8 +83,13 @@ Public Class mse_main_subscription
 #Region "Update Client Values / Loaded Events"
 
     '********************************************************************************************
+    ''' <summary>
+    ''' Shows the subscription the user's settings hold (Skin_Subscription) on the logo; the page
+    ''' only reads it.
+    ''' </summary>
     Public Sub InitClientValues()
         Try
+            Mse_control_Logo1.clientUserSubscription = CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_Subscription
         Catch ex As Exception
         End Try
     End Sub
@@ -104,6 +109,7 @@ Public Class mse_main_subscription
                 Catch ex As Exception
                 End Try
             Next
+            InitClientValues()
         Catch ex As Exception
         End Try
     End Sub

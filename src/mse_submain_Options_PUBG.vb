@@ -237,7 +237,39 @@ Public Class mse_submain_Options_PUBG
         Try
             Dim m_mseclient As New WebServiceSoapClient
 
-            With Mse_control_UserOptions_PUBG1
+            ReadUserOptions(Mse_control_UserOptions_PUBG1, _msePUBGUserOptions)
+            ReadTurnMacro(Mse_control_AutoTurn_PUBG1, _msePUBGTurnMacro, _msePUBGUserOptions)
+            ReadBunnyHop(Mse_control_BunnyHop_PUBG1, _msePUBGBunnyHop)
+
+            'Write to database
+            If (m_mseclient.UpdatemsePUBGUserOption(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGUserOptions) = True) Then
+                ' Reached only after the user options update returns True. A False at any step
+                ' skips the later updates, but the ones already written stay written.
+                If (m_mseclient.UpdatemsePUBGBunnyHop(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGBunnyHop) = True) Then
+                    If (m_mseclient.UpdatemsePUBGTurnMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGTurnMacro) = True) Then
+                        button_save.Visible = False
+                    End If
+                End If
+            End If
+
+            ' The button is still visible only when some update returned False, so its caption
+            ' becomes the error marker. The click handler then refuses to save until MouseLeave
+            ' restores "SAVE".
+            If button_save.Visible = True Then
+                button_save.Text = "ERROR"
+            End If
+
+            m_mseclient.Close()
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The user-options panel's values into the user options; the live window's options dialog uses it too.
+    ''' </summary>
+    Friend Shared Sub ReadUserOptions(ByVal _control As mse_control_UserOptions_PUBG, ByVal _msePUBGUserOptions As msePUBGUserOptionDto)
+        With _control
                 ' CBool on a string accepts only text such as "true" or "false". Any other text
                 ' throws, the catch ends the whole save before any service call, and the button
                 ' keeps its "SAVE" text.
@@ -259,9 +291,14 @@ Public Class mse_submain_Options_PUBG
                 End Select
 
                 _msePUBGUserOptions.LighEffect_ShootTheThrill_Enabled = CBool(.shoot_the_thrill.Text.ToString.ToLower)
-            End With
+        End With
+    End Sub
 
-            With Mse_control_AutoTurn_PUBG1
+    ''' <summary>
+    ''' The turn panel's values into the turn macro, and its aim mode and sniper settings into the user options.
+    ''' </summary>
+    Friend Shared Sub ReadTurnMacro(ByVal _control As mse_control_AutoTurn_PUBG, ByVal _msePUBGTurnMacro As msePUBGTurnMacroDto, ByVal _msePUBGUserOptions As msePUBGUserOptionDto)
+        With _control
                 _msePUBGTurnMacro.Turn_isEnabled = CBool(.autoturn_isenabled.Text.ToLower)
 
                 ' The turn codes are Left_45 = 0, Left_90 = 1, Right_45 = 2, Right_90 = 3,
@@ -295,9 +332,14 @@ Public Class mse_submain_Options_PUBG
 
                 _msePUBGUserOptions.SniperAssult_isEnabled = CBool(.sniperassault_value.Text.ToString.ToLower)
                 _msePUBGUserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
-            End With
+        End With
+    End Sub
 
-            With Mse_control_BunnyHop_PUBG1
+    ''' <summary>
+    ''' The bunny-hop panel's values into the bunny-hop macro.
+    ''' </summary>
+    Friend Shared Sub ReadBunnyHop(ByVal _control As mse_control_BunnyHop_PUBG, ByVal _msePUBGBunnyHop As msePUBGBunnyHopDto)
+        With _control
                 _msePUBGBunnyHop.BunnyHop_isEnabled = CBool(.bunnyhop_enabled.Text.ToLower)
                 _msePUBGBunnyHop.BunnyHop_Delay = .bunnyhop_time_ms.numericValue
                 _msePUBGBunnyHop.LightEffect_BunnyHop_Enable = CBool(.light_enabled.Text.ToString.ToLower)
@@ -308,30 +350,7 @@ Public Class mse_submain_Options_PUBG
                     Case mse_LightEffects.Pulse_1K.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 0
                     Case mse_LightEffects.Pulse_AK.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 1
                 End Select
-            End With
-
-            'Write to database
-            If (m_mseclient.UpdatemsePUBGUserOption(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGUserOptions) = True) Then
-                ' Reached only after the user options update returns True. A False at any step
-                ' skips the later updates, but the ones already written stay written.
-                If (m_mseclient.UpdatemsePUBGBunnyHop(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGBunnyHop) = True) Then
-                    If (m_mseclient.UpdatemsePUBGTurnMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _msePUBGTurnMacro) = True) Then
-                        button_save.Visible = False
-                    End If
-                End If
-            End If
-
-            ' The button is still visible only when some update returned False, so its caption
-            ' becomes the error marker. The click handler then refuses to save until MouseLeave
-            ' restores "SAVE".
-            If button_save.Visible = True Then
-                button_save.Text = "ERROR"
-            End If
-
-            m_mseclient.Close()
-
-        Catch ex As Exception
-        End Try
+        End With
     End Sub
 #End Region
 

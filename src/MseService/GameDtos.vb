@@ -132,6 +132,12 @@ Namespace MseService
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Up As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_X As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Y As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_AutoReload_value As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Id As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_MagSize As Integer
@@ -146,6 +152,12 @@ Namespace MseService
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Up As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_X As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Y As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_AutoReload_value As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_MagSize As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Normal_BurstTime As Integer
@@ -233,12 +245,42 @@ Namespace MseService
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_AimMode_isEnabled As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_AimMode_X As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_AimMode_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Y As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_AutoReload_value As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Id As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_MagSize As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Normal_BurstTime As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Normal_BurstValue As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_AimMode_isEnabled As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_AimMode_X As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_AimMode_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Y As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_AutoReload_value As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_MagSize As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Normal_BurstTime As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Normal_BurstValue As Integer
     End Class
     
     <System.Runtime.Serialization.DataContractAttribute(Name:="mseCSGOProfileDto", [Namespace]:="http://tempuri.org/")>  _
@@ -256,6 +298,7 @@ Namespace MseService
     Public Class mseCSGOUserOptionDto
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Keyboard_FireButton_Color As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Keyboard_FireButton_Color_ON As Boolean
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Keyboard_FireButton_Enabled As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Keyboard_FireButton_Key As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property LighEffect_ShootTheThrill_Enabled As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property LightEffect_OneStart_Enable As Boolean
@@ -293,7 +336,11 @@ Namespace MseService
     
     <System.Runtime.Serialization.DataContractAttribute(Name:="mseCSGOWeaponDto", [Namespace]:="http://tempuri.org/")>  _
     Public Class mseCSGOWeaponDto
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property FireMode As String
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property FireRate As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Id As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property IdClass As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property isPrimary As Boolean
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property mse_image As String
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Weapon_Name As String
     End Class
@@ -337,6 +384,42 @@ Namespace MseService
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_AutoReload_value As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Normal_BurstTime As Integer
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Normal_BurstValue As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Primary_Autoburst2_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property Secondary_Autoburst2_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst1_Y As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_Down As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_SmoothLevel As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_Stop As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_Up As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_X As Integer
+        <System.Runtime.Serialization.DataMemberAttribute()> Public Property SideArm_Autoburst2_Y As Integer
     End Class
     
     <System.Runtime.Serialization.DataContractAttribute(Name:="msePUBGUserOptionDto", [Namespace]:="http://tempuri.org/")>  _

@@ -21,7 +21,7 @@ Namespace MseServer
         Private Shared ReadOnly Operations As New HashSet(Of String)((
             "Login Logout getMseGames getMseSupportedKeyboards getMseSupportedMice getMseSupportedPads " &
             "getMseSupportedControllers getMseKeyboardLayout UpdateKeyboard UpdateMouse UpdatePad UpdateController " &
-            "UpdateOptions_main UpdateOptions_display UpdateOptions_live UpdateOptions_skins UpdatePassword " &
+            "UpdateOptions_main UpdateOptions_display UpdateOptions_live UpdateOptions_skins UpdatePassword UpdateLiveGame " &
             "getmseBF1Class getmseBF1Weapon getmseBF1Profile getmseBF1Macro getmseBF1KeyBinding getmseBF1UserOption " &
             "getmseBF1ReviveMacro getmseBF1AutoSpotMacro getmseBF1TurnMacro UpdatemseBF1Profile UpdatemseBF1Macro " &
             "UpdatemseBF1KeyBinding UpdatemseBF1UserOption UpdatemseBF1ReviveMacro UpdatemseBF1AutoSpotMacro " &
@@ -31,11 +31,11 @@ Namespace MseServer
             "getmseBF3ReviveMacro getmseBF3AutoSpotMacro getmseBF3TurnMacro UpdatemseBF3Profile UpdatemseBF3Macro " &
             "UpdatemseBF3KeyBinding UpdatemseBF3UserOption UpdatemseBF3ReviveMacro UpdatemseBF3AutoSpotMacro " &
             "UpdatemseBF3TurnMacro LiveUpdatemseBF3UserOption LiveUpdatemseBF3ReviveMacro " &
-            "LiveUpdatemseBF3AutoSpotMacro LiveUpdatemseBF3TurnMacro " &
+            "LiveUpdatemseBF3AutoSpotMacro LiveUpdatemseBF3TurnMacro LiveUpdatemseBF3Macro " &
             "getmseBF4Class getmseBF4Weapon getmseBF4Profile getmseBF4Macro getmseBF4KeyBinding getmseBF4UserOption " &
             "getmseBF4ReviveMacro getmseBF4AutoSpotMacro getmseBF4TurnMacro UpdatemseBF4Profile UpdatemseBF4Macro " &
             "UpdatemseBF4KeyBinding UpdatemseBF4UserOption UpdatemseBF4ReviveMacro UpdatemseBF4AutoSpotMacro " &
-            "UpdatemseBF4TurnMacro " &
+            "UpdatemseBF4TurnMacro LiveUpdatemseBF4UserOption LiveUpdatemseBF4ReviveMacro LiveUpdatemseBF4AutoSpotMacro LiveUpdatemseBF4TurnMacro LiveUpdatemseBF4Macro " &
             "getmseCSGOClass getmseCSGOWeapon getmseCSGOProfile getmseCSGOMacro getmseCSGOKeyBinding " &
             "getmseCSGOUserOption getmseCSGOBunnyHopMacro getmseCSGOTurnMacro UpdatemseCSGOProfile UpdatemseCSGOMacro " &
             "UpdatemseCSGOKeyBinding UpdatemseCSGOUserOption UpdatemseCSGOBunnyHop UpdatemseCSGOTurnMacro " &
@@ -88,7 +88,7 @@ Namespace MseServer
                     Return _store.ReadKeyboardLayout(user.mseUserDevices(0).Keyboard_Layout)
                 Case "UpdatePassword"
                     user.UserPassword = sent.UserPassword
-                Case "UpdateOptions_main", "UpdateOptions_display", "UpdateOptions_live", "UpdateOptions_skins"
+                Case "UpdateOptions_main", "UpdateOptions_display", "UpdateOptions_live", "UpdateOptions_skins", "UpdateLiveGame"
                     user.mseUserSettings = sent.mseUserSettings
                 Case "UpdateKeyboard", "UpdateMouse", "UpdatePad", "UpdateController"
                     user.mseUserDevices = sent.mseUserDevices

@@ -66,7 +66,7 @@ Namespace DORMELIO.Core
         End Sub
     End Class
 
-    ''' <summary>The global mouse hook: the wheel turns and moves the system reports.</summary>
+    ''' <summary>The global mouse hook: the wheel turns, moves and button presses the system reports.</summary>
     Public Class MouseHook
         Public Enum MouseWheelEvents
             ScrollDown
@@ -80,6 +80,8 @@ Namespace DORMELIO.Core
 
         Public Event WheelEvent(wEvent As MouseWheelEvents)
         Public Event MouseMove(ptLocat As POINT)
+        Public Event MouseDown(button As Mouse.MouseKeys)
+        Public Event MouseUp(button As Mouse.MouseKeys)
 
         Public Sub SendWheel(wEvent As MouseWheelEvents)
             RaiseEvent WheelEvent(wEvent)
@@ -87,6 +89,10 @@ Namespace DORMELIO.Core
 
         Public Sub SendMove(x As Integer, y As Integer)
             RaiseEvent MouseMove(New POINT With {.x = x, .y = y})
+        End Sub
+
+        Public Sub SendButton(button As Mouse.MouseKeys, down As Boolean)
+            If down Then RaiseEvent MouseDown(button) Else RaiseEvent MouseUp(button)
         End Sub
     End Class
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class renvobex_main_support
+Partial Class mse_main_support
     Inherits System.Windows.Forms.UserControl
 
     'UserControl remplace la méthode Dispose pour nettoyer la liste des composants.
@@ -34,7 +34,7 @@ Partial Class renvobex_main_support
         Me.link_manuals = New DORMELIO.mseLabel()
         Me.lbl_general = New DORMELIO.mseLabel()
         Me.link_general = New DORMELIO.mseLabel()
-        Me.Renvobex_control_Logo1 = New DORMELIO.mse_control_Logo()
+        Me.Mse_control_Logo1 = New DORMELIO.mse_control_Logo()
         Me.SuspendLayout()
         '
         'lbl_website
@@ -241,19 +241,19 @@ Partial Class renvobex_main_support
         Me.link_general.TabIndex = 91
         Me.link_general.Text = "Visit"
         '
-        'Renvobex_control_Logo1
+        'Mse_control_Logo1
         '
-        Me.Renvobex_control_Logo1.BackColor = System.Drawing.Color.Transparent
-        Me.Renvobex_control_Logo1.clientUserSubscription = 1
-        Me.Renvobex_control_Logo1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Renvobex_control_Logo1.Location = New System.Drawing.Point(32, 33)
-        Me.Renvobex_control_Logo1.LogoImage = Mse_LocalDB.mse_Logo.Logo_RENVOBEX_Mini
-        Me.Renvobex_control_Logo1.Name = "Renvobex_control_Logo1"
-        Me.Renvobex_control_Logo1.Opacity = 1.0!
-        Me.Renvobex_control_Logo1.Size = New System.Drawing.Size(231, 73)
-        Me.Renvobex_control_Logo1.TabIndex = 0
+        Me.Mse_control_Logo1.BackColor = System.Drawing.Color.Transparent
+        Me.Mse_control_Logo1.clientUserSubscription = 1
+        Me.Mse_control_Logo1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.Mse_control_Logo1.Location = New System.Drawing.Point(32, 33)
+        Me.Mse_control_Logo1.LogoImage = Mse_LocalDB.mse_Logo.MSE
+        Me.Mse_control_Logo1.Name = "Mse_control_Logo1"
+        Me.Mse_control_Logo1.Opacity = 1.0!
+        Me.Mse_control_Logo1.Size = New System.Drawing.Size(231, 73)
+        Me.Mse_control_Logo1.TabIndex = 0
         '
-        'renvobex_main_support
+        'mse_main_support
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -270,14 +270,14 @@ Partial Class renvobex_main_support
         Me.Controls.Add(Me.link_manuals)
         Me.Controls.Add(Me.lbl_general)
         Me.Controls.Add(Me.link_general)
-        Me.Controls.Add(Me.Renvobex_control_Logo1)
+        Me.Controls.Add(Me.Mse_control_Logo1)
         Me.DoubleBuffered = True
-        Me.Name = "renvobex_main_support"
+        Me.Name = "mse_main_support"
         Me.Size = New System.Drawing.Size(950, 540)
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents Renvobex_control_Logo1 As DORMELIO.mse_control_Logo
+    Friend WithEvents Mse_control_Logo1 As DORMELIO.mse_control_Logo
     Friend WithEvents lbl_general As DORMELIO.mseLabel
     Friend WithEvents link_general As DORMELIO.mseLabel
     Friend WithEvents link_support As DORMELIO.mseLabel

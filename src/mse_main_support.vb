@@ -2,7 +2,7 @@ Imports System.ServiceModel
 Imports System.Windows.Forms
 Imports Mse_LocalDB
 
-Public Class renvobex_main_support
+Public Class mse_main_support
 
 #Region "Initialize"
     Private Const CS_DROPSHADOW = &H20000
@@ -24,14 +24,14 @@ Public Class renvobex_main_support
         UpdateStyles()
 
         ' Ajouter une initialisation quelconque après l'appel InitializeComponent().
-        Init_renvobex_main_devices()
+        Init_mse_main_support()
 
     End Sub
     ''' <summary>
     ''' Any error here is swallowed, so a failure leaves the control on its designer background
     ''' instead of stopping construction.
     ''' </summary>
-    Private Sub Init_renvobex_main_devices()
+    Private Sub Init_mse_main_support()
         Try
             BackColor = Color.Transparent
             SetSkinImages()
@@ -77,7 +77,7 @@ Public Class renvobex_main_support
         End Try
     End Sub
 
-    Private Sub renvobex_main_devices_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub mse_main_support_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             ' DoubleBuffered is protected on Control, so it is reached by reflection. Only direct
             ' children in Me.Controls get it, not controls nested inside them.
@@ -97,9 +97,9 @@ Public Class renvobex_main_support
             ' check, so the glow still changes if the cast below throws.
             DirectCast(sender, mseLabel).Glow = 12
             ' The sound plays only when the first entry of the user's settings has Sound_Interface
-            ' set. If the host form is not renvobex_Main_1024, the cast throws and the sound is
+            ' set. If the host form is not mse_Main_1024, the cast throws and the sound is
             ' skipped silently.
-            If (DirectCast(ParentForm, renvobex_Main_1024).clientUser.renvobexUserSettings(0).Sound_Interface) Then Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
+            If (DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface) Then Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
 
         Catch ex As Exception
 
@@ -149,7 +149,7 @@ Public Class renvobex_main_support
             ' subject becomes "Request support for : X version 1.0".
             Process.Start(
                 String.Format("mailto:{0}?subject={1}&cc={2}&bcc={3}&body={4}",
-                          link_email.Text, "Request support for : " & System.Windows.Forms.Application.ProductName & " version " & System.Windows.Forms.Application.ProductVersion, DirectCast(ParentForm, renvobex_Main_1024).clientUser.Email, "", "To Support Team, from " & DirectCast(ParentForm, renvobex_Main_1024).clientUser.UserName))
+                          link_email.Text, "Request support for : " & System.Windows.Forms.Application.ProductName & " version " & System.Windows.Forms.Application.ProductVersion, DirectCast(ParentForm, mse_Main_1024).clientUser.Email, "", "To Support Team, from " & DirectCast(ParentForm, mse_Main_1024).clientUser.UserName))
 
         Catch ex As Exception
         End Try

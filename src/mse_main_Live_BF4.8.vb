@@ -1,0 +1,303 @@
+Imports Mse.Net.XInputWrapper
+Imports Mse_LocalDB
+
+''' <summary>
+''' The face of the live window and its buttons: the paint, the tuning button and the LEDs that
+''' open a tuning dialog beside the window, the hover glow, sound, minimise, close and the way back
+''' to the configure pages.
+''' </summary>
+Partial Public Class mse_main_Live_BF4
+    Inherits System.Windows.Forms.Form
+    Implements mse_interface_common_form
+
+    Friend WithEvents _local_anchorTuning As mse_anchorTuning_BF4
+    Friend WithEvents _local_anchorTuning_Options As mse_anchorTuning_BF4
+
+    ''' <summary>
+    ''' The skin in layers (background, lights, metal shadow, metal, neon, light strips), the
+    ''' device pictures, the class picture and the weapon in hand.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        Try
+            With e.Graphics
+                .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                .CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
+                .DrawImage(_mse_skin_main_BackGround, 0, 0, Width, Height)
+                .DrawImage(_mse_skin_main_BackGround_Lights, 0, 0, Width, Height)
+                For Each _layer In {_mse_skin_main_MetalShadowT, _mse_skin_main_MetalShadowL, _mse_skin_main_MetalShadowR,
+                                    _mse_skin_main_MetalT, _mse_skin_main_MetalL, _mse_skin_main_MetalR,
+                                    _mse_skin_main_neonT, _mse_skin_main_neonL, _mse_skin_main_neonR,
+                                    _mse_skin_main_LightT, _mse_skin_main_LightL, _mse_skin_main_LightR}
+                    ' Top strips are centred at the top, side strips centred on their side.
+                    If _layer.Width > _layer.Height Then
+                        .DrawImage(_layer, (Width - _layer.Width) \ 2, 0, _layer.Width, _layer.Height)
+                    ElseIf _layer Is _mse_skin_main_MetalShadowL Or _layer Is _mse_skin_main_MetalL Or _layer Is _mse_skin_main_neonL Or _layer Is _mse_skin_main_LightL Then
+                        .DrawImage(_layer, 0, (Height - _layer.Height) \ 2, _layer.Width, _layer.Height)
+                    Else
+                        .DrawImage(_layer, Width - _layer.Width, (Height - _layer.Height) \ 2, _layer.Width, _layer.Height)
+                    End If
+                Next
+                .DrawImage(_mse_skin_keyboard, rect_keyb)
+                .DrawImage(_mse_skin_mouse, 44, 186, 40, 36)
+                .DrawImage(_mse_skin_pad, 49, 225, 36, 20)
+                .DrawImage(_selectedImageClass, rect_class)
+                If _mse_control_weapon_image IsNot Nothing Then
+                    .DrawImage(_mse_control_weapon_image, 105, 152, _mse_control_weapon_image.Width, _mse_control_weapon_image.Height)
+                End If
+            End With
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#Region "Tuning dialogs"
+
+    ''' <summary>
+    ''' The loadout's macro for the weapon in hand: the auto-burst settings in the auto-burst modes,
+    ''' the burst settings otherwise. Not while the macro runs, nor for slots 3 to 6.
+    ''' </summary>
+    Private Sub btnTuning_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTuning.Click
+        Try
+            If Active Or ActiveSkiPosition > 2 Then Exit Sub
+            If _modeMacro = modeMacro.autoburst1 Or _modeMacro = modeMacro.autoburst2 Then
+                ShowMacroTuning(New mse_control_Autoburst1_BF4)
+            Else
+                ShowMacroTuning(New mse_control_bursted_macro_BF4)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The aim-mode settings of the weapon in hand.
+    ''' </summary>
+    Private Sub aimmode_led_Click(ByVal sender As Object, ByVal e As EventArgs) Handles aimmode_led.Click
+        Try
+            If Active Then Exit Sub
+            ShowMacroTuning(New mse_control_AimMode_macro_BF4)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a macro control on the active loadout; Accept writes it back and sends the loadout.
+    ''' </summary>
+    Private Sub ShowMacroTuning(ByVal _control As Object)
+        Dim _isPrimary As Boolean = ActiveSkiPosition = 1
+        _control._localMacro = _selectedLoadout
+        _control._isPrimary = _isPrimary
+        _local_anchorTuning = New mse_anchorTuning_BF4
+        ShowTuning(_local_anchorTuning, _control, Function(client As MseService.WebServiceSoapClient)
+                                                       mse_submain_Configure_BF4.SaveMacroControl(_control, _selectedLoadout, _isPrimary)
+                                                       Return client.LiveUpdatemseBF4Macro(_clientuser, _selectedLoadout) IsNot Nothing
+                                                   End Function)
+    End Sub
+
+    ''' <summary>
+    ''' One-key start, weapon at start and light effects of the user options.
+    ''' </summary>
+    Private Sub primary_led_Click(sender As Object, e As EventArgs) Handles primary_led.Click
+        Try
+            If Active Then Exit Sub
+            Dim _control As New mse_control_UserOptions_BF4 With {._localUserOptions = _mseBF4UserOptions}
+            _local_anchorTuning_Options = New mse_anchorTuning_BF4
+            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
+                                                                  mse_submain_Options_BF4.ReadUserOptions(_control, _mseBF4UserOptions)
+                                                                  _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                                                  Return _mseBF4UserOptions IsNot Nothing
+                                                              End Function)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The turn macro, with the aim mode and the sniper assault (quick-scope) of the user options.
+    ''' </summary>
+    Private Sub turnmacro_led_Click(sender As Object, e As EventArgs) Handles turnmacro_led.Click, sniperassault_led.Click
+        Try
+            If Active Then Exit Sub
+            Dim _control As New mse_control_AutoTurn_BF4 With {._localTurnMacro = _mseBF4TurnMacro, ._localUserOptions = _mseBF4UserOptions}
+            _local_anchorTuning_Options = New mse_anchorTuning_BF4
+            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
+                                                                  mse_submain_Options_BF4.ReadTurnMacro(_control, _mseBF4TurnMacro, _mseBF4UserOptions)
+                                                                  _mseBF4TurnMacro = client.LiveUpdatemseBF4TurnMacro(_clientuser, _mseBF4TurnMacro)
+                                                                  _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                                                  Return _mseBF4TurnMacro IsNot Nothing And _mseBF4UserOptions IsNot Nothing
+                                                              End Function)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub revive_led_Click(sender As Object, e As EventArgs) Handles revive_led.Click
+        Try
+            If Active Then Exit Sub
+            Dim _control As New mse_control_Revive_BF4 With {._localReviveMacro = _mseBF4ReviveMacro}
+            _local_anchorTuning_Options = New mse_anchorTuning_BF4
+            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
+                                                                  mse_submain_Options_BF4.ReadReviveMacro(_control, _mseBF4ReviveMacro)
+                                                                  _mseBF4ReviveMacro = client.LiveUpdatemseBF4ReviveMacro(_clientuser, _mseBF4ReviveMacro)
+                                                                  Return _mseBF4ReviveMacro IsNot Nothing
+                                                              End Function)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub autospot_led_Click(sender As Object, e As EventArgs) Handles autospot_led.Click
+        Try
+            If Active Then Exit Sub
+            Dim _control As New mse_control_AutoSpot_BF4 With {._localAutoSpotMacro = _mseBF4AutoSpotMacro}
+            _local_anchorTuning_Options = New mse_anchorTuning_BF4
+            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
+                                                                  mse_submain_Options_BF4.ReadAutoSpotMacro(_control, _mseBF4AutoSpotMacro)
+                                                                  _mseBF4AutoSpotMacro = client.LiveUpdatemseBF4AutoSpotMacro(_clientuser, _mseBF4AutoSpotMacro)
+                                                                  Return _mseBF4AutoSpotMacro IsNot Nothing
+                                                              End Function)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts a settings control, in this window's skin, into a tuning dialog and opens the dialog
+    ''' modally above the window when there is room, else at its left, else at its right. The
+    ''' controller stops polling while it is open.
+    ''' </summary>
+    Private Sub ShowTuning(ByVal _dialog As mse_anchorTuning_BF4, ByVal _control As Object, ByVal _save As Func(Of MseService.WebServiceSoapClient, Boolean))
+        If _clientuser.mseUserDevices(0).Controller_isEnabled Then
+            XboxController.StopPolling()
+        End If
+        _control._mse_BottomLeft_Corner = _mse_BottomLeft_Corner
+        _control._mse_BottomRight_Corner = _mse_BottomRight_Corner
+        _control._mse_TopLeft_Corner = _mse_TopLeft_Corner
+        _control._mse_TopRight_Corner = _mse_TopRight_Corner
+        _control._clientuser = _clientuser
+        _control.InitClientValues()
+        _control.Location = New Point((_dialog.Width - _control.Width) \ 2, 20)
+
+        With _dialog
+            ._mse_BottomLeft_Corner = _mse_BottomLeft_Corner
+            ._mse_BottomRight_Corner = _mse_BottomRight_Corner
+            ._mse_TopLeft_Corner = _mse_TopLeft_Corner
+            ._mse_TopRight_Corner = _mse_TopRight_Corner
+            .clientuser = _clientuser
+            ._save = _save
+            .Controls.Add(CType(_control, Control))
+            If Top > .Height Then
+                .Location = New Point(Left + (Width - .Width) \ 2, Top - .Height)
+            ElseIf Left > .Width Then
+                .Location = New Point(Left - .Width, Top + (Height - .Height) \ 2)
+            Else
+                .Location = New Point(Right, Top + (Height - .Height) \ 2)
+            End If
+            .ShowDialog(Me)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' After either dialog: the LEDs show the settings again and the loadouts come back from the
+    ''' service with what was saved.
+    ''' </summary>
+    Private Sub _local_anchorTuning_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _local_anchorTuning.FormClosed, _local_anchorTuning_Options.FormClosed
+        Try
+            SetMacroSettings()
+            InitColorsLed()
+            LoadMacros()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Buttons"
+
+    ''' <summary>
+    ''' The hover sound, and the glow turned black until the pointer leaves (the colour waits in Tag).
+    ''' </summary>
+    Private Sub btnTuning_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles btnTuning.MouseEnter, turnmacro_led.MouseEnter, ski_led.MouseEnter,
+        rec_led.MouseEnter, revive_led.MouseEnter, lbl_game_short.MouseEnter, smwi_led.MouseEnter, sniperassault_led.MouseEnter, primary_led.MouseEnter,
+        expert_led.MouseEnter, autospot_led.MouseEnter, aimmode_led.MouseEnter
+        Try
+            If clientUser.mseUserSettings(0).Sound_Macro Then
+                Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
+            End If
+            DirectCast(sender, mseLabel).Tag = DirectCast(sender, mseLabel).GlowColor
+            DirectCast(sender, mseLabel).GlowColor = Color.Black
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnTuning_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles btnTuning.MouseLeave, turnmacro_led.MouseLeave, ski_led.MouseLeave,
+        rec_led.MouseLeave, revive_led.MouseLeave, lbl_game_short.MouseLeave, smwi_led.MouseLeave, sniperassault_led.MouseLeave, primary_led.MouseLeave,
+        expert_led.MouseLeave, autospot_led.MouseLeave, aimmode_led.MouseLeave
+        Try
+            DirectCast(sender, mseLabel).GlowColor = CType(DirectCast(sender, mseLabel).Tag, Color)
+            DirectCast(sender, mseLabel).Tag = Nothing
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Mse_control_MinimizeButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_MinimizeButton1.Click
+        Try
+            WindowState = FormWindowState.Minimized
+            If clientUser.mseUserSettings(0).Sound_Macro Then
+                Mse_LocalDB.AudioProvider.Sound.PlayResource("LiveShutdownLOW", False)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Macro sounds on or off, for this session.
+    ''' </summary>
+    Private Sub Mse_control_SoundButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_SoundButton1.Click
+        Try
+            clientUser.mseUserSettings(0).Sound_Macro = Mse_control_SoundButton1.PressedButton
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Not while the macro runs: the hooks go, the user is logged out and the window closes.
+    ''' </summary>
+    Private Sub Mse_control_CloseButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
+        Try
+            If Active Then Exit Sub
+            unistallHook()
+            Dim client As New MseService.WebServiceSoapClient
+            client.Logout(clientUser)
+            client.Close()
+            Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Not while the macro runs: back to the main window, on this game's configure pages.
+    ''' </summary>
+    Private Sub lbl_game_short_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lbl_game_short.Click
+        Try
+            If Active Then Exit Sub
+            Visible = False
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then
+                XboxController.StopPolling()
+            End If
+            unistallHook()
+            Dim frm As New mse_Main_1024(clientUser)
+            frm._configure = True
+            frm._configuregame = mseGame
+            frm.Show()
+            Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub _local_mse_Keyboard_FormClosed(sender As Object, e As FormClosedEventArgs) Handles _local_mse_Keyboard.FormClosed
+        Try
+            If clientUser.mseUserSettings(0).Sound_Macro Then
+                Mse_LocalDB.AudioProvider.Sound.PlayResource("LiveShutdownLOW", False)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#End Region
+
+End Class

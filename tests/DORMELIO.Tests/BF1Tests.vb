@@ -1,0 +1,121 @@
+''' <summary>
+''' BF1's macro page and live window against the service stand-in on the address the program's
+''' configuration names, over the data copy of PUBGTests.Service (its RGB keyboard is a Razer one),
+''' and the shared macro engine's bursted kickback.
+''' </summary>
+<Collection("The service on the configured address")>
+Public Class BF1Tests
+    Implements IClassFixture(Of PUBGTests.Service)
+
+    Public Sub New(service As PUBGTests.Service)
+    End Sub
+
+    Private Shared Function Login(client As MseService.WebServiceSoapClient) As MseService.mseUserDto
+        Return client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
+    End Function
+
+    ''' <summary>The macro page of the user's first loadout, with the data the loadout page hands it.</summary>
+    Private Shared Function OpenMacroPage(main As mse_Main_1024, client As MseService.WebServiceSoapClient) As mse_submain_Configure_BF1
+        Dim page As New mse_submain_Configure_BF1 With {._loadoutmacro = client.getmseBF1Macro(main.clientUser)(0), ._mseBF1Weapons = client.getmseBF1Weapon(main.clientUser),
+                                                       ._selectedclass = client.getmseBF1Class(main.clientUser)(0)}
+        main.Controls.Add(page)
+        page.EndMainAnimation()
+        Return page
+    End Function
+
+    <Fact>
+    Public Sub ABurstSavedOnTheMacroPageComesBackWhenThePageOpensAgain()
+        Dim client As New MseService.WebServiceSoapClient
+        Using main As New mse_Main_1024(Login(client))
+            Dim burst = Function(page As Control) CType(page.Controls("Mse_control_bursted_macro_BF11").Controls("burst_value"), mse_small_numeric_Horizontal)
+            Dim first = OpenMacroPage(main, client)
+            burst(first).numericValue = 7
+            Dim save As Control = first.Controls("button_save")
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(save, {EventArgs.Empty})
+
+            Dim again = OpenMacroPage(main, client)
+            Assert.Equal(7, again._loadoutmacro.Primary_Normal_BurstValue)
+            Assert.Equal(7, burst(again).numericValue)
+        End Using
+        client.Close()
+    End Sub
+
+    ''' <summary>Lets the window's threads and messages run until the condition holds or 3 s pass.</summary>
+    Private Shared Function Eventually(condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(3)
+        While Not condition() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    Private Shared Function Sent(line As String) As Integer
+        SyncLock Core.InputLog.Sent
+            Return Core.InputLog.Sent.Where(Function(s) s = line).Count
+        End SyncLock
+    End Function
+
+    <Fact>
+    Public Sub TheLiveWindowSwitchesClassAndLoadoutPullsTheMouseWhileFiringReloadsAndSendsTheControllersKeys()
+        Dim client As New MseService.WebServiceSoapClient
+        Dim user = Login(client)
+        client.Close()
+        With user.mseUserDevices(0)
+            .IdSupportedKeyboard = 2
+            .Keyboard_LightEnabled = True
+            .Controller_isEnabled = True
+        End With
+        Mse.Net.XInputWrapper.XboxController.Polling = True
+        Using live As New mse_main_Live_BF1(user)
+            live.Show()
+            Dim member = Function(name As String) GetType(mse_main_Live_BF1).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(live)
+            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = member("_localKeyboardHook")
+            Assert.Equal("Assault", live.Controls("lbl_Class_name").Text)
+
+            ' The Medic's class key (F2) shows the class and lights its key on the Razer keyboard.
+            hook.SendKeyDown(Keys.F2)
+            hook.SendKeyUp(Keys.F2)
+            Assert.Equal("Medic", live.Controls("lbl_Class_name").Text)
+            Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(live._mseBF1Profiles(1).Class_Color + 360, 1, 1)
+            Dim key As Corale.Colore.Razer.Keyboard.Key = New mse_core_razer().getRazerKey(Keys.F2)
+            Assert.True(Eventually(Function() Corale.Colore.Core.Keyboard.Instance(key).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(key).B = lit.B))
+
+            ' Without one-key start, the loadout's key (F7) starts the macro on its primary weapon.
+            hook.SendKeyDown(Keys.F7)
+            hook.SendKeyUp(Keys.F7)
+            Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
+            Assert.Equal("Assault Rifle", live.Controls("lbl_weapon_name").Text)
+
+            ' Firing pulls the mouse 3 pixels down a shot; past 5 shots, letting go reloads (R).
+            Dim mouse As Core.MouseHook = member("_localMouseHook")
+            Dim pulled As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 3)
+            Dim reloads As Integer = Sent("KeyDown R device")
+            mouse.SendButton(Core.Mouse.MouseKeys.Left, True)
+            Assert.True(Eventually(Function() Sent(pulled) >= 6))
+            mouse.SendButton(Core.Mouse.MouseKeys.Left, False)
+            Assert.True(Eventually(Function() Sent("KeyDown R device") > reloads))
+
+            ' The controller's D-pad left is the first gadget's key (D3).
+            CType(member("_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(dPadLeft:=True)
+            Assert.Equal(1, Sent("KeyDown D3 device"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BurstedKickbackPullsOneBurstThenLetsTheFireButtonGo()
+        Dim macros As New mse_core_LiveMacros With {
+            .Mode = modeMacro.bursted,
+            .Weapon = New MseService.mseBF1WeaponDto With {.FireRate = 600},
+            .Macro = New MseService.mseBF1MacroDto With {.Primary_Normal_BurstTime = 200, .Primary_Normal_BurstValue = 4}}
+        Dim step2 As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 2)
+        Dim before As Integer = Sent(step2)
+        macros.Kickback()
+        Assert.Equal(2, Sent(step2) - before)
+        Assert.Equal(2, macros.Bullets)
+        SyncLock Core.InputLog.Sent
+            Assert.Equal("ButtonUp Left device", Core.InputLog.Sent.Last())
+        End SyncLock
+    End Sub
+
+End Class
