@@ -42,6 +42,7 @@ Public Class mse_Keyboard_Live_PUBG
         FormBorderStyle = FormBorderStyle.None
         ShowInTaskbar = False
         StartPosition = FormStartPosition.Manual
+        Name = "mse_Keyboard_Live_PUBG"
         Text = mse_DogWatch.RandomString(New System.Random().Next(10), "ABCDEFGHIJKLMNOPQRSTUVWXYZ0123456789abcdefghijklmnopqrstuvwxyz")
     End Sub
 

@@ -88,14 +88,20 @@ Partial Public Class mse_main_Live_BF1
     End Sub
 
     ''' <summary>
-    ''' Also runs after a tuning or options dialog closes. The class's loadouts and the loadout in
-    ''' use are taken again from the new list, so the macros run with what the dialog saved.
+    ''' Also runs after a tuning or options dialog closes: the macros take the options and
+    ''' sub-macros the dialog saved, and the class's loadouts and the loadout in use are taken again
+    ''' from the new list.
     ''' </summary>
     Public Sub LoadMacros()
         Try
             Dim client As New MseService.WebServiceSoapClient
             _mseBF1Macros = client.getmseBF1Macro(_clientuser)
             client.Close()
+            _macros.KeyBinding = _mseBF1KeyBinding
+            _macros.UserOptions = _mseBF1UserOptions
+            _macros.AutoSpot = _mseBF1AutoSpotMacro
+            _macros.Revive = _mseBF1ReviveMacro
+            _macros.Turn = _mseBF1TurnMacro
             If _selectedprofile Is Nothing Then Exit Sub
             _loadoutmacros = _mseBF1Macros.Where(Function(m) m.IdProfile = _selectedprofile.Id).ToList()
             _selectedLoadout = If(_loadoutmacros.FirstOrDefault(Function(m) _selectedLoadout IsNot Nothing AndAlso m.Id = _selectedLoadout.Id), _loadoutmacros.FirstOrDefault())

@@ -60,23 +60,17 @@ Partial Public Class mse_main_Live_BF1
             LoadClasses()
             LoadWeapons()
             LoadProfiles()
-            LoadMacros()
             LoadKeybinding()
             LoadUserOptions()
             LoadSubMacros()
+            LoadMacros()
             LoadSupportedDevices()
-            _macros.KeyBinding = _mseBF1KeyBinding
-            _macros.UserOptions = _mseBF1UserOptions
-            _macros.AutoSpot = _mseBF1AutoSpotMacro
-            _macros.Revive = _mseBF1ReviveMacro
-            _macros.Turn = _mseBF1TurnMacro
 
             SetDevices()
             SetSkinImages()
-            SelectClass(_mseBF1Profiles(0))
             ActiveSkiPosition = 1
             OldSkiPosition = 1
-            DisplayPrimaryWeapon()
+            SelectClass(_mseBF1Profiles(0))
             lbl_macro_status.Text = "disabled"
             lbl_modemacro.Text = _modeMacro.ToString()
 

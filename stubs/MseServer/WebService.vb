@@ -26,7 +26,7 @@ Namespace MseServer
             "getmseBF1ReviveMacro getmseBF1AutoSpotMacro getmseBF1TurnMacro UpdatemseBF1Profile UpdatemseBF1Macro " &
             "UpdatemseBF1KeyBinding UpdatemseBF1UserOption UpdatemseBF1ReviveMacro UpdatemseBF1AutoSpotMacro " &
             "UpdatemseBF1TurnMacro LiveUpdatemseBF1UserOption LiveUpdatemseBF1ReviveMacro " &
-            "LiveUpdatemseBF1AutoSpotMacro LiveUpdatemseBF1TurnMacro " &
+            "LiveUpdatemseBF1AutoSpotMacro LiveUpdatemseBF1TurnMacro LiveUpdatemseBF1Macro " &
             "getmseBF3Class getmseBF3Weapon getmseBF3Profile getmseBF3Macro getmseBF3KeyBinding getmseBF3UserOption " &
             "getmseBF3ReviveMacro getmseBF3AutoSpotMacro getmseBF3TurnMacro UpdatemseBF3Profile UpdatemseBF3Macro " &
             "UpdatemseBF3KeyBinding UpdatemseBF3UserOption UpdatemseBF3ReviveMacro UpdatemseBF3AutoSpotMacro " &

@@ -14,26 +14,25 @@ Public Class BF1Tests
         Return client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
     End Function
 
-    ''' <summary>The macro page of the user's first loadout, with the data the loadout page hands it.</summary>
-    Private Shared Function OpenMacroPage(main As mse_Main_1024, client As MseService.WebServiceSoapClient) As mse_submain_Configure_BF1
-        Dim page As New mse_submain_Configure_BF1 With {._loadoutmacro = client.getmseBF1Macro(main.clientUser)(0), ._mseBF1Weapons = client.getmseBF1Weapon(main.clientUser),
-                                                       ._selectedclass = client.getmseBF1Class(main.clientUser)(0)}
-        main.Controls.Add(page)
-        page.EndMainAnimation()
-        Return page
-    End Function
-
     <Fact>
     Public Sub ABurstSavedOnTheMacroPageComesBackWhenThePageOpensAgain()
         Dim client As New MseService.WebServiceSoapClient
         Using main As New mse_Main_1024(Login(client))
+            Dim weapons = client.getmseBF1Weapon(main.clientUser)
+            Dim assault = client.getmseBF1Class(main.clientUser)(0)
+            ' The macro page of the user's first loadout, with the data the loadout page hands it.
+            Dim open = Function()
+                           Dim page As New mse_submain_Configure_BF1 With {._loadoutmacro = client.getmseBF1Macro(main.clientUser)(0), ._mseBF1Weapons = weapons, ._selectedclass = assault}
+                           main.Controls.Add(page)
+                           page.EndMainAnimation()
+                           Return page
+                       End Function
             Dim burst = Function(page As Control) CType(page.Controls("Mse_control_bursted_macro_BF11").Controls("burst_value"), mse_small_numeric_Horizontal)
-            Dim first = OpenMacroPage(main, client)
+            Dim first = open()
             burst(first).numericValue = 7
-            Dim save As Control = first.Controls("button_save")
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(save, {EventArgs.Empty})
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(first.Controls("button_save"), {EventArgs.Empty})
 
-            Dim again = OpenMacroPage(main, client)
+            Dim again = open()
             Assert.Equal(7, again._loadoutmacro.Primary_Normal_BurstValue)
             Assert.Equal(7, burst(again).numericValue)
         End Using
@@ -90,15 +89,17 @@ Public Class BF1Tests
             ' Firing pulls the mouse 3 pixels down a shot; past 5 shots, letting go reloads (R).
             Dim mouse As Core.MouseHook = member("_localMouseHook")
             Dim pulled As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 3)
+            Dim pulls As Integer = Sent(pulled)
             Dim reloads As Integer = Sent("KeyDown R device")
             mouse.SendButton(Core.Mouse.MouseKeys.Left, True)
-            Assert.True(Eventually(Function() Sent(pulled) >= 6))
+            Assert.True(Eventually(Function() Sent(pulled) - pulls >= 6))
             mouse.SendButton(Core.Mouse.MouseKeys.Left, False)
             Assert.True(Eventually(Function() Sent("KeyDown R device") > reloads))
 
             ' The controller's D-pad left is the first gadget's key (D3).
+            Dim gadgets As Integer = Sent("KeyDown D3 device")
             CType(member("_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(dPadLeft:=True)
-            Assert.Equal(1, Sent("KeyDown D3 device"))
+            Assert.Equal(gadgets + 1, Sent("KeyDown D3 device"))
         End Using
     End Sub
 
