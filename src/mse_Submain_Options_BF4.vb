@@ -299,13 +299,9 @@ Public Class mse_submain_Options_BF4
             Dim Client_mse_service As New WebServiceSoapClient
 
             ReadUserOptions(Me.Mse_control_UserOptions_BF41, _mseBF4UserOptions)
-
             ReadTurnMacro(Me.Mse_control_AutoTurn_BF41, _mseBF4TurnMacro, _mseBF4UserOptions)
-
             ReadAutoSpotMacro(Me.Mse_control_AutoSpot_BF41, _mseBF4AutoSpotMacro)
-
             ReadReviveMacro(Me.Mse_control_Revive_BF41, _mseBF4ReviveMacro)
-
 
             ' Nested so the updates run in a fixed order and stop at the first that returns False;
             ' only when all four succeed is the save button hidden. For example, if the auto-spot

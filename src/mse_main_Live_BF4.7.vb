@@ -288,7 +288,6 @@ Partial Public Class mse_main_Live_BF4
         _selectedImageClass = Provider.GetClassImage(_selectedclass.mse_image, rect_class.Size)
         Provider.Dispose()
 
-        CheckActivePosition()
         InitColorsLed()
     End Sub
 
@@ -604,6 +603,21 @@ Partial Public Class mse_main_Live_BF4
             _localMouseHook = Nothing
             _localKeyboardHook = Nothing
             Timer1.Stop()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' When the window goes: the hooks are released, the key window it owns closes and every light
+    ''' and macro thread stops, so nothing reaches the devices any more.
+    ''' </summary>
+    Private Sub CloseLive()
+        Try
+            unistallHook()
+            _local_mse_Keyboard.Close()
+            For Each _thread As Thread In {tRazer, tLogitech, tLogitechLCD, kickbackThread, autoSpotThread, reviveThread, turnThread, autoReloadThread}
+                _thread.Interrupt()
+            Next
         Catch ex As Exception
         End Try
     End Sub

@@ -24,18 +24,14 @@ Partial Public Class mse_main_Live_BF4
                 .CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
                 .DrawImage(_mse_skin_main_BackGround, 0, 0, Width, Height)
                 .DrawImage(_mse_skin_main_BackGround_Lights, 0, 0, Width, Height)
-                For Each _layer In {_mse_skin_main_MetalShadowT, _mse_skin_main_MetalShadowL, _mse_skin_main_MetalShadowR,
-                                    _mse_skin_main_MetalT, _mse_skin_main_MetalL, _mse_skin_main_MetalR,
-                                    _mse_skin_main_neonT, _mse_skin_main_neonL, _mse_skin_main_neonR,
-                                    _mse_skin_main_LightT, _mse_skin_main_LightL, _mse_skin_main_LightR}
-                    ' Top strips are centred at the top, side strips centred on their side.
-                    If _layer.Width > _layer.Height Then
-                        .DrawImage(_layer, (Width - _layer.Width) \ 2, 0, _layer.Width, _layer.Height)
-                    ElseIf _layer Is _mse_skin_main_MetalShadowL Or _layer Is _mse_skin_main_MetalL Or _layer Is _mse_skin_main_neonL Or _layer Is _mse_skin_main_LightL Then
-                        .DrawImage(_layer, 0, (Height - _layer.Height) \ 2, _layer.Width, _layer.Height)
-                    Else
-                        .DrawImage(_layer, Width - _layer.Width, (Height - _layer.Height) \ 2, _layer.Width, _layer.Height)
-                    End If
+                ' Each layer's strips: the top one centred at the top, the side ones centred on their side.
+                For Each _strip As Image() In {New Image() {_mse_skin_main_MetalShadowT, _mse_skin_main_MetalShadowL, _mse_skin_main_MetalShadowR},
+                                               New Image() {_mse_skin_main_MetalT, _mse_skin_main_MetalL, _mse_skin_main_MetalR},
+                                               New Image() {_mse_skin_main_neonT, _mse_skin_main_neonL, _mse_skin_main_neonR},
+                                               New Image() {_mse_skin_main_LightT, _mse_skin_main_LightL, _mse_skin_main_LightR}}
+                    .DrawImage(_strip(0), (Width - _strip(0).Width) \ 2, 0, _strip(0).Width, _strip(0).Height)
+                    .DrawImage(_strip(1), 0, (Height - _strip(1).Height) \ 2, _strip(1).Width, _strip(1).Height)
+                    .DrawImage(_strip(2), Width - _strip(2).Width, (Height - _strip(2).Height) \ 2, _strip(2).Width, _strip(2).Height)
                 Next
                 .DrawImage(_mse_skin_keyboard, rect_keyb)
                 .DrawImage(_mse_skin_mouse, 44, 186, 40, 36)

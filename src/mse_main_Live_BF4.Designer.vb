@@ -6,6 +6,9 @@ Partial Class mse_main_Live_BF4
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            If disposing Then
+                CloseLive()
+            End If
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

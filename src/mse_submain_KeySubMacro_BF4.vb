@@ -214,8 +214,8 @@ Public Class mse_submain_KeySubMacro_BF4
     End Sub
 
     ''' <summary>
-    ''' Follows the same pattern for the user options and the auto-spot, revive and turn macro
-    ''' records. LoadHighLightedKeys calls it first, so each rebuild uses the service's current
+    ''' Follows the same pattern for the user options, the key bindings and the auto-spot, revive
+    ''' and turn macro records. LoadHighLightedKeys calls it first, so each rebuild uses the service's current
     ''' values.
     ''' </summary>
     Private Sub LoadKeybindings()
@@ -224,6 +224,7 @@ Public Class mse_submain_KeySubMacro_BF4
             Dim ws As New WebServiceSoapClient
             Dim mform As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
             Me._mseBF4UserOptions = ws.getmseBF4UserOption(mform.clientUser)
+            Me._mseBF4KeyBinding = ws.getmseBF4KeyBinding(mform.clientUser)
             Me._mseBF4AutoSpotMacro = ws.getmseBF4AutoSpotMacro(mform.clientUser)
             Me._mseBF4ReviveMacro = ws.getmseBF4ReviveMacro(mform.clientUser)
             Me._mseBF4TurnMacro = ws.getmseBF4TurnMacro(mform.clientUser)
