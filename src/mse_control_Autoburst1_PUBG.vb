@@ -30,12 +30,12 @@ Public Class mse_control_Autoburst1_PUBG
     Private _loading As Boolean
 
     Public Sub New()
-        lbl_autoburst_title = mse_main_Live_BF4.NewLabel("lbl_autoburst_title", "Autoburst 1", 38, 10, 146, 25, 10.0!, Color.Gold, ContentAlignment.MiddleLeft)
+        lbl_autoburst_title = mse_core_LiveWindow.NewLabel("lbl_autoburst_title", "Autoburst 1", 38, 10, 146, 25, 10.0!, Color.Gold, ContentAlignment.MiddleLeft)
         Controls.Add(lbl_autoburst_title)
         ' Name, caption and range of each value, top to bottom.
         Dim rows = {("x", "x", -100, 100), ("y", "y", -100, 100), ("smoothlevel", "Smooth Level", 1, 10), ("up", "Up", 10, 9999), ("down", "Down", 10, 9999), ("stop", "Stop", 1, 1000)}
         For i = 0 To rows.Length - 1
-            Controls.Add(mse_main_Live_BF4.NewLabel("lbl_" & rows(i).Item1, rows(i).Item2, 23, 35 + 32 * i, 60, 30, 10.0!, Color.RoyalBlue, ContentAlignment.MiddleLeft))
+            Controls.Add(mse_core_LiveWindow.NewLabel("lbl_" & rows(i).Item1, rows(i).Item2, 23, 35 + 32 * i, 60, 30, 10.0!, Color.RoyalBlue, ContentAlignment.MiddleLeft))
             Dim _value As New mse_small_numeric_Horizontal With {.Name = rows(i).Item1 & "_value", .Location = New Point(84, 35 + 32 * i), .Size = New Size(100, 30),
                                                                   .BackColor = Color.Transparent, .maxSize = rows(i).Item4}
             _value.minSize = rows(i).Item3

@@ -184,6 +184,67 @@ Public Class mse_core_LiveMacros
         Return t
     End Function
 
+    ''' <summary>
+    ''' When a live window goes: the key window it owns closes and its light and macro threads are
+    ''' interrupted, so nothing reaches the devices any more.
+    ''' </summary>
+    Public Shared Sub CloseLive(keyWindow As Form, ParamArray threads() As Threading.Thread)
+        If keyWindow IsNot Nothing Then keyWindow.Close()
+        For Each t As Threading.Thread In threads
+            If t IsNot Nothing Then t.Interrupt()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The fire button went down or up, with the macro on and a weapon in hand. Down: a pending
+    ''' reload is dropped, the recoil thread starts, and the spot thread when spotting goes with
+    ''' firing. Up: both stop, and the reload follows when the shots fired call for it.
+    ''' </summary>
+    Public Sub Fire(down As Boolean, ByRef kickbackThread As Threading.Thread, ByRef spotThread As Threading.Thread, ByRef reloadThread As Threading.Thread)
+        If down Then
+            reloadThread.Interrupt()
+            kickbackThread = Restart(kickbackThread, AddressOf Kickback)
+            If Setting(AutoSpot, "Autospot_isEnabled") AndAlso Not SpotOnZoom Then spotThread = Restart(spotThread, AddressOf AutoSpotMacro)
+        Else
+            kickbackThread.Interrupt()
+            If Not SpotOnZoom Then spotThread?.Interrupt()
+            If ReloadDue Then reloadThread = Restart(reloadThread, AddressOf AutoReload)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Aiming started or ended, with the macro on: the spot thread when spotting goes with aiming,
+    ''' and the quick-scope shot of the sniper assault.
+    ''' </summary>
+    Public Sub Aim(ByRef spotThread As Threading.Thread, ByRef scopeThread As Threading.Thread)
+        Dim spotting As Boolean = Setting(AutoSpot, "Autospot_isEnabled") AndAlso SpotOnZoom
+        Dim sniper As Boolean = Setting(UserOptions, "SniperAssult_isEnabled")
+        If Aiming Then
+            If spotting Then spotThread = Restart(spotThread, AddressOf AutoSpotMacro)
+            If sniper Then scopeThread = Restart(scopeThread, AddressOf QuickScope)
+        Else
+            If spotting Then spotThread.Interrupt()
+            If sniper Then scopeThread.Interrupt()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A sub-macro's key, with the macro on: the revive, turn or bunny-hop macro starts on its
+    ''' thread (a bunny hop once, however long its key repeats). True if it was one.
+    ''' </summary>
+    Public Function SubMacroKey(key As Keys, ByRef reviveThread As Threading.Thread, ByRef turnThread As Threading.Thread, ByRef hopThread As Threading.Thread) As Boolean
+        If Trigger(Revive, "Revive", key) Then
+            reviveThread = Restart(reviveThread, AddressOf ReviveMacro)
+        ElseIf Trigger(Turn, "Turn", key) Then
+            turnThread = Restart(turnThread, AddressOf TurnMacro)
+        ElseIf Trigger(BunnyHop, "BunnyHop", key) Then
+            If Not hopThread.IsAlive Then hopThread = Restart(hopThread, AddressOf BunnyHopMacro)
+        Else
+            Return False
+        End If
+        Return True
+    End Function
+
     ''' <summary>Moves the mouse by (x, y) over time ms, in steps equal parts, from where the cursor stands.</summary>
     Private Shared Sub Pull(x As Integer, y As Integer, time As Integer, steps As Integer)
         steps = Math.Max(steps, 1)

@@ -293,8 +293,7 @@ Partial Public Class mse_main_Live_BF1
 #Region "Window buttons"
     Private Sub Mse_control_MinimizeButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_MinimizeButton1.Click
         Try
-            Me.WindowState = FormWindowState.Minimized
-            If clientUser.mseUserSettings(0).Sound_Macro Then Mse_LocalDB.AudioProvider.Sound.PlayResource("LiveShutdownLOW", False)
+            mse_core_LiveWindow.Minimize(Me, clientUser)
         Catch ex As Exception
         End Try
     End Sub
@@ -308,9 +307,7 @@ Partial Public Class mse_main_Live_BF1
                                                                         primary_led.MouseEnter, rec_led.MouseEnter, revive_led.MouseEnter, ski_led.MouseEnter,
                                                                         smwi_led.MouseEnter, sniperassault_led.MouseEnter, turnmacro_led.MouseEnter
         Try
-            If clientUser.mseUserSettings(0).Sound_Macro Then Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
-            DirectCast(sender, mseLabel).Tag = DirectCast(sender, mseLabel).GlowColor
-            DirectCast(sender, mseLabel).GlowColor = Color.Black
+            mse_core_LiveWindow.Hover(sender, clientUser, True)
         Catch ex As Exception
         End Try
     End Sub
@@ -320,8 +317,7 @@ Partial Public Class mse_main_Live_BF1
                                                                         primary_led.MouseLeave, rec_led.MouseLeave, revive_led.MouseLeave, ski_led.MouseLeave,
                                                                         smwi_led.MouseLeave, sniperassault_led.MouseLeave, turnmacro_led.MouseLeave
         Try
-            DirectCast(sender, mseLabel).GlowColor = CType(DirectCast(sender, mseLabel).Tag, Color)
-            DirectCast(sender, mseLabel).Tag = Nothing
+            mse_core_LiveWindow.Hover(sender, clientUser, False)
         Catch ex As Exception
         End Try
     End Sub
@@ -337,11 +333,7 @@ Partial Public Class mse_main_Live_BF1
     ''' <summary>Closing logs the user out, unless a macro is running.</summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
         Try
-            If Active Then Exit Sub
-            Dim client As New MseService.WebServiceSoapClient
-            client.Logout(clientUser)
-            client.Close()
-            Me.Close()
+            If Not Active Then mse_core_LiveWindow.Logout(Me, clientUser)
         Catch ex As Exception
         End Try
     End Sub
@@ -352,15 +344,7 @@ Partial Public Class mse_main_Live_BF1
     ''' </summary>
     Private Sub lbl_game_short_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lbl_game_short.Click
         Try
-            If Active Then Exit Sub
-            Me.Visible = False
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StopPolling()
-            unistallHook()
-            Dim frm As New mse_Main_1024(clientUser)
-            frm._configure = True
-            frm._configuregame = _msegame
-            frm.Show()
-            Me.Close()
+            If Not Active Then mse_core_LiveWindow.BackToConfigure(Me)
         Catch ex As Exception
         End Try
     End Sub

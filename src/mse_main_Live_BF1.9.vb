@@ -16,9 +16,6 @@ Partial Public Class mse_main_Live_BF1
     Private ReadOnly _keysDown As New HashSet(Of Keys)
     Private _mse_iniSettings_FileName As String = "Mse_Settings.ini"
 
-    ''' <summary>A device without a lighting kit, or with its lights off: no Razer or Logitech work runs for it.</summary>
-    Private Const NoLights As ModeDevice = CType(-1, ModeDevice)
-
 #Region "Start"
     Public Sub New(ByVal _clientUser As MseService.mseUserDto)
         InitializeComponent()
@@ -38,24 +35,9 @@ Partial Public Class mse_main_Live_BF1
     ''' </summary>
     Private Sub mse_main_Live_BF1_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            Dim xy() As String
-            With clientUser.mseUserSettings(0)
-                mse_skin_type = .Skin_Type
-                mse_skin_subscription = .Skin_Subscription
-                xy = .Skin_Custom.Split(","c)
-                mse_skin_Custom = New Point(CInt(xy(0)), CInt(xy(1)))
-                mse_light_color = .Skin_LightColor
-                speedRazerAnimation = .Common_Keyb_Delay
-                speedLogitechAnimation = .Common_Keyb_Delay
-                _macros.KeyDelay = .Common_Keyb_Delay
-                Mse_control_SoundButton1.PressedButton = .Sound_Macro
-            End With
-            For Each button As Object In New Control() {Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1}
-                button.mse_skin_type = mse_skin_type
-                button.mse_skin_subscription = mse_skin_subscription
-                button.mse_skin_Custom = mse_skin_Custom
-                button.mse_light_color = mse_light_color
-            Next
+            mse_core_LiveWindow.TakeUserSettings(Me, _macros, Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1)
+            speedRazerAnimation = _macros.KeyDelay
+            speedLogitechAnimation = _macros.KeyDelay
 
             LoadClasses()
             LoadWeapons()
@@ -66,8 +48,10 @@ Partial Public Class mse_main_Live_BF1
             LoadMacros()
             LoadSupportedDevices()
 
-            SetDevices()
-            SetSkinImages()
+            mse_core_LiveWindow.SetDevices(_clientuser, _mseSupportedKeyboards, _mseSupportedMice, _mseSupportedPads, _findkeyb, _modeKeyboard, _modeMouse, _modePad,
+                                           mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
+            rect_keyb = New Rectangle(38, 138, 40, 40)
+            mse_core_LiveWindow.SetSkinImages(Me, Mse_LocalDB.mse_BackGround.MainBackGround)
             ActiveSkiPosition = 1
             OldSkiPosition = 1
             SelectClass(_mseBF1Profiles(0))
@@ -83,87 +67,6 @@ Partial Public Class mse_main_Live_BF1
             Timer1.Start()
         Catch ex As Exception
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' The user's keyboard, mouse and pad (the first device entry) against the supported lists: a
-    ''' Razer or Logitech one with its lights on is lit through its kit; the mouse buttons are as the
-    ''' user holds the mouse. A keyboard with a screen, with the screen on, gets the LCD (colour on a
-    ''' per-key keyboard, else mono); a click on the keyboard's picture opens the key window.
-    ''' </summary>
-    Private Sub SetDevices()
-        Dim devices As MseService.mseUserDeviceDto = _clientuser.mseUserDevices(0)
-        _findkeyb = _mseSupportedKeyboards.FirstOrDefault(Function(k) k.Id = devices.IdSupportedKeyboard)
-        Dim mouse = _mseSupportedMice.FirstOrDefault(Function(m) m.Id = devices.IdSupportedMouse)
-        Dim pad = _mseSupportedPads.FirstOrDefault(Function(p) p.Id = devices.IdSupportedPad)
-        _modeKeyboard = DeviceMode(devices.Keyboard_LightEnabled, _findkeyb?.Keyboard_Manufacturer)
-        _modeMouse = DeviceMode(devices.Mouse_LightEnabled, mouse?.Mouse_Manufacturer)
-        _modePad = DeviceMode(devices.Pad_LightEnabled, pad?.Pad_Manufacturer)
-        Core.Mouse.IsLeftHanded = devices.Mouse_isLeftHandled
-        If devices.Keyboard_LCDEnabled AndAlso _findkeyb IsNot Nothing AndAlso _findkeyb.isLCD Then
-            mse_core_logitech_LCD = New LogiLcd
-            If _findkeyb.Logitech_DeviceType = 4 Then _localLCDTYPE = LCD_TYPE.COLOR
-            _localActiveLCD = True
-        End If
-        rect_keyb = New Rectangle(38, 138, 40, 40)
-        Dim skin As New Mse_LocalDB.mse_SkinProvider
-        If _findkeyb IsNot Nothing Then _mse_skin_keyboard = skin.GetDevice(_findkeyb.mse_image)
-        If mouse IsNot Nothing Then _mse_skin_mouse = skin.GetDevice(mouse.mse_image)
-        If pad IsNot Nothing Then _mse_skin_pad = skin.GetDevice(pad.mse_image)
-        skin.Dispose()
-    End Sub
-
-    Private Shared Function DeviceMode(ByVal _lightEnabled As Boolean, ByVal _manufacturer As String) As ModeDevice
-        If _lightEnabled AndAlso _manufacturer = "Razer" Then Return ModeDevice.Razer
-        If _lightEnabled AndAlso _manufacturer = "Logitech" Then Return ModeDevice.Logitech
-        Return NoLights
-    End Function
-
-    ''' <summary>
-    ''' The frame of the user's skin: background, metal and its shadows, corners (also for the
-    ''' dialogs and the key window) and arrows; the lights follow the class colour (ApplyColor).
-    ''' </summary>
-    Private Sub SetSkinImages()
-        Dim skin As Mse_LocalDB.mse_SkinProvider
-        If mse_skin_type = Mse_LocalDB.mse_Type_Skin.custom Then
-            skin = New Mse_LocalDB.mse_SkinProvider(mse_skin_Custom)
-        Else
-            skin = New Mse_LocalDB.mse_SkinProvider(mse_skin_subscription)
-        End If
-        With skin
-            _mse_skin_main_BackGround = .GetBackGround(Mse_LocalDB.mse_BackGround.MainBackGround)
-            _mse_skin_main_MetalT = .GetSkinMetal(Mse_LocalDB.mse_Orientation.Top)
-            _mse_skin_main_MetalL = .GetSkinMetal(Mse_LocalDB.mse_Orientation.Left)
-            _mse_skin_main_MetalR = .GetSkinMetal(Mse_LocalDB.mse_Orientation.Right)
-            _mse_skin_main_MetalShadowT = .GetMetalShadow(Mse_LocalDB.mse_Orientation.Top)
-            _mse_skin_main_MetalShadowL = .GetMetalShadow(Mse_LocalDB.mse_Orientation.Left)
-            _mse_skin_main_MetalShadowR = .GetMetalShadow(Mse_LocalDB.mse_Orientation.Right)
-            _mse_skin_main_LTCorner = .GetSkinCorner(Mse_LocalDB.mse_CornerOrientation.TopLeft)
-            _mse_skin_main_RTCorner = .GetSkinCorner(Mse_LocalDB.mse_CornerOrientation.TopRight)
-            _mse_skin_main_LBCorner = .GetSkinCorner(Mse_LocalDB.mse_CornerOrientation.BottomLeft)
-            _mse_skin_main_RBCorner = .GetSkinCorner(Mse_LocalDB.mse_CornerOrientation.BottomRight)
-            _mse_skin_main_LTSCorner = .GetCornerShadow(Mse_LocalDB.mse_Orientation.Top_Left_CornerShadow)
-            _mse_skin_main_RTSCorner = .GetCornerShadow(Mse_LocalDB.mse_Orientation.Top_Right_CornerShadow)
-            _mse_skin_main_LBSCorner = .GetCornerShadow(Mse_LocalDB.mse_Orientation.Bottom_Left_CornerShadow)
-            _mse_skin_main_RBSCorner = .GetCornerShadow(Mse_LocalDB.mse_Orientation.Bottom_Right_CornerShadow)
-            _mse_common_arrowTop = .GetSkinArrow(Mse_LocalDB.mse_Orientation.Top)
-            _mse_common_arrowBottom = .GetSkinArrow(Mse_LocalDB.mse_Orientation.Bottom)
-            _mse_common_arrowLeft = .GetSkinArrow(Mse_LocalDB.mse_Orientation.Left)
-            _mse_common_arrowRight = .GetSkinArrow(Mse_LocalDB.mse_Orientation.Right)
-            _mse_common_arrowShadowTop = .GetShadowArrow(Mse_LocalDB.mse_Orientation.Top)
-            _mse_common_arrowShadowBottom = .GetShadowArrow(Mse_LocalDB.mse_Orientation.Bottom)
-            _mse_common_arrowShadowLeft = .GetShadowArrow(Mse_LocalDB.mse_Orientation.Left)
-            _mse_common_arrowShadowRight = .GetShadowArrow(Mse_LocalDB.mse_Orientation.Right)
-            _mse_common_arrowLightTop = .GetLightArrow(Mse_LocalDB.mse_Orientation.Top, mse_light_color)
-            _mse_common_arrowLightBottom = .GetLightArrow(Mse_LocalDB.mse_Orientation.Bottom, mse_light_color)
-            _mse_common_arrowLightLeft = .GetLightArrow(Mse_LocalDB.mse_Orientation.Left, mse_light_color)
-            _mse_common_arrowLightRight = .GetLightArrow(Mse_LocalDB.mse_Orientation.Right, mse_light_color)
-            .Dispose()
-        End With
-        _mse_TopLeft_Corner = _mse_skin_main_LTCorner
-        _mse_TopRight_Corner = _mse_skin_main_RTCorner
-        _mse_BottomLeft_Corner = _mse_skin_main_LBCorner
-        _mse_BottomRight_Corner = _mse_skin_main_RBCorner
     End Sub
 
     ''' <summary>Releases the hooks and the controller and stops the timer and the macros.</summary>
@@ -245,12 +148,7 @@ Partial Public Class mse_main_Live_BF1
     ''' </summary>
     Private Sub CheckActivePosition()
         Try
-            Dim position As Integer = 1
-            For Each ski As mseLabel In New mseLabel() {ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led}
-                ski.GlowColor = If(position = ActiveSkiPosition, commonColor, invertedColor)
-                ski.Font = New Font(ski.Font.Name, If(position = ActiveSkiPosition, 14, 12), FontStyle.Regular)
-                position += 1
-            Next
+            mse_core_LiveWindow.ShowSlot(ActiveSkiPosition, commonColor, invertedColor, ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led)
             If ActiveSkiPosition = 1 Then
                 DisplayPrimaryWeapon()
             Else
@@ -323,19 +221,9 @@ Partial Public Class mse_main_Live_BF1
     ''' <summary>Moves the device lights to the slot in hand, one Razer worker and one Logitech worker at a time.</summary>
     Private Sub CheckLedSkiPosition()
         Try
-            If _modeKeyboard = ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf LightRazerKeyboardLedPosition)
-            ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechKeyboardLedSkiPosition)
-            End If
-            If _modeMouse = ModeDevice.Razer AndAlso _modeKeyboard <> ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf LightRazerMouseLedPosition)
-            ElseIf _modeMouse = ModeDevice.Logitech AndAlso _modeKeyboard <> ModeDevice.Logitech AndAlso _selectedLoadout.Loadout_Primary_Color_ON Then
-                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseLedPosition)
-            End If
-            If _modePad = ModeDevice.Razer AndAlso _modeKeyboard <> ModeDevice.Razer AndAlso _modeMouse <> ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf LightRazerPadLedPosition)
-            End If
+            mse_core_LiveWindow.StartLights(_modeKeyboard, _modeMouse, _modePad, tRazer, tLogitech, AddressOf LightRazerKeyboardLedPosition, AddressOf LightLogitechKeyboardLedSkiPosition,
+                                            AddressOf LightRazerMouseLedPosition, If(_selectedLoadout.Loadout_Primary_Color_ON, New Threading.ThreadStart(AddressOf LightLogitechMouseLedPosition), Nothing),
+                                            AddressOf LightRazerPadLedPosition)
         Catch ex As Exception
         End Try
     End Sub
@@ -355,7 +243,7 @@ Partial Public Class mse_main_Live_BF1
             Dim _loadout As MseService.mseBF1MacroDto = mse_core_LiveMacros.FindByKey(_loadoutmacros, "Loadout_Key", key)
             If mse_core_LiveMacros.Trigger(_mseBF1UserOptions, "Keyboard_FireButton", key) Then
                 Core.Mouse.ButtonDown(Core.Mouse.MouseKeys.Left, Core.Mouse.OriginEvents.device)
-                _localMouseHook_MouseDown(Core.Mouse.MouseKeys.Left)
+                MouseButton(Core.Mouse.MouseKeys.Left, True)
             ElseIf mse_core_LiveMacros.Trigger(_mseBF1UserOptions, "Macro_OneKeyStart", key) Then
                 If Active Then DisableMacroKey() Else EnableMacroKey()
             ElseIf _profile IsNot Nothing Then
@@ -369,14 +257,12 @@ Partial Public Class mse_main_Live_BF1
                 lbl_modemacro.Text = _modeMacro.ToString()
             ElseIf _macros.AimKey(key, True) Then
                 AimChanged()
-            ElseIf mse_core_LiveMacros.Trigger(_mseBF1ReviveMacro, "Revive", key) Then
-                reviveThread = mse_core_LiveMacros.Restart(reviveThread, AddressOf _macros.ReviveMacro)
-            ElseIf mse_core_LiveMacros.Trigger(_mseBF1TurnMacro, "Turn", key) Then
-                turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.TurnMacro)
             ElseIf _selectedprofile.Class_SKI AndAlso _macros.SlotOf(key) > 0 Then
                 OldSkiPosition = ActiveSkiPosition
                 ActiveSkiPosition = _macros.SlotOf(key)
                 CheckActivePosition()
+            Else
+                _macros.SubMacroKey(key, reviveThread, turnThread, Nothing)
             End If
         Catch ex As Exception
         End Try
@@ -387,7 +273,7 @@ Partial Public Class mse_main_Live_BF1
             _keysDown.Remove(e.KeyCode)
             If mse_core_LiveMacros.Trigger(_mseBF1UserOptions, "Keyboard_FireButton", e.KeyCode) Then
                 Core.Mouse.ButtonUp(Core.Mouse.MouseKeys.Left, Core.Mouse.OriginEvents.device)
-                _localMouseHook_MouseUp(Core.Mouse.MouseKeys.Left)
+                MouseButton(Core.Mouse.MouseKeys.Left, False)
             ElseIf Active AndAlso _macros.AimKey(e.KeyCode, False) Then
                 AimChanged()
             End If
@@ -395,45 +281,29 @@ Partial Public Class mse_main_Live_BF1
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The fire button (the left one, the right one for the left-handed) starts the recoil
-    ''' compensation and, unless it runs on zoom, the auto-spot; the other button aims.
-    ''' </summary>
     Private Sub _localMouseHook_MouseDown(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseDown
-        Try
-            If (button = Core.Mouse.MouseKeys.Left) <> Core.Mouse.IsLeftHanded Then
-                isLeftMousePressed = True
-                If Not Active Then Exit Sub
-                autoReloadThread.Interrupt()
-                kickbackThread = mse_core_LiveMacros.Restart(kickbackThread, AddressOf _macros.Kickback)
-                If _mseBF1AutoSpotMacro.Autospot_isEnabled AndAlso Not _macros.SpotOnZoom Then
-                    autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-                End If
-            Else
-                isRightMousePressed = True
-                _macros.Aiming = True
-                AimChanged()
-            End If
-        Catch ex As Exception
-        End Try
+        MouseButton(button, True)
+    End Sub
+
+    Private Sub _localMouseHook_MouseUp(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseUp
+        MouseButton(button, False)
     End Sub
 
     ''' <summary>
-    ''' Letting the fire button go stops the compensation (the lights return to the slot's) and
-    ''' starts the reload when enough shots went out.
+    ''' The fire button (the left one, the right one for the left-handed) runs the recoil
+    ''' compensation and, unless it runs on zoom, the auto-spot, the lights returning to the slot's
+    ''' when it ends; the other button aims, with the auto-spot on zoom and the quick-scope.
     ''' </summary>
-    Private Sub _localMouseHook_MouseUp(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseUp
+    Private Sub MouseButton(ByVal button As Core.Mouse.MouseKeys, ByVal _down As Boolean)
         Try
             If (button = Core.Mouse.MouseKeys.Left) <> Core.Mouse.IsLeftHanded Then
-                isLeftMousePressed = False
-                kickbackThread.Interrupt()
-                If Not _macros.SpotOnZoom Then autoSpotThread.Interrupt()
+                isLeftMousePressed = _down
                 If Not Active Then Exit Sub
-                If _mseBF1UserOptions.LighEffect_ShootTheThrill_Enabled Then CheckLedSkiPosition()
-                If _macros.ReloadDue Then autoReloadThread = mse_core_LiveMacros.Restart(autoReloadThread, AddressOf _macros.AutoReload)
+                _macros.Fire(_down, kickbackThread, autoSpotThread, autoReloadThread)
+                If Not _down AndAlso _mseBF1UserOptions.LighEffect_ShootTheThrill_Enabled Then CheckLedSkiPosition()
             Else
-                isRightMousePressed = False
-                _macros.Aiming = False
+                isRightMousePressed = _down
+                _macros.Aiming = _down
                 AimChanged()
             End If
         Catch ex As Exception
@@ -442,15 +312,7 @@ Partial Public Class mse_main_Live_BF1
 
     ''' <summary>Aiming starts the auto-spot that runs on zoom and the sniper-assault quick-scope; ending it stops them.</summary>
     Private Sub AimChanged()
-        If Not Active Then Exit Sub
-        Dim spot As Boolean = _mseBF1AutoSpotMacro.Autospot_isEnabled AndAlso _macros.SpotOnZoom
-        If _macros.Aiming Then
-            If spot Then autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-            If _mseBF1UserOptions.SniperAssult_isEnabled Then turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.QuickScope)
-        Else
-            If spot Then autoSpotThread.Interrupt()
-            If _mseBF1UserOptions.SniperAssult_isEnabled Then turnThread.Interrupt()
-        End If
+        If Active Then _macros.Aim(autoSpotThread, turnThread)
     End Sub
 
     ''' <summary>

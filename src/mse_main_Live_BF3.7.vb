@@ -56,16 +56,7 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Public Sub ApplyColor(ByVal _color As Integer) Implements mse_interface_common_form.ApplyColor
         Try
-            Dim temp_provider As New mse_SkinProvider
-            _mse_skin_main_BackGround_Lights = temp_provider.GetSkin_MainLive_Light(_color)
-            _mse_skin_main_LightT = temp_provider.GetSkin_MainLive_Metal_Light(mse_Orientation.Top, _color)
-            _mse_skin_main_LightL = temp_provider.GetSkin_MainLive_Metal_Light(mse_Orientation.Left, _color)
-            _mse_skin_main_LightR = temp_provider.GetSkin_MainLive_Metal_Light(mse_Orientation.Right, _color)
-            _mse_skin_main_neonT = temp_provider.GetSkin_MainLive_Neon(mse_Orientation.Top, _color)
-            _mse_skin_main_neonL = temp_provider.GetSkin_MainLive_Neon(mse_Orientation.Left, _color)
-            _mse_skin_main_neonR = temp_provider.GetSkin_MainLive_Neon(mse_Orientation.Right, _color)
-            temp_provider.Dispose()
-            Me.Invalidate()
+            mse_core_LiveWindow.ApplyColor(Me, _color)
         Catch ex As Exception
 
         End Try
@@ -79,27 +70,12 @@ Partial Public Class mse_main_Live_BF3
     End Sub
 
     ''' <summary>
-    ''' Starts the light work of each device on its maker's thread: the keyboard's, then the mouse's
-    ''' and the pad's on the Razer thread when no device before them holds it (the Razer keyboard
-    ''' work goes on to the mouse and the pad, the mouse work to the pad), and a Logitech mouse's
-    ''' beside a keyboard of another make. Nothing stands for no work.
+    ''' Starts the light work of each device on its kit's thread (mse_core_LiveWindow.StartLights).
     ''' </summary>
     Private Sub StartLights(ByVal razerKeyboard As Threading.ThreadStart, ByVal logitechKeyboard As Threading.ThreadStart, ByVal razerMouse As Threading.ThreadStart,
                             ByVal logitechMouse As Threading.ThreadStart, ByVal razerPad As Threading.ThreadStart)
         Try
-            If _modeKeyboard = ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, razerKeyboard)
-            ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                tLogitech = mse_core_LiveMacros.Restart(tLogitech, logitechKeyboard)
-            End If
-            If _modeMouse = ModeDevice.Razer And Not _modeKeyboard = ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, razerMouse)
-            ElseIf _modeMouse = ModeDevice.Logitech And Not _modeKeyboard = ModeDevice.Logitech And logitechMouse IsNot Nothing Then
-                tLogitech = mse_core_LiveMacros.Restart(tLogitech, logitechMouse)
-            End If
-            If _modePad = ModeDevice.Razer And Not _modeKeyboard = ModeDevice.Razer And Not _modeMouse = ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, razerPad)
-            End If
+            mse_core_LiveWindow.StartLights(_modeKeyboard, _modeMouse, _modePad, tRazer, tLogitech, razerKeyboard, logitechKeyboard, razerMouse, logitechMouse, razerPad)
         Catch ex As Exception
 
         End Try
@@ -117,20 +93,7 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Private Sub Lcd_DisableLoadoutKey()
         Try
-            Dim temp_provider As New mse_SkinProvider
-            If _localLCDTYPE = LCD_TYPE.COLOR Then
-                mse_core_logitech_LCD.SetColorBackground(temp_provider.GetLogoLCD(mse_Logo_LCD.COLOR))
-                For Each _line As COLOR_TEXT_LINE In [Enum].GetValues(GetType(COLOR_TEXT_LINE))
-                    mse_core_logitech_LCD.SetColorText(_line, "", 255, 255, 255)
-                Next
-            Else
-                mse_core_logitech_LCD.SetMonoBackground(temp_provider.GetLogoLCD(mse_Logo_LCD.MONO))
-                For Each _line As MONO_TEXT_LINE In [Enum].GetValues(GetType(MONO_TEXT_LINE))
-                    mse_core_logitech_LCD.SetMonoText(_line, "")
-                Next
-            End If
-            mse_core_logitech_LCD.Update()
-            temp_provider.Dispose()
+            mse_core_LiveWindow.ShowLcdLogo(mse_core_logitech_LCD, _localLCDTYPE)
         Catch ex As Exception
 
         End Try

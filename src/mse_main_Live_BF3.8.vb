@@ -33,18 +33,9 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Private Sub mse_main_Live_BF3_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            With clientUser.mseUserSettings(0)
-                mse_skin_type = .Skin_Type
-                mse_skin_subscription = .Skin_Subscription
-                Dim xy() As String = .Skin_Custom.Split(","c)
-                mse_skin_Custom = New Point(CInt(xy(0)), CInt(xy(1)))
-                mse_light_color = .Skin_LightColor
-                mse_light_intensity = .Skin_LightIntensity
-                speedRazerAnimation = .Common_Keyb_Delay
-                speedLogitechAnimation = .Common_Keyb_Delay
-                _macros.KeyDelay = .Common_Keyb_Delay
-                Mse_control_SoundButton1.PressedButton = .Sound_Macro
-            End With
+            mse_core_LiveWindow.TakeUserSettings(Me, _macros, Mse_control_SoundButton1)
+            speedRazerAnimation = _macros.KeyDelay
+            speedLogitechAnimation = _macros.KeyDelay
 
             ' Until a light or macro runs, each thread field holds one thread never started, so
             ' the pieces can ask IsAlive and Interrupt.
@@ -60,8 +51,14 @@ Partial Public Class mse_main_Live_BF3
             LoadUserOptions()
             LoadSubMacros()
             LoadSupportedDevices()
-            SetDevices()
-            SetSkinImages()
+            mse_core_LiveWindow.SetDevices(_clientuser, _mseSupportedKeyboards, _mseSupportedMice, _mseSupportedPads, _findkeyb, _modeKeyboard, _modeMouse, _modePad,
+                                           mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
+            mse_core_LiveWindow.SetSkinImages(Me, mse_BackGround.BackGround_Main)
+            Dim _logos As New mse_SkinProvider
+            _mse_skin_tuning = _logos.GetLogo(mse_Logo.MSE)
+            _mse_skin_debug = _logos.GetLogo(mse_Logo.mse_Logo_40)
+            _logos.Dispose()
+            rect_class = New Rectangle(232, 154, 40, 32)
             ApplyColor(mse_light_color)
 
             ActiveSkiPosition = 1
@@ -85,96 +82,6 @@ Partial Public Class mse_main_Live_BF3
                 Lcd_DisableLoadoutKey()
             End If
             Timer1.Start()
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' The user's keyboard, mouse and pad: each is lit by its maker's SDK (Razer or Logitech) when
-    ''' its lights are on; the keyboard's LCD when it has one that is on; the device pictures; the
-    ''' buttons as the user holds the mouse.
-    ''' </summary>
-    Private Sub SetDevices()
-        Try
-            Dim _device As MseService.mseUserDeviceDto = _clientuser.mseUserDevices(0)
-            _findkeyb = _mseSupportedKeyboards.First(Function(k) k.Id = _device.IdSupportedKeyboard)
-            Dim _mouse As MseService.mseSupportedMouseDto = _mseSupportedMice.First(Function(m) m.Id = _device.IdSupportedMouse)
-            Dim _pad As MseService.mseSupportedPadDto = _mseSupportedPads.First(Function(p) p.Id = _device.IdSupportedPad)
-
-            _modeKeyboard = DeviceMode(_findkeyb.Keyboard_Manufacturer, _device.Keyboard_LightEnabled)
-            _modeMouse = DeviceMode(_mouse.Mouse_Manufacturer, _device.Mouse_LightEnabled)
-            _modePad = DeviceMode(_pad.Pad_Manufacturer, _device.Pad_LightEnabled)
-            _localActiveLCD = _findkeyb.isLCD And _device.Keyboard_LCDEnabled
-            If _findkeyb.Logitech_DeviceType = LogitechDeviceType.PerKey Then _localLCDTYPE = LCD_TYPE.COLOR
-            mse_core_logitech_LCD = New LogiLcd
-            Core.Mouse.IsLeftHanded = _device.Mouse_isLeftHandled
-
-            Dim _provider As New mse_SkinProvider
-            _mse_skin_keyboard = _provider.GetDevice(_findkeyb.mse_image)
-            _mse_skin_mouse = _provider.GetDevice(_mouse.mse_image)
-            _mse_skin_pad = _provider.GetDevice(_pad.mse_image)
-            _provider.Dispose()
-        Catch ex As Exception
-
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' The SDK of the device's maker, or none (a value that is neither) when its lights are off or
-    ''' its maker has no SDK here.
-    ''' </summary>
-    Private Shared Function DeviceMode(ByVal _manufacturer As String, ByVal _lightEnabled As Boolean) As ModeDevice
-        Dim _mode As ModeDevice
-        If _lightEnabled AndAlso [Enum].TryParse(_manufacturer, True, _mode) Then Return _mode
-        Return CType(-1, ModeDevice)
-    End Function
-
-    ''' <summary>
-    ''' The frame in the user's skin (background, metal, its shadow, the corners the key window and
-    ''' the tuning dialogs take over), the tuning and debug logos and the arrows of the dialogs. The
-    ''' light layers come from ApplyColor.
-    ''' </summary>
-    Private Sub SetSkinImages()
-        Try
-            Dim _provider As mse_SkinProvider = If(mse_skin_type = mse_Type_Skin.custom, New mse_SkinProvider(mse_skin_Custom), New mse_SkinProvider(mse_skin_subscription))
-            _mse_skin_main_BackGround = _provider.GetBackGround(mse_BackGround.BackGround_Main)
-            _mse_skin_main_MetalT = _provider.GetSkinMetal(mse_Orientation.Top)
-            _mse_skin_main_MetalL = _provider.GetSkinMetal(mse_Orientation.Left)
-            _mse_skin_main_MetalR = _provider.GetSkinMetal(mse_Orientation.Right)
-            _mse_skin_main_MetalShadowT = _provider.GetMetalShadow(mse_Orientation.Top)
-            _mse_skin_main_MetalShadowL = _provider.GetMetalShadow(mse_Orientation.Left)
-            _mse_skin_main_MetalShadowR = _provider.GetMetalShadow(mse_Orientation.Right)
-            _mse_skin_tuning = _provider.GetLogo(mse_Logo.MSE)
-            _mse_skin_debug = _provider.GetLogo(mse_Logo.mse_Logo_40)
-
-            _mse_skin_main_LTCorner = _provider.GetSkinCorner(mse_CornerOrientation.TopLeft)
-            _mse_skin_main_RTCorner = _provider.GetSkinCorner(mse_CornerOrientation.TopRight)
-            _mse_skin_main_LBCorner = _provider.GetSkinCorner(mse_CornerOrientation.BottomLeft)
-            _mse_skin_main_RBCorner = _provider.GetSkinCorner(mse_CornerOrientation.BottomRight)
-            _mse_skin_main_LTSCorner = _provider.GetCornerShadow(mse_Orientation.Top_Left_CornerShadow)
-            _mse_skin_main_RTSCorner = _provider.GetCornerShadow(mse_Orientation.Top_Right_CornerShadow)
-            _mse_skin_main_LBSCorner = _provider.GetCornerShadow(mse_Orientation.Bottom_Left_CornerShadow)
-            _mse_skin_main_RBSCorner = _provider.GetCornerShadow(mse_Orientation.Bottom_Right_CornerShadow)
-            _mse_TopLeft_Corner = _mse_skin_main_LTCorner
-            _mse_TopRight_Corner = _mse_skin_main_RTCorner
-            _mse_BottomLeft_Corner = _mse_skin_main_LBCorner
-            _mse_BottomRight_Corner = _mse_skin_main_RBCorner
-
-            _mse_common_arrowTop = _provider.GetSkinArrow(mse_Orientation.Top)
-            _mse_common_arrowBottom = _provider.GetSkinArrow(mse_Orientation.Bottom)
-            _mse_common_arrowLeft = _provider.GetSkinArrow(mse_Orientation.Left)
-            _mse_common_arrowRight = _provider.GetSkinArrow(mse_Orientation.Right)
-            _mse_common_arrowShadowTop = _provider.GetShadowArrow(mse_Orientation.Top)
-            _mse_common_arrowShadowBottom = _provider.GetShadowArrow(mse_Orientation.Bottom)
-            _mse_common_arrowShadowLeft = _provider.GetShadowArrow(mse_Orientation.Left)
-            _mse_common_arrowShadowRight = _provider.GetShadowArrow(mse_Orientation.Right)
-            _mse_common_arrowLightTop = _provider.GetLightArrow(mse_Orientation.Top, mse_light_color)
-            _mse_common_arrowLightBottom = _provider.GetLightArrow(mse_Orientation.Bottom, mse_light_color)
-            _mse_common_arrowLightLeft = _provider.GetLightArrow(mse_Orientation.Left, mse_light_color)
-            _mse_common_arrowLightRight = _provider.GetLightArrow(mse_Orientation.Right, mse_light_color)
-            rect_class = New Rectangle(232, 154, 40, 32)
-            _provider.Dispose()
         Catch ex As Exception
 
         End Try
@@ -292,11 +199,7 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Private Sub CheckActivePosition()
         Try
-            Dim _leds() As mseLabel = {ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led}
-            For i = 1 To 6
-                _leds(i - 1).GlowColor = If(i = ActiveSkiPosition, commonColor, invertedColor)
-                _leds(i - 1).Font = New Font(_leds(i - 1).Font.Name, If(i = ActiveSkiPosition, 14, 12))
-            Next
+            mse_core_LiveWindow.ShowSlot(ActiveSkiPosition, commonColor, invertedColor, ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led)
             If ActiveSkiPosition > 2 Then
                 kickbackThread.Interrupt()
                 autoReloadThread.Interrupt()
@@ -442,10 +345,8 @@ Partial Public Class mse_main_Live_BF3
                     CheckActivePosition()
                 ElseIf mse_core_LiveMacros.Trigger(_mseBF3UserOptions, "Keyboard_FireButton", e.KeyCode) Then
                     FireButton(True)
-                ElseIf mse_core_LiveMacros.Trigger(_mseBF3ReviveMacro, "Revive", e.KeyCode) Then
-                    reviveThread = mse_core_LiveMacros.Restart(reviveThread, AddressOf _macros.ReviveMacro)
-                ElseIf mse_core_LiveMacros.Trigger(_mseBF3TurnMacro, "Turn", e.KeyCode) Then
-                    turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.TurnMacro)
+                Else
+                    _macros.SubMacroKey(e.KeyCode, reviveThread, turnThread, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -479,19 +380,7 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Private Sub FireButton(ByVal _down As Boolean)
         isLeftMousePressed = _down
-        If Not Active Or ActiveSkiPosition > 2 Then Exit Sub
-        If _down Then
-            kickbackThread = mse_core_LiveMacros.Restart(kickbackThread, AddressOf _macros.Kickback)
-            If _mseBF3AutoSpotMacro.Autospot_isEnabled And Not _macros.SpotOnZoom Then
-                autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-            End If
-        Else
-            kickbackThread.Interrupt()
-            If Not _macros.SpotOnZoom Then autoSpotThread.Interrupt()
-            If _macros.ReloadDue Then
-                autoReloadThread = mse_core_LiveMacros.Restart(autoReloadThread, AddressOf _macros.AutoReload)
-            End If
-        End If
+        If Active And ActiveSkiPosition <= 2 Then _macros.Fire(_down, kickbackThread, autoSpotThread, autoReloadThread)
     End Sub
 
     ''' <summary>
@@ -501,17 +390,7 @@ Partial Public Class mse_main_Live_BF3
     Private Sub AimChanged()
         isRightMousePressed = _macros.Aiming
         aimmode_led.Font = New Font(aimmode_led.Font.Name, If(_macros.Aiming, 14, 12))
-        If Not Active Then Exit Sub
-        If _macros.Aiming Then
-            If _mseBF3AutoSpotMacro.Autospot_isEnabled And _macros.SpotOnZoom Then
-                autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-            End If
-            If _mseBF3UserOptions.SniperAssult_isEnabled Then
-                turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.QuickScope)
-            End If
-        ElseIf _macros.SpotOnZoom Then
-            autoSpotThread.Interrupt()
-        End If
+        If Active Then _macros.Aim(autoSpotThread, turnThread)
     End Sub
 
     ''' <summary>

@@ -6,6 +6,10 @@ Partial Class mse_main_Live_BF3
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            If disposing Then
+                unistallHook()
+                mse_core_LiveMacros.CloseLive(_local_mse_Keyboard, tRazer, tLogitech, tLogitechLCD, kickbackThread, autoSpotThread, reviveThread, turnThread, autoReloadThread)
+            End If
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

@@ -79,23 +79,10 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub mse_main_Live_BF4_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            Dim xy() As String
-            With clientUser.mseUserSettings(0)
-                mse_skin_type = .Skin_Type
-                mse_skin_subscription = .Skin_Subscription
-                xy = .Skin_Custom.Split(","c)
-                mse_skin_Custom = New Point(CInt(xy(0)), CInt(xy(1)))
-                mse_light_color = .Skin_LightColor
-                speedRazerAnimation = .Common_Keyb_Delay
-                speedLogitechAnimation = .Common_Keyb_Delay
-                _macros.KeyDelay = .Common_Keyb_Delay
-                Mse_control_SoundButton1.PressedButton = .Sound_Macro
-            End With
+            mse_core_LiveWindow.TakeUserSettings(Me, _macros, Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1)
+            speedRazerAnimation = _macros.KeyDelay
+            speedLogitechAnimation = _macros.KeyDelay
             For Each _button In {Mse_control_CloseButton1, Mse_control_MinimizeButton1, CObj(Mse_control_SoundButton1)}
-                _button.mse_skin_type = mse_skin_type
-                _button.mse_skin_subscription = mse_skin_subscription
-                _button.mse_skin_Custom = mse_skin_Custom
-                _button.mse_light_color = mse_light_color
                 _button.PlayAnimation(AnimationMode.showTohide, 30)
             Next
 
@@ -107,8 +94,10 @@ Partial Public Class mse_main_Live_BF4
 
             LoadClientValues()
             LoadMacros()
-            SetDevices()
-            SetSkinImages()
+            mse_core_LiveWindow.SetDevices(_clientuser, _mseSupportedKeyboards, _mseSupportedMice, _mseSupportedPads, _findkeyb, _modeKeyboard, _modeMouse, _modePad,
+                                           mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
+            rect_keyb = New Rectangle(38, 138, 50, 40)
+            mse_core_LiveWindow.SetSkinImages(Me, mse_BackGround.BackGround_Main, arrows:=False)
             ApplyColor(mse_light_color)
 
             Dim _favorite As MseService.mseBF4MacroDto = (From m In _mseBF4Macros Where m.Id = _mseBF4UserOptions.Loadout_FavoriteMacro_Id).FirstOrDefault
@@ -186,86 +175,6 @@ Partial Public Class mse_main_Live_BF4
         _macros.AutoSpot = _mseBF4AutoSpotMacro
         _macros.Revive = _mseBF4ReviveMacro
         _macros.Turn = _mseBF4TurnMacro
-    End Sub
-
-    ''' <summary>
-    ''' The user's keyboard, mouse and pad: a device lit by its maker's SDK (Razer or Logitech) when
-    ''' its lights are on, the keyboard's LCD when it has one and it is on, the device pictures and
-    ''' the mouse buttons as the user holds the mouse.
-    ''' </summary>
-    Private Sub SetDevices()
-        Try
-            Dim Provider As New mse_SkinProvider
-            With _clientuser.mseUserDevices(0)
-                _findkeyb = (From k In _mseSupportedKeyboards Where k.Id = .IdSupportedKeyboard).First
-                Dim _mouse As MseService.mseSupportedMouseDto = (From m In _mseSupportedMice Where m.Id = .IdSupportedMouse).First
-                Dim _pad As MseService.mseSupportedPadDto = (From p In _mseSupportedPads Where p.Id = .IdSupportedPad).First
-
-                _modeKeyboard = DeviceMode(_findkeyb.Keyboard_Manufacturer, .Keyboard_LightEnabled)
-                _modeMouse = DeviceMode(_mouse.Mouse_Manufacturer, .Mouse_LightEnabled)
-                _modePad = DeviceMode(_pad.Pad_Manufacturer, .Pad_LightEnabled)
-                _localActiveLCD = _findkeyb.isLCD And .Keyboard_LCDEnabled
-                If _findkeyb.Logitech_DeviceType = 4 Then _localLCDTYPE = LCD_TYPE.COLOR
-                mse_core_logitech_LCD = New LogiLcd
-                Mouse.IsLeftHanded = .Mouse_isLeftHandled
-
-                _mse_skin_keyboard = Provider.GetDevice(_findkeyb.mse_image)
-                _mse_skin_mouse = Provider.GetDevice(_mouse.mse_image)
-                _mse_skin_pad = Provider.GetDevice(_pad.mse_image)
-            End With
-            rect_keyb = New Rectangle(38, 138, 50, 40)
-            Provider.Dispose()
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Razer or Logitech by the maker's name, for a device whose lights are on; any other device
-    ''' gets a value that is neither, so no lighting thread is started for it.
-    ''' </summary>
-    Private Shared Function DeviceMode(ByVal _manufacturer As String, ByVal _lightEnabled As Boolean) As ModeDevice
-        Dim _mode As ModeDevice
-        If _lightEnabled AndAlso [Enum].TryParse(_manufacturer, True, _mode) Then Return _mode
-        Return CType(-1, ModeDevice)
-    End Function
-
-    ''' <summary>
-    ''' The frame of the window in the user's skin: background, metal and its shadow, and the
-    ''' corners the keyboard window and the tuning dialogs take over. The lights come from ApplyColor.
-    ''' </summary>
-    Private Sub SetSkinImages()
-        Try
-            Dim Provider As mse_SkinProvider
-            If mse_skin_type = mse_Type_Skin.Fixe Then
-                Provider = New mse_SkinProvider(mse_skin_subscription)
-            Else
-                Provider = New mse_SkinProvider(mse_skin_Custom)
-            End If
-
-            _mse_skin_main_BackGround = Provider.GetBackGround(mse_BackGround.BackGround_Main)
-            _mse_skin_main_MetalT = Provider.GetSkinMetal(mse_Orientation.Top, Nothing, Nothing)
-            _mse_skin_main_MetalL = Provider.GetSkinMetal(mse_Orientation.Left, Nothing, Nothing)
-            _mse_skin_main_MetalR = Provider.GetSkinMetal(mse_Orientation.Right, Nothing, Nothing)
-            _mse_skin_main_MetalShadowT = Provider.GetMetalShadow(mse_Orientation.Top, Nothing, Nothing)
-            _mse_skin_main_MetalShadowL = Provider.GetMetalShadow(mse_Orientation.Left, Nothing, Nothing)
-            _mse_skin_main_MetalShadowR = Provider.GetMetalShadow(mse_Orientation.Right, Nothing, Nothing)
-
-            _mse_skin_main_RTCorner = Provider.GetSkinCorner(mse_CornerOrientation.Right_top, Nothing, Nothing)
-            _mse_skin_main_LTCorner = Provider.GetSkinCorner(mse_CornerOrientation.left_top, Nothing, Nothing)
-            _mse_skin_main_RBCorner = Provider.GetSkinCorner(mse_CornerOrientation.right_Bottom, Nothing, Nothing)
-            _mse_skin_main_LBCorner = Provider.GetSkinCorner(mse_CornerOrientation.left_Bottom, Nothing, Nothing)
-            _mse_skin_main_RTSCorner = Provider.GetCornerShadow(mse_Orientation.Top, Nothing, Nothing)
-            _mse_skin_main_LTSCorner = Provider.GetCornerShadow(mse_Orientation.Left, Nothing, Nothing)
-            _mse_skin_main_RBSCorner = Provider.GetCornerShadow(mse_Orientation.Right, Nothing, Nothing)
-            _mse_skin_main_LBSCorner = Provider.GetCornerShadow(mse_Orientation.Bottom, Nothing, Nothing)
-            _mse_TopRight_Corner = _mse_skin_main_RTCorner
-            _mse_TopLeft_Corner = _mse_skin_main_LTCorner
-            _mse_BottomRight_Corner = _mse_skin_main_RBCorner
-            _mse_BottomLeft_Corner = _mse_skin_main_LBCorner
-
-            Provider.Dispose()
-        Catch ex As Exception
-        End Try
     End Sub
 
 #End Region
@@ -371,11 +280,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub CheckActivePosition()
         Try
-            Dim _leds() As mseLabel = {ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led}
-            For i = 1 To 6
-                _leds(i - 1).GlowColor = If(i = ActiveSkiPosition, commonColor, invertedColor)
-                _leds(i - 1).Font = New Font(_leds(i - 1).Font.Name, If(i = ActiveSkiPosition, 14, 12))
-            Next
+            mse_core_LiveWindow.ShowSlot(ActiveSkiPosition, commonColor, invertedColor, ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led)
             If ActiveSkiPosition > 2 Then
                 kickbackThread.Interrupt()
                 autoReloadThread.Interrupt()
@@ -387,35 +292,15 @@ Partial Public Class mse_main_Live_BF4
     End Sub
 
     ''' <summary>
-    ''' Starts work on a light thread field: the thread there is interrupted if it runs, and a new
-    ''' one takes its place.
-    ''' </summary>
-    Private Shared Sub StartLight(ByRef _thread As Thread, ByVal _work As ThreadStart)
-        If _thread.IsAlive Then _thread.Interrupt()
-        _thread = New Thread(_work)
-        _thread.Start()
-    End Sub
-
-    ''' <summary>
     ''' Lights the slot keys for the active slot. As for the loadout keys, one Razer thread serves
     ''' keyboard, mouse and pad (the keyboard's reaches the mouse and pad, the mouse's the pad), and
     ''' the Logitech mouse is lit on its own only beside a keyboard of another make.
     ''' </summary>
     Private Sub CheckLedSkiPosition()
         Try
-            If _modeKeyboard = ModeDevice.Razer Then
-                StartLight(tRazer, AddressOf LightRazerKeyboardLedPosition)
-            ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                StartLight(tLogitech, AddressOf LightLogitechKeyboardLedSkiPosition)
-            End If
-            If _modeMouse = ModeDevice.Razer And Not _modeKeyboard = ModeDevice.Razer Then
-                StartLight(tRazer, AddressOf LightRazerMouseLedPosition)
-            ElseIf _modeMouse = ModeDevice.Logitech And Not _modeKeyboard = ModeDevice.Logitech And _selectedLoadout.Loadout_Primary_Color_ON Then
-                StartLight(tLogitech, AddressOf LightLogitechMouseLedPosition)
-            End If
-            If _modePad = ModeDevice.Razer And Not _modeKeyboard = ModeDevice.Razer And Not _modeMouse = ModeDevice.Razer Then
-                StartLight(tRazer, AddressOf LightRazerPadLedPosition)
-            End If
+            mse_core_LiveWindow.StartLights(_modeKeyboard, _modeMouse, _modePad, tRazer, tLogitech, AddressOf LightRazerKeyboardLedPosition, AddressOf LightLogitechKeyboardLedSkiPosition,
+                                            AddressOf LightRazerMouseLedPosition, If(_selectedLoadout.Loadout_Primary_Color_ON, New ThreadStart(AddressOf LightLogitechMouseLedPosition), Nothing),
+                                            AddressOf LightRazerPadLedPosition)
         Catch ex As Exception
         End Try
     End Sub
@@ -483,10 +368,8 @@ Partial Public Class mse_main_Live_BF4
                 ElseIf mse_core_LiveMacros.Trigger(_mseBF4UserOptions, "Keyboard_FireButton", e.KeyCode) Then
                     Mouse.ButtonDown(FireMouseButton, Mouse.OriginEvents.device)
                     FireButton(True)
-                ElseIf mse_core_LiveMacros.Trigger(_mseBF4ReviveMacro, "Revive", e.KeyCode) Then
-                    reviveThread = mse_core_LiveMacros.Restart(reviveThread, AddressOf _macros.ReviveMacro)
-                ElseIf mse_core_LiveMacros.Trigger(_mseBF4TurnMacro, "Turn", e.KeyCode) Then
-                    turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.TurnMacro)
+                Else
+                    _macros.SubMacroKey(e.KeyCode, reviveThread, turnThread, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -552,19 +435,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub FireButton(ByVal _down As Boolean)
         isLeftMousePressed = _down
-        If Not Active Or ActiveSkiPosition > 2 Then Exit Sub
-        If _down Then
-            kickbackThread = mse_core_LiveMacros.Restart(kickbackThread, AddressOf _macros.Kickback)
-            If _mseBF4AutoSpotMacro.Autospot_isEnabled And Not _macros.SpotOnZoom Then
-                autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-            End If
-        Else
-            kickbackThread.Interrupt()
-            If Not _macros.SpotOnZoom Then autoSpotThread.Interrupt()
-            If _macros.ReloadDue Then
-                autoReloadThread = mse_core_LiveMacros.Restart(autoReloadThread, AddressOf _macros.AutoReload)
-            End If
-        End If
+        If Active And ActiveSkiPosition <= 2 Then _macros.Fire(_down, kickbackThread, autoSpotThread, autoReloadThread)
     End Sub
 
     ''' <summary>
@@ -573,15 +444,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub AimChanged()
         aimmode_led.Font = New Font(aimmode_led.Font.Name, If(_macros.Aiming, 14, 12))
-        If Not Active Then Exit Sub
-        Dim _spot As Boolean = _mseBF4AutoSpotMacro.Autospot_isEnabled And _macros.SpotOnZoom
-        If _macros.Aiming Then
-            If _spot Then autoSpotThread = mse_core_LiveMacros.Restart(autoSpotThread, AddressOf _macros.AutoSpotMacro)
-            If _mseBF4UserOptions.SniperAssult_isEnabled Then turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.QuickScope)
-        Else
-            If _spot Then autoSpotThread.Interrupt()
-            If _mseBF4UserOptions.SniperAssult_isEnabled Then turnThread.Interrupt()
-        End If
+        If Active Then _macros.Aim(autoSpotThread, turnThread)
     End Sub
 
     ''' <summary>
@@ -603,21 +466,6 @@ Partial Public Class mse_main_Live_BF4
             _localMouseHook = Nothing
             _localKeyboardHook = Nothing
             Timer1.Stop()
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' When the window goes: the hooks are released, the key window it owns closes and every light
-    ''' and macro thread stops, so nothing reaches the devices any more.
-    ''' </summary>
-    Private Sub CloseLive()
-        Try
-            unistallHook()
-            _local_mse_Keyboard.Close()
-            For Each _thread As Thread In {tRazer, tLogitech, tLogitechLCD, kickbackThread, autoSpotThread, reviveThread, turnThread, autoReloadThread}
-                _thread.Interrupt()
-            Next
         Catch ex As Exception
         End Try
     End Sub

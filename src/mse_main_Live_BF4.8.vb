@@ -11,7 +11,6 @@ Partial Public Class mse_main_Live_BF4
     Implements mse_interface_common_form
 
     Friend WithEvents _local_anchorTuning As mse_anchorTuning_BF4
-    Friend WithEvents _local_anchorTuning_Options As mse_anchorTuning_BF4
 
     ''' <summary>
     ''' The skin in layers (background, lights, metal shadow, metal, neon, light strips), the
@@ -68,7 +67,6 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub aimmode_led_Click(ByVal sender As Object, ByVal e As EventArgs) Handles aimmode_led.Click
         Try
-            If Active Then Exit Sub
             ShowMacroTuning(New mse_control_AimMode_macro_BF4)
         Catch ex As Exception
         End Try
@@ -81,11 +79,10 @@ Partial Public Class mse_main_Live_BF4
         Dim _isPrimary As Boolean = ActiveSkiPosition = 1
         _control._localMacro = _selectedLoadout
         _control._isPrimary = _isPrimary
-        _local_anchorTuning = New mse_anchorTuning_BF4
-        ShowTuning(_local_anchorTuning, _control, Function(client As MseService.WebServiceSoapClient)
-                                                       mse_submain_Configure_BF4.SaveMacroControl(_control, _selectedLoadout, _isPrimary)
-                                                       Return client.LiveUpdatemseBF4Macro(_clientuser, _selectedLoadout) IsNot Nothing
-                                                   End Function)
+        ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
+                                 mse_core_LiveMacros.StoreMacroControl(_control, _selectedLoadout, If(_isPrimary, "Primary_", "Secondary_"))
+                                 Return client.LiveUpdatemseBF4Macro(_clientuser, _selectedLoadout) IsNot Nothing
+                             End Function)
     End Sub
 
     ''' <summary>
@@ -93,14 +90,12 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub primary_led_Click(sender As Object, e As EventArgs) Handles primary_led.Click
         Try
-            If Active Then Exit Sub
             Dim _control As New mse_control_UserOptions_BF4 With {._localUserOptions = _mseBF4UserOptions}
-            _local_anchorTuning_Options = New mse_anchorTuning_BF4
-            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
-                                                                  mse_submain_Options_BF4.ReadUserOptions(_control, _mseBF4UserOptions)
-                                                                  _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
-                                                                  Return _mseBF4UserOptions IsNot Nothing
-                                                              End Function)
+            ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
+                                     mse_submain_Options_BF4.ReadUserOptions(_control, _mseBF4UserOptions)
+                                     _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                     Return _mseBF4UserOptions IsNot Nothing
+                                 End Function)
         Catch ex As Exception
         End Try
     End Sub
@@ -110,88 +105,56 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub turnmacro_led_Click(sender As Object, e As EventArgs) Handles turnmacro_led.Click, sniperassault_led.Click
         Try
-            If Active Then Exit Sub
             Dim _control As New mse_control_AutoTurn_BF4 With {._localTurnMacro = _mseBF4TurnMacro, ._localUserOptions = _mseBF4UserOptions}
-            _local_anchorTuning_Options = New mse_anchorTuning_BF4
-            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
-                                                                  mse_submain_Options_BF4.ReadTurnMacro(_control, _mseBF4TurnMacro, _mseBF4UserOptions)
-                                                                  _mseBF4TurnMacro = client.LiveUpdatemseBF4TurnMacro(_clientuser, _mseBF4TurnMacro)
-                                                                  _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
-                                                                  Return _mseBF4TurnMacro IsNot Nothing And _mseBF4UserOptions IsNot Nothing
-                                                              End Function)
+            ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
+                                     mse_submain_Options_BF4.ReadTurnMacro(_control, _mseBF4TurnMacro, _mseBF4UserOptions)
+                                     _mseBF4TurnMacro = client.LiveUpdatemseBF4TurnMacro(_clientuser, _mseBF4TurnMacro)
+                                     _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                     Return _mseBF4TurnMacro IsNot Nothing And _mseBF4UserOptions IsNot Nothing
+                                 End Function)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub revive_led_Click(sender As Object, e As EventArgs) Handles revive_led.Click
         Try
-            If Active Then Exit Sub
             Dim _control As New mse_control_Revive_BF4 With {._localReviveMacro = _mseBF4ReviveMacro}
-            _local_anchorTuning_Options = New mse_anchorTuning_BF4
-            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
-                                                                  mse_submain_Options_BF4.ReadReviveMacro(_control, _mseBF4ReviveMacro)
-                                                                  _mseBF4ReviveMacro = client.LiveUpdatemseBF4ReviveMacro(_clientuser, _mseBF4ReviveMacro)
-                                                                  Return _mseBF4ReviveMacro IsNot Nothing
-                                                              End Function)
+            ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
+                                     mse_submain_Options_BF4.ReadReviveMacro(_control, _mseBF4ReviveMacro)
+                                     _mseBF4ReviveMacro = client.LiveUpdatemseBF4ReviveMacro(_clientuser, _mseBF4ReviveMacro)
+                                     Return _mseBF4ReviveMacro IsNot Nothing
+                                 End Function)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub autospot_led_Click(sender As Object, e As EventArgs) Handles autospot_led.Click
         Try
-            If Active Then Exit Sub
             Dim _control As New mse_control_AutoSpot_BF4 With {._localAutoSpotMacro = _mseBF4AutoSpotMacro}
-            _local_anchorTuning_Options = New mse_anchorTuning_BF4
-            ShowTuning(_local_anchorTuning_Options, _control, Function(client As MseService.WebServiceSoapClient)
-                                                                  mse_submain_Options_BF4.ReadAutoSpotMacro(_control, _mseBF4AutoSpotMacro)
-                                                                  _mseBF4AutoSpotMacro = client.LiveUpdatemseBF4AutoSpotMacro(_clientuser, _mseBF4AutoSpotMacro)
-                                                                  Return _mseBF4AutoSpotMacro IsNot Nothing
-                                                              End Function)
+            ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
+                                     mse_submain_Options_BF4.ReadAutoSpotMacro(_control, _mseBF4AutoSpotMacro)
+                                     _mseBF4AutoSpotMacro = client.LiveUpdatemseBF4AutoSpotMacro(_clientuser, _mseBF4AutoSpotMacro)
+                                     Return _mseBF4AutoSpotMacro IsNot Nothing
+                                 End Function)
         Catch ex As Exception
         End Try
     End Sub
 
     ''' <summary>
-    ''' Puts a settings control, in this window's skin, into a tuning dialog and opens the dialog
-    ''' modally above the window when there is room, else at its left, else at its right. The
-    ''' controller stops polling while it is open.
+    ''' Not while the macro runs: opens a tuning dialog beside the window with a settings control,
+    ''' whose Accept runs _save.
     ''' </summary>
-    Private Sub ShowTuning(ByVal _dialog As mse_anchorTuning_BF4, ByVal _control As Object, ByVal _save As Func(Of MseService.WebServiceSoapClient, Boolean))
-        If _clientuser.mseUserDevices(0).Controller_isEnabled Then
-            XboxController.StopPolling()
-        End If
-        _control._mse_BottomLeft_Corner = _mse_BottomLeft_Corner
-        _control._mse_BottomRight_Corner = _mse_BottomRight_Corner
-        _control._mse_TopLeft_Corner = _mse_TopLeft_Corner
-        _control._mse_TopRight_Corner = _mse_TopRight_Corner
-        _control._clientuser = _clientuser
-        _control.InitClientValues()
-        _control.Location = New Point((_dialog.Width - _control.Width) \ 2, 20)
-
-        With _dialog
-            ._mse_BottomLeft_Corner = _mse_BottomLeft_Corner
-            ._mse_BottomRight_Corner = _mse_BottomRight_Corner
-            ._mse_TopLeft_Corner = _mse_TopLeft_Corner
-            ._mse_TopRight_Corner = _mse_TopRight_Corner
-            .clientuser = _clientuser
-            ._save = _save
-            .Controls.Add(CType(_control, Control))
-            If Top > .Height Then
-                .Location = New Point(Left + (Width - .Width) \ 2, Top - .Height)
-            ElseIf Left > .Width Then
-                .Location = New Point(Left - .Width, Top + (Height - .Height) \ 2)
-            Else
-                .Location = New Point(Right, Top + (Height - .Height) \ 2)
-            End If
-            .ShowDialog(Me)
-        End With
+    Private Sub ShowTuning(ByVal _control As Object, ByVal _save As Func(Of MseService.WebServiceSoapClient, Boolean))
+        If Active Then Exit Sub
+        _local_anchorTuning = New mse_anchorTuning_BF4 With {._save = _save}
+        _local_anchorTuning.ShowBeside(Me, _control)
     End Sub
 
     ''' <summary>
     ''' After either dialog: the LEDs show the settings again and the loadouts come back from the
     ''' service with what was saved.
     ''' </summary>
-    Private Sub _local_anchorTuning_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _local_anchorTuning.FormClosed, _local_anchorTuning_Options.FormClosed
+    Private Sub _local_anchorTuning_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _local_anchorTuning.FormClosed
         Try
             SetMacroSettings()
             InitColorsLed()
@@ -211,11 +174,7 @@ Partial Public Class mse_main_Live_BF4
         rec_led.MouseEnter, revive_led.MouseEnter, lbl_game_short.MouseEnter, smwi_led.MouseEnter, sniperassault_led.MouseEnter, primary_led.MouseEnter,
         expert_led.MouseEnter, autospot_led.MouseEnter, aimmode_led.MouseEnter
         Try
-            If clientUser.mseUserSettings(0).Sound_Macro Then
-                Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
-            End If
-            DirectCast(sender, mseLabel).Tag = DirectCast(sender, mseLabel).GlowColor
-            DirectCast(sender, mseLabel).GlowColor = Color.Black
+            mse_core_LiveWindow.Hover(sender, clientUser, True)
         Catch ex As Exception
         End Try
     End Sub
@@ -224,18 +183,14 @@ Partial Public Class mse_main_Live_BF4
         rec_led.MouseLeave, revive_led.MouseLeave, lbl_game_short.MouseLeave, smwi_led.MouseLeave, sniperassault_led.MouseLeave, primary_led.MouseLeave,
         expert_led.MouseLeave, autospot_led.MouseLeave, aimmode_led.MouseLeave
         Try
-            DirectCast(sender, mseLabel).GlowColor = CType(DirectCast(sender, mseLabel).Tag, Color)
-            DirectCast(sender, mseLabel).Tag = Nothing
+            mse_core_LiveWindow.Hover(sender, clientUser, False)
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Mse_control_MinimizeButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_MinimizeButton1.Click
         Try
-            WindowState = FormWindowState.Minimized
-            If clientUser.mseUserSettings(0).Sound_Macro Then
-                Mse_LocalDB.AudioProvider.Sound.PlayResource("LiveShutdownLOW", False)
-            End If
+            mse_core_LiveWindow.Minimize(Me, clientUser)
         Catch ex As Exception
         End Try
     End Sub
@@ -255,12 +210,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
         Try
-            If Active Then Exit Sub
-            unistallHook()
-            Dim client As New MseService.WebServiceSoapClient
-            client.Logout(clientUser)
-            client.Close()
-            Close()
+            If Not Active Then mse_core_LiveWindow.Logout(Me, clientUser)
         Catch ex As Exception
         End Try
     End Sub
@@ -270,17 +220,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub lbl_game_short_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lbl_game_short.Click
         Try
-            If Active Then Exit Sub
-            Visible = False
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then
-                XboxController.StopPolling()
-            End If
-            unistallHook()
-            Dim frm As New mse_Main_1024(clientUser)
-            frm._configure = True
-            frm._configuregame = mseGame
-            frm.Show()
-            Close()
+            If Not Active Then mse_core_LiveWindow.BackToConfigure(Me)
         Catch ex As Exception
         End Try
     End Sub

@@ -81,23 +81,9 @@ Partial Public Class mse_main_Live_CSGO
     ''' </summary>
     Private Sub mse_main_Live_CSGO_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            With clientUser.mseUserSettings(0)
-                mse_skin_type = .Skin_Type
-                mse_skin_subscription = .Skin_Subscription
-                Dim xy() As String = .Skin_Custom.Split(","c)
-                mse_skin_Custom = New Point(CInt(xy(0)), CInt(xy(1)))
-                mse_light_color = .Skin_LightColor
-                speedRazerAnimation = .Common_Keyb_Delay
-                speedLogitechAnimation = .Common_Keyb_Delay
-                _macros.KeyDelay = .Common_Keyb_Delay
-                Mse_control_SoundButton1.PressedButton = .Sound_Macro
-            End With
-            For Each _button In {Mse_control_CloseButton1, Mse_control_MinimizeButton1, CObj(Mse_control_SoundButton1)}
-                _button.mse_skin_type = mse_skin_type
-                _button.mse_skin_subscription = mse_skin_subscription
-                _button.mse_skin_Custom = mse_skin_Custom
-                _button.mse_light_color = mse_light_color
-            Next
+            mse_core_LiveWindow.TakeUserSettings(Me, _macros, Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1)
+            speedRazerAnimation = _macros.KeyDelay
+            speedLogitechAnimation = _macros.KeyDelay
 
             ' The pieces ask IsAlive and Interrupt on every thread field before the first light or
             ' macro thread exists, so each starts as a thread that never runs.
@@ -118,8 +104,14 @@ Partial Public Class mse_main_Live_CSGO
             _macros.BunnyHop = _mseCSGOBunnyHop
             _macros.Turn = _mseCSGOTurnMacro
 
-            SetDevices()
-            SetSkinImages()
+            mse_core_LiveWindow.SetDevices(_clientuser, _mseSupportedKeyboards, _mseSupportedMice, _mseSupportedPads, _findkeyb, _modeKeyboard, _modeMouse, _modePad,
+                                           mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
+            If _mse_skin_keyboard IsNot Nothing Then rect_keyb = New Rectangle(New Point(38, 138), _mse_skin_keyboard.Size)
+            mse_core_LiveWindow.SetSkinImages(Me, mse_BackGround.BackGround_CSGO)
+            Dim Provider As New mse_SkinProvider
+            _mse_skin_tuning = Provider.GetBackGround(mse_BackGround.MacroControl)
+            _mse_skin_debug = Provider.GetBackGround(mse_BackGround.debug)
+            Provider.Dispose()
             ApplyColor(mse_light_color)
             ActiveSkiPosition = 1
             SelectProfile(_mseCSGOProfiles(0))
@@ -132,93 +124,6 @@ Partial Public Class mse_main_Live_CSGO
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()
             Timer1.Start()
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' The user's keyboard, mouse and pad: a device is lit by its maker's SDK (Razer or Logitech)
-    ''' when its lights are on; the keyboard's LCD is used when it has one and it is on; the device
-    ''' pictures, and the mouse buttons as the user holds the mouse.
-    ''' </summary>
-    Private Sub SetDevices()
-        Try
-            Dim Provider As New mse_SkinProvider
-            With _clientuser.mseUserDevices(0)
-                _findkeyb = _mseSupportedKeyboards.First(Function(k) k.Id = .IdSupportedKeyboard)
-                Dim _mouse As MseService.mseSupportedMouseDto = _mseSupportedMice.First(Function(m) m.Id = .IdSupportedMouse)
-                Dim _pad As MseService.mseSupportedPadDto = _mseSupportedPads.First(Function(p) p.Id = .IdSupportedPad)
-                _modeKeyboard = DeviceMode(_findkeyb.Keyboard_Manufacturer, .Keyboard_LightEnabled)
-                _modeMouse = DeviceMode(_mouse.Mouse_Manufacturer, .Mouse_LightEnabled)
-                _modePad = DeviceMode(_pad.Pad_Manufacturer, .Pad_LightEnabled)
-                _localActiveLCD = _findkeyb.isLCD And .Keyboard_LCDEnabled
-                If _findkeyb.Logitech_DeviceType = 4 Then _localLCDTYPE = LCD_TYPE.COLOR
-                mse_core_logitech_LCD = New LogiLcd
-                Mouse.IsLeftHanded = .Mouse_isLeftHandled
-
-                _mse_skin_keyboard = Provider.GetDevice(_findkeyb.mse_image)
-                _mse_skin_mouse = Provider.GetDevice(_mouse.mse_image)
-                _mse_skin_pad = Provider.GetDevice(_pad.mse_image)
-            End With
-            rect_keyb = New Rectangle(38, 138, _mse_skin_keyboard.Width, _mse_skin_keyboard.Height)
-            Provider.Dispose()
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Razer or Logitech by the maker's name, for a device whose lights are on; any other device
-    ''' gets a value that is neither, so no light thread starts for it.
-    ''' </summary>
-    Private Shared Function DeviceMode(ByVal _manufacturer As String, ByVal _lightEnabled As Boolean) As ModeDevice
-        Dim _mode As ModeDevice
-        If _lightEnabled AndAlso [Enum].TryParse(_manufacturer, True, _mode) Then Return _mode
-        Return CType(-1, ModeDevice)
-    End Function
-
-    ''' <summary>
-    ''' The frame in the user's skin: background, metal and its shadow, the tuning and debug plates,
-    ''' and the corners and arrows the key window and the tuning dialogs take over.
-    ''' </summary>
-    Private Sub SetSkinImages()
-        Try
-            Dim Provider As mse_SkinProvider = If(mse_skin_type = mse_Type_Skin.Fixe, New mse_SkinProvider(mse_skin_subscription), New mse_SkinProvider(mse_skin_Custom))
-            _mse_skin_main_BackGround = Provider.GetBackGround(mse_BackGround.BackGround_CSGO)
-            _mse_skin_tuning = Provider.GetBackGround(mse_BackGround.MacroControl)
-            _mse_skin_debug = Provider.GetBackGround(mse_BackGround.debug)
-            _mse_skin_main_MetalT = Provider.GetSkinMetal(mse_Orientation.Top)
-            _mse_skin_main_MetalL = Provider.GetSkinMetal(mse_Orientation.Left)
-            _mse_skin_main_MetalR = Provider.GetSkinMetal(mse_Orientation.Right)
-            _mse_skin_main_MetalShadowT = Provider.GetMetalShadow(mse_Orientation.Top)
-            _mse_skin_main_MetalShadowL = Provider.GetMetalShadow(mse_Orientation.Left)
-            _mse_skin_main_MetalShadowR = Provider.GetMetalShadow(mse_Orientation.Right)
-
-            _mse_skin_main_RTCorner = Provider.GetSkinCorner(mse_CornerOrientation.Right_top)
-            _mse_skin_main_LTCorner = Provider.GetSkinCorner(mse_CornerOrientation.left_top)
-            _mse_skin_main_RBCorner = Provider.GetSkinCorner(mse_CornerOrientation.right_Bottom)
-            _mse_skin_main_LBCorner = Provider.GetSkinCorner(mse_CornerOrientation.left_Bottom)
-            _mse_skin_main_RTSCorner = Provider.GetCornerShadow(mse_Orientation.Top_Right_CornerShadow)
-            _mse_skin_main_LTSCorner = Provider.GetCornerShadow(mse_Orientation.Top_Left_CornerShadow)
-            _mse_skin_main_RBSCorner = Provider.GetCornerShadow(mse_Orientation.Bottom_Right_CornerShadow)
-            _mse_skin_main_LBSCorner = Provider.GetCornerShadow(mse_Orientation.Bottom_Left_CornerShadow)
-            _mse_TopRight_Corner = _mse_skin_main_RTCorner
-            _mse_TopLeft_Corner = _mse_skin_main_LTCorner
-            _mse_BottomRight_Corner = _mse_skin_main_RBCorner
-            _mse_BottomLeft_Corner = _mse_skin_main_LBCorner
-
-            _mse_common_arrowTop = Provider.GetSkinArrow(mse_Orientation.Top)
-            _mse_common_arrowBottom = Provider.GetSkinArrow(mse_Orientation.Bottom)
-            _mse_common_arrowLeft = Provider.GetSkinArrow(mse_Orientation.Left)
-            _mse_common_arrowRight = Provider.GetSkinArrow(mse_Orientation.Right)
-            _mse_common_arrowShadowTop = Provider.GetShadowArrow(mse_Orientation.Top)
-            _mse_common_arrowShadowBottom = Provider.GetShadowArrow(mse_Orientation.Bottom)
-            _mse_common_arrowShadowLeft = Provider.GetShadowArrow(mse_Orientation.Left)
-            _mse_common_arrowShadowRight = Provider.GetShadowArrow(mse_Orientation.Right)
-            _mse_common_arrowLightTop = Provider.GetLightArrow(mse_Orientation.Top, mse_light_color)
-            _mse_common_arrowLightBottom = Provider.GetLightArrow(mse_Orientation.Bottom, mse_light_color)
-            _mse_common_arrowLightLeft = Provider.GetLightArrow(mse_Orientation.Left, mse_light_color)
-            _mse_common_arrowLightRight = Provider.GetLightArrow(mse_Orientation.Right, mse_light_color)
-            Provider.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -339,11 +244,7 @@ Partial Public Class mse_main_Live_CSGO
     ''' </summary>
     Private Sub CheckActivePosition()
         Try
-            Dim _leds() As mseLabel = {ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led}
-            For i = 1 To 6
-                _leds(i - 1).GlowColor = If(i = ActiveSkiPosition, commonColor, invertedColor)
-                _leds(i - 1).Font = New Font(_leds(i - 1).Font.Name, If(i = ActiveSkiPosition, 14.0F, 12.0F))
-            Next
+            mse_core_LiveWindow.ShowSlot(ActiveSkiPosition, commonColor, invertedColor, ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led)
             If ActiveSkiPosition > 2 Then
                 kickbackThread.Interrupt()
                 autoReloadThread.Interrupt()
@@ -409,10 +310,8 @@ Partial Public Class mse_main_Live_CSGO
                     CheckActivePosition()
                 ElseIf mse_core_LiveMacros.Trigger(_mseCSGOUserOptions, "Keyboard_FireButton", e.KeyCode) Then
                     FireButton(True)
-                ElseIf mse_core_LiveMacros.Trigger(_mseCSGOTurnMacro, "Turn", e.KeyCode) Then
-                    turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.TurnMacro)
-                ElseIf mse_core_LiveMacros.Trigger(_mseCSGOBunnyHop, "BunnyHop", e.KeyCode) AndAlso Not BunnyHopThread.IsAlive Then
-                    BunnyHopThread = mse_core_LiveMacros.Restart(BunnyHopThread, AddressOf _macros.BunnyHopMacro)
+                Else
+                    _macros.SubMacroKey(e.KeyCode, Nothing, turnThread, BunnyHopThread)
                 End If
             End If
         Catch ex As Exception
@@ -454,13 +353,7 @@ Partial Public Class mse_main_Live_CSGO
     Public Sub FireButton(ByVal _down As Boolean)
         Try
             isLeftMousePressed = _down
-            If Not Active Or ActiveSkiPosition > 2 Then Exit Sub
-            If _down Then
-                kickbackThread = mse_core_LiveMacros.Restart(kickbackThread, AddressOf _macros.Kickback)
-            Else
-                kickbackThread.Interrupt()
-                If _macros.ReloadDue Then autoReloadThread = mse_core_LiveMacros.Restart(autoReloadThread, AddressOf _macros.AutoReload)
-            End If
+            If Active And ActiveSkiPosition <= 2 Then _macros.Fire(_down, kickbackThread, Nothing, autoReloadThread)
         Catch ex As Exception
         End Try
     End Sub
@@ -478,9 +371,7 @@ Partial Public Class mse_main_Live_CSGO
     ''' <summary>Aiming started or ended: the aim LED, and the quick-scope shot of the sniper assault.</summary>
     Private Sub AimChanged()
         aimmode_led.Font = New Font(aimmode_led.Font.Name, If(_macros.Aiming, 14.0F, 12.0F))
-        If Active And _macros.Aiming And _mseCSGOUserOptions.SniperAssult_isEnabled Then
-            turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.QuickScope)
-        End If
+        If Active Then _macros.Aim(Nothing, turnThread)
     End Sub
 
     ''' <summary>Releases the global hooks: their events no longer reach this window.</summary>

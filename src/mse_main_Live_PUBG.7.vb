@@ -18,8 +18,6 @@ Partial Public Class mse_main_Live_PUBG
     Private ReadOnly _macros As New mse_core_LiveMacros With {.SlotKeys = {"Primary_Key", "Secondary_Key", "SideArm_Key", "Knife_Key", "Grenade_Key"}}
     ''' <summary>The keys held down, so that a key's auto-repeat acts once.</summary>
     Private ReadOnly _keysDown As New HashSet(Of Keys)
-    ''' <summary>A device without a lighting kit, or with its lights off: no Razer or Logitech work runs for it.</summary>
-    Private Const NoLights As ModeDevice = CType(-1, ModeDevice)
     Private Const CS_DROPSHADOW As Integer = &H20000
     Private _mse_iniSettings_FileName As String = "Mse_Settings.ini"
 
@@ -149,24 +147,9 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub mse_main_Live_PUBG_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            Dim xy() As String
-            With clientUser.mseUserSettings(0)
-                mse_skin_type = .Skin_Type
-                mse_skin_subscription = .Skin_Subscription
-                xy = .Skin_Custom.Split(","c)
-                mse_skin_Custom = New Point(CInt(xy(0)), CInt(xy(1)))
-                mse_light_color = .Skin_LightColor
-                speedRazerAnimation = .Common_Keyb_Delay
-                speedLogitechAnimation = .Common_Keyb_Delay
-                _macros.KeyDelay = .Common_Keyb_Delay
-                Mse_control_SoundButton1.PressedButton = .Sound_Macro
-            End With
-            For Each button As Object In New Control() {Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1}
-                button.mse_skin_type = mse_skin_type
-                button.mse_skin_subscription = mse_skin_subscription
-                button.mse_skin_Custom = mse_skin_Custom
-                button.mse_light_color = mse_light_color
-            Next
+            mse_core_LiveWindow.TakeUserSettings(Me, _macros, Mse_control_CloseButton1, Mse_control_MinimizeButton1, Mse_control_SoundButton1)
+            speedRazerAnimation = _macros.KeyDelay
+            speedLogitechAnimation = _macros.KeyDelay
 
             LoadClasses()
             LoadWeapons()
@@ -181,8 +164,10 @@ Partial Public Class mse_main_Live_PUBG
             _macros.Turn = _msePUBGTurnMacro
             _macros.BunnyHop = _msePUBGBunnyHop
 
-            SetDevices()
-            SetSkinImages()
+            mse_core_LiveWindow.SetDevices(_clientuser, _mseSupportedKeyboards, _mseSupportedMice, _mseSupportedPads, _findkeyb, _modeKeyboard, _modeMouse, _modePad,
+                                           mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
+            If _mse_skin_keyboard IsNot Nothing Then rect_keyb.Size = _mse_skin_keyboard.Size
+            mse_core_LiveWindow.SetSkinImages(Me, mse_BackGround.MainBackGround)
             ActiveSkiPosition = 1
             OldSkiPosition = 1
             SelectClass(_msePUBGProfiles(0))
@@ -201,96 +186,12 @@ Partial Public Class mse_main_Live_PUBG
     End Sub
 
     ''' <summary>
-    ''' The user's keyboard, mouse and pad (the first device entry) against the supported lists: a
-    ''' Razer or Logitech one with its lights on is lit through its kit. A keyboard with a screen,
-    ''' with the screen on, gets the LCD: colour on a per-key RGB keyboard, else mono.
-    ''' </summary>
-    Private Sub SetDevices()
-        Dim devices As MseService.mseUserDeviceDto = _clientuser.mseUserDevices(0)
-        _findkeyb = _mseSupportedKeyboards.FirstOrDefault(Function(k) k.Id = devices.IdSupportedKeyboard)
-        Dim mouse = _mseSupportedMice.FirstOrDefault(Function(m) m.Id = devices.IdSupportedMouse)
-        Dim pad = _mseSupportedPads.FirstOrDefault(Function(p) p.Id = devices.IdSupportedPad)
-        _modeKeyboard = DeviceMode(devices.Keyboard_LightEnabled, _findkeyb?.Keyboard_Manufacturer)
-        _modeMouse = DeviceMode(devices.Mouse_LightEnabled, mouse?.Mouse_Manufacturer)
-        _modePad = DeviceMode(devices.Pad_LightEnabled, pad?.Pad_Manufacturer)
-        If devices.Keyboard_LCDEnabled AndAlso _findkeyb IsNot Nothing AndAlso _findkeyb.isLCD Then
-            mse_core_logitech_LCD = New LogiLcd
-            If _findkeyb.Logitech_DeviceType = 4 Then _localLCDTYPE = LCD_TYPE.COLOR
-            _localActiveLCD = True
-        End If
-        Core.Mouse.IsLeftHanded = devices.Mouse_isLeftHandled
-        Dim skin As New mse_SkinProvider
-        If _findkeyb IsNot Nothing Then _mse_skin_keyboard = skin.GetDevice(_findkeyb.mse_image)
-        If mouse IsNot Nothing Then _mse_skin_mouse = skin.GetDevice(mouse.mse_image)
-        If pad IsNot Nothing Then _mse_skin_pad = skin.GetDevice(pad.mse_image)
-        skin.Dispose()
-        If _mse_skin_keyboard IsNot Nothing Then rect_keyb.Size = _mse_skin_keyboard.Size
-    End Sub
-
-    Private Shared Function DeviceMode(ByVal _lightEnabled As Boolean, ByVal _manufacturer As String) As ModeDevice
-        Dim _mode As ModeDevice
-        If _lightEnabled AndAlso [Enum].TryParse(_manufacturer, _mode) Then Return _mode
-        Return NoLights
-    End Function
-
-    ''' <summary>
-    ''' The frame of the user's skin: background, metal and its shadows, corners (also for the
-    ''' dialogs and the key window) and arrows; the lights follow the class colour (ApplyColor).
-    ''' </summary>
-    Private Sub SetSkinImages()
-        Dim skin As mse_SkinProvider = If(mse_skin_type = mse_Type_Skin.custom, New mse_SkinProvider(mse_skin_Custom), New mse_SkinProvider(mse_skin_subscription))
-        With skin
-            _mse_skin_main_BackGround = .GetBackGround(mse_BackGround.MainBackGround)
-            _mse_skin_main_MetalT = .GetSkinMetal(mse_Orientation.Top)
-            _mse_skin_main_MetalL = .GetSkinMetal(mse_Orientation.Left)
-            _mse_skin_main_MetalR = .GetSkinMetal(mse_Orientation.Right)
-            _mse_skin_main_MetalShadowT = .GetMetalShadow(mse_Orientation.Top)
-            _mse_skin_main_MetalShadowL = .GetMetalShadow(mse_Orientation.Left)
-            _mse_skin_main_MetalShadowR = .GetMetalShadow(mse_Orientation.Right)
-            _mse_skin_main_LTCorner = .GetSkinCorner(mse_CornerOrientation.TopLeft)
-            _mse_skin_main_RTCorner = .GetSkinCorner(mse_CornerOrientation.TopRight)
-            _mse_skin_main_LBCorner = .GetSkinCorner(mse_CornerOrientation.BottomLeft)
-            _mse_skin_main_RBCorner = .GetSkinCorner(mse_CornerOrientation.BottomRight)
-            _mse_skin_main_LTSCorner = .GetCornerShadow(mse_Orientation.Top_Left_CornerShadow)
-            _mse_skin_main_RTSCorner = .GetCornerShadow(mse_Orientation.Top_Right_CornerShadow)
-            _mse_skin_main_LBSCorner = .GetCornerShadow(mse_Orientation.Bottom_Left_CornerShadow)
-            _mse_skin_main_RBSCorner = .GetCornerShadow(mse_Orientation.Bottom_Right_CornerShadow)
-            _mse_common_arrowTop = .GetSkinArrow(mse_Orientation.Top)
-            _mse_common_arrowBottom = .GetSkinArrow(mse_Orientation.Bottom)
-            _mse_common_arrowLeft = .GetSkinArrow(mse_Orientation.Left)
-            _mse_common_arrowRight = .GetSkinArrow(mse_Orientation.Right)
-            _mse_common_arrowShadowTop = .GetShadowArrow(mse_Orientation.Top)
-            _mse_common_arrowShadowBottom = .GetShadowArrow(mse_Orientation.Bottom)
-            _mse_common_arrowShadowLeft = .GetShadowArrow(mse_Orientation.Left)
-            _mse_common_arrowShadowRight = .GetShadowArrow(mse_Orientation.Right)
-            _mse_common_arrowLightTop = .GetLightArrow(mse_Orientation.Top, mse_light_color)
-            _mse_common_arrowLightBottom = .GetLightArrow(mse_Orientation.Bottom, mse_light_color)
-            _mse_common_arrowLightLeft = .GetLightArrow(mse_Orientation.Left, mse_light_color)
-            _mse_common_arrowLightRight = .GetLightArrow(mse_Orientation.Right, mse_light_color)
-            .Dispose()
-        End With
-        _mse_TopLeft_Corner = _mse_skin_main_LTCorner
-        _mse_TopRight_Corner = _mse_skin_main_RTCorner
-        _mse_BottomLeft_Corner = _mse_skin_main_LBCorner
-        _mse_BottomRight_Corner = _mse_skin_main_RBCorner
-    End Sub
-
-    ''' <summary>
     ''' The lights and neon of the skin in a colour: the class colour, or the loadout's while the
     ''' macros run.
     ''' </summary>
     Private Sub ApplyColor(ByVal _color As Integer) Implements mse_interface_common_form.ApplyColor
         Try
-            Dim skin As New mse_SkinProvider
-            _mse_skin_main_BackGround_Lights = skin.GetSkin_MainLive_Light(_color)
-            _mse_skin_main_LightT = skin.GetSkin_MainLive_Metal_Light(mse_Orientation.Top, _color)
-            _mse_skin_main_LightL = skin.GetSkin_MainLive_Metal_Light(mse_Orientation.Left, _color)
-            _mse_skin_main_LightR = skin.GetSkin_MainLive_Metal_Light(mse_Orientation.Right, _color)
-            _mse_skin_main_neonT = skin.GetSkin_MainLive_Neon(mse_Orientation.Top, _color)
-            _mse_skin_main_neonL = skin.GetSkin_MainLive_Neon(mse_Orientation.Left, _color)
-            _mse_skin_main_neonR = skin.GetSkin_MainLive_Neon(mse_Orientation.Right, _color)
-            skin.Dispose()
-            Invalidate()
+            mse_core_LiveWindow.ApplyColor(Me, _color)
         Catch ex As Exception
         End Try
     End Sub
@@ -318,16 +219,8 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub InitKeyboardColors()
         Try
-            If _modeKeyboard = ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf InitLightForRazer_Chroma)
-            ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf InitLightForLogitech_RGBxKey)
-            End If
-            If _modeMouse = ModeDevice.Razer AndAlso _modeKeyboard <> ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf InitLightForMouseRazer)
-            ElseIf _modePad = ModeDevice.Razer AndAlso _modeKeyboard <> ModeDevice.Razer Then
-                tRazer = mse_core_LiveMacros.Restart(tRazer, AddressOf LightRazerPadDisableLoadoutKey)
-            End If
+            mse_core_LiveWindow.StartLights(_modeKeyboard, _modeMouse, _modePad, tRazer, tLogitech, AddressOf InitLightForRazer_Chroma, AddressOf InitLightForLogitech_RGBxKey,
+                                            AddressOf InitLightForMouseRazer, Nothing, AddressOf LightRazerPadDisableLoadoutKey)
         Catch ex As Exception
         End Try
     End Sub
@@ -340,20 +233,7 @@ Partial Public Class mse_main_Live_PUBG
     ''' <summary>The LCD while the macros are off: the logo for the screen's kind and empty lines.</summary>
     Private Sub Lcd_DisableLoadoutKey()
         Try
-            Dim skin As New mse_SkinProvider
-            If _localLCDTYPE = LCD_TYPE.COLOR Then
-                mse_core_logitech_LCD.SetColorBackground(skin.GetLogoLCD(mse_Logo_LCD.COLOR))
-                For Each line As COLOR_TEXT_LINE In [Enum].GetValues(GetType(COLOR_TEXT_LINE))
-                    mse_core_logitech_LCD.SetColorText(line, "", 100, 100, 100)
-                Next
-            Else
-                mse_core_logitech_LCD.SetMonoBackground(skin.GetLogoLCD(mse_Logo_LCD.MONO))
-                For Each line As MONO_TEXT_LINE In [Enum].GetValues(GetType(MONO_TEXT_LINE))
-                    mse_core_logitech_LCD.SetMonoText(line, "")
-                Next
-            End If
-            skin.Dispose()
-            mse_core_logitech_LCD.Update()
+            mse_core_LiveWindow.ShowLcdLogo(mse_core_logitech_LCD, _localLCDTYPE)
         Catch ex As Exception
         End Try
     End Sub
@@ -427,12 +307,7 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub CheckActivePosition()
         Try
-            Dim position As Integer = 1
-            For Each ski As mseLabel In {ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led}
-                ski.GlowColor = If(position = ActiveSkiPosition, commonColor, invertedColor)
-                ski.Font = New Font(ski.Font.Name, If(position = ActiveSkiPosition, 14, 12))
-                position += 1
-            Next
+            mse_core_LiveWindow.ShowSlot(ActiveSkiPosition, commonColor, invertedColor, ski_1_led, ski_2_led, ski_3_led, ski_4_led, ski_5_led, ski_6_led)
             If ActiveSkiPosition <= 3 Then
                 DisplayPrimaryWeapon()
             Else
@@ -506,7 +381,7 @@ Partial Public Class mse_main_Live_PUBG
             Dim _loadout As MseService.msePUBGMacroDto = mse_core_LiveMacros.FindByKey(_loadoutmacros, "Loadout_Key", key)
             If mse_core_LiveMacros.Trigger(_msePUBGUserOptions, "Keyboard_FireButton", key) Then
                 Core.Mouse.ButtonDown(Core.Mouse.MouseKeys.Left, Core.Mouse.OriginEvents.device)
-                _localMouseHook_MouseDown(Core.Mouse.MouseKeys.Left)
+                MouseButton(Core.Mouse.MouseKeys.Left, True)
             ElseIf mse_core_LiveMacros.Trigger(_msePUBGUserOptions, "Macro_OneKeyStart", key) Then
                 If Active Then DisableMacroKey() Else EnableMacroKey()
             ElseIf _profile IsNot Nothing Then
@@ -520,14 +395,12 @@ Partial Public Class mse_main_Live_PUBG
                 lbl_modemacro.Text = _modeMacro.ToString()
             ElseIf _macros.AimKey(key, True) Then
                 AimChanged()
-            ElseIf mse_core_LiveMacros.Trigger(_msePUBGBunnyHop, "BunnyHop", key) Then
-                BunnyHopThread = mse_core_LiveMacros.Restart(BunnyHopThread, AddressOf _macros.BunnyHopMacro)
-            ElseIf mse_core_LiveMacros.Trigger(_msePUBGTurnMacro, "Turn", key) Then
-                turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.TurnMacro)
             ElseIf _selectedprofile.Class_SKI AndAlso _macros.SlotOf(key) > 0 Then
                 OldSkiPosition = ActiveSkiPosition
                 ActiveSkiPosition = _macros.SlotOf(key)
                 CheckActivePosition()
+            Else
+                _macros.SubMacroKey(key, Nothing, turnThread, BunnyHopThread)
             End If
         Catch ex As Exception
         End Try
@@ -539,7 +412,7 @@ Partial Public Class mse_main_Live_PUBG
             _keysDown.Remove(e.KeyCode)
             If mse_core_LiveMacros.Trigger(_msePUBGUserOptions, "Keyboard_FireButton", e.KeyCode) Then
                 Core.Mouse.ButtonUp(Core.Mouse.MouseKeys.Left, Core.Mouse.OriginEvents.device)
-                _localMouseHook_MouseUp(Core.Mouse.MouseKeys.Left)
+                MouseButton(Core.Mouse.MouseKeys.Left, False)
             ElseIf mse_core_LiveMacros.Trigger(_msePUBGBunnyHop, "BunnyHop", e.KeyCode) Then
                 BunnyHopThread.Interrupt()
             ElseIf Active AndAlso _macros.AimKey(e.KeyCode, False) Then
@@ -549,56 +422,38 @@ Partial Public Class mse_main_Live_PUBG
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The fire button (the left one, the right one for the left-handed) starts the recoil
-    ''' compensation for a weapon in hand; the other button aims.
-    ''' </summary>
     Private Sub _localMouseHook_MouseDown(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseDown
-        Try
-            If (button = Core.Mouse.MouseKeys.Left) <> Core.Mouse.IsLeftHanded Then
-                isLeftMousePressed = True
-                If Not Active OrElse ActiveSkiPosition > 3 Then Exit Sub
-                autoReloadThread.Interrupt()
-                kickbackThread = mse_core_LiveMacros.Restart(kickbackThread, AddressOf _macros.Kickback)
-            Else
-                isRightMousePressed = True
-                _macros.Aiming = True
-                AimChanged()
-            End If
-        Catch ex As Exception
-        End Try
+        MouseButton(button, True)
+    End Sub
+
+    Private Sub _localMouseHook_MouseUp(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseUp
+        MouseButton(button, False)
     End Sub
 
     ''' <summary>
-    ''' Letting the fire button go stops the compensation (the lights return to the slot's) and
-    ''' starts the reload when enough shots went out.
+    ''' The fire button (the left one, the right one for the left-handed) runs the recoil
+    ''' compensation for a weapon in hand, the lights returning to the slot's when it ends; the
+    ''' other button aims, with the sniper-assault quick-scope and the aim LED large.
     ''' </summary>
-    Private Sub _localMouseHook_MouseUp(ByVal button As Core.Mouse.MouseKeys) Handles _localMouseHook.MouseUp
+    Private Sub MouseButton(ByVal button As Core.Mouse.MouseKeys, ByVal _down As Boolean)
         Try
             If (button = Core.Mouse.MouseKeys.Left) <> Core.Mouse.IsLeftHanded Then
-                isLeftMousePressed = False
-                kickbackThread.Interrupt()
-                If Not Active Then Exit Sub
-                If _msePUBGUserOptions.LighEffect_ShootTheThrill_Enabled Then CheckLedSkiPosition()
-                If _macros.ReloadDue Then autoReloadThread = mse_core_LiveMacros.Restart(autoReloadThread, AddressOf _macros.AutoReload)
+                isLeftMousePressed = _down
+                If Not Active OrElse ActiveSkiPosition > 3 Then Exit Sub
+                _macros.Fire(_down, kickbackThread, Nothing, autoReloadThread)
+                If Not _down AndAlso _msePUBGUserOptions.LighEffect_ShootTheThrill_Enabled Then CheckLedSkiPosition()
             Else
-                isRightMousePressed = False
-                _macros.Aiming = False
+                isRightMousePressed = _down
+                _macros.Aiming = _down
                 AimChanged()
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    ''' <summary>Aiming starts the sniper-assault quick-scope and lights the aim LED large; ending it stops them.</summary>
     Private Sub AimChanged()
         aimmode_led.Font = New Font(aimmode_led.Font.Name, If(_macros.Aiming, 14, 12))
-        If Not Active OrElse Not _msePUBGUserOptions.SniperAssult_isEnabled Then Exit Sub
-        If _macros.Aiming Then
-            turnThread = mse_core_LiveMacros.Restart(turnThread, AddressOf _macros.QuickScope)
-        Else
-            turnThread.Interrupt()
-        End If
+        If Active Then _macros.Aim(Nothing, turnThread)
     End Sub
 
     ''' <summary>While the compensation runs the Rec LED is lit and the devices flash with the shots.</summary>
@@ -637,25 +492,10 @@ Partial Public Class mse_main_Live_PUBG
                    ._typeMacro = CType(ActiveSkiPosition - 1, mse_submain_Configure_PUBG.Type_Macro_Pubg)})
     End Sub
 
-    ''' <summary>
-    ''' Puts a settings control, in this window's skin, into a dialog beside the window and opens it
-    ''' modally; not while the macros run. The controller stops polling meanwhile.
-    ''' </summary>
+    ''' <summary>Opens a dialog beside the window with a settings control; not while the macros run.</summary>
     Private Sub ShowTuning(ByVal _dialog As mse_anchorTuning_PUBG, ByVal _control As Object)
         Try
-            If Active Then Exit Sub
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StopPolling()
-            For Each _skinned In {_control, CObj(_dialog)}
-                _skinned._mse_BottomLeft_Corner = _mse_BottomLeft_Corner
-                _skinned._mse_BottomRight_Corner = _mse_BottomRight_Corner
-                _skinned._mse_TopLeft_Corner = _mse_TopLeft_Corner
-                _skinned._mse_TopRight_Corner = _mse_TopRight_Corner
-            Next
-            _control._clientuser = _clientuser
-            _control.Visible = True
-            _control.InitClientValues()
-            _dialog.clientuser = _clientuser
-            _dialog.ShowBeside(Me, _control)
+            If Not Active Then _dialog.ShowBeside(Me, _control)
         Catch ex As Exception
         End Try
     End Sub

@@ -109,46 +109,12 @@ Public Class mse_submain_Configure_BF4
     End Sub
 
     ''' <summary>
-    ''' Writes what a macro control shows into the loadout's settings for the primary or secondary
-    ''' weapon: burst value and time; auto-burst pull, timing, stop and smoothness; or aim-mode pull,
-    ''' switch and auto-reload. The live window's tuning dialog uses it too.
-    ''' </summary>
-    Public Shared Sub SaveMacroControl(ByVal _control As Object, ByVal _macro As MseService.mseBF4MacroDto, ByVal _isPrimary As Boolean)
-        Dim _values As New Dictionary(Of String, Object)
-        If TypeOf _control Is mse_control_bursted_macro_BF4 Then
-            With DirectCast(_control, mse_control_bursted_macro_BF4)
-                _values("Normal_BurstValue") = .burst_value.numericValue
-                _values("Normal_BurstTime") = .time_value.numericValue
-            End With
-        ElseIf TypeOf _control Is mse_control_Autoburst1_BF4 Then
-            With DirectCast(_control, mse_control_Autoburst1_BF4)
-                _values("Autoburst1_X") = .x_value.numericValue
-                _values("Autoburst1_Y") = .y_value.numericValue
-                _values("Autoburst1_SmoothLevel") = .smoothlevel_value.numericValue
-                _values("Autoburst1_Up") = .up_value.numericValue
-                _values("Autoburst1_Down") = .down_value.numericValue
-                _values("Autoburst1_Stop") = .stop_value.numericValue
-            End With
-        Else
-            With DirectCast(_control, mse_control_AimMode_macro_BF4)
-                _values("AimMode_X") = .x_value.numericValue
-                _values("AimMode_Y") = .y_value.numericValue
-                _values("AutoReload_value") = .reload_value.numericValue
-                _values("AimMode_isEnabled") = .lbl_AimMode_isenabled_value.Text.ToLower
-            End With
-        End If
-        For Each _value In _values
-            CallByName(_macro, If(_isPrimary, "Primary_", "Secondary_") & _value.Key, CallType.Let, _value.Value)
-        Next
-    End Sub
-
-    ''' <summary>
     ''' The edits for the weapon shown stay in the loadout, and the other weapon is shown.
     ''' </summary>
     Private Sub Mse_control_weaponselector_BF41_WeaponSelected(_selected As mseLabel) Handles Mse_control_weaponselector_BF41.WeaponSelected
         Try
             For Each _control In MacroControls
-                SaveMacroControl(_control, _loadoutmacro, _isPrimary)
+                mse_core_LiveMacros.StoreMacroControl(_control, _loadoutmacro, If(_isPrimary, "Primary_", "Secondary_"))
             Next
             _isPrimary = _selected Is Mse_control_weaponselector_BF41.Primary_Macro
             ShowWeapon()
@@ -169,7 +135,7 @@ Public Class mse_submain_Configure_BF4
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
         Try
             For Each _control In MacroControls
-                SaveMacroControl(_control, _loadoutmacro, _isPrimary)
+                mse_core_LiveMacros.StoreMacroControl(_control, _loadoutmacro, If(_isPrimary, "Primary_", "Secondary_"))
             Next
             Dim ws As New MseService.WebServiceSoapClient
             If ws.UpdatemseBF4Macro(DirectCast(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then

@@ -1,23 +1,18 @@
 ''' <summary>
 ''' BF1's macro page and live window against the service stand-in on the address the program's
-''' configuration names, over the data copy of PUBGTests.Service (its RGB keyboard is a Razer one),
-''' and the shared macro engine's bursted kickback.
+''' configuration names (ServiceFixture), and the shared macro engine's bursted kickback.
 ''' </summary>
 <Collection("The service on the configured address")>
 Public Class BF1Tests
-    Implements IClassFixture(Of PUBGTests.Service)
+    Implements IClassFixture(Of ServiceFixture)
 
-    Public Sub New(service As PUBGTests.Service)
+    Public Sub New(service As ServiceFixture)
     End Sub
-
-    Private Shared Function Login(client As MseService.WebServiceSoapClient) As MseService.mseUserDto
-        Return client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
-    End Function
 
     <Fact>
     Public Sub ABurstSavedOnTheMacroPageComesBackWhenThePageOpensAgain()
         Dim client As New MseService.WebServiceSoapClient
-        Using main As New mse_Main_1024(Login(client))
+        Using main As New mse_Main_1024(Login())
             Dim weapons = client.getmseBF1Weapon(main.clientUser)
             Dim assault = client.getmseBF1Class(main.clientUser)(0)
             ' The macro page of the user's first loadout, with the data the loadout page hands it.
@@ -39,55 +34,25 @@ Public Class BF1Tests
         client.Close()
     End Sub
 
-    ''' <summary>Lets the window's threads and messages run until the condition holds or 3 s pass.</summary>
-    Private Shared Function Eventually(condition As Func(Of Boolean)) As Boolean
-        Dim until As Date = Now.AddSeconds(3)
-        While Not condition() AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return condition()
-    End Function
-
-    Private Shared Function Sent(line As String) As Integer
-        SyncLock Core.InputLog.Sent
-            Return Core.InputLog.Sent.Where(Function(s) s = line).Count
-        End SyncLock
-    End Function
-
     <Fact>
     Public Sub TheLiveWindowSwitchesClassAndLoadoutPullsTheMouseWhileFiringReloadsAndSendsTheControllersKeys()
-        Dim client As New MseService.WebServiceSoapClient
-        Dim user = Login(client)
-        client.Close()
-        With user.mseUserDevices(0)
-            .IdSupportedKeyboard = 2
-            .Keyboard_LightEnabled = True
-            .Controller_isEnabled = True
-        End With
-        Mse.Net.XInputWrapper.XboxController.Polling = True
-        Using live As New mse_main_Live_BF1(user)
+        Using live As New mse_main_Live_BF1(LiveUser())
             live.Show()
-            Dim member = Function(name As String) GetType(mse_main_Live_BF1).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(live)
-            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = member("_localKeyboardHook")
+            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Assert.Equal("Assault", live.Controls("lbl_Class_name").Text)
 
             ' The Medic's class key (F2) shows the class and lights its key on the Razer keyboard.
-            hook.SendKeyDown(Keys.F2)
-            hook.SendKeyUp(Keys.F2)
+            Press(hook, Keys.F2)
             Assert.Equal("Medic", live.Controls("lbl_Class_name").Text)
-            Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(live._mseBF1Profiles(1).Class_Color + 360, 1, 1)
-            Dim key As Corale.Colore.Razer.Keyboard.Key = New mse_core_razer().getRazerKey(Keys.F2)
-            Assert.True(Eventually(Function() Corale.Colore.Core.Keyboard.Instance(key).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(key).B = lit.B))
+            Assert.True(RazerLit(Keys.F2, live._mseBF1Profiles(1).Class_Color))
 
             ' Without one-key start, the loadout's key (F7) starts the macro on its primary weapon.
-            hook.SendKeyDown(Keys.F7)
-            hook.SendKeyUp(Keys.F7)
+            Press(hook, Keys.F7)
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
             Assert.Equal("Assault Rifle", live.Controls("lbl_weapon_name").Text)
 
             ' Firing pulls the mouse 3 pixels down a shot; past 5 shots, letting go reloads (R).
-            Dim mouse As Core.MouseHook = member("_localMouseHook")
+            Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")
             Dim pulled As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 3)
             Dim pulls As Integer = Sent(pulled)
             Dim reloads As Integer = Sent("KeyDown R device")
@@ -98,9 +63,16 @@ Public Class BF1Tests
 
             ' The controller's D-pad left is the first gadget's key (D3).
             Dim gadgets As Integer = Sent("KeyDown D3 device")
-            CType(member("_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(dPadLeft:=True)
+            CType(Member(live, "_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(dPadLeft:=True)
             Assert.Equal(gadgets + 1, Sent("KeyDown D3 device"))
+            mouse.SendButton(Core.Mouse.MouseKeys.Left, True)
         End Using
+
+        ' Closed while firing, the window stops its recoil compensation: the mouse moves no more.
+        Threading.Thread.Sleep(100)
+        Dim moves As Integer = Sent("Move ")
+        Threading.Thread.Sleep(300)
+        Assert.Equal(moves, Sent("Move "))
     End Sub
 
     <Fact>

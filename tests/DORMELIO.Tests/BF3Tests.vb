@@ -1,19 +1,13 @@
 ''' <summary>
 ''' BF3's macro page and live window against the service stand-in on the address the program's
-''' configuration names, over the data copy of PUBGTests.Service (its RGB keyboard is a Razer one).
+''' configuration names (ServiceFixture).
 ''' </summary>
 <Collection("The service on the configured address")>
 Public Class BF3Tests
-    Implements IClassFixture(Of PUBGTests.Service)
+    Implements IClassFixture(Of ServiceFixture)
 
-    Public Sub New(service As PUBGTests.Service)
+    Public Sub New(service As ServiceFixture)
     End Sub
-
-    Private Shared Function Login() As MseService.mseUserDto
-        Dim client As New MseService.WebServiceSoapClient
-        Login = client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
-        client.Close()
-    End Function
 
     ''' <summary>The macro page of the user's favourite loadout (Id 11), as the main window opens it.</summary>
     Private Shared Function OpenMacroPage(main As mse_Main_1024) As mse_submain_Configure_BF3
@@ -51,61 +45,36 @@ Public Class BF3Tests
         Assert.Equal({4, 12, 0, 0}, {macro.Secondary_Autoburst2_X, macro.Secondary_Autoburst2_Stop, macro.Secondary_Autoburst1_X, macro.Primary_Autoburst2_X})
     End Sub
 
-    ''' <summary>Lets the window's threads and messages run until the condition holds or 3 s pass.</summary>
-    Private Shared Function Eventually(condition As Func(Of Boolean)) As Boolean
-        Dim until As Date = Now.AddSeconds(3)
-        While Not condition() AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return condition()
-    End Function
-
     <Fact>
     Public Sub TheLiveWindowSwitchesClassAndLoadoutPullsTheMouseWhileFiringAndSendsTheControllersKeys()
-        Dim user = Login()
-        With user.mseUserDevices(0)
-            .IdSupportedKeyboard = 2
-            .Keyboard_LightEnabled = True
-            .Controller_isEnabled = True
-        End With
-        Mse.Net.XInputWrapper.XboxController.Polling = True
-        Using live As New mse_main_Live_BF3(user)
+        Using live As New mse_main_Live_BF3(LiveUser())
             live.Show()
-            ' The hooks and the controller are WithEvents members the tests cannot name.
-            Dim member = Function(name As String) GetType(mse_main_Live_BF3).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(live)
-            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = member("_localKeyboardHook")
+            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Assert.Equal("Assault", live.Controls("lbl_Class_name").Text)
             Assert.Equal("disabled", live.Controls("lbl_macro_status").Text)
 
             ' The Engineer's class key (F2) shows the class and lights its key on the Razer keyboard.
-            hook.SendKeyDown(Keys.F2)
-            hook.SendKeyUp(Keys.F2)
+            Press(hook, Keys.F2)
             Assert.Equal("Engineer", live.Controls("lbl_Class_name").Text)
-            Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(live._mseBF3Profiles(1).Class_Color + 360, 1, 1)
-            Dim key As Corale.Colore.Razer.Keyboard.Key = New mse_core_razer().getRazerKey(Keys.F2)
-            Assert.True(Eventually(Function() Corale.Colore.Core.Keyboard.Instance(key).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(key).B = lit.B))
+            Assert.True(RazerLit(Keys.F2, live._mseBF3Profiles(1).Class_Color))
 
             ' Its second loadout's key (F8) starts the macro on that loadout's weapon.
-            hook.SendKeyDown(Keys.F8)
-            hook.SendKeyUp(Keys.F8)
+            Press(hook, Keys.F8)
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
             Assert.Equal("Assault Carbine", live.Controls("lbl_weapon_name").Text)
 
             ' The fire button pulls the mouse down by the normal macro's 3 pixels a shot.
-            Dim mouse As Core.MouseHook = member("_localMouseHook")
+            Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")
             Dim pulled As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 3)
+            Dim pulls As Integer = Sent(pulled)
             mouse.SendButton(Core.Mouse.MouseKeys.Left, True)
-            Assert.True(Eventually(Function()
-                                       SyncLock Core.InputLog.Sent
-                                           Return Core.InputLog.Sent.Where(Function(s) s = pulled).Count >= 3
-                                       End SyncLock
-                                   End Function))
+            Assert.True(Eventually(Function() Sent(pulled) - pulls >= 3))
             mouse.SendButton(Core.Mouse.MouseKeys.Left, False)
 
             ' The controller's X is the reload key (R).
-            CType(member("_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(x:=True)
-            Assert.Contains("KeyDown R device", Core.InputLog.Sent)
+            Dim reloads As Integer = Sent("KeyDown R device")
+            CType(Member(live, "_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(x:=True)
+            Assert.True(Sent("KeyDown R device") > reloads)
         End Using
     End Sub
 

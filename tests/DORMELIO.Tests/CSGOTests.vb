@@ -1,28 +1,14 @@
 ''' <summary>
 ''' CSGO: a key saved on the Sub Macros page, and the live window turning the keys, the mouse and
-''' the controller into the macro's input and lights, against the service stand-in hosted in this
-''' process where the program's configuration sends its calls, over a copy of its data.
+''' the controller into the macro's input and lights, against the service stand-in (ServiceFixture).
 ''' </summary>
+<Collection("The service on the configured address")>
 Public Class CSGOTests
-    Implements IDisposable
+    Implements IClassFixture(Of ServiceFixture)
 
-    Private ReadOnly _data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-    Private ReadOnly _host As ServiceModel.ServiceHost
-    Private ReadOnly _user As MseService.mseUserDto
+    Private ReadOnly _user As MseService.mseUserDto = Login()
 
-    Public Sub New()
-        Dim here As String = AppDomain.CurrentDomain.BaseDirectory
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(here, "data"), _data)
-        Dim client As New MseService.WebServiceSoapClient()
-        Dim server As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(here, "MseServer.exe")).GetType("DORMELIO.MseServer.WebService")
-        _host = server.GetMethod("Start").Invoke(Nothing, {client.Endpoint.Address.Uri, _data})
-        _user = client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
-        client.Close()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        _host.Close()
-        IO.Directory.Delete(_data, True)
+    Public Sub New(service As ServiceFixture)
     End Sub
 
     ''' <summary>The Sub Macros page as the main window opens it.</summary>
@@ -47,51 +33,34 @@ Public Class CSGOTests
         Assert.Equal(Keys.J, CObj(again.Controls("Mse_control_Keybinding_extra1").Controls("bunnyhop_key")).key)
     End Sub
 
-    ''' <summary>A field of the window's that the pieces declare Friend (the hooks, the controller).</summary>
-    Private Shared Function Part(live As mse_main_Live_CSGO, name As String) As Object
-        Return GetType(mse_main_Live_CSGO).GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(live)
-    End Function
-
-    Private Shared Function Sent(what As String) As String()
-        SyncLock Core.InputLog.Sent
-            Return Core.InputLog.Sent.Where(Function(s) s.StartsWith(what)).ToArray()
-        End SyncLock
-    End Function
-
     <Fact>
     Public Sub TheLiveWindowTurnsKeysMouseAndControllerIntoTheMacrosInputAndLights()
-        With _user.mseUserDevices(0)
-            .IdSupportedKeyboard = 3
-            .Keyboard_LightEnabled = True
-            .Controller_isEnabled = True
-        End With
-        Mse.Net.XInputWrapper.XboxController.Polling = True
-        Using live As New mse_main_Live_CSGO(_user)
+        Using live As New mse_main_Live_CSGO(LiveUser())
             live.Show()
-            Dim keyboard As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Part(live, "_localKeyboardHook")
-            Dim mouse As Core.MouseHook = Part(live, "_localMouseHook")
+            Dim keyboard As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
+            Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")
 
             ' F2, the class key of the second profile: its class, and its key lit on the Razer keyboard.
             keyboard.SendKeyDown(Keys.F2)
             Assert.Equal("Terrorist 2", live.Controls("lbl_Class_name").Text)
-            Dim hue As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(-133 + 360, 1, 1)
-            Dim key As Corale.Colore.Razer.Keyboard.Key = New mse_core_razer().getRazerKey(Keys.F2)
-            Assert.Equal(CUInt(hue.R * 65536 + hue.G * 256 + hue.B), CUInt(Corale.Colore.Core.Keyboard.Instance(key)))
+            Assert.True(RazerLit(Keys.F2, live._mseCSGOProfiles(1).Class_Color))
 
             ' F7, its first loadout: the macro starts; the fire button held pulls the mouse down by
             ' the loadout's burst (6 pixels over 300 ms, a third of it a shot of 100 ms).
             keyboard.SendKeyDown(Keys.F7)
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
-            Dim at As Point = Cursor.Position
+            Dim pulled As String = "Move " & Cursor.Position.X & "," & (Cursor.Position.Y + 2)
+            Dim pulls As Integer = Sent(pulled)
             mouse.SendButton(Core.Mouse.MouseKeys.Left, True)
             Threading.Thread.Sleep(250)
             mouse.SendButton(Core.Mouse.MouseKeys.Left, False)
-            Assert.Contains("Move " & at.X & "," & (at.Y + 2), Sent("Move"))
+            Assert.True(Sent(pulled) > pulls)
 
             ' The controller's X is the reload key.
-            Dim pad As Mse.Net.XInputWrapper.XboxController = Part(live, "_selectedController")
+            Dim reloads As Integer = Sent("KeyDown R device")
+            Dim pad As Mse.Net.XInputWrapper.XboxController = Member(live, "_selectedController")
             pad.SetState(x:=True)
-            Assert.Contains("KeyDown R device", Sent("KeyDown"))
+            Assert.True(Sent("KeyDown R device") > reloads)
             live.Close()
         End Using
     End Sub

@@ -5,12 +5,12 @@
 ''' </summary>
 <Collection("The service on the configured address")>
 Public Class StartTests
-    Implements IClassFixture(Of PUBGTests.Service), IDisposable
+    Implements IClassFixture(Of ServiceFixture), IDisposable
 
     Private ReadOnly _before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
     Private ReadOnly _login As New mse_Login
 
-    Public Sub New(service As PUBGTests.Service)
+    Public Sub New(service As ServiceFixture)
         _login.Show()
     End Sub
 

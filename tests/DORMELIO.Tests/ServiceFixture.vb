@@ -1,0 +1,96 @@
+''' <summary>
+''' The service stand-in hosted in this process on the address the program's configuration names (its
+''' pages and windows make their own clients), over a copy of its data whose RGB keyboard is a Razer one.
+''' The classes of the collection "The service on the configured address" each start one.
+''' </summary>
+Public Class ServiceFixture
+    Implements IDisposable
+
+    Private ReadOnly _data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly _host As ServiceModel.ServiceHost
+
+    Public Sub New()
+        ' The tests make their windows on their own thread, which runs no message loop: the
+        ' service's answers must not wait for one.
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Dim here As String = AppDomain.CurrentDomain.BaseDirectory
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(here, "data"), _data)
+        Dim keyboards As String = IO.Path.Combine(_data, "ArrayOfMseSupportedKeyboardDto.xml")
+        IO.File.WriteAllText(keyboards, IO.File.ReadAllText(keyboards).Replace("Generic</Keyboard_Manufacturer><Keyboard_Model>RGB", "Razer</Keyboard_Manufacturer><Keyboard_Model>RGB"))
+        Dim config As New Xml.XmlDocument()
+        config.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+        Dim address As New Uri(config.SelectSingleNode("/configuration/system.serviceModel/client/endpoint/@address").Value)
+        Dim server As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(here, "MseServer.exe")).GetType("DORMELIO.MseServer.WebService")
+        _host = server.GetMethod("Start").Invoke(Nothing, {address, _data})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _host.Close()
+        IO.Directory.Delete(_data, True)
+    End Sub
+
+End Class
+
+''' <summary>What the tests of the pages and live windows against the service stand-in share.</summary>
+Public Module ServiceHelpers
+
+    ''' <summary>The demo user, logged in through the program's own client.</summary>
+    Public Function Login() As MseService.mseUserDto
+        Dim client As New MseService.WebServiceSoapClient
+        Login = client.Login(New MseService.mseUserDto With {.UserName = "demo", .Email = "", .UserPassword = "demo1234"})
+        client.Close()
+    End Function
+
+    ''' <summary>
+    ''' The demo user with the Razer RGB keyboard lit and the controller on (the controller stand-in
+    ''' polling), as the live windows' tests start.
+    ''' </summary>
+    Public Function LiveUser() As MseService.mseUserDto
+        LiveUser = Login()
+        With LiveUser.mseUserDevices(0)
+            .IdSupportedKeyboard = 2
+            .Keyboard_LightEnabled = True
+            .Controller_isEnabled = True
+        End With
+        Mse.Net.XInputWrapper.XboxController.Polling = True
+    End Function
+
+    ''' <summary>A key pressed and let go through the global keyboard hook stand-in.</summary>
+    Public Sub Press(hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook, key As Keys)
+        hook.SendKeyDown(key)
+        hook.SendKeyUp(key)
+    End Sub
+
+    ''' <summary>Whether the key comes to show a class's colour (its hue as the profile holds it) on the Razer keyboard stand-in.</summary>
+    Public Function RazerLit(key As Keys, hue As Integer) As Boolean
+        Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(hue + 360, 1, 1)
+        Dim razerKey As Corale.Colore.Razer.Keyboard.Key = New mse_core_razer().getRazerKey(key)
+        Return Eventually(Function() Corale.Colore.Core.Keyboard.Instance(razerKey).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(razerKey).B = lit.B)
+    End Function
+
+    ''' <summary>A WithEvents member of a window that the tests cannot name (the hooks and the controller).</summary>
+    Public Function Member(owner As Object, name As String) As Object
+        Return owner.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(owner)
+    End Function
+
+    ''' <summary>Lets the window's threads and messages run until the condition holds or 3 s pass.</summary>
+    Public Function Eventually(condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(3)
+        Do Until condition() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return condition()
+    End Function
+
+    ''' <summary>
+    ''' How many of the input stand-in's records so far begin with this text ("KeyDown R device",
+    ''' "Move "); the log is shared by every test, so a test counts from what it read at its start.
+    ''' </summary>
+    Public Function Sent(text As String) As Integer
+        SyncLock Core.InputLog.Sent
+            Return Core.InputLog.Sent.Where(Function(s) s.StartsWith(text)).Count
+        End SyncLock
+    End Function
+
+End Module
