@@ -10,6 +10,9 @@ Namespace Mse_LocalDB.AudioProvider
 
         ' looping repeats the sound until a later one is over; wait returns once it has played.
         Public Sub PlayResource(name As String, Optional looping As Boolean = False, Optional wait As Boolean = False)
+            ' Under Unix the player plays through ALSA; with no sound device (no /dev/snd) Mono's
+            ' player never ends a sound and its thread spins, so none is started.
+            If Environment.OSVersion.Platform = PlatformID.Unix AndAlso Not Directory.Exists("/dev/snd") Then Return
             Dim wave = GetType(Sound).Assembly.GetManifestResourceStream(name & ".wav")
             Dim length = Milliseconds(wave)
             Dim player As New Media.SoundPlayer(wave)
@@ -29,9 +32,8 @@ Namespace Mse_LocalDB.AudioProvider
             End Try
         End Sub
 
-        ' Mono's player, finding no sound device, never ends a sound (its thread keeps spinning), so
-        ' the players are stopped once the latest sound is over. An earlier one is not stopped on its
-        ' own: on Windows that would also cut the sound playing now.
+        ' The players are stopped and let go once the latest sound is over. An earlier one is not
+        ' stopped on its own: on Windows that would also cut the sound playing now.
         Private Sub StopIfLatest(player As Media.SoundPlayer)
             SyncLock _players
                 If _players.Last IsNot player Then Return

@@ -111,7 +111,7 @@ Public Class LocalDBTests
         Assert.True(title.All(Function(c) c = "a"c OrElse c = "b"c))
     End Sub
 
-    ' Every sound the program names is in the library; with no sound device it plays silently.
+    ' Every sound the program names is in the library, and playing it (or, with no sound device, not) stops nothing.
     <Fact>
     Public Sub EverySoundTheProgramNamesIsThereAndPlays()
         For Each name In {"hover", "click", "LiveStartLOW", "LiveShutdownLOW", "MenuHighlightFXLOW", "ArrowClickFXLow", "MainFXLOW"}
