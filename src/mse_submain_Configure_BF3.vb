@@ -155,25 +155,10 @@ Public Class mse_submain_Configure_BF3
 
     ''' <summary>
     ''' Writes what a macro-mode control shows into the loadout, for the primary or secondary
-    ''' weapon: each picker into the setting of its mode (bursted and normal: Normal_BurstValue and
-    ''' Normal_BurstTime; auto-burst 1 or 2: X, Y, SmoothLevel, Up, Down, Stop; aim: AimMode_X,
-    ''' AimMode_Y, AutoReload_value and whether aim mode is on).
+    ''' weapon (mse_core_LiveMacros.StoreMacroControl).
     ''' </summary>
     Public Shared Sub SaveMacroControl(ByVal _control As Control, ByVal _macro As MseService.mseBF3MacroDto, ByVal _isPrimary As Boolean)
-        Dim _slot As String = If(_isPrimary, "Primary_", "Secondary_")
-        Dim _fields As Dictionary(Of String, String)
-        If TypeOf _control Is mse_control_bursted_macro_BF3 Then
-            _fields = New Dictionary(Of String, String) From {{"burst_value", "Normal_BurstValue"}, {"time_value", "Normal_BurstTime"}}
-        ElseIf TypeOf _control Is mse_control_AimMode_macro_BF3 Then
-            _fields = New Dictionary(Of String, String) From {{"x_value", "AimMode_X"}, {"y_value", "AimMode_Y"}, {"reload_value", "AutoReload_value"}}
-            CallByName(_macro, _slot & "AimMode_isEnabled", CallType.Let, CBool(_control.Controls("lbl_AimMode_isenabled_value").Text))
-        Else
-            Dim _mode As String = If(TypeOf _control Is mse_control_Autoburst2_BF3, "Autoburst2_", "Autoburst1_")
-            _fields = {"x_value", "y_value", "smoothlevel_value", "up_value", "down_value", "stop_value"}.ToDictionary(Function(n) n, Function(n) _mode & n.Replace("_value", ""))
-        End If
-        For Each _field In _fields
-            CallByName(_macro, _slot & _field.Value, CallType.Let, CType(_control.Controls(_field.Key), mse_small_numeric_Horizontal).numericValue)
-        Next
+        mse_core_LiveMacros.StoreMacroControl(_control, _macro, If(_isPrimary, "Primary_", "Secondary_"))
     End Sub
 
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click

@@ -17,7 +17,7 @@ Public Class BF1Tests
             Dim assault = client.getmseBF1Class(main.clientUser)(0)
             ' The macro page of the user's first loadout, with the data the loadout page hands it.
             Dim open = Function()
-                           Dim page As New mse_submain_Configure_BF1 With {._loadoutmacro = client.getmseBF1Macro(main.clientUser)(0), ._mseBF1Weapons = weapons, ._selectedclass = assault}
+                           Dim page As New mse_submain_Configure_BF1 With {._loadoutmacro = client.getmseBF1Macro(main.clientUser)(0), ._weapons = weapons, ._selectedclass = assault}
                            main.Controls.Add(page)
                            page.EndMainAnimation()
                            Return page

@@ -12,7 +12,7 @@ Public Class BF4Tests
     ''' <summary>The macro page of the user's first loadout, with the data the loadout page hands it.</summary>
     Private Shared Function OpenMacroPage(main As mse_Main_1024) As mse_submain_Configure_BF4
         Dim client As New MseService.WebServiceSoapClient
-        Dim page As New mse_submain_Configure_BF4 With {._loadoutmacro = client.getmseBF4Macro(main.clientUser)(0), ._mseBF4Weapons = client.getmseBF4Weapon(main.clientUser),
+        Dim page As New mse_submain_Configure_BF4 With {._loadoutmacro = client.getmseBF4Macro(main.clientUser)(0), ._weapons = client.getmseBF4Weapon(main.clientUser),
                                                        ._selectedclass = client.getmseBF4Class(main.clientUser)(0)}
         client.Close()
         main.Controls.Add(page)
