@@ -214,7 +214,6 @@ Namespace Mse_LocalDB
         golive
         MSE
         Disabled
-        Logo_RENVOBEX_Mini
     End Enum
 
     Public Enum mse_Logo_LCD

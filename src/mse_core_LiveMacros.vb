@@ -184,6 +184,13 @@ Public Class mse_core_LiveMacros
         Return t
     End Function
 
+    ''' <summary>Waits for the light threads still running (the start's key-by-key lighting), so a later write is not painted over.</summary>
+    Public Shared Sub WaitLights(ParamArray threads() As Threading.Thread)
+        For Each t As Threading.Thread In threads
+            If t IsNot Nothing AndAlso t.IsAlive Then t.Join()
+        Next
+    End Sub
+
     ''' <summary>
     ''' When a live window goes: the key window it owns closes and its light and macro threads are
     ''' interrupted, so nothing reaches the devices any more.

@@ -116,6 +116,7 @@ Partial Public Class mse_main_Live_BF3
         If Active Then DisableMacroKey()
         _oldProfile = _selectedprofile
         SelectProfile(_profile, Nothing)
+        WaitLights()
         DisableClassKey(_oldProfile)
         enableClassKey(_selectedprofile)
         If _modeKeyboard = ModeDevice.Logitech Then
@@ -149,8 +150,7 @@ Partial Public Class mse_main_Live_BF3
     ''' Waits for the light threads, so that the next one does not cut them short.
     ''' </summary>
     Private Sub WaitLights()
-        If tRazer.IsAlive Then tRazer.Join()
-        If tLogitech.IsAlive Then tLogitech.Join()
+        mse_core_LiveMacros.WaitLights(tRazer, tLogitech)
     End Sub
 
     Private Sub ShowLoadoutKey()

@@ -208,6 +208,7 @@ Partial Public Class mse_main_Live_BF4
         If Active Then DisableMacroKey()
         _oldProfile = _selectedprofile
         SelectProfile(_profile, Nothing)
+        mse_core_LiveMacros.WaitLights(tRazer, tLogitech)
         DisableClassKey(_oldProfile)
         enableClassKey(_selectedprofile)
     End Sub

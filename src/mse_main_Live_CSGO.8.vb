@@ -158,6 +158,7 @@ Partial Public Class mse_main_Live_CSGO
         If Active Then DisableMacroKey()
         _oldProfile = _selectedprofile
         SelectProfile(_profile)
+        mse_core_LiveMacros.WaitLights(tRazer, tLogitech)
         DisableClassKey(_oldProfile)
         enableClassKey(_selectedprofile)
     End Sub

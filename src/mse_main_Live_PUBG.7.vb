@@ -265,6 +265,7 @@ Partial Public Class mse_main_Live_PUBG
     Private Sub ChangeClass(ByVal _profile As MseService.msePUBGProfileDto)
         If Active Then DisableMacroKey()
         SelectClass(_profile)
+        mse_core_LiveMacros.WaitLights(tRazer, tLogitech)
         DisableClassKey(_oldProfile)
         enableClassKey(_selectedprofile)
         If _modeKeyboard = ModeDevice.Logitech Then LightThreadEnableClassKey()
