@@ -37,7 +37,7 @@ Public Class BF1Tests
     <Fact>
     Public Sub TheLiveWindowSwitchesClassAndLoadoutPullsTheMouseWhileFiringReloadsAndSendsTheControllersKeys()
         Using live As New mse_main_Live_BF1(LiveUser())
-            live.Show()
+            ShowLive(live)
             Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Assert.Equal("Assault", live.Controls("lbl_Class_name").Text)
 

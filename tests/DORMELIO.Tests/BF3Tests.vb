@@ -48,7 +48,7 @@ Public Class BF3Tests
     <Fact>
     Public Sub TheLiveWindowSwitchesClassAndLoadoutPullsTheMouseWhileFiringAndSendsTheControllersKeys()
         Using live As New mse_main_Live_BF3(LiveUser())
-            live.Show()
+            ShowLive(live)
             Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Assert.Equal("Assault", live.Controls("lbl_Class_name").Text)
             Assert.Equal("disabled", live.Controls("lbl_macro_status").Text)

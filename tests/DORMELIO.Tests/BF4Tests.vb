@@ -45,7 +45,7 @@ Public Class BF4Tests
     <Fact>
     Public Sub TheLiveWindowFollowsTheClassAndLoadoutKeysAndTurnsFireAndControllerIntoInput()
         Using live As New mse_main_Live_BF4(LiveUser())
-            live.Show()
+            ShowLive(live)
             Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Dim bindings = live._mseBF4KeyBinding
 

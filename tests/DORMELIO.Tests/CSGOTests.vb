@@ -36,7 +36,7 @@ Public Class CSGOTests
     <Fact>
     Public Sub TheLiveWindowTurnsKeysMouseAndControllerIntoTheMacrosInputAndLights()
         Using live As New mse_main_Live_CSGO(LiveUser())
-            live.Show()
+            ShowLive(live)
             Dim keyboard As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
             Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")
 

@@ -29,7 +29,7 @@ Public Class PUBGTests
     <Fact>
     Public Sub TheLiveWindowLightsTheClassKeyFiresTheKickbackAndSendsTheControllersKeys()
         Using live As New mse_main_Live_PUBG(LiveUser())
-            live.Show()
+            ShowLive(live)
             Dim status As Control = live.Controls("lbl_macro_status")
             Assert.True(Eventually(Function() status.Text = "disabled"))
             Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")

@@ -55,6 +55,15 @@ Public Module ServiceHelpers
         Mse.Net.XInputWrapper.XboxController.Polling = True
     End Function
 
+    ''' <summary>The live window shown, once the key-by-key lighting of its start is over (a key set before then may be painted over).</summary>
+    Public Sub ShowLive(live As Form)
+        live.Show()
+        For Each name In {"tRazer", "tLogitech"}
+            Dim lights As Threading.Thread = live.GetType().GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(live)
+            If lights IsNot Nothing AndAlso lights.IsAlive Then lights.Join(5000)
+        Next
+    End Sub
+
     ''' <summary>A key pressed and let go through the global keyboard hook stand-in.</summary>
     Public Sub Press(hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook, key As Keys)
         hook.SendKeyDown(key)
