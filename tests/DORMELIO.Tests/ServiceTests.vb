@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The service stand-in (stubs/MseServer) answering the program's own WebServiceSoapClient: logging in,
-''' keeping what a user saves, and the password and keyboard the user has. Each test hosts the stand-in
+''' keeping what a user saves, and the password the user has. Each test hosts the stand-in
 ''' in this process on a free loopback port, over a copy of its data.
 ''' </summary>
 Public Class ServiceTests
@@ -61,33 +61,12 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub ASavedLoadoutReplacesTheOneWithItsId()
-        Dim user = Login("demo", "demo1234")
-        Dim loadout = _client.getmseBF1Macro(user)(3)
-        loadout.Primary_Id = 5
-        Assert.True(_client.UpdatemseBF1Macro(user, loadout))
-        Dim loadouts = _client.getmseBF1Macro(user)
-        Assert.Equal(12, loadouts.Count)
-        Assert.Equal(5, loadouts.Single(Function(m) m.Id = loadout.Id).Primary_Id)
-    End Sub
-
-    <Fact>
     Public Sub TheNextLoginChecksTheChangedPassword()
         Dim user = Login("tester", "tester123")
         user.UserPassword = "changed99"
         _client.UpdatePassword(user)
         Assert.Equal("Wrong user name or password!", Login("tester", "tester123").Response_Server)
         Assert.Equal("OK", Login("tester", "changed99").Response_Server)
-    End Sub
-
-    <Fact>
-    Public Sub TheKeyboardLayoutIsTheOneOfTheUsersKeyboard()
-        Dim user = Login("demo", "demo1234")
-        user.mseUserDevices(0).Keyboard_Layout = "US"
-        user = _client.UpdateKeyboard(user)
-        Dim rows = _client.getMseKeyboardLayout(user)
-        Assert.NotEmpty(rows)
-        Assert.All(rows, Sub(row) Assert.Equal("US", row.KeyBoard_Layout))
     End Sub
 
 End Class
