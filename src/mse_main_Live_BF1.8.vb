@@ -12,7 +12,6 @@ Partial Public Class mse_main_Live_BF1
     Public _mseSupportedKeyboards As MseService.ArrayOfMseSupportedKeyboardDto
     Public _mseSupportedMice As MseService.ArrayOfMseSupportedMouseDto
     Public _mseSupportedPads As MseService.ArrayOfMseSupportedPadDto
-    Public _mseSupportedControllers As MseService.ArrayOfMseSupportedControllerDto
 
     ''' <summary>
     ''' The window's skin, drawn by OnPaint in this order. ApplyColor rebuilds the lights and the
@@ -149,7 +148,6 @@ Partial Public Class mse_main_Live_BF1
             _mseSupportedKeyboards = client.getMseSupportedKeyboards(_clientuser)
             _mseSupportedMice = client.getMseSupportedMice(_clientuser)
             _mseSupportedPads = client.getMseSupportedPads(_clientuser)
-            _mseSupportedControllers = client.getMseSupportedControllers(_clientuser)
             client.Close()
         Catch ex As Exception
 
