@@ -159,13 +159,15 @@ Public Class mse_core_LiveMacros
         End Get
     End Property
 
-    Private Shared ReadOnly Property FireButton As Core.Mouse.MouseKeys
+    ''' <summary>The mouse button that fires: the left one, the right one for the left-handed.</summary>
+    Public Shared ReadOnly Property FireButton As Core.Mouse.MouseKeys
         Get
             Return If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Right, Core.Mouse.MouseKeys.Left)
         End Get
     End Property
 
-    Private Shared ReadOnly Property AimButton As Core.Mouse.MouseKeys
+    ''' <summary>The mouse button that aims: the other one.</summary>
+    Public Shared ReadOnly Property AimButton As Core.Mouse.MouseKeys
         Get
             Return If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Left, Core.Mouse.MouseKeys.Right)
         End Get

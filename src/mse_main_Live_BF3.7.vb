@@ -146,8 +146,8 @@ Partial Public Class mse_main_Live_BF3
                 If _selectedprofile.Class_SKI And (ActiveSkiPosition = 1 Or ActiveSkiPosition = 2) Then
                     SendKey(If(ActiveSkiPosition = 1, _mseBF3KeyBinding.Secondary_Key, _mseBF3KeyBinding.Primary_Key), .IsYPressed)
                 End If
-                SendButton(If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Right, Core.Mouse.MouseKeys.Left), .RightTrigger > 0)
-                SendButton(If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Left, Core.Mouse.MouseKeys.Right), .LeftTrigger > 0)
+                SendButton(mse_core_LiveMacros.FireButton, .RightTrigger > 0)
+                SendButton(mse_core_LiveMacros.AimButton, .LeftTrigger > 0)
                 SendKey(_mseBF3KeyBinding.GadgetOne_Key, .IsDPadLeftPressed)
                 SendKey(_mseBF3KeyBinding.GadgetTwo_Key, .IsDPadRightPressed)
                 SendKey(_mseBF3AutoSpotMacro.AutoSpot_Key, .IsRightShoulderPressed)

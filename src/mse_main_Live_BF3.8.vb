@@ -429,8 +429,8 @@ Partial Public Class mse_main_Live_BF3
     ''' </summary>
     Private Sub MousethreadEscapeUP()
         Try
-            If isLeftMousePressed Then SendButton(If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Right, Core.Mouse.MouseKeys.Left), False)
-            If isRightMousePressed Then SendButton(If(Core.Mouse.IsLeftHanded, Core.Mouse.MouseKeys.Left, Core.Mouse.MouseKeys.Right), False)
+            If isLeftMousePressed Then SendButton(mse_core_LiveMacros.FireButton, False)
+            If isRightMousePressed Then SendButton(mse_core_LiveMacros.AimButton, False)
         Catch ex As Exception
 
         End Try

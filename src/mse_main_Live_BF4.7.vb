@@ -367,7 +367,7 @@ Partial Public Class mse_main_Live_BF4
                     ActiveSkiPosition = _macros.SlotOf(e.KeyCode)
                     CheckActivePosition()
                 ElseIf mse_core_LiveMacros.Trigger(_mseBF4UserOptions, "Keyboard_FireButton", e.KeyCode) Then
-                    Mouse.ButtonDown(FireMouseButton, Mouse.OriginEvents.device)
+                    Mouse.ButtonDown(mse_core_LiveMacros.FireButton, Mouse.OriginEvents.device)
                     FireButton(True)
                 Else
                     _macros.SubMacroKey(e.KeyCode, reviveThread, turnThread, Nothing)
@@ -384,7 +384,7 @@ Partial Public Class mse_main_Live_BF4
             If _macros.AimKey(e.KeyCode, False) Then
                 AimChanged()
             ElseIf mse_core_LiveMacros.Trigger(_mseBF4UserOptions, "Keyboard_FireButton", e.KeyCode) Then
-                Mouse.ButtonUp(FireMouseButton, Mouse.OriginEvents.device)
+                Mouse.ButtonUp(mse_core_LiveMacros.FireButton, Mouse.OriginEvents.device)
                 FireButton(False)
             End If
         Catch ex As Exception
@@ -392,20 +392,11 @@ Partial Public Class mse_main_Live_BF4
     End Sub
 
     ''' <summary>
-    ''' The fire button of the mouse: the left one, the right one for the left-handed.
-    ''' </summary>
-    Private ReadOnly Property FireMouseButton As Mouse.MouseKeys
-        Get
-            Return If(Mouse.IsLeftHanded, Mouse.MouseKeys.Right, Mouse.MouseKeys.Left)
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' The fire button fires, the other one aims.
+    ''' The fire button (the left one, the right one for the left-handed) fires, the other one aims.
     ''' </summary>
     Private Sub _localMouseHook_MouseDown(ByVal button As Mouse.MouseKeys) Handles _localMouseHook.MouseDown
         Try
-            If button = FireMouseButton Then
+            If button = mse_core_LiveMacros.FireButton Then
                 FireButton(True)
             Else
                 isRightMousePressed = True
@@ -418,7 +409,7 @@ Partial Public Class mse_main_Live_BF4
 
     Private Sub _localMouseHook_MouseUp(ByVal button As Mouse.MouseKeys) Handles _localMouseHook.MouseUp
         Try
-            If button = FireMouseButton Then
+            If button = mse_core_LiveMacros.FireButton Then
                 FireButton(False)
             Else
                 isRightMousePressed = False
@@ -453,8 +444,8 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub MousethreadEscapeUP()
         Try
-            If isLeftMousePressed Then Mouse.ButtonUp(If(Mouse.IsLeftHanded, Mouse.MouseKeys.Right, Mouse.MouseKeys.Left), Mouse.OriginEvents.device)
-            If isRightMousePressed Then Mouse.ButtonUp(If(Mouse.IsLeftHanded, Mouse.MouseKeys.Left, Mouse.MouseKeys.Right), Mouse.OriginEvents.device)
+            If isLeftMousePressed Then Mouse.ButtonUp(mse_core_LiveMacros.FireButton, Mouse.OriginEvents.device)
+            If isRightMousePressed Then Mouse.ButtonUp(mse_core_LiveMacros.AimButton, Mouse.OriginEvents.device)
         Catch ex As Exception
         End Try
     End Sub
