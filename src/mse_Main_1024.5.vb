@@ -408,9 +408,10 @@ Partial Public Class mse_Main_1024
     End Sub
 
     ''' <summary>
-    ''' Opens the game's Live window for the user under a random title and closes this one.
+    ''' Opens the game's Live window for the user under a random title and closes this one; the
+    ''' games page and the configure menus' Go Live! start it.
     ''' </summary>
-    Private Sub mse_StartLive(ByVal _game As MseService.mseGameDto)
+    Friend Sub mse_StartLive(ByVal _game As MseService.mseGameDto)
         Try
             Dim frm As Object = Nothing
             Select Case _game.GameNameShort.ToUpper

@@ -3,8 +3,4 @@
 ''' </summary>
 Public Class mse_main_menuConfigureGame_BF1
     Inherits mse_main_menuConfigureGame
-
-    Public Sub New()
-        MyBase.New(Function(user) New mse_main_Live_BF1(user))
-    End Sub
 End Class

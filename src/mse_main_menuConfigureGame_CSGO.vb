@@ -3,8 +3,4 @@
 ''' </summary>
 Public Class mse_main_menuConfigureGame_CSGO
     Inherits mse_main_menuConfigureGame
-
-    Public Sub New()
-        MyBase.New(Function(user) New mse_main_Live_CSGO(user))
-    End Sub
 End Class
