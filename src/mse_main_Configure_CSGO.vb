@@ -747,13 +747,13 @@ Public Class mse_main_Configure_CSGO
     End Sub
 
     ''' <summary>
-    ''' Adds the keys to the keyboard in that order; the Sub Macros page and the live window's key
-    ''' window show the same keys.
+    ''' Hands the keys in that order to _target.AddHighLightedKey: the keyboard here and in the live
+    ''' window's key window, and the Sub Macros page.
     ''' </summary>
-    Public Shared Sub AddHighLightedKeys(ByVal _keyboard As mse_control_Keyboard, ByVal _mseCSGOProfiles As MseService.ArrayOfMseCSGOProfileDto, ByVal _loadoutmacros As Object,
+    Public Shared Sub AddHighLightedKeys(ByVal _target As Object, ByVal _mseCSGOProfiles As MseService.ArrayOfMseCSGOProfileDto, ByVal _loadoutmacros As Object,
                                          ByVal _mseCSGOKeyBinding As MseService.mseCSGOKeyBindingDto, ByVal _mseCSGOUserOptions As MseService.mseCSGOUserOptionDto,
                                          ByVal _mseCSGOBunnyhopMacro As MseService.mseCSGOBunnyHopDto, ByVal _mseCSGOTurnMacro As MseService.mseCSGOTurnMacroDto)
-        With _keyboard
+        With _target
                 Dim _tKey As mseKeyboard_Key
                 ' Every profile is included, not only the selected one, and each class key is
                 ' tagged with the loadout category.

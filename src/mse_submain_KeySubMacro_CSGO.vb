@@ -78,13 +78,8 @@ Public Class mse_submain_KeySubMacro_CSGO
             _mseCSGOTurnMacro = ws.getmseCSGOTurnMacro(clientUser)
             ws.Close()
 
-            ' The keyboard control places each key on the user's layout; it is not shown.
-            Using _keyboard As New mse_control_Keyboard
-                _keyboard._clientUser = clientUser
-                _keyboard.InitClientValues()
-                mse_main_Configure_CSGO.AddHighLightedKeys(_keyboard, _mseCSGOProfiles, _mseCSGOMacros, _mseCSGOKeyBinding, _mseCSGOUserOptions, _mseCSGOBunnyHopMacro, _mseCSGOTurnMacro)
-                _HighLightedKey = _keyboard.HighLightedKey
-            End Using
+            _HighLightedKey = New List(Of mseKeyboard_Key)
+            mse_main_Configure_CSGO.AddHighLightedKeys(Me, _mseCSGOProfiles, _mseCSGOMacros, _mseCSGOKeyBinding, _mseCSGOUserOptions, _mseCSGOBunnyHopMacro, _mseCSGOTurnMacro)
 
             For Each _panel In Panels
                 For Each _label In CType(_panel, Control).Controls.OfType(Of mse_control_keylabel)
@@ -98,6 +93,14 @@ Public Class mse_submain_KeySubMacro_CSGO
         Finally
             _loading = False
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A bound key, as mse_main_Configure_CSGO.AddHighLightedKeys hands it; the capture keyboard a
+    ''' key label opens places it on the user's layout.
+    ''' </summary>
+    Public Sub AddHighLightedKey(ByVal _key As mseKeyboard_Key)
+        _HighLightedKey.Add(_key)
     End Sub
 
     ''' <summary>
