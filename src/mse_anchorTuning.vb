@@ -71,7 +71,7 @@ Public Class mse_anchorTuning
     End Property
 
     ''' <summary>
-    ''' Puts a settings control, in the owner's skin and for its user, in the dialog, centred at the
+    ''' Puts a settings control, in the owner's skin (corners and arrows) and for its user, in the dialog, centred at the
     ''' top, and opens modally above the owner (a live window) when there is room, else at its left,
     ''' else at its right, collapsed on the axis it unrolls along. The controller stops polling
     ''' meanwhile.
@@ -86,6 +86,7 @@ Public Class mse_anchorTuning
             _skinned._mse_TopLeft_Corner = live._mse_TopLeft_Corner
             _skinned._mse_TopRight_Corner = live._mse_TopRight_Corner
         Next
+        mse_core_LiveWindow.SetArrows(Me, _owner)
         _control._clientuser = clientuser
         _control.InitClientValues()
         _control.Location = New Point((_maxSizeWidth - _control.Width) \ 2 + 10, 20)

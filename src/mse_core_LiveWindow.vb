@@ -81,7 +81,7 @@ Public NotInheritable Class mse_core_LiveWindow
     ''' whose dialogs have them, the arrows.
     ''' </summary>
     Public Shared Sub SetSkinImages(window As mse_interface_common_form, background As mse_BackGround, Optional arrows As Boolean = True)
-        Dim skin As mse_SkinProvider = If(window.mse_skin_type = mse_Type_Skin.custom, New mse_SkinProvider(window.mse_skin_Custom), New mse_SkinProvider(window.mse_skin_subscription))
+        Dim skin As mse_SkinProvider = SkinOf(window)
         SetImage(window, "_mse_skin_main_BackGround", skin.GetBackGround(background))
         For Each side In Sides
             SetImage(window, "_mse_skin_main_Metal" & side.Key, skin.GetSkinMetal(side.Value))
@@ -96,14 +96,27 @@ Public NotInheritable Class mse_core_LiveWindow
             SetImage(window, "_mse_" & corner.Name & "_Corner", image)
             SetImage(window, "_mse_skin_main_" & corner.Part & "SCorner", skin.GetCornerShadow(corner.Shadow))
         Next
-        If arrows Then
-            For Each side In {(Name:="Top", Side:=mse_Orientation.Top), (Name:="Bottom", Side:=mse_Orientation.Bottom),
-                              (Name:="Left", Side:=mse_Orientation.Left), (Name:="Right", Side:=mse_Orientation.Right)}
-                SetImage(window, "_mse_common_arrow" & side.Name, skin.GetSkinArrow(side.Side))
-                SetImage(window, "_mse_common_arrowShadow" & side.Name, skin.GetShadowArrow(side.Side))
-                SetImage(window, "_mse_common_arrowLight" & side.Name, skin.GetLightArrow(side.Side, window.mse_light_color))
-            Next
-        End If
+        skin.Dispose()
+        If arrows Then SetArrows(window, window)
+    End Sub
+
+    ''' <summary>The provider of the window's skin: its custom tile or its preset.</summary>
+    Private Shared Function SkinOf(window As mse_interface_common_form) As mse_SkinProvider
+        Return If(window.mse_skin_type = mse_Type_Skin.custom, New mse_SkinProvider(window.mse_skin_Custom), New mse_SkinProvider(window.mse_skin_subscription))
+    End Function
+
+    ''' <summary>
+    ''' The arrows of the window's skin and light colour on target (the window, or a dialog whose
+    ''' numeric controls read them from their form).
+    ''' </summary>
+    Public Shared Sub SetArrows(target As Object, window As mse_interface_common_form)
+        Dim skin As mse_SkinProvider = SkinOf(window)
+        For Each side In {(Name:="Top", Side:=mse_Orientation.Top), (Name:="Bottom", Side:=mse_Orientation.Bottom),
+                          (Name:="Left", Side:=mse_Orientation.Left), (Name:="Right", Side:=mse_Orientation.Right)}
+            SetImage(target, "_mse_common_arrow" & side.Name, skin.GetSkinArrow(side.Side))
+            SetImage(target, "_mse_common_arrowShadow" & side.Name, skin.GetShadowArrow(side.Side))
+            SetImage(target, "_mse_common_arrowLight" & side.Name, skin.GetLightArrow(side.Side, window.mse_light_color))
+        Next
         skin.Dispose()
     End Sub
 
