@@ -431,9 +431,9 @@ Partial Public Class mse_main_Live_PUBG
             g.DrawImage(_mse_skin_main_LightR, Me.Width - Me._mse_skin_main_LightR.Width, (Me.Height - Me._mse_skin_main_LightR.Height) \ 2, _mse_skin_main_LightR.Width, _mse_skin_main_LightR.Height)
             g.DrawImage(_mse_skin_main_LightL, 0, (Me.Height - Me._mse_skin_main_LightL.Height) \ 2, _mse_skin_main_LightL.Width, _mse_skin_main_LightL.Height)
 
-            If _mse_skin_tuning IsNot Nothing Then g.DrawImage(_mse_skin_tuning, 132, 42, _mse_skin_tuning.Width, _mse_skin_tuning.Height)
+            g.DrawImage(_mse_skin_tuning, 132, 42, _mse_skin_tuning.Width, _mse_skin_tuning.Height)
 
-            If _mse_skin_debug IsNot Nothing Then g.DrawImage(_mse_skin_debug, 238, 85, _mse_skin_debug.Width, _mse_skin_debug.Height)
+            g.DrawImage(_mse_skin_debug, 238, 85, _mse_skin_debug.Width, _mse_skin_debug.Height)
 
             ' Each device shadow is drawn only when present and goes under its device picture at
             ' the same position. The device pictures themselves are drawn without a check, so if

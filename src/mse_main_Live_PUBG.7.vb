@@ -168,6 +168,10 @@ Partial Public Class mse_main_Live_PUBG
                                            mse_core_logitech_LCD, _localActiveLCD, _localLCDTYPE, _mse_skin_keyboard, _mse_skin_mouse, _mse_skin_pad)
             If _mse_skin_keyboard IsNot Nothing Then rect_keyb.Size = _mse_skin_keyboard.Size
             mse_core_LiveWindow.SetSkinImages(Me, mse_BackGround.MainBackGround)
+            Dim Provider As New mse_SkinProvider
+            _mse_skin_tuning = Provider.GetBackGround(mse_BackGround.MacroControl)
+            _mse_skin_debug = Provider.GetBackGround(mse_BackGround.debug)
+            Provider.Dispose()
             ActiveSkiPosition = 1
             OldSkiPosition = 1
             SelectClass(_msePUBGProfiles(0))
