@@ -25,7 +25,7 @@ Public Class BF1Tests
             Dim burst = Function(page As Control) CType(page.Controls("Mse_control_bursted_macro_BF11").Controls("burst_value"), mse_small_numeric_Horizontal)
             Dim first = open()
             burst(first).numericValue = 7
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(first.Controls("button_save"), {EventArgs.Empty})
+            Click(first.Controls("button_save"))
 
             Dim again = open()
             Assert.Equal(7, again._loadoutmacro.Primary_Normal_BurstValue)

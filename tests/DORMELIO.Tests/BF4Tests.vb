@@ -20,10 +20,6 @@ Public Class BF4Tests
         Return page
     End Function
 
-    Private Shared Sub Click(target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub BurstsEditedForBothWeaponsAreSavedTogetherAndComeBack()
         Using main As New mse_Main_1024(Login())

@@ -31,7 +31,7 @@ Public Class PagesTests
             If TypeOf target Is mse_skin_select Then
                 GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
             Else
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+                ServiceHelpers.Click(target)
             End If
         Next
     End Sub

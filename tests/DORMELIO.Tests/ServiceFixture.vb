@@ -77,6 +77,11 @@ Public Module ServiceHelpers
         Return Eventually(Function() Corale.Colore.Core.Keyboard.Instance(razerKey).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(razerKey).B = lit.B)
     End Function
 
+    ''' <summary>The user clicking the control.</summary>
+    Public Sub Click(target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>A WithEvents member of a window that the tests cannot name (the hooks and the controller).</summary>
     Public Function Member(owner As Object, name As String) As Object
         Return owner.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(owner)
