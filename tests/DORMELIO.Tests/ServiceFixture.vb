@@ -13,15 +13,13 @@ Public Class ServiceFixture
         ' The tests make their windows on their own thread, which runs no message loop: the
         ' service's answers must not wait for one.
         WindowsFormsSynchronizationContext.AutoInstall = False
-        Dim here As String = AppDomain.CurrentDomain.BaseDirectory
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(here, "data"), _data)
+        CopyData(_data)
         Dim keyboards As String = IO.Path.Combine(_data, "ArrayOfMseSupportedKeyboardDto.xml")
         IO.File.WriteAllText(keyboards, IO.File.ReadAllText(keyboards).Replace("Generic</Keyboard_Manufacturer><Keyboard_Model>RGB", "Razer</Keyboard_Manufacturer><Keyboard_Model>RGB"))
         Dim config As New Xml.XmlDocument()
         config.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
         Dim address As New Uri(config.SelectSingleNode("/configuration/system.serviceModel/client/endpoint/@address").Value)
-        Dim server As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(here, "MseServer.exe")).GetType("DORMELIO.MseServer.WebService")
-        _host = server.GetMethod("Start").Invoke(Nothing, {address, _data})
+        _host = HostService(address, _data)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -31,8 +29,23 @@ Public Class ServiceFixture
 
 End Class
 
-''' <summary>What the tests of the pages and live windows against the service stand-in share.</summary>
+''' <summary>What the tests against the service stand-in share.</summary>
 Public Module ServiceHelpers
+
+    ''' <summary>The stand-in's data (the data folder beside the tests) copied to the folder.</summary>
+    Public Sub CopyData(folder As String)
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data"), folder)
+    End Sub
+
+    ''' <summary>
+    ''' The service stand-in hosted in this process on the address, over the data in the folder. Loaded, not
+    ''' referenced: the stand-in compiles the program's contract in, so a reference would make every
+    ''' MseService name ambiguous here.
+    ''' </summary>
+    Public Function HostService(address As Uri, data As String) As ServiceModel.ServiceHost
+        Dim server As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MseServer.exe")).GetType("DORMELIO.MseServer.WebService")
+        Return server.GetMethod("Start").Invoke(Nothing, {address, data})
+    End Function
 
     ''' <summary>The demo user, logged in through the program's own client.</summary>
     Public Function Login() As MseService.mseUserDto

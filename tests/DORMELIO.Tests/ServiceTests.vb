@@ -11,16 +11,12 @@ Public Class ServiceTests
     Private ReadOnly _client As MseService.WebServiceSoapClient
 
     Public Sub New()
-        Dim here As String = AppDomain.CurrentDomain.BaseDirectory
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(here, "data"), _data)
+        CopyData(_data)
         Dim port As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         port.Start()
         Dim address As New Uri("http://127.0.0.1:" & CType(port.LocalEndpoint, Net.IPEndPoint).Port & "/MseService/WebService.asmx")
         port.Stop()
-        ' Loaded, not referenced: the stand-in compiles the program's contract in, so a reference would make
-        ' every MseService name ambiguous here.
-        Dim server As Type = Reflection.Assembly.LoadFrom(IO.Path.Combine(here, "MseServer.exe")).GetType("DORMELIO.MseServer.WebService")
-        _host = server.GetMethod("Start").Invoke(Nothing, {address, _data})
+        _host = HostService(address, _data)
         ' The parameterless client takes the program's configured address, a fixed port.
         _client = New MseService.WebServiceSoapClient(New ServiceModel.BasicHttpBinding With {.MaxReceivedMessageSize = Integer.MaxValue},
                                                       New ServiceModel.EndpointAddress(address))
