@@ -20,7 +20,7 @@ Namespace Mse_LocalDB
 
         ' The watch on the program file at path; the login starts one before it signs in.
         Public Shared Function DoWatcher(path As String) As Dog
-            Return New Dog(path)
+            Return New Dog
         End Function
 
         ' A string of length characters, each drawn at random from chars (the windows' titles).
@@ -30,15 +30,8 @@ Namespace Mse_LocalDB
 
     End Class
 
-    ' What DoWatcher watches: the program file.
+    ' The watch DoWatcher returns; the login reads nothing from it.
     Public Class Dog
-
-        Public ReadOnly Property Path As String
-
-        Friend Sub New(path As String)
-            Me.Path = path
-        End Sub
-
     End Class
 
 End Namespace
