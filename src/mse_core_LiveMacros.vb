@@ -194,8 +194,9 @@ Public Class mse_core_LiveMacros
     End Sub
 
     ''' <summary>
-    ''' When a live window goes: the key window it owns closes and its light and macro threads are
-    ''' interrupted, so nothing reaches the devices any more.
+    ''' When a live window goes: the key window it owns closes and the threads given (its light
+    ''' threads, and its macro threads where its unistallHook leaves them) are interrupted, so
+    ''' nothing reaches the devices any more.
     ''' </summary>
     Public Shared Sub CloseLive(keyWindow As Form, ParamArray threads() As Threading.Thread)
         If keyWindow IsNot Nothing Then keyWindow.Close()

@@ -10,7 +10,7 @@ Partial Class mse_main_Live_BF1
         Try
             If disposing Then
                 unistallHook()
-                mse_core_LiveMacros.CloseLive(_local_mse_Keyboard, tRazer, tLogitech, tLogitechLCD, kickbackThread, autoSpotThread, reviveThread, turnThread, autoReloadThread)
+                mse_core_LiveMacros.CloseLive(_local_mse_Keyboard, tRazer, tLogitech, tLogitechLCD)
             End If
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
