@@ -720,6 +720,10 @@ Public Class mse_submain_KeyBinding_CSGO
                 _mseCSGOKeyBinding.Menu_Color_ON = .menu_color._stateON
                 _mseCSGOKeyBinding.Menu_Key = .menu_key.key
 
+                _mseCSGOKeyBinding.Switch_Color = .switch_color.numericValue
+                _mseCSGOKeyBinding.Switch_Color_ON = .switch_color._stateON
+                _mseCSGOKeyBinding.Switch_Key = .switch_key.key
+
                 _mseCSGOKeyBinding.Walk_Color = .walk_color.numericValue
                 _mseCSGOKeyBinding.Walk_Color_ON = .walk_color._stateON
                 _mseCSGOKeyBinding.Walk_Key = .walk_key.key

@@ -1,6 +1,6 @@
 ''' <summary>
-''' CSGO: a key saved on the Sub Macros page, and the live window turning the keys, the mouse and
-''' the controller into the macro's input and lights, against the service stand-in (ServiceFixture).
+''' CSGO: keys saved on the Sub Macros and Key Bindings pages, and the live window turning the keys,
+''' the mouse and the controller into the macro's input and lights, against the service stand-in (ServiceFixture).
 ''' </summary>
 <Collection("The service on the configured address")>
 Public Class CSGOTests
@@ -11,26 +11,35 @@ Public Class CSGOTests
     Public Sub New(service As ServiceFixture)
     End Sub
 
-    ''' <summary>The Sub Macros page as the main window opens it.</summary>
-    Private Function OpenSubMacros() As mse_submain_KeySubMacro_CSGO
-        Dim page As New mse_submain_KeySubMacro_CSGO
+    ''' <summary>The page as the main window opens it.</summary>
+    Private Function Open(Of T As {UserControl, New})() As T
+        Dim page As New T
         Dim main As New mse_Main_1024(_user)
         main.Controls.Add(page)
-        page.EndMainAnimation()
+        CObj(page).EndMainAnimation()
         Return page
     End Function
 
     <Fact>
     Public Sub ABunnyHopKeyChangedOnTheSubMacrosPageIsThereWhenThePageOpensAgain()
-        Dim page = OpenSubMacros()
+        Dim page = Open(Of mse_submain_KeySubMacro_CSGO)()
         Dim extra As Control = page.Controls("Mse_control_Keybinding_extra1")
         Assert.Equal(Keys.Multiply, CType(page._mseCSGOBunnyHopMacro.BunnyHop_Key, Keys))
 
         CObj(extra.Controls("bunnyhop_key")).key = Keys.J
 
-        Dim again = OpenSubMacros()
+        Dim again = Open(Of mse_submain_KeySubMacro_CSGO)()
         Assert.Equal(Keys.J, CType(again._mseCSGOBunnyHopMacro.BunnyHop_Key, Keys))
         Assert.Equal(Keys.J, CObj(again.Controls("Mse_control_Keybinding_extra1").Controls("bunnyhop_key")).key)
+    End Sub
+
+    <Fact>
+    Public Sub ASwitchKeyChangedOnTheKeyBindingsPageIsThereWhenThePageOpensAgain()
+        CObj(Open(Of mse_submain_KeyBinding_CSGO)().Controls("Mse_control_Keybinding_action1").Controls("switch_key")).key = Keys.X
+
+        Dim again = Open(Of mse_submain_KeyBinding_CSGO)()
+        Assert.Equal(Keys.X, CType(again._mseCSGOKeyBinding.Switch_Key, Keys))
+        Assert.Equal(Keys.X, CObj(again.Controls("Mse_control_Keybinding_action1").Controls("switch_key")).key)
     End Sub
 
     <Fact>
