@@ -149,6 +149,7 @@ Partial Public Class mse_main_Live_BF1
     Private Sub _local_anchorTuning_Options_FormClosed(sender As Object, e As FormClosedEventArgs) Handles _local_anchorTuning_Options.FormClosed
         Try
 
+            If _clientuser.mseUserDevices(0).Controller_isEnabled = True Then Call XboxController.StartPolling()
             ' The lights are refreshed first. If this throws, the Catch is reached and LoadMacros
             ' is skipped for that close.
             InitColorsLed()

@@ -61,6 +61,7 @@ Partial Public Class mse_main_Live_BF1
             _localMouseHook = New Core.MouseHook
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then _selectedController = New Mse.Net.XInputWrapper.XboxController
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StartPolling()
 
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()

@@ -111,6 +111,7 @@ Partial Public Class mse_main_Live_BF3
 
         Try
 
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
             Me.InitColorsLed()
             Me.LoadMacros()
 

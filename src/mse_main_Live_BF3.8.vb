@@ -73,6 +73,7 @@ Partial Public Class mse_main_Live_BF3
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then
                 _selectedController = New Mse.Net.XInputWrapper.XboxController
+                Mse.Net.XInputWrapper.XboxController.StartPolling()
             End If
 
             lbl_macro_status.Text = "disabled"

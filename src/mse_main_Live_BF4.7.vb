@@ -113,6 +113,7 @@ Partial Public Class mse_main_Live_BF4
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then
                 _selectedController = New XboxController
+                XboxController.StartPolling()
             End If
 
             InitKeyboardColors()

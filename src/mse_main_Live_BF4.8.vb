@@ -156,6 +156,7 @@ Partial Public Class mse_main_Live_BF4
     ''' </summary>
     Private Sub _local_anchorTuning_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles _local_anchorTuning.FormClosed
         Try
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
             SetMacroSettings()
             InitColorsLed()
             LoadMacros()

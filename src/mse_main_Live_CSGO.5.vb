@@ -504,6 +504,7 @@ Partial Public Class mse_main_Live_CSGO
     Private Sub _local_anchorTuning_FormClosed(sender As Object, e As FormClosedEventArgs) Handles _local_anchorTuning.FormClosed
         Try
 
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
             InitColorsLed()
             LoadMacros()
         Catch ex As Exception

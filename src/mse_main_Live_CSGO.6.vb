@@ -40,8 +40,7 @@ Partial Public Class mse_main_Live_CSGO
             ' Checked before any state changes, so an ignored click leaves the previous dialog
             ' field untouched.
             If Active Then Exit Sub
-            ' Only device index 0 is consulted, and polling is not restarted anywhere in this
-            ' method.
+            ' Only device index 0 is consulted; the FormClosed handler starts polling again.
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then
                 Mse.Net.XInputWrapper.XboxController.StopPolling()
             End If
@@ -125,6 +124,7 @@ Partial Public Class mse_main_Live_CSGO
     ''' </summary>
     Private Sub _local_anchorTuning_Options_FormClosed(sender As Object, e As FormClosedEventArgs) Handles _local_anchorTuning_Options.FormClosed
         Try
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StartPolling()
             InitColorsLed()
             LoadMacros()
         Catch ex As Exception

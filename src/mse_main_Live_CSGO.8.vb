@@ -120,6 +120,7 @@ Partial Public Class mse_main_Live_CSGO
             _localMouseHook = New MouseHook
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then _selectedController = New XboxController
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
 
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()

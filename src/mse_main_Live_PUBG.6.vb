@@ -487,6 +487,7 @@ Partial Public Class mse_main_Live_PUBG
     ByVal sender As System.Object,
     ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles _local_anchorTuning.FormClosed
         Try
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
             InitColorsLed()
 
             LoadMacros()

@@ -181,6 +181,7 @@ Partial Public Class mse_main_Live_PUBG
             _localMouseHook = New Core.MouseHook
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
             If _clientuser.mseUserDevices(0).Controller_isEnabled Then _selectedController = New Mse.Net.XInputWrapper.XboxController
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StartPolling()
 
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()
@@ -508,6 +509,7 @@ Partial Public Class mse_main_Live_PUBG
     ''' <summary>After an options dialog: the LEDs show the settings again and the loadouts come back from the service.</summary>
     Private Sub _local_anchorTuning_Options_FormClosed(sender As Object, e As FormClosedEventArgs) Handles _local_anchorTuning_Options.FormClosed
         Try
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StartPolling()
             InitColorsLed()
             LoadMacros()
         Catch ex As Exception

@@ -7,8 +7,12 @@ Namespace Mse.Net.XInputWrapper
 
     Public Class XboxController
 
-        ''' <summary>True until StopPolling; while False no controller raises StateChanged.</summary>
-        Public Shared Property Polling As Boolean = True
+        ''' <summary>True from StartPolling until StopPolling; while False no controller raises StateChanged.</summary>
+        Public Shared Property Polling As Boolean
+
+        Public Shared Sub StartPolling()
+            Polling = True
+        End Sub
 
         Public Shared Sub StopPolling()
             Polling = False

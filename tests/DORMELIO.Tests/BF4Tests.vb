@@ -74,4 +74,22 @@ Public Class BF4Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TheControllersXReloadsAgainOnceTheTuningDialogIsClosed()
+        Using live As New mse_main_Live_BF4(LiveUser())
+            ShowLive(live)
+            ' The user cancels the tuning dialog once it is open (it holds the click until closed).
+            Dim cancel As New Timer With {.Interval = 200}
+            AddHandler cancel.Tick, Sub() Application.OpenForms.OfType(Of mse_anchorTuning).ToList().ForEach(Sub(dialog) Click(dialog.Controls("lbl_Cancel")))
+            cancel.Start()
+            Click(live.Controls("btnTuning"))
+            cancel.Dispose()
+
+            Dim reload As String = "KeyDown " & CType(live._mseBF4KeyBinding.Reload_Key, Keys).ToString & " device"
+            Dim reloads As Integer = Sent(reload)
+            CType(Member(live, "_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(x:=True)
+            Assert.Equal(reloads + 1, Sent(reload))
+        End Using
+    End Sub
+
 End Class

@@ -55,8 +55,7 @@ Public Module ServiceHelpers
     End Function
 
     ''' <summary>
-    ''' The demo user with the Razer RGB keyboard lit and the controller on (the controller stand-in
-    ''' polling), as the live windows' tests start.
+    ''' The demo user with the Razer RGB keyboard lit and the controller on, as the live windows' tests start.
     ''' </summary>
     Public Function LiveUser() As MseService.mseUserDto
         LiveUser = Login()
@@ -65,7 +64,6 @@ Public Module ServiceHelpers
             .Keyboard_LightEnabled = True
             .Controller_isEnabled = True
         End With
-        Mse.Net.XInputWrapper.XboxController.Polling = True
     End Function
 
     ''' <summary>The live window shown, once the key-by-key lighting of its start is over (a key set before then may be painted over).</summary>
