@@ -550,8 +550,9 @@ Partial Public Class mse_main_Live_BF1
                 End If
             Else
                 If _modeKeyboard = ModeDevice.Logitech Then
-                    ' With a Logitech keyboard, only the LCD worker starts on enable; no
-                    ' Logitech lighting worker is started here.
+                    ' With a Logitech keyboard, the lighting worker starts on enable, and the LCD
+                    ' worker when the LCD is active.
+                    tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechEnableLoadoutKey)
                     If _localActiveLCD Then
                         If tLogitechLCD.IsAlive Then
                             tLogitechLCD.Interrupt()
@@ -583,7 +584,7 @@ Partial Public Class mse_main_Live_BF1
                 End If
             Else
                 If _modeMouse = ModeDevice.Logitech Then
-
+                    If Not _modeKeyboard = ModeDevice.Logitech Then tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseEnableLoadoutKey)
                 End If
             End If
 

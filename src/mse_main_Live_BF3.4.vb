@@ -550,8 +550,9 @@ Partial Public Class mse_main_Live_BF3
                     tRazer.Start()
                 End If
             ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                ' The Logitech keyboard path starts only the display thread here, not a lighting
-                ' thread.
+                ' The Logitech keyboard path starts the lighting thread, and the display thread
+                ' when _localActiveLCD is true.
+                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechEnableLoadoutKey)
                 If _localActiveLCD Then
                     If tLogitechLCD.IsAlive Then
                         tLogitechLCD.Interrupt()
@@ -581,7 +582,7 @@ Partial Public Class mse_main_Live_BF3
 
                 End If
             ElseIf _modeMouse = ModeDevice.Logitech Then
-
+                If Not _modeKeyboard = ModeDevice.Logitech Then tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseEnableLoadoutKey)
             End If
 
             ' The pad is started directly only when neither the keyboard nor the mouse is Razer.

@@ -557,8 +557,9 @@ Partial Public Class mse_main_Live_BF4
                 End If
 
             ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                ' On a Logitech keyboard, only the LCD worker is started here, and only when
-                ' _localActiveLCD is true.
+                ' On a Logitech keyboard, the key's worker starts on tLogitech, and the LCD worker
+                ' only when _localActiveLCD is true.
+                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechEnableLoadoutKey)
                 If _localActiveLCD Then
                     If tLogitechLCD.IsAlive Then
                         tLogitechLCD.Interrupt()
@@ -587,6 +588,7 @@ Partial Public Class mse_main_Live_BF4
                 End If
 
             ElseIf _modeMouse = ModeDevice.Logitech Then
+                If Not _modeKeyboard = ModeDevice.Logitech Then tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseEnableLoadoutKey)
             End If
 
             'Pad

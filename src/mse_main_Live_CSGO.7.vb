@@ -539,6 +539,7 @@ Partial Public Class mse_main_Live_CSGO
                     tRazer.Start()
                 End If
             ElseIf _modeKeyboard = ModeDevice.Logitech Then
+                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechEnableLoadoutKey)
                 If _localActiveLCD Then
                     If tLogitechLCD.IsAlive Then
                         tLogitechLCD.Interrupt()
@@ -565,6 +566,7 @@ Partial Public Class mse_main_Live_CSGO
                     End If
                 End If
             ElseIf _modeMouse = ModeDevice.Logitech Then
+                If Not _modeKeyboard = ModeDevice.Logitech Then tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseEnableLoadoutKey)
             End If
 
 

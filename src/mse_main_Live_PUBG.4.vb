@@ -482,8 +482,9 @@ Partial Public Class mse_main_Live_PUBG
                     tRazer.Start()
                 End If
             ElseIf _modeKeyboard = ModeDevice.Logitech Then
-                ' For a Logitech keyboard only the LCD is refreshed here; tLogitech is not
-                ' touched, so a running LED routine keeps going.
+                ' For a Logitech keyboard the key's LED routine restarts on tLogitech, and the LCD
+                ' is refreshed when it is active.
+                tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechEnableLoadoutKey)
                 If _localActiveLCD Then
                     If tLogitechLCD.IsAlive Then
                         tLogitechLCD.Interrupt()
@@ -510,7 +511,7 @@ Partial Public Class mse_main_Live_PUBG
                     End If
                 End If
             ElseIf _modeMouse = ModeDevice.Logitech Then
-                ' NA
+                If Not _modeKeyboard = ModeDevice.Logitech Then tLogitech = mse_core_LiveMacros.Restart(tLogitech, AddressOf LightLogitechMouseEnableLoadoutKey)
             End If
             'pad
             If _modePad = ModeDevice.Razer Then
