@@ -308,16 +308,14 @@ Partial Public Class mse_main_Live_BF1
     End Sub
     ''' <summary>
     ''' Repaints the previous profile's class key at +180. It acts only when Class_Color_ON is True
-    ''' and the keyboard mode is not Logitech.
+    ''' and the keyboard mode is Logitech.
     ''' </summary>
     Private Sub LightLogitechDisableClassKey()
         Try
             Dim m_helper As New mse_core_helper
             Dim _Skinprovider As New mse_SkinProvider
 
-            ' In Visual Basic, = binds tighter than Not, so this reads as Not (_modeKeyboard =
-            ' ModeDevice.Logitech). And evaluates both operands.
-            If _oldProfile.Class_Color_ON = True And Not _modeKeyboard = ModeDevice.Logitech Then
+            If _oldProfile.Class_Color_ON = True And _modeKeyboard = ModeDevice.Logitech Then
                 Dim keyname As keyboardNames
                 keyname = m_helper.getLogitechKey(_oldProfile.Class_Key)
                 Dim c1 As System.Drawing.Color

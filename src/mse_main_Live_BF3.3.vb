@@ -639,10 +639,7 @@ Partial Public Class mse_main_Live_BF3
             Dim mse_core_helper As New mse_core_helper
             Dim mse_skin As New Mse_LocalDB.mse_SkinProvider
 
-            ' In Visual Basic, Not binds looser than =, so this runs only when Class_Color_ON is
-            ' true and _modeKeyboard is anything but Logitech. And evaluates both sides with no
-            ' short-circuit.
-            If _oldProfile.Class_Color_ON And Not _modeKeyboard = ModeDevice.Logitech Then
+            If _oldProfile.Class_Color_ON And _modeKeyboard = ModeDevice.Logitech Then
                 Dim keyName As keyboardNames = mse_core_helper.getLogitechKey(_oldProfile.Class_Key)
                 Dim keyColor As Drawing.Color = mse_skin.ColorFromHSV(_oldProfile.Class_Color + 180, 1, 1)
 

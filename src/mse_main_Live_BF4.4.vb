@@ -595,8 +595,8 @@ Partial Public Class mse_main_Live_BF4
             Dim CoreLogitech As New mse_core_helper()
             Dim Skin As New mse_SkinProvider()
             ' Both conditions are evaluated because And does not short-circuit, and the dimming
-            ' runs only when the class flag is on and _modeKeyboard is not ModeDevice.Logitech.
-            If _oldProfile.Class_Color_ON = True And _modeKeyboard <> ModeDevice.Logitech Then
+            ' runs only when the class flag is on and _modeKeyboard is ModeDevice.Logitech.
+            If _oldProfile.Class_Color_ON = True And _modeKeyboard = ModeDevice.Logitech Then
                 Dim color As Color
                 Dim _keyname As keyboardNames = CoreLogitech.getLogitechKey(_oldProfile.Class_Key)
                 color = Skin.ColorFromHSV(_oldProfile.Class_Color + 180, 1.0, 1.0)

@@ -484,7 +484,7 @@ Partial Public Class mse_main_Live_CSGO
     End Sub
     ''' <summary>
     ''' Puts the class key from _oldProfile back to its resting colour (hue +180) on Logitech
-    ''' hardware. It acts only when the class flag is on and the keyboard mode is not
+    ''' hardware. It acts only when the class flag is on and the keyboard mode is
     ''' ModeDevice.Logitech.
     ''' </summary>
     Private Sub LightLogitechDisableClassKey()
@@ -493,7 +493,7 @@ Partial Public Class mse_main_Live_CSGO
             Dim mse_Color As New Mse_LocalDB.mse_SkinProvider
             Dim NewColor As Color
             Dim mse_LogitechKey As keyboardNames
-            If _oldProfile.Class_Color_ON And (Not _modeKeyboard = ModeDevice.Logitech) Then
+            If _oldProfile.Class_Color_ON And (_modeKeyboard = ModeDevice.Logitech) Then
                 mse_LogitechKey = (mseCoreHelper.getLogitechKey(_oldProfile.Class_Key))
                 NewColor = mse_Color.ColorFromHSV(_oldProfile.Class_Color + 180, 1, 1)
                 ' Device type 4 gets the per-key call. Any other device type gets the colour on

@@ -490,7 +490,7 @@ Partial Public Class mse_main_Live_PUBG
 
     ''' <summary>
     ''' Repaints the class key of the profile being left with its colour plus 180 on a Logitech
-    ''' device. It acts only when _oldProfile.Class_Color_ON is True and the keyboard mode is not
+    ''' device. It acts only when _oldProfile.Class_Color_ON is True and the keyboard mode is
     ''' Logitech. Both operands of And are evaluated, so _oldProfile must be set, or the empty Catch
     ''' ends the call.
     ''' </summary>
@@ -500,7 +500,7 @@ Partial Public Class mse_main_Live_PUBG
             Dim core As New mse_core_helper
             Dim mseSkinProvider As New Mse_LocalDB.mse_SkinProvider
 
-            If _oldProfile.Class_Color_ON = True And _modeKeyboard <> ModeDevice.Logitech Then
+            If _oldProfile.Class_Color_ON = True And _modeKeyboard = ModeDevice.Logitech Then
                 Dim color As Drawing.Color
                 Dim keyboardName As keyboardNames
                 keyboardName = core.getLogitechKey(_oldProfile.Class_Key)
