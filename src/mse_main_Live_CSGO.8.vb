@@ -162,6 +162,7 @@ Partial Public Class mse_main_Live_CSGO
         mse_core_LiveMacros.WaitLights(tRazer, tLogitech)
         DisableClassKey(_oldProfile)
         enableClassKey(_selectedprofile)
+        If _modeKeyboard = ModeDevice.Logitech Then LightThreadEnableClassKey()
     End Sub
 
     ''' <summary>

@@ -92,4 +92,35 @@ Public Class BF4Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OnTheLogitechKeyboardTheClassKeysLightAndDimAndTheLoadoutKeyLightsWhenTheMacroStarts()
+        Dim user As MseService.mseUserDto = LiveUser()
+        user.mseUserDevices(0).IdSupportedKeyboard = 4
+        Using live As New mse_main_Live_BF4(user)
+            ShowLive(live)
+            Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
+            ' Whether the key comes to show the hue on the Logitech keyboard stand-in (in percent, as the program hands it).
+            Dim logitechLit = Function(key As Integer, hue As Integer) As Boolean
+                                  Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(hue, 1, 1)
+                                  Dim name As keyboardNames = New mse_core_helper().getLogitechKey(key)
+                                  Return Eventually(Function()
+                                                        SyncLock mse_core_Logitech.Lighting
+                                                            Return mse_core_Logitech.KeyLighting.ContainsKey(name) AndAlso mse_core_Logitech.KeyLighting(name).Equals((lit.R * 100 \ 255, lit.G * 100 \ 255, lit.B * 100 \ 255))
+                                                        End SyncLock
+                                                    End Function)
+                              End Function
+            Dim old As MseService.mseBF4ProfileDto = live._selectedprofile
+
+            ' The Engineer's class key (F2) lights, the class key left dims.
+            Press(hook, Keys.F2)
+            Assert.True(logitechLit(Keys.F2, live._mseBF4Profiles(1).Class_Color + 360))
+            Assert.True(logitechLit(old.Class_Key, old.Class_Color + 180))
+
+            ' The second loadout's key starts the macro and lights.
+            Dim loadout As MseService.mseBF4MacroDto = live._loadoutmacros(1)
+            Press(hook, CType(loadout.Loadout_Key, Keys))
+            Assert.True(logitechLit(loadout.Loadout_Key, loadout.Loadout_Primary_Color + 360))
+        End Using
+    End Sub
+
 End Class
