@@ -245,7 +245,9 @@ Public Class mse_main_options_live
 
     Private Sub gamesize_value_Value_Changed() Handles gamesize_value.Value_Changed
         Try
-
+            If Not _loading Then
+                button_save.Visible = True
+            End If
         Catch ex As Exception
 
         End Try
