@@ -46,6 +46,13 @@ Partial Public Class mse_Main_1024
             mse_UserName_container.Top = UserEndY - UserSubstractY
             mse_MainMenu_Container.Location = New Point(MainStartX, MainMenuY)
 
+            ' With randomise on, each start draws a light colour and a custom tile from the ranges
+            ' the skins page offers (colour -180 to 180, tile 0 to 9 each way).
+            Dim _random As New Random
+            With clientUser.mseUserSettings(0)
+                If .Skin_RandomizeColor Then .Skin_LightColor = _random.Next(-180, 181)
+                If .Skin_RandomizeSkinCustom Then .Skin_Custom = _random.Next(10) & "," & _random.Next(10)
+            End With
             InitClientValues()
 
             Dim client As New MseService.WebServiceSoapClient
