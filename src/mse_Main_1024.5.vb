@@ -5,11 +5,25 @@ Partial Public Class mse_Main_1024
 #Region "Start"
     ''' <summary>
     ''' The main window is opened for a user the service has accepted: by the login, and by a Live
-    ''' window on its way back.
+    ''' window on its way back. It takes the user's display settings before it is shown: on top, and
+    ''' with a manual position the system's own place (windows) or the centre of the chosen screen.
     ''' </summary>
     Public Sub New(ByVal _clientUser As MseService.mseUserDto)
         InitializeComponent()
         clientUser = _clientUser
+        With clientUser.mseUserSettings(0)
+            TopMost = .Display_Main_AlwaysonTop
+            If .Display_Main_Position = position_option.manual Then
+                If .Display_Main_StartPosition = mse_screen_mainposition.windows Then
+                    StartPosition = FormStartPosition.WindowsDefaultLocation
+                Else
+                    ' Screen 1 is the primary, the next ones the others in their order, as the display page counts them.
+                    Dim area As Rectangle = If(Screen.AllScreens.OrderBy(Function(s) Not s.Primary).ElementAtOrDefault(.Display_Main_Screen - 1), Screen.PrimaryScreen).WorkingArea
+                    StartPosition = FormStartPosition.Manual
+                    Location = New Point(area.Left + (area.Width - Width) \ 2, area.Top + (area.Height - Height) \ 2)
+                End If
+            End If
+        End With
     End Sub
 
     ''' <summary>

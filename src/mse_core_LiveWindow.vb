@@ -17,7 +17,8 @@ Public NotInheritable Class mse_core_LiveWindow
     ''' <summary>
     ''' The user's settings at the start: the skin (preset or custom tile, light colour and
     ''' intensity) on the window and its window buttons, the sound button as the macro sounds are,
-    ''' and the key delay of the macros.
+    ''' the key delay of the macros, and the display settings of the live window (on top, and with
+    ''' a manual position the corner or centre of the chosen screen).
     ''' </summary>
     Public Shared Sub TakeUserSettings(window As mse_interface_common_form, macros As mse_core_LiveMacros, ParamArray buttons() As Object)
         With window.clientUser.mseUserSettings(0)
@@ -35,6 +36,24 @@ Public NotInheritable Class mse_core_LiveWindow
                 button.mse_light_color = window.mse_light_color
                 If TypeOf button Is mse_control_SoundButton Then button.PressedButton = .Sound_Macro
             Next
+            Dim live As Form = window
+            live.TopMost = .Display_Live_AlwaysonTop
+            If .Display_Live_Position = position_option.manual Then
+                ' Screen 1 is the primary, the next ones the others in their order, as the display page counts them.
+                Dim area As Rectangle = If(Screen.AllScreens.OrderBy(Function(s) Not s.Primary).ElementAtOrDefault(.Display_Live_Screen - 1), Screen.PrimaryScreen).WorkingArea
+                Select Case .Display_Live_StartPosition
+                    Case mse_screen_position.topleft
+                        live.Location = area.Location
+                    Case mse_screen_position.topright
+                        live.Location = New Point(area.Right - live.Width, area.Top)
+                    Case mse_screen_position.bottomleft
+                        live.Location = New Point(area.Left, area.Bottom - live.Height)
+                    Case mse_screen_position.bottomright
+                        live.Location = New Point(area.Right - live.Width, area.Bottom - live.Height)
+                    Case mse_screen_position.center
+                        live.Location = New Point(area.Left + (area.Width - live.Width) \ 2, area.Top + (area.Height - live.Height) \ 2)
+                End Select
+            End If
         End With
     End Sub
 

@@ -93,6 +93,25 @@ Public Class PagesTests
         End With
     End Sub
 
+    ''' <summary>The display settings take effect when the windows open: the main window on top, the live window at its corner.</summary>
+    <Fact>
+    Public Sub TheMainWindowOpensOnTopAndTheLiveWindowAtItsCorner()
+        Dim user = Login()
+        With user.mseUserSettings(0)
+            .Display_Main_AlwaysonTop = True
+            .Display_Live_Position = position_option.manual
+            .Display_Live_Screen = 1
+            .Display_Live_StartPosition = mse_screen_position.bottomleft
+        End With
+        Using main As New mse_Main_1024(user), live As New mse_main_Live_PUBG(user)
+            main.Show()
+            live.Show()
+            Assert.True(main.TopMost)
+            Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
+            Assert.Equal(New Point(area.Left, area.Bottom - live.Height), live.Location)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LiveOptionsChangedComeBack()
         Dim page = Open(New mse_main_options_live)
