@@ -1,6 +1,6 @@
 ''' <summary>
-''' BF4's macro page and live window against the service stand-in on the address the program's
-''' configuration names (ServiceFixture).
+''' BF4's loadout page, macro page and live window against the service stand-in on the address the
+''' program's configuration names (ServiceFixture).
 ''' </summary>
 <Collection("The service on the configured address")>
 Public Class BF4Tests
@@ -35,6 +35,26 @@ Public Class BF4Tests
             Assert.Equal(7, again._loadoutmacro.Primary_Normal_BurstValue)
             Assert.Equal(2, again._loadoutmacro.Secondary_Normal_BurstValue)
             Assert.Equal(7, burst(again).numericValue)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingASecondClassOnTheLoadoutPageShowsItsLoadouts()
+        Using main As New mse_Main_1024(Login())
+            ' The loadout page as the main window opens it: once slid in, loaded and on its first class.
+            Dim page As New mse_main_Configure_BF4
+            main.Controls.Find("mse_MainBody_container", True)(0).Controls.Add(page)
+            page.EndMainAnimation()
+            page.initClass()
+            Dim loadout As mse_control_selectedloadout_BF4 = page.Controls("Mse_control_selectedloadout1")
+            ' The loadout panel in place, on the first loadout of the profile (its tiles shown before it).
+            Dim shown = Function(profile As Integer) Eventually(Function() page.endAnimationShow_loadout AndAlso If(loadout._loadoutmacro?.IdProfile, 0) = profile)
+            Assert.True(shown(1))
+
+            ' The Engineer's loadouts take the place of the Assault's, two rows of four, the first in the loadout panel.
+            Click(page.Controls("Mse_control_classes1").Controls("lblEngineer"))
+            Assert.True(shown(2))
+            Assert.Equal(8, page.Controls("Mse_container_loadouts1").Controls.Count)
         End Using
     End Sub
 
