@@ -45,7 +45,9 @@ Namespace MseServer
         End Function
 
         ''' <summary>What the user saved, else the game's starting data. A new user's loadouts are the game's
-        ''' starting loadouts (data\<game>\ArrayOfMse<game>MacroDto.xml) once for each of the user's profiles.</summary>
+        ''' starting loadouts (data\<game>\ArrayOfMse<game>MacroDto.xml) once for each of the user's profiles,
+        ''' on the weapons of the profile's class: each class has three weapons in the weapons list, in class
+        ''' order, and a starting loadout's Primary_Id (1 or 2) names one of its class's.</summary>
         Public Function ReadGameData(user As mseUserDto, game As String, type As Type) As Object
             Dim stored As Object = Read(type, StorePath(user, type))
             If stored IsNot Nothing Then Return stored
@@ -56,6 +58,7 @@ Namespace MseServer
                 For Each loadout As Object In ReadStarting(game, type)
                     loadout.Id = profile.Id * 10 + loadout.Id
                     loadout.IdProfile = profile.Id
+                    loadout.Primary_Id += (profile.Class_Id - 1) * 3
                     loadouts.Add(loadout)
                 Next
             Next

@@ -49,7 +49,7 @@ Public Class BF1Tests
             ' Without one-key start, the loadout's key (F7) starts the macro on its primary weapon.
             Press(hook, Keys.F7)
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
-            Assert.Equal("Assault Rifle", live.Controls("lbl_weapon_name").Text)
+            Assert.Equal("Medic Rifle", live.Controls("lbl_weapon_name").Text)
 
             ' Firing pulls the mouse 3 pixels down a shot; past 5 shots, letting go reloads (R).
             Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")

@@ -61,7 +61,7 @@ Public Class BF3Tests
             ' Its second loadout's key (F8) starts the macro on that loadout's weapon.
             Press(hook, Keys.F8)
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
-            Assert.Equal("Assault Carbine", live.Controls("lbl_weapon_name").Text)
+            Assert.Equal("Engineer Carbine", live.Controls("lbl_weapon_name").Text)
 
             ' The fire button pulls the mouse down by the normal macro's 3 pixels a shot.
             Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")

@@ -73,7 +73,7 @@ Public Class BF4Tests
             ' The second loadout's key starts the macro on its primary weapon.
             Press(hook, CType(live._loadoutmacros(1).Loadout_Key, Keys))
             Assert.Equal("enabled", live.Controls("lbl_macro_status").Text)
-            Assert.Equal("Assault Carbine", live.Controls("lbl_weapon_name").Text)
+            Assert.Equal("Engineer Carbine", live.Controls("lbl_weapon_name").Text)
 
             ' Firing pulls the mouse down by the burst value a shot; past the reload count, letting go reloads.
             Dim mouse As Core.MouseHook = Member(live, "_localMouseHook")
