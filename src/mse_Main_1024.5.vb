@@ -17,8 +17,7 @@ Partial Public Class mse_Main_1024
                 If .Display_Main_StartPosition = mse_screen_mainposition.windows Then
                     StartPosition = FormStartPosition.WindowsDefaultLocation
                 Else
-                    ' Screen 1 is the primary, the next ones the others in their order, as the display page counts them.
-                    Dim area As Rectangle = If(Screen.AllScreens.OrderBy(Function(s) Not s.Primary).ElementAtOrDefault(.Display_Main_Screen - 1), Screen.PrimaryScreen).WorkingArea
+                    Dim area As Rectangle = mse_main_options_display.ScreenArea(.Display_Main_Screen)
                     StartPosition = FormStartPosition.Manual
                     Location = New Point(area.Left + (area.Width - Width) \ 2, area.Top + (area.Height - Height) \ 2)
                 End If

@@ -39,8 +39,7 @@ Public NotInheritable Class mse_core_LiveWindow
             Dim live As Form = window
             live.TopMost = .Display_Live_AlwaysonTop
             If .Display_Live_Position = position_option.manual Then
-                ' Screen 1 is the primary, the next ones the others in their order, as the display page counts them.
-                Dim area As Rectangle = If(Screen.AllScreens.OrderBy(Function(s) Not s.Primary).ElementAtOrDefault(.Display_Live_Screen - 1), Screen.PrimaryScreen).WorkingArea
+                Dim area As Rectangle = mse_main_options_display.ScreenArea(.Display_Live_Screen)
                 Select Case .Display_Live_StartPosition
                     Case mse_screen_position.topleft
                         live.Location = area.Location

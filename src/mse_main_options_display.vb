@@ -632,4 +632,12 @@ Public Class mse_main_options_display
 
 #End Region
 
+    ''' <summary>
+    ''' The working area of the screen a display setting names: 1 is the primary, the next ones the
+    ''' others in their order, as this page counts them; a screen no longer there is the primary.
+    ''' </summary>
+    Public Shared Function ScreenArea(number As Integer) As Rectangle
+        Return If(Screen.AllScreens.OrderBy(Function(s) Not s.Primary).ElementAtOrDefault(number - 1), Screen.PrimaryScreen).WorkingArea
+    End Function
+
 End Class
