@@ -60,8 +60,10 @@ Partial Public Class mse_main_Live_BF1
 
             _localMouseHook = New Core.MouseHook
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then _selectedController = New Mse.Net.XInputWrapper.XboxController
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then Mse.Net.XInputWrapper.XboxController.StartPolling()
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then
+                _selectedController = New Mse.Net.XInputWrapper.XboxController
+                Mse.Net.XInputWrapper.XboxController.StartPolling()
+            End If
 
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()

@@ -119,8 +119,10 @@ Partial Public Class mse_main_Live_CSGO
             _local_mse_Keyboard = New mse_Keyboard_Live_CSGO
             _localMouseHook = New MouseHook
             _localKeyboardHook = New GlobalMouseKeyboardLibrary.GlobalKeyboardHook
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then _selectedController = New XboxController
-            If _clientuser.mseUserDevices(0).Controller_isEnabled Then XboxController.StartPolling()
+            If _clientuser.mseUserDevices(0).Controller_isEnabled Then
+                _selectedController = New XboxController
+                XboxController.StartPolling()
+            End If
 
             InitKeyboardColors()
             If _localActiveLCD Then Lcd_DisableLoadoutKey()
