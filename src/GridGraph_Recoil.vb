@@ -17,6 +17,7 @@ Public Class GridGraph_Recoil
     ''' 18, ... 270 and vertical lines at x = 0, 18, ... 162.
     ''' </summary>
     Dim cellSize As New Size(18, 18) 'this is needed to draw rows and columns of the grid
+    Private ReadOnly recoilRandom As New Random()
     Public Sub New()
         'SINGLE BUFFERING
         InitializeComponent()
@@ -34,7 +35,9 @@ Public Class GridGraph_Recoil
                 g.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighSpeed 'THE FASTER IT RUNS
 
                 ' The grid is drawn first so that the recoil path is painted over it.
-                DrawGrid(g, New Pen(Color.Teal, 1), cellSize)
+                Using gridPen As New Pen(Color.Teal, 1)
+                    DrawGrid(g, gridPen, cellSize)
+                End Using
 
                 DrawRecoil(g)
             Catch ex As Exception
@@ -49,8 +52,10 @@ Public Class GridGraph_Recoil
     End Sub
 
     Private Sub DrawRecoil(ByVal g As Graphics)
+        Dim ownG As Graphics = Nothing
         Try
-            g = Me.CreateGraphics()
+            ownG = Me.CreateGraphics()
+            g = ownG
 
             ' barWidth is the vertical rise between consecutive points, so ten points climb 270
             ' pixels from the bottom edge.
@@ -63,6 +68,7 @@ Public Class GridGraph_Recoil
 
             Dim mPen As New Pen(Color.WhiteSmoke, 2)
             Dim PointPen As New Pen(Color.Cyan, 4)
+            Dim lblFont As New Font("Vermin Vibes", 8)
 
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             mPen.DashCap = Drawing2D.DashCap.Round
@@ -70,7 +76,7 @@ Public Class GridGraph_Recoil
 
             'DRAW CURRENT POINT
             g.DrawEllipse(PointPen, New Rectangle(startX - 2, startY - 8.0, 4, 4))
-            g.DrawString(1, New Font("Vermin Vibes", 8), Brushes.Gold, New Point(startX + 10, startY - 12)) '1 will be index
+            g.DrawString(1, lblFont, Brushes.Gold, New Point(startX + 10, startY - 12)) '1 will be index
 
             Dim n As Integer
             Dim navg As Integer
@@ -80,8 +86,8 @@ Public Class GridGraph_Recoil
                 Randomize()
                 ' Next(1, 12) returns 1 to 11 pixels of drift, and Next(1, 4) returns 1 to 3,
                 ' which picks no drift (1), left (2) or right (3).
-                X2 = New Random().Next(1, 12)
-                n = New Random().Next(1, 4)
+                X2 = recoilRandom.Next(1, 12)
+                n = recoilRandom.Next(1, 4)
                 If n = 1 Then
                     X2 = 0
                 ElseIf n = 2 Then
@@ -98,7 +104,7 @@ Public Class GridGraph_Recoil
 
 
                 g.DrawEllipse(PointPen, New Rectangle(X2 - 2, Y2 - 4, 4, 4))
-                g.DrawString(navg.ToString, New Font("Vermin Vibes", 8), Brushes.Gold, New Point(X2 + 10, Y2 - 12))
+                g.DrawString(navg.ToString, lblFont, Brushes.Gold, New Point(X2 + 10, Y2 - 12))
 
                 ' The new point becomes the start of the next segment, which chains the path.
                 startX = X2
@@ -110,8 +116,8 @@ Public Class GridGraph_Recoil
 
             ' One more segment, drawn with the same drift rule, extends past point 10 with no
             ' marker or label.
-            X2 = New Random().Next(1, 12)
-            n = New Random().Next(1, 4)
+            X2 = recoilRandom.Next(1, 12)
+            n = recoilRandom.Next(1, 4)
             If n = 1 Then
                 X2 = 0
             ElseIf n = 2 Then
@@ -124,8 +130,13 @@ Public Class GridGraph_Recoil
             Y2 = startY - barWidth
             g.DrawLine(mPen, New Point(startX, startY - 3.9F), New Point(X2, Y2))
 
+            mPen.Dispose()
+            PointPen.Dispose()
+            lblFont.Dispose()
         Catch ex As Exception
 
+        Finally
+            If ownG IsNot Nothing Then ownG.Dispose()
         End Try
     End Sub
 
