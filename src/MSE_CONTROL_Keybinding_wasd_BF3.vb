@@ -156,9 +156,10 @@ Public Class mse_control_Keybinding_wasd_BF3
             right_color._stateON = Binding.StrafeRight_Color_ON
             right_color.CheckStateON()
             right_key.key = Binding.StrafeRight_Key
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub keylabel_Capture_Start(sender As mse_control_keylabel) Handles right_key.Capture_Start, left_key.Capture_Start, backward_key.Capture_Start, foward_key.Capture_Start
