@@ -92,8 +92,8 @@ Public Class mse_control_classes_BF3
         InitializeComponent()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
-        SetStyle(ControlStyles.ResizeRedraw And
-          ControlStyles.UserPaint And ControlStyles.AllPaintingInWmPaint, True)
+        SetStyle(ControlStyles.ResizeRedraw Or
+          ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint, True)
         UpdateStyles()
 
 
@@ -137,8 +137,9 @@ Public Class mse_control_classes_BF3
     ''' as Nothing.
     ''' </summary>
     Public Sub SetClassImages()
+        Dim my_Mse_SkinProvider_ As mse_SkinProvider = Nothing
         Try
-            Dim my_Mse_SkinProvider_ As New mse_SkinProvider
+            my_Mse_SkinProvider_ = New mse_SkinProvider
 
             Dim shadow_alpha_override_selected As Integer = 180
             ' The hover shadow's alpha comes from the first user-settings entry, so the hover glow
@@ -169,16 +170,25 @@ Public Class mse_control_classes_BF3
                 _mse_control_ImageSniper_Selected = my_Mse_SkinProvider_.GetClassImageShadow(_mse_classes(3).mse_image, shadow_alpha_override_selected, classesImageShadowSize)
             End If
 
-            ' This matches Assault being the selected class at construction. _selectedPointClass_y
-            ' keeps whatever value it already has.
-            _selectedImageClass = _mse_control_ImageAssault_Selected
+            ' The selected glow follows the selected label, whose row _selectedPointClass_y already
+            ' holds.
+            Select Case SelectedClass.Name
+                Case lblAssault.Name
+                    _selectedImageClass = _mse_control_ImageAssault_Selected
+                Case lblEngineer.Name
+                    _selectedImageClass = _mse_control_ImageMedic_Selected
+                Case lblSupport.Name
+                    _selectedImageClass = _mse_control_ImageSupport_Selected
+                Case lblSniper.Name
+                    _selectedImageClass = _mse_control_ImageSniper_Selected
+            End Select
 
             my_Mse_SkinProvider_.Dispose()
             my_Mse_SkinProvider_ = Nothing
 
 
         Catch ex As Exception
-
+            If my_Mse_SkinProvider_ IsNot Nothing Then my_Mse_SkinProvider_.Dispose()
         End Try
     End Sub
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -323,6 +333,8 @@ Public Class mse_control_classes_BF3
                 Invalidate()
                 If (DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface) Then AudioProvider.Sound.PlayResource("hover", False)
 
+            Else
+                _hoverImageClass = Nothing
             End If
 
         Catch ex As Exception
