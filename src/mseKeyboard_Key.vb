@@ -42,20 +42,27 @@ Public Class mseKeyboard_Key
         End Get
         Set(ByVal value As Single)
             ' The value is stored first because SetOpacityImage reads it back through the getter.
+            Dim previousOpacity As Single = _opacity
             _opacity = value
-            SetOpacityImage()
+            Try
+                SetOpacityImage()
+            Catch
+                _opacity = previousOpacity
+            End Try
         End Set
     End Property
 
     Private Sub SetOpacityImage()
-        ' Any exception is swallowed, so if the left call throws, neither displayed image changes.
+        ' Both images are built before either is assigned, so if a filter call throws, neither displayed image changes.
         Try
             Dim imgfilter As New Mse_LocalDB.OpacityFilter
             imgfilter.opacityvalue = opacity
-            keyImageLeft = imgfilter.ExecuteFilter(keyImageLeftOriginal)
-            keyImageRight = imgfilter.ExecuteFilter(keyImageRightOriginal)
+            Dim newLeft As Image = imgfilter.ExecuteFilter(keyImageLeftOriginal)
+            Dim newRight As Image = imgfilter.ExecuteFilter(keyImageRightOriginal)
+            keyImageLeft = newLeft
+            keyImageRight = newRight
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
