@@ -166,12 +166,19 @@ Public Class mse_control_arrow
                     Dim flt As New Mse_LocalDB.OpacityFilter
                     flt.opacityvalue = _Opacity
 
+                    Dim oldArrow As Image = _mse_common_arrow
+                    Dim oldShadow As Image = _mse_common_arrowShadow
+                    Dim oldLight As Image = _mse_common_arrowLight
+
                     _mse_common_arrow = flt.ExecuteFilter(original_mse_common_arrow)
                     ' SetSkinImages stores the shadow in original_mse_common_arrowLight and the
                     ' light in original_mse_common_arrowShadow. This crossed assignment therefore
                     ' puts each layer back in its own slot.
                     _mse_common_arrowShadow = flt.ExecuteFilter(original_mse_common_arrowLight)
                     _mse_common_arrowLight = flt.ExecuteFilter(original_mse_common_arrowShadow)
+                    DisposeReplaced(oldArrow, _mse_common_arrow)
+                    DisposeReplaced(oldShadow, _mse_common_arrowShadow)
+                    DisposeReplaced(oldLight, _mse_common_arrowLight)
                     flt.Dispose()
                     flt = Nothing
                     Me.Invalidate()
@@ -182,6 +189,18 @@ Public Class mse_control_arrow
 
         End Set
     End Property
+
+    Private Sub DisposeReplaced(ByVal oldImage As Image, ByVal newImage As Image)
+        If oldImage IsNot Nothing AndAlso oldImage IsNot newImage _
+            AndAlso oldImage IsNot original_mse_common_arrow _
+            AndAlso oldImage IsNot original_mse_common_arrowShadow _
+            AndAlso oldImage IsNot original_mse_common_arrowLight _
+            AndAlso oldImage IsNot _mse_common_arrow _
+            AndAlso oldImage IsNot _mse_common_arrowShadow _
+            AndAlso oldImage IsNot _mse_common_arrowLight Then
+            oldImage.Dispose()
+        End If
+    End Sub
 
     ''' <summary>
     ''' This flag gates only the click sound. The hover sound depends on the user's interface sound
