@@ -74,6 +74,7 @@ Public Class mse_FontProvider
 
             ' Read before deletion, since the name comes from the file itself.
             Dim fName As String = collection.Families(0).Name & " Regular (TrueType)"
+            collection.Dispose()
 
             Try
                 ' A missing key, a missing value or lacking write rights all throw here, and the
