@@ -329,6 +329,7 @@ Public Class mse_Keyboard
 
             Me.lbl_key_pressed.GlowColor = Color.DarkGreen
             Me.lbl_Accept.Visible = True
+            Dim lastKey As mseKeyboard_Key = Me.capturedKey
             Me.capturedKey = New mseKeyboard_Key
             Me.capturedKey.msekeyCode = CType(vkCode, Keys)
             Me.capturedKey.isvisible = False
@@ -336,7 +337,7 @@ Public Class mse_Keyboard
             Me.capturedKey.keyType = _oldKey.keyType
             Me.Mse_control_Keyboard1.AddHighLightedKey(Me.capturedKey)
             Me._selectedKey = vkCode
-            Me.Mse_control_Keyboard1.RemoveHighLightedKey(_oldKey)
+            Me.Mse_control_Keyboard1.RemoveHighLightedKey(lastKey)
             Me.Mse_control_Keyboard1.PulseKey(Me.capturedKey)
         Catch ex As Exception
 
@@ -407,9 +408,11 @@ Public Class mse_Keyboard
             If _KeyDelay2 = Nothing Then
                 _KeyDelay2 = Now
             End If
-            ' A bare Shift, Ctrl or Alt release exits here, before EvaluateKeyUp resets the
-            ' timestamps.
+            ' A bare Shift, Ctrl or Alt release resets the timestamps and exits here, before
+            ' EvaluateKeyUp.
             If e.KeyCode = Keys.ShiftKey Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.Menu Then
+                _KeyDelay1 = Nothing
+                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             ' With a modifier held only the arrows count: Left and Right choose the left or right
@@ -421,6 +424,8 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(161)
                 End If
+                _KeyDelay1 = Nothing
+                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             If e.Control Then
@@ -429,6 +434,8 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(163)
                 End If
+                _KeyDelay1 = Nothing
+                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             If e.Alt Then
@@ -437,6 +444,8 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(165)
                 End If
+                _KeyDelay1 = Nothing
+                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             ' The binding move runs first, then the hold check; a long Esc hold therefore first
