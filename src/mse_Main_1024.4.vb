@@ -200,6 +200,9 @@ Partial Public Class mse_Main_1024
             End If
             Me.PlayAnimationMain()
         Catch ex As Exception
+            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
+            Me.NextMain = Nothing
+            Me.PlayAnimationMain()
         End Try
     End Sub
 #End Region
@@ -293,6 +296,9 @@ Partial Public Class mse_Main_1024
             Me.PlayAnimationMain()
 
         Catch ex As Exception
+            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
+            Me.NextMain = Nothing
+            Me.PlayAnimationMain()
         End Try
     End Sub
 
@@ -372,6 +378,9 @@ Partial Public Class mse_Main_1024
             Me.PlayAnimationMain()
 
         Catch ex As Exception
+            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
+            Me.NextMain = Nothing
+            Me.PlayAnimationMain()
         End Try
     End Sub
 
