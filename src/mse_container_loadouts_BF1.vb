@@ -46,7 +46,7 @@ Public Class mse_container_loadouts_BF1
 
     Sub New()
         InitializeComponent()
-        SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint, True)
+        SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
         UpdateStyles()
 
         Init_mse_control()
@@ -103,6 +103,7 @@ Public Class mse_container_loadouts_BF1
                     If i = Controls.Count - 1 And ctrl.Location.Y = yfPosition(i \ 4) Then endAnimationShow = True
                     i += 1
                 Next
+                If Controls.Count = 0 Then endAnimationShow = True
                 If endAnimationShow = False Then
                     TimerAnimationLoadouts.Start()
                 Else
@@ -127,7 +128,7 @@ Public Class mse_container_loadouts_BF1
                         If ctrl.Location.Y < yfPosition(i \ 4) + ctrl.Height + 20 Then ctrl.Location = New Point(xfPosition(i - 4), ctrl.Location.Y + _speed)
                     End If
                     ' For example, a bottom card of height 100 finishes at 120 + 100 + 20 = 240.
-                    If i = Controls.Count - 1 Then If ctrl.Location.Y = yfPosition(i \ 4) + ctrl.Height + 20 Then endAnimationHide = True
+                    If i = Controls.Count - 1 Then If If(i < 4, ctrl.Location.Y <= yfPosition(i \ 4) - ctrl.Height - 20, ctrl.Location.Y >= yfPosition(i \ 4) + ctrl.Height + 20) Then endAnimationHide = True
                     i += 1
                 Next
                 If endAnimationHide = False Then
@@ -135,9 +136,12 @@ Public Class mse_container_loadouts_BF1
                 Else
                     ' Unhooks each card's selection event before removing it.
                     ' PlayAnimationLoadouts then finds no controls and takes the show branch.
-                    For Each sw In Controls
+                    Dim cards(Controls.Count - 1) As Control
+                    Controls.CopyTo(cards, 0)
+                    For Each sw In cards
                         RemoveHandler DirectCast(sw, mse_control_loadout_BF1).Select_Loadout, AddressOf control_Select_Loadout
                         Controls.Remove(sw)
+                        DirectCast(sw, Control).Dispose()
                     Next
                     Controls.Clear()
                     PlayAnimationLoadouts()
