@@ -86,6 +86,7 @@ Public Class mse_container_loadouts_BF3
                 Next
                 ' While the show is unfinished the timer runs again; once it is done the host is
                 ' told the cards are in place.
+                If Controls.Count = 0 Then endAnimationShow = True
                 If Not endAnimationShow Then
                     TimerAnimationLoadouts.Start()
                 Else
@@ -102,22 +103,22 @@ Public Class mse_container_loadouts_BF3
                     ' above their row, and bottom-row cards drop by the same margin below theirs.
                     If i < 4 Then
                         'GOING UP
-                        While _control.Location.Y - _speed < yfPosition(i \ 4) - _control.Height - _speed And Not _speed = 1
+                        While _control.Location.Y - _speed < yfPosition(i \ 4) - _control.Height - 20 + _speed And Not _speed = 1
                             _speed \= 2
                         End While
                         If _control.Location.Y > yfPosition(i \ 4) - _control.Height - 20 Then _control.Location = New Point(xfPosition(i), _control.Location.Y - _speed)
                     Else
                         'GOING DOWN
-                        While _control.Location.Y + _speed > yfPosition(i \ 4) + _control.Height + _speed And Not _speed = 1
+                        While _control.Location.Y + _speed > yfPosition(i \ 4) + _control.Height + 20 - _speed And Not _speed = 1
                             _speed \= 2
                         End While
                         If _control.Location.Y < yfPosition(i \ 4) + _control.Height + 20 Then _control.Location = New Point(xfPosition(i - 4), _control.Location.Y + _speed)
                     End If
 
-                    ' The hide ends only when the last card reaches exactly its row Y plus its
-                    ' height plus 20.
+                    ' The hide ends only when the last card reaches exactly its height plus 20
+                    ' beyond its row: above it for the top row, below it for the bottom row.
                     If i = Controls.Count - 1 Then
-                        If _control.Location.Y = yfPosition(i \ 4) + _control.Height + 20 Then
+                        If _control.Location.Y = If(i < 4, yfPosition(i \ 4) - _control.Height - 20, yfPosition(i \ 4) + _control.Height + 20) Then
                             endAnimationHide = True
                         End If
                     End If
@@ -128,11 +129,14 @@ Public Class mse_container_loadouts_BF3
                 Else
 
                     'rimuovo controlli loadout
-                    For Each control In Controls
+                    Dim cards(Controls.Count - 1) As Control
+                    Controls.CopyTo(cards, 0)
+                    For Each control As Control In cards
                         ' Handlers are detached before removal so discarded cards no longer
                         ' forward selections.
                         RemoveHandler CType(control, mse_control_loadout_BF3).Select_Loadout, AddressOf control_Select_Loadout
                         Controls.Remove(control)
+                        control.Dispose()
                     Next
                     Controls.Clear()
 
