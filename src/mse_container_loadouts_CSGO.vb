@@ -113,6 +113,7 @@ Public Class mse_container_loadouts_CSGO
                     i += 1
                 Next
 
+                If Me.Controls.Count = 0 Then endAnimationShow = True
                 If Not endAnimationShow Then
 
                     TimerAnimationLoadouts.Start()
@@ -149,10 +150,14 @@ Public Class mse_container_loadouts_CSGO
                     End If
 
 
-                    ' The finish test compares against the bottom-row exit position: 120 + tile
-                    ' height + 20.
+                    ' The finish test compares against the exit position of the last tile's row:
+                    ' 120 + tile height + 20 for the bottom row.
                     If i = Me.Controls.Count - 1 Then
-                        If child.Location.Y = (yfPosition(i \ 4) + child.Height) + 20 Then
+                        If i < 4 Then
+                            If child.Location.Y <= (yfPosition(i \ 4) - child.Height) - 20 Then
+                                endAnimationHide = True
+                            End If
+                        ElseIf child.Location.Y >= (yfPosition(i \ 4) + child.Height) + 20 Then
                             endAnimationHide = True
                         End If
                     End If
@@ -167,13 +172,14 @@ Public Class mse_container_loadouts_CSGO
 
                     ' Detaching each tile's handler before removal keeps discarded tiles from
                     ' raising Select_Loadout through this container.
-                    For Each child In Me.Controls
+                    For idx As Integer = Me.Controls.Count - 1 To 0 Step -1
+                        Dim tile As Control = Me.Controls(idx)
+
+                        RemoveHandler CType(tile, mse_control_loadout_CSGO).Select_Loadout, AddressOf control_Select_Loadout
 
 
-                        RemoveHandler CType(child, mse_control_loadout_CSGO).Select_Loadout, AddressOf control_Select_Loadout
-
-
-                        Me.Controls.Remove(child)
+                        Me.Controls.Remove(tile)
+                        tile.Dispose()
                     Next
                     Me.Controls.Clear()
 
