@@ -126,6 +126,7 @@ Public Class mse_container_loadouts_PUBG
 
                     intercontrol += 1
                 Next
+                If Me.Controls.Count = 0 Then endAnimationShow = True
                 If endAnimationShow = False Then
                     TimerAnimationLoadouts.Start()
                 Else
@@ -163,7 +164,7 @@ Public Class mse_container_loadouts_PUBG
 
                     'check if last connector reached end position
                     If intercontrol = Me.Controls.Count - 1 Then
-                        If ctl.Location.Y = (yfPosition(intercontrol \ 4) + ctl.Height + 20) Then
+                        If If(intercontrol < 4, ctl.Location.Y <= yfPosition(intercontrol \ 4) - ctl.Height - 20, ctl.Location.Y >= yfPosition(intercontrol \ 4) + ctl.Height + 20) Then
                             endAnimationHide = True
                         End If
                     End If
@@ -175,9 +176,10 @@ Public Class mse_container_loadouts_PUBG
                     ' Once the cards are hidden, each card's handler is detached before the card
                     ' is removed, so discarded cards no longer reach this panel's Select_Loadout.
                     ' PlayAnimationLoadouts then runs with no children and builds the new set.
-                    For Each ctl As Object In Me.Controls
+                    For Each ctl As Object In Me.Controls.Cast(Of Control)().ToArray()
                         RemoveHandler CType(ctl, mse_control_loadout_PUBG).Select_Loadout, AddressOf control_Select_Loadout
                         Me.Controls.Remove(CType(ctl, Control))
+                        CType(ctl, Control).Dispose()
                     Next
                     Me.Controls.Clear()
                     'Init new Window
