@@ -51,7 +51,7 @@ Public Class mse_control_AimMode_macro_BF1
 
         ' This call is required by the designer.
         InitializeComponent()
-        Me.SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint, True)
+        Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
         ' Add any initialization after the InitializeComponent() call.
         Init_mse_control()
@@ -152,8 +152,9 @@ Public Class mse_control_AimMode_macro_BF1
                 reload_value.numericValue = _localMacro.Secondary_AutoReload_value
                 lbl_AimMode_isenabled_value.Text = _localMacro.Secondary_AimMode_isEnabled.ToString.ToLower
             End If
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -251,6 +252,8 @@ Public Class mse_control_AimMode_macro_BF1
             Dim aProp As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)
 
             For Each ctl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     aProp.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
