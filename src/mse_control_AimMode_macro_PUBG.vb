@@ -78,7 +78,7 @@ Public Class mse_control_AimMode_macro_PUBG
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.OptimizedDoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint And ControlStyles.SupportsTransparentBackColor, True)
+        Me.SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.SupportsTransparentBackColor, True)
         Me.UpdateStyles()
         ' Runs after InitializeComponent, so the transparent BackColor replaces the designer's
         ' ControlDarkDark.
@@ -220,10 +220,10 @@ Public Class mse_control_AimMode_macro_PUBG
                 Me.lbl_AimMode_isenabled_value.Text = _localMacro.SideArm_AimMode_isEnabled.ToString.ToLower
             End If
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
@@ -363,6 +363,8 @@ Public Class mse_control_AimMode_macro_PUBG
             ' Only direct children are covered, not controls nested inside them. The inner Try
             ' lets one failing child be skipped without stopping the rest.
             For Each ctrl As System.Windows.Forms.Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     propertyInfo.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
