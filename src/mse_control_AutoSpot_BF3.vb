@@ -76,8 +76,8 @@ Public Class mse_control_AutoSpot_BF3
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And
-              ControlStyles.UserPaint And
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or
+              ControlStyles.UserPaint Or
               ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
 
@@ -199,6 +199,8 @@ Public Class mse_control_AutoSpot_BF3
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -351,6 +353,8 @@ Public Class mse_control_AutoSpot_BF3
             'turn on double buffer for child controls
             Dim p = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each cont As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler cont.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     p.SetValue(cont, True, Nothing)
                 Catch ex As Exception
