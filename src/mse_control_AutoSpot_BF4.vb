@@ -82,22 +82,25 @@ Public Class mse_control_AutoSpot_BF4
     ''' such as an empty settings list, is swallowed and leaves the images Nothing.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim MysseSkinManager As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opacityfilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
-            Dim MysseSkinManager As New Mse_LocalDB.mse_SkinProvider
+            MysseSkinManager = New Mse_LocalDB.mse_SkinProvider
             'to avoid mse_system colorize the original skin elements back to native, my filter has to be private for THIS control
-            Dim opacityfilter As New Mse_LocalDB.OpacityFilter
+            opacityfilter = New Mse_LocalDB.OpacityFilter
             ' Only the coloured hover shadow goes through this 20 percent opacity filter; the
             ' black shadow and the background are used as the provider returns them.
             opacityfilter.opacityvalue = 0.2F
             _mse_control_Background = MysseSkinManager.GetBackGround(mse_BackGround.MELISSE)
             _mse_control_ShadowBlack = MysseSkinManager.GetSkinextra2ShadowBlack
             _mse_control_ShadowColor = opacityfilter.ExecuteFilter(MysseSkinManager.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
-            opacityfilter.Dispose() : opacityfilter = Nothing
-            MysseSkinManager.Dispose() : MysseSkinManager = Nothing
             Me.Invalidate()
 
         Catch ex As Exception
 
+        Finally
+            If opacityfilter IsNot Nothing Then opacityfilter.Dispose() : opacityfilter = Nothing
+            If MysseSkinManager IsNot Nothing Then MysseSkinManager.Dispose() : MysseSkinManager = Nothing
         End Try
     End Sub
 
@@ -179,10 +182,10 @@ Public Class mse_control_AutoSpot_BF4
             Dim _effectname As String = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
             effect_type.Text = _effectname.ToString
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -329,6 +332,8 @@ Public Class mse_control_AutoSpot_BF4
             ' Only direct children are visited; controls nested inside a child keep their own
             ' setting.
             For Each child As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler child.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     _buffered.SetValue(child, True, Nothing)
                 Catch ex As Exception
