@@ -211,8 +211,9 @@ Public Class mse_control_AutoSpot_CSGO
             ' which is the same text effect_type_Click matches on.
             Dim tempString = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
             effect_type.Text = tempString.ToString
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -257,6 +258,8 @@ Public Class mse_control_AutoSpot_CSGO
             ' direct child. A child that rejects it is skipped without stopping the others.
             Dim doubleBufferProperty As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each childControl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler childControl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     doubleBufferProperty.SetValue(childControl, True, Nothing)
                 Catch ex As Exception
