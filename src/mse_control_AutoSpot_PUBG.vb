@@ -62,8 +62,8 @@ Public Class mse_control_AutoSpot_PUBG
 
         InitializeComponent()
         'Set control styles
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And _
-                    ControlStyles.UserPaint And _
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or _
+                    ControlStyles.UserPaint Or _
                     ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_control()
@@ -155,6 +155,8 @@ Public Class mse_control_AutoSpot_PUBG
             ' assignments above trigger is not passed on.
             _loading = False
         Catch
+        Finally
+            _loading = False
         End Try
     End Sub
     Private _hover As Boolean = False
@@ -256,6 +258,8 @@ Public Class mse_control_AutoSpot_PUBG
             ' direct child, and nested children are not reached.
             Dim p = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each c As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     p.SetValue(c, True, Nothing)
                 Catch ex As Exception
