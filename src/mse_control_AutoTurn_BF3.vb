@@ -85,12 +85,14 @@ Public Class mse_control_AutoTurn_BF3
     End Sub
 
     Private Sub SetSkinImages()
+        Dim mse_skin_utils As mse_SkinProvider = Nothing
+        Dim filter As OpacityFilter = Nothing
         Try
             ' _clientuser must already hold at least one settings entry for the light colour.
             ' Otherwise the exception is swallowed, the images stay Nothing, and OnPaint draws
             ' only the base layer.
-            Dim mse_skin_utils = New mse_SkinProvider
-            Dim filter = New OpacityFilter
+            mse_skin_utils = New mse_SkinProvider
+            filter = New OpacityFilter
             ' The coloured hover shadow is faded to 20% opacity before it is stored.
             filter.opacityvalue = 0.2F
             _mse_control_Background = mse_skin_utils.GetBackGround(mse_BackGround.PastelRed_Metal)
@@ -103,6 +105,9 @@ Public Class mse_control_AutoTurn_BF3
             Me.Invalidate()
         Catch ex As Exception
 
+        Finally
+            If filter IsNot Nothing Then filter.Dispose()
+            If mse_skin_utils IsNot Nothing Then mse_skin_utils.Dispose()
         End Try
     End Sub
 
@@ -173,9 +178,10 @@ Public Class mse_control_AutoTurn_BF3
             ' Any Value_Changed that this assignment raises is ignored, because _loading is still
             ' True.
             quickscope_ms.numericValue = _localUserOptions.SniperAssult_QuickScope
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -362,6 +368,8 @@ Public Class mse_control_AutoTurn_BF3
             ' direct child. Nested controls are not reached.
             Dim dbPropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 ' Each child has its own Try, so one failure does not stop the rest of the loop.
                 Try
                     dbPropertyInfo.SetValue(ctrl, True, Nothing)
