@@ -107,7 +107,7 @@ Public Class mse_control_AutoTurn_BF4
         InitializeComponent()
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        Me.SetStyle(ControlStyles.ResizeRedraw And ControlStyles.Selectable, True)
+        Me.SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
         UpdateStyles()
 
         ' Initialize control
@@ -281,6 +281,7 @@ Public Class mse_control_AutoTurn_BF4
 
             _loading = False
         Catch ex As Exception
+            _loading = False
 
 
         End Try
@@ -621,6 +622,8 @@ Public Class mse_control_AutoTurn_BF4
             ' Walks only the direct children. Controls nested inside quickscope_ms are not
             ' changed.
             For Each ctl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
 
                 Try
                     ' Each child has its own Try, so one failure does not stop the rest from being
