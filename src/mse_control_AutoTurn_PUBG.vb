@@ -123,11 +123,13 @@ Public Class mse_control_AutoTurn_PUBG
     ''' every image Nothing without any error surfacing.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim provider As mse_SkinProvider = Nothing
+        Dim opacityAlphFilter As OpacityFilter = Nothing
         Try
 
-            Dim provider As New mse_SkinProvider()
+            provider = New mse_SkinProvider()
 
-            Dim opacityAlphFilter = New OpacityFilter()
+            opacityAlphFilter = New OpacityFilter()
             opacityAlphFilter.opacityvalue = 0.2
 
             _mse_control_Background = provider.GetBackGround(mse_BackGround.VibiumRoom_MouseFire)
@@ -146,6 +148,9 @@ Public Class mse_control_AutoTurn_PUBG
 
             Invalidate()
         Catch ex As Exception
+        Finally
+            If opacityAlphFilter IsNot Nothing Then opacityAlphFilter.Dispose()
+            If provider IsNot Nothing Then provider.Dispose()
         End Try
 
 
@@ -250,9 +255,9 @@ Public Class mse_control_AutoTurn_PUBG
             quickscope_ms.numericValue = _localUserOptions.SniperAssult_QuickScope
 
 
-            _loading = False
-
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -457,6 +462,8 @@ Public Class mse_control_AutoTurn_PUBG
             ' the children from here. Only direct children are covered.
             Dim prop As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 ' The inner Try lets the remaining controls still be set if one of them fails.
                 Try
                     prop.SetValue(ctrl, True, Nothing)
