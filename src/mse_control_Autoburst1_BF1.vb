@@ -209,9 +209,10 @@ Public Class mse_control_Autoburst1_BF1
                 stop_value.maxSize = _localMacro.Secondary_MagSize
 
             End If
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -393,6 +394,8 @@ Public Class mse_control_Autoburst1_BF1
             Dim pi As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control _
                 In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     pi.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
