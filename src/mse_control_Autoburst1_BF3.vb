@@ -130,9 +130,11 @@ Public Class mse_control_Autoburst1_BF3
     End Sub
 
     Private Sub SetSkinImages()
+        Dim skin As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opacityMaskNormal As Mse_LocalDB.OpacityFilter = Nothing
         Try
-            Dim skin As New Mse_LocalDB.mse_SkinProvider
-            Dim opacityMaskNormal As New Mse_LocalDB.OpacityFilter
+            skin = New Mse_LocalDB.mse_SkinProvider
+            opacityMaskNormal = New Mse_LocalDB.OpacityFilter
 
             ' The colored shadow passes through this filter at 0.2 opacity. The black shadow is
             ' used unfiltered.
@@ -158,6 +160,9 @@ Public Class mse_control_Autoburst1_BF3
 
         Catch ex As Exception
 
+        Finally
+            If opacityMaskNormal IsNot Nothing Then opacityMaskNormal.Dispose()
+            If skin IsNot Nothing Then skin.Dispose()
         End Try
     End Sub
 
@@ -252,10 +257,10 @@ Public Class mse_control_Autoburst1_BF3
                 stop_value.maxSize = _localMacro.Secondary_MagSize
             End If
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -430,6 +435,8 @@ Public Class mse_control_Autoburst1_BF3
             ' Only direct children are covered. The inner Try keeps one failing control from
             ' stopping the rest.
             For Each control As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler control.MouseLeave, AddressOf mse_control_MouseLeave
 
                 Try
                     db.SetValue(control, True, Nothing)
