@@ -330,16 +330,20 @@ Public Class mse_control_CloseButton
 
             If PressedButton Then
 
+                Dim _oldImage As Image = Me._mse_common_Painted_Image
                 Me._mse_common_Painted_Image = _common_OpacityFilter.ExecuteFilter(_common_mseSkinProvider.GetCloseButtonImage)
+                If _oldImage IsNot Nothing AndAlso _oldImage IsNot Me._mse_common_Painted_Image Then _oldImage.Dispose()
             Else
 
             End If
             
+            Dim _oldShadow As Image = Me._mse_common_Painted_ImageShadow
             If _mse_Mouse_Down Then
                 Me._mse_common_Painted_ImageShadow = _common_OpacityFilter.ExecuteFilter(_common_mseSkinProvider.GetCloseButtonShadowImage(_InvertedColor))
             Else
                 Me._mse_common_Painted_ImageShadow = _common_OpacityFilter.ExecuteFilter(_common_mseSkinProvider.GetCloseButtonShadowImage(_InitialColor))
             End If
+            If _oldShadow IsNot Nothing AndAlso _oldShadow IsNot Me._mse_common_Painted_ImageShadow Then _oldShadow.Dispose()
             _common_mseSkinProvider.Dispose()
             _common_OpacityFilter.Dispose()
             _common_mseSkinProvider = Nothing
