@@ -20,6 +20,7 @@ Public Class mse_control_GraphRecoil_BF1
     ''' instance.
     ''' </summary>
     Private _Bullets As List(Of Graph_bullet)
+    Private ReadOnly _bulletsLock As New Object()
 
     Const CS_DROPSHADOW As Integer = &H20000
     Private _loading As Boolean = False
@@ -95,6 +96,7 @@ Public Class mse_control_GraphRecoil_BF1
 
                 .DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
+                SyncLock _bulletsLock
                 If _Bullets IsNot Nothing Then
                     For Each _bullet As Graph_bullet In _Bullets
                         With _bullet
@@ -107,6 +109,7 @@ Public Class mse_control_GraphRecoil_BF1
 
                     Next
                 End If
+                End SyncLock
 
             End With
         Catch ex As Exception
@@ -129,6 +132,7 @@ Public Class mse_control_GraphRecoil_BF1
 
     Public Sub LoadBullets()
         Try
+            SyncLock _bulletsLock
             _loading = True
             ' Clearing the existing list keeps any holder of Bullets pointing at the same
             ' instance.
@@ -169,9 +173,9 @@ Public Class mse_control_GraphRecoil_BF1
                     Y = _weapon.RecoilUp * factorFirst + _mse_control_Bullet.Height
                     X = rnd.Next((_weapon.RecoilLeft * -factorAll), (_weapon.RecoilRight * factorAll))
 
-                    ' The loop stops without adding this shot when the previous Y plus this step
+                    ' The loop stops without adding this shot when the previous Y minus this step
                     ' is below zero. Otherwise MagSize bounds the count.
-                    If oLastbullet.graph_point.Y + Y < 0 Then
+                    If oLastbullet.graph_point.Y - Y < 0 Then
                         Exit For
                     End If
                     tmpReturn.graph_point = New Point(oLastbullet.graph_point.X + X, oLastbullet.graph_point.Y - Y)
@@ -186,6 +190,7 @@ Public Class mse_control_GraphRecoil_BF1
 
             _loading = False
             Me.Invalidate()
+            End SyncLock
         Catch ex As Exception
 
         End Try
