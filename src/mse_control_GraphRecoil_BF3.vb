@@ -10,6 +10,7 @@ Public Class mse_control_GraphRecoil_BF3
     Private _mse_control_Background As Image = Nothing
     Private _mse_control_Bullet As Image = Nothing
     Private _Bullets As List(Of Graph_bullet)
+    Private ReadOnly _bulletsLock As New Object
     ''' <summary>
     ''' Gives outside code access to the list that OnPaint draws; OnPaint skips drawing bullets if
     ''' the list is Nothing.
@@ -77,17 +78,19 @@ Public Class mse_control_GraphRecoil_BF3
             Dim shape As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
             G.DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
-            If _Bullets IsNot Nothing Then
-                For Each item As Graph_bullet In _Bullets
-                    With item
-                        If .isVisible Then
-                            ' DrawImage with a Point puts the bullet's top-left corner at
-                            ' graph_point, at the image's own size.
-                            G.DrawImage(_mse_control_Bullet, .graph_point)
-                        End If
-                    End With
-                Next
-            End If
+            SyncLock _bulletsLock
+                If _Bullets IsNot Nothing Then
+                    For Each item As Graph_bullet In _Bullets
+                        With item
+                            If .isVisible Then
+                                ' DrawImage with a Point puts the bullet's top-left corner at
+                                ' graph_point, at the image's own size.
+                                G.DrawImage(_mse_control_Bullet, .graph_point)
+                            End If
+                        End With
+                    Next
+                End If
+            End SyncLock
 
         Catch ex As Exception
 
@@ -121,11 +124,7 @@ Public Class mse_control_GraphRecoil_BF3
             _loading = True
             ' Reuses the existing list so any holder of a reference from Bullets sees the new
             ' pattern.
-            If _Bullets Is Nothing Then
-                _Bullets = New List(Of Graph_bullet)
-            Else
-                _Bullets.Clear()
-            End If
+            Dim built As New List(Of Graph_bullet)
             Dim plus_Y As Integer = 0
             Dim plus_X As Integer = 0
             Dim multi_Y As Integer = 15
@@ -156,7 +155,7 @@ Public Class mse_control_GraphRecoil_BF3
                     ' 18.
                     plus_Y = CInt((_weapon.RecoilUp * multi_Y) + _mse_control_Bullet.Height)
                     plus_X = rnd.Next(CInt(_weapon.RecoilLeft * (-multi_X)), CInt(_weapon.RecoilRight * (multi_X)))
-                    If (bullet_fire.graph_point.Y + plus_Y) < 0 Then
+                    If (bullet_fire.graph_point.Y - plus_Y) < 0 Then
                         Exit For
                     Else
                         newbullet.graph_point = New Point(bullet_fire.graph_point.X + plus_X, bullet_fire.graph_point.Y - plus_Y)
@@ -164,9 +163,17 @@ Public Class mse_control_GraphRecoil_BF3
                 End If
                 newbullet.isVisible = True
                 bullet_fire = newbullet
-                _Bullets.Add(newbullet)
+                built.Add(newbullet)
                 Threading.Thread.Sleep(1)
             Next
+            SyncLock _bulletsLock
+                If _Bullets Is Nothing Then
+                    _Bullets = built
+                Else
+                    _Bullets.Clear()
+                    _Bullets.AddRange(built)
+                End If
+            End SyncLock
             _loading = False
             Invalidate()
         Catch ex As Exception
