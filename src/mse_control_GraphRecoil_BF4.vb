@@ -28,6 +28,7 @@ Public Class mse_control_GraphRecoil_BF4
 
     Private Const CS_DROPSHADOW As Integer = &H20000
     Private _loading As Boolean = False
+    Private ReadOnly _bulletsLock As New Object
     ''' <summary>
     ''' Supplies MagSize, RecoilUp, RecoilFirstShot, RecoilLeft and RecoilRight. It must be set
     ''' before LoadBullets runs.
@@ -52,7 +53,7 @@ Public Class mse_control_GraphRecoil_BF4
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         ' draw all ocntrol canvas
-        Me.SetStyle(False, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
         Init_mse_control()
 
@@ -70,10 +71,12 @@ Public Class mse_control_GraphRecoil_BF4
 
 
     Private Sub SetSkinImages()
+        Dim skin As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim shadowfilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
 
-            Dim skin As New Mse_LocalDB.mse_SkinProvider
-            Dim shadowfilter As New Mse_LocalDB.OpacityFilter
+            skin = New Mse_LocalDB.mse_SkinProvider
+            shadowfilter = New Mse_LocalDB.OpacityFilter
 
 
             shadowfilter.opacityvalue = 0.2
@@ -93,6 +96,9 @@ Public Class mse_control_GraphRecoil_BF4
             Me.Invalidate()
         Catch ex As Exception
 
+        Finally
+            If shadowfilter IsNot Nothing Then shadowfilter.Dispose()
+            If skin IsNot Nothing Then skin.Dispose()
         End Try
     End Sub
 
@@ -110,13 +116,15 @@ Public Class mse_control_GraphRecoil_BF4
             ' image size, with its top-left corner at graph_point.
             skinG.DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
-            If Not _Bullets Is Nothing Then
-                For Each item In _Bullets
-                    With item
-                        If .isVisible Then skinG.DrawImage(_mse_control_Bullet, .graph_point)
-                    End With
-                Next
-            End If
+            SyncLock _bulletsLock
+                If Not _Bullets Is Nothing Then
+                    For Each item In _Bullets
+                        With item
+                            If .isVisible Then skinG.DrawImage(_mse_control_Bullet, .graph_point)
+                        End With
+                    Next
+                End If
+            End SyncLock
         Catch ex As Exception
         Finally
 
@@ -154,6 +162,7 @@ Public Class mse_control_GraphRecoil_BF4
 
 
         Try
+            SyncLock _bulletsLock
             Me._loading = True
 
 
@@ -167,6 +176,7 @@ Public Class mse_control_GraphRecoil_BF4
 
             ''initial first bullet  
             Dim anchorBullet As New Graph_bullet
+            Dim rnd As New System.Random()
             ' A MagSize below 1 runs no iterations and leaves the list empty.
             For index = 1 To _weapon.MagSize
                 Randomize()
@@ -176,13 +186,13 @@ Public Class mse_control_GraphRecoil_BF4
                     thisbullet.graph_point = New Point(CInt(Me.Width / 2), Me.Height - _mse_control_Bullet.Height)
                 ElseIf index = 2 Then
                     bulletheight = (_weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor) + _mse_control_Bullet.Height
-                    bulletwidth = New System.Random().Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
+                    bulletwidth = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
                     thisbullet.graph_point = New Point(anchorBullet.graph_point.X + bulletwidth, anchorBullet.graph_point.Y - bulletheight)
                 Else
                     bulletheight = CInt((_weapon.RecoilUp * recoilupfactor) + _mse_control_Bullet.Height)
-                    bulletwidth = New System.Random().Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
+                    bulletwidth = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
                     ''is this bullet on the height of the grid? 
-                    If anchorBullet.graph_point.Y + bulletheight < 0 Then Exit For
+                    If anchorBullet.graph_point.Y - bulletheight < 0 Then Exit For
                     thisbullet.graph_point = New Point(anchorBullet.graph_point.X + bulletwidth, anchorBullet.graph_point.Y - bulletheight)
                 End If
                 ' Every bullet added here is visible. The isVisible test in OnPaint only filters
@@ -197,6 +207,7 @@ Public Class mse_control_GraphRecoil_BF4
 
             Me._loading = False
             Me.Invalidate()
+            End SyncLock
 
         Catch ex As Exception
 
