@@ -8,6 +8,8 @@ Public Class mse_control_GraphRecoil_PUBG
 
     Private Const CS_DROPSHADOW = &H20000
     Dim _loading As Boolean = False
+    Private ReadOnly _bulletsLock As New Object
+    Private ReadOnly _random As New Random()
     Public _weapon As MseService.msePUBGWeaponDto
 
     Public Property Bullets As List(Of Graph_bullet)
@@ -83,6 +85,7 @@ Public Class mse_control_GraphRecoil_PUBG
             g.DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
             '/// list bullet
+            SyncLock _bulletsLock
             If _Bullets_Graph IsNot Nothing Then
                 For Each bullet In _Bullets_Graph
                     With bullet
@@ -92,6 +95,7 @@ Public Class mse_control_GraphRecoil_PUBG
                     End With
                 Next
             End If
+            End SyncLock
 
         Catch ex As Exception
         Finally
@@ -109,6 +113,7 @@ Public Class mse_control_GraphRecoil_PUBG
 
     Public Sub LoadBullets()
         Try
+            SyncLock _bulletsLock
             _loading = True
             If _Bullets_Graph Is Nothing Then
                 _Bullets_Graph = New List(Of Graph_bullet)
@@ -132,11 +137,11 @@ Public Class mse_control_GraphRecoil_PUBG
                 ElseIf index = 2 Then
                     '/// Second shot ///
                     posYprevious = _weapon.RecoilUp * _weapon.RecoilFirstShot * Recoil + _mse_control_Bullet.Height
-                    posXprevious = New Random().Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posXprevious = _random.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 Else
                     posYprevious = _weapon.RecoilUp * Recoil + _mse_control_Bullet.Height
-                    posXprevious = New Random().Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posXprevious = _random.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
                     If previusBullet.graph_point.Y - posYprevious < 0 Then Exit For
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 End If
@@ -147,6 +152,7 @@ Public Class mse_control_GraphRecoil_PUBG
             Next
 
             _loading = False
+            End SyncLock
             Me.Invalidate()
         Catch ex As Exception
         End Try
