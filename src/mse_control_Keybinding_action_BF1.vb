@@ -50,7 +50,7 @@ Public Class mse_control_Keybinding_action_BF1
         InitializeComponent()
         ' Añada cualquier inicialización después de la llamada a InitializeComponent().
 
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         ' UpdateStyles applies the style change to the existing window handle.
         Me.UpdateStyles()
         Init_mse_control()
@@ -237,6 +237,8 @@ Public Class mse_control_Keybinding_action_BF1
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
