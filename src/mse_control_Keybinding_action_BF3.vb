@@ -58,7 +58,7 @@ Public Class mse_control_Keybinding_action_BF3
     Private Const CS_DROPSHADOW As Int32 = &H20000
     ''' <summary>
     ''' Starts True, so no event is forwarded until LoadKeyBinding_Action finishes. If that load
-    ''' throws partway, its Catch skips the reset and forwarding stays off.
+    ''' throws partway, its Finally still clears it.
     ''' </summary>
     Public _loading As Boolean = True
     ''' <summary>
@@ -88,7 +88,7 @@ Public Class mse_control_Keybinding_action_BF3
 
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.UserPaint And ControlStyles.DoubleBuffer And ControlStyles.Selectable And ControlStyles.SupportsTransparentBackColor, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.DoubleBuffer Or ControlStyles.Selectable Or ControlStyles.SupportsTransparentBackColor, True)
         Me.UpdateStyles()
 
         Init_mse_control()
@@ -275,8 +275,9 @@ Public Class mse_control_Keybinding_action_BF3
                 jump_key.key = CType(.Jump_Key, Keys)
             End With
 
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
