@@ -225,6 +225,8 @@ Public Class mse_control_Keybinding_action_PUBG
 
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -266,7 +268,8 @@ Public Class mse_control_Keybinding_action_PUBG
     scoreboard_key.Capture_Start, _
     crouch_key.Capture_Start, _
     actionuse_key.Capture_Start, _
-    switch_key.Capture_Start
+    switch_key.Capture_Start, _
+    prone_key.Capture_Start
 
         Try
             If _loading = False Then RaiseEvent Capture_Start(sender)
@@ -285,7 +288,8 @@ Public Class mse_control_Keybinding_action_PUBG
         scoreboard_key.Capture_End, _
         crouch_key.Capture_End, _
         actionuse_key.Capture_End, _
-        switch_key.Capture_End
+        switch_key.Capture_End, _
+        prone_key.Capture_End
 
 
         Try
@@ -386,10 +390,10 @@ Public Class mse_control_Keybinding_action_PUBG
 
     Private Sub color_value_changed(ByVal sender As mse_small_colorpicker) Handles jump_color.Value_Changed, walk_color.Value_Changed, _
     reload_color.Value_Changed, scoreboard_color.Value_Changed, crouch_color.Value_Changed, actionuse_color.Value_Changed, _
-    menu_color.Value_Changed, switch_color.Value_Changed
+    menu_color.Value_Changed, switch_color.Value_Changed, prone_color.Value_Changed
         Try
-            ' all_color and prone_color are not in this handler, so changes to them are not
-            ' forwarded through value_changed.
+            ' all_color is not in this handler, so changes to it are not forwarded through
+            ' value_changed.
             If _loading = False Then RaiseEvent value_changed(sender)
         Catch ex As Exception
 
