@@ -106,13 +106,15 @@ Public Class mse_control_Keybinding_debug_BF1
     End Sub
 
     Private Sub SetSkinImages()
+        Dim imagerProvider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim _filterProvider As Mse_LocalDB.OpacityFilter = Nothing
         Try
 
             ' Both providers are disposed once the images are taken from them, and the images
             ' themselves are kept.
-            Dim imagerProvider As New Mse_LocalDB.mse_SkinProvider
+            imagerProvider = New Mse_LocalDB.mse_SkinProvider
 
-            Dim _filterProvider As New Mse_LocalDB.OpacityFilter()
+            _filterProvider = New Mse_LocalDB.OpacityFilter()
             ' The 0.2 opacity is applied only to the coloured hover shadow, so it draws faintly;
             ' the black shadow is used as it comes.
             _filterProvider.opacityvalue = 0.2F
@@ -129,6 +131,9 @@ Public Class mse_control_Keybinding_debug_BF1
             Me.Invalidate()
 
         Catch ex As Exception
+        Finally
+            If _filterProvider IsNot Nothing Then _filterProvider.Dispose()
+            If imagerProvider IsNot Nothing Then imagerProvider.Dispose()
         End Try
     End Sub
 
@@ -237,6 +242,8 @@ Public Class mse_control_Keybinding_debug_BF1
             _loading = False
 
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -402,6 +409,7 @@ Public Class mse_control_Keybinding_debug_BF1
                     pi.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
                 End Try
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_Keybinding_debug_MouseLeave
 
             Next
         Catch ex As Exception
