@@ -190,8 +190,9 @@ Public Class mse_control_Keybinding_debug_BF4
                 close_color.CheckStateON()
                 close_key.key = CType(.Debug_Close_Key, Keys)
             End With
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
