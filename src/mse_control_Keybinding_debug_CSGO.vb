@@ -75,9 +75,11 @@ Public Class mse_control_Keybinding_debug_CSGO
     End Sub
 
     Private Sub SetSkinImages()
+        Dim skinP As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opacity_Filter As OpacityFilter = Nothing
         Try
-            Dim skinP As New Mse_LocalDB.mse_SkinProvider
-            Dim opacity_Filter As New OpacityFilter
+            skinP = New Mse_LocalDB.mse_SkinProvider
+            opacity_Filter = New OpacityFilter
             opacity_Filter.opacityvalue = 0.2F
             _mse_control_Background = skinP.GetBackGround(Mse_LocalDB.mse_BackGround.background_sub)
             _mse_control_ShadowBlack = skinP.GetSkinDebugShadowBlack()
@@ -87,12 +89,13 @@ Public Class mse_control_Keybinding_debug_CSGO
             _mse_control_ShadowColor = opacity_Filter.ExecuteFilter(skinP.GetSkinDebugShadowColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
             ' The helpers are disposed once used; the images they returned stay held in the
             ' fields.
-            opacity_Filter.Dispose()
-            opacity_Filter = Nothing
-            skinP.Dispose()
-            skinP = Nothing
             Me.Invalidate()
         Catch ex As Exception
+        Finally
+            If opacity_Filter IsNot Nothing Then opacity_Filter.Dispose()
+            opacity_Filter = Nothing
+            If skinP IsNot Nothing Then skinP.Dispose()
+            skinP = Nothing
         End Try
     End Sub
 
@@ -149,8 +152,8 @@ Public Class mse_control_Keybinding_debug_CSGO
         Try
             _loading = True
 
-            ' Needs Parent to be mse_submain_KeyBinding_CSGO; if any step throws, the Catch leaves
-            ' _loading True, and later picker and key events are not re-raised.
+            ' Needs Parent to be mse_submain_KeyBinding_CSGO; if any step throws, the Finally still
+            ' clears _loading, so later picker and key events are re-raised.
             Dim clientKeyBinding As MseService.mseCSGOKeyBindingDto = CType(Me.Parent, mse_submain_KeyBinding_CSGO)._mseCSGOKeyBinding
 
             open_color.numericValue = clientKeyBinding.Debug_Color
@@ -171,6 +174,8 @@ Public Class mse_control_Keybinding_debug_CSGO
 
             _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
 
     End Sub
