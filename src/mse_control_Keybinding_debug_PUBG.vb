@@ -71,9 +71,11 @@ Public Class mse_control_Keybinding_debug_PUBG
     ''' or the index throws, the catch swallows it, and the shadow images stay Nothing.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim skinProvider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opacityFilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
-            Dim skinProvider As New Mse_LocalDB.mse_SkinProvider
-            Dim opacityFilter As New Mse_LocalDB.OpacityFilter
+            skinProvider = New Mse_LocalDB.mse_SkinProvider
+            opacityFilter = New Mse_LocalDB.OpacityFilter
             ' The coloured hover shadow is drawn at 20% opacity.
             opacityFilter.opacityvalue = 0.2F
 
@@ -89,6 +91,9 @@ Public Class mse_control_Keybinding_debug_PUBG
 
         Catch ex As Exception
 
+        Finally
+            If opacityFilter IsNot Nothing Then opacityFilter.Dispose()
+            If skinProvider IsNot Nothing Then skinProvider.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -159,6 +164,8 @@ Public Class mse_control_Keybinding_debug_PUBG
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
