@@ -98,7 +98,7 @@ Public Class mse_control_Keybinding_extra2_BF1
         ' This call is required by the designer.
         InitializeComponent()
 
-        SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.OptimizedDoubleBuffer And ControlStyles.UserPaint, True)
+        SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint, True)
         UpdateStyles()
         ' Makes the background transparent after InitializeComponent, replacing the designer's
         ' ControlDarkDark so the painted skin shows behind the children.
@@ -126,10 +126,12 @@ Public Class mse_control_Keybinding_extra2_BF1
         ' The light colour lookup assumes ParentForm is mse_Main_1024. If the control is not yet
         ' on that form, or any fetch fails, the exception is swallowed and fields not yet assigned
         ' keep their old value, which OnPaint then meets.
+        Dim prov_skin As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opaview As Mse_LocalDB.OpacityFilter = Nothing
         Try
             'RETRIVE SKINS IMAGES
-            Dim prov_skin As New Mse_LocalDB.mse_SkinProvider
-            Dim opaview As New Mse_LocalDB.OpacityFilter
+            prov_skin = New Mse_LocalDB.mse_SkinProvider
+            opaview = New Mse_LocalDB.OpacityFilter
             ' The coloured shadow is built from the light colour of the first user settings entry
             ' and passed through a 0.2 opacity filter, so the hover glow is faint. The black
             ' shadow is used unfiltered.
@@ -148,6 +150,9 @@ Public Class mse_control_Keybinding_extra2_BF1
             Invalidate()
         Catch ex As Exception
 
+        Finally
+            If opaview IsNot Nothing Then opaview.Dispose()
+            If prov_skin IsNot Nothing Then prov_skin.Dispose()
         End Try
 
     End Sub
@@ -255,6 +260,8 @@ Public Class mse_control_Keybinding_extra2_BF1
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
