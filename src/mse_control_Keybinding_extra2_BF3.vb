@@ -175,6 +175,8 @@ Public Class mse_control_Keybinding_extra2_BF3
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
