@@ -196,9 +196,10 @@ Public Class mse_control_Keybinding_extra2_BF4
                 onekeystart_key.key = .Macro_OneKeyStart_Key
 
             End With
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
