@@ -195,6 +195,8 @@ Public Class mse_control_Keybinding_extra2_CSGO
 
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
