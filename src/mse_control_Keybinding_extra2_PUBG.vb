@@ -30,7 +30,7 @@ Public Class mse_control_Keybinding_extra2_PUBG
         InitializeComponent()
 
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
         Init_mse_control()
 
@@ -174,9 +174,10 @@ Public Class mse_control_Keybinding_extra2_PUBG
             onekeystart_color.CheckStateON()
 
             onekeystart_key.key = _pubgSettings.Macro_OneKeyStart_Key
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
