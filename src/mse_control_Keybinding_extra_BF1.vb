@@ -106,10 +106,12 @@ Public Class mse_control_Keybinding_extra_BF1
     ''' Skin_LightColor shadow passed through a 0.2 opacity filter.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim _skin As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim _opacity As Mse_LocalDB.OpacityFilter = Nothing
         Try
 
-            Dim _skin As New Mse_LocalDB.mse_SkinProvider
-            Dim _opacity As New Mse_LocalDB.OpacityFilter
+            _skin = New Mse_LocalDB.mse_SkinProvider
+            _opacity = New Mse_LocalDB.OpacityFilter
             _opacity.opacityvalue = 0.2
 
             _mse_control_Background = _skin.GetBackGround(Mse_LocalDB.mse_BackGround.mse_BF1_Keybinding_extra)
@@ -125,6 +127,9 @@ Public Class mse_control_Keybinding_extra_BF1
             Me.Invalidate()
 
         Catch ex As Exception
+        Finally
+            If _opacity IsNot Nothing Then _opacity.Dispose()
+            If _skin IsNot Nothing Then _skin.Dispose()
         End Try
     End Sub
 
@@ -225,6 +230,8 @@ Public Class mse_control_Keybinding_extra_BF1
             _loading = False
 
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
