@@ -67,8 +67,8 @@ Public Class mse_control_Keybinding_extra_BF3
 
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.UserPaint And
-                 ControlStyles.AllPaintingInWmPaint And
+        Me.SetStyle(ControlStyles.UserPaint Or
+                 ControlStyles.AllPaintingInWmPaint Or
                  ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_control()
@@ -156,8 +156,7 @@ Public Class mse_control_Keybinding_extra_BF3
             _loading = True
 
             ' Parent must be mse_submain_KeySubMacro_BF3. If any cast or read here throws, the
-            ' catch skips the reset below and _loading stays True, which silences every forwarded
-            ' event from then on.
+            ' remaining values are skipped and Finally still resets _loading.
             Dim dm1 As MseService.mseBF3AutoSpotMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3AutoSpotMacro
             Dim dm22 As MseService.mseBF3ReviveMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3ReviveMacro
             Dim dm23 As MseService.mseBF3TurnMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3TurnMacro
@@ -181,9 +180,10 @@ Public Class mse_control_Keybinding_extra_BF3
                 .turn_color.CheckStateON()
                 .turn_key.key = CType(dm23.Turn_Key, Keys)
             End With
+        Catch ex As Exception
+        Finally
             'Rauscherkennung enablen
             _loading = False
-        Catch ex As Exception
         End Try
     End Sub
 
