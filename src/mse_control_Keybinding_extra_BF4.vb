@@ -207,9 +207,10 @@ Public Class mse_control_Keybinding_extra_BF4
 
             turn_key.key = CType(turn_.Turn_Key, Keys)
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
