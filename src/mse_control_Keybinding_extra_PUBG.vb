@@ -45,7 +45,7 @@ Public Class mse_control_Keybinding_extra_PUBG
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.DoubleBuffer And ControlStyles.OptimizedDoubleBuffer, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.DoubleBuffer Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
 
         Init_mse_control()
@@ -191,10 +191,10 @@ Public Class mse_control_Keybinding_extra_PUBG
             turn_color.CheckStateON()
             turn_key.key = CType(_msePUBGTurnMacroDto.Turn_Key, Keys)
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
