@@ -83,9 +83,11 @@ Public Class mse_control_Keybinding_ski_BF1
     ''' the images keep their previous values.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim _skinprovider As mse_SkinProvider = Nothing
+        Dim blackfilter As OpacityFilter = Nothing
         Try
-            Dim _skinprovider As New mse_SkinProvider
-            Dim blackfilter As New OpacityFilter
+            _skinprovider = New mse_SkinProvider
+            blackfilter = New OpacityFilter
             blackfilter.opacityvalue = 0.2
 
             _mse_control_Background = _skinprovider.GetBackGround(mse_BackGround.BK_edit)
@@ -104,6 +106,9 @@ Public Class mse_control_Keybinding_ski_BF1
             Invalidate()
         Catch ex As Exception
 
+        Finally
+            If blackfilter IsNot Nothing Then blackfilter.Dispose()
+            If _skinprovider IsNot Nothing Then _skinprovider.Dispose()
         End Try
     End Sub
 #End Region
@@ -214,9 +219,10 @@ Public Class mse_control_Keybinding_ski_BF1
                 knife_color.CheckStateON()
                 knife_key.key = .Knife_Key
             End With
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
     ''' <summary>
