@@ -91,10 +91,13 @@ Public Class mse_control_Keybinding_ski_BF3
 
     Private Sub SetSkinImages()
 
+        Dim mySkinProvider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim myFilter As Mse_LocalDB.OpacityFilter = Nothing
+
         Try
 
-            Dim mySkinProvider As New Mse_LocalDB.mse_SkinProvider
-            Dim myFilter As New Mse_LocalDB.OpacityFilter()
+            mySkinProvider = New Mse_LocalDB.mse_SkinProvider
+            myFilter = New Mse_LocalDB.OpacityFilter()
             ' The coloured shadow is drawn at 20% opacity, so the hover glow stays faint.
             myFilter.opacityvalue = 0.2F
 
@@ -113,6 +116,9 @@ Public Class mse_control_Keybinding_ski_BF3
 
         Catch ex As Exception
 
+        Finally
+            If myFilter IsNot Nothing Then myFilter.Dispose()
+            If mySkinProvider IsNot Nothing Then mySkinProvider.Dispose()
         End Try
 
     End Sub
@@ -219,6 +225,8 @@ Public Class mse_control_Keybinding_ski_BF3
 
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
