@@ -208,9 +208,9 @@ Public Class mse_control_Keybinding_ski_BF4
             knife_color.CheckStateON()
             knife_key.key = _mKeyBinding.Knife_Key
 
-            _loading = False
-
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
