@@ -188,6 +188,7 @@ Public Class mse_control_Keybinding_ski_CSGO
 
             _loading = False
         Catch ex As Exception
+            _loading = False
 
 
         End Try
