@@ -153,13 +153,15 @@ Public Class mse_control_Keybinding_submacros_BF1
     End Sub
 
     Private Sub SetSkinImages()
+        Dim SkinProvider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim PointFilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
             ' Requires ParentForm to be an mse_Main_1024 whose user has at least one settings
             ' entry; otherwise the cast or index throws and no images are set.
-            Dim SkinProvider As New Mse_LocalDB.mse_SkinProvider
+            SkinProvider = New Mse_LocalDB.mse_SkinProvider
             ' The coloured shadow is drawn at 0.2 opacity, so hovering gives a faint tint rather
             ' than a solid colour.
-            Dim PointFilter As New Mse_LocalDB.OpacityFilter With {.opacityvalue = 0.2F}
+            PointFilter = New Mse_LocalDB.OpacityFilter With {.opacityvalue = 0.2F}
 
             _mse_control_Background = SkinProvider.GetBackGround(Mse_LocalDB.mse_BackGround.Background_Concrete)
             _mse_control_ShadowBlack = SkinProvider.GetSkinsubmacrosShadowBlack()
@@ -170,6 +172,9 @@ Public Class mse_control_Keybinding_submacros_BF1
             Me.Invalidate()
         Catch ex As Exception
 
+        Finally
+            If PointFilter IsNot Nothing Then PointFilter.Dispose()
+            If SkinProvider IsNot Nothing Then SkinProvider.Dispose()
         End Try
     End Sub
 
@@ -256,11 +261,13 @@ Public Class mse_control_Keybinding_submacros_BF1
             AimMacro_Color.numericValue = keybindingsxbox.Macro_Aim_Color : AimMacro_Color._stateON = keybindingsxbox.Macro_Aim_Color_ON : AimMacro_Color.CheckStateON()
             AimMacro_Key.key = keybindingsxbox.Macro_Aim_Key
 
-            ' Reached only when every assignment succeeds; an exception above leaves _loading True
-            ' and later child events stay unforwarded.
+            ' Cleared here when every assignment succeeds, and again in Finally if an assignment
+            ' above throws.
             _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
