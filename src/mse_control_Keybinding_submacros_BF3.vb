@@ -40,8 +40,8 @@ Public Class mse_control_Keybinding_submacros_BF3
 
     ''' <summary>
     ''' True while LoadKeyBinding_submacros writes saved values, so the child events those writes
-    ''' cause are not passed on. An exception partway through leaves it True, and passing on stays
-    ''' off until a load completes.
+    ''' cause are not passed on. It is cleared when the load ends, even if an exception stops it
+    ''' partway.
     ''' </summary>
     Private _loading As Boolean = False
 
@@ -186,7 +186,7 @@ Public Class mse_control_Keybinding_submacros_BF3
         Try
             _loading = True
             ' Parent must be the mse_submain_KeySubMacro_BF3 panel. Otherwise the cast throws, the
-            ' catch skips the whole load, and _loading stays True.
+            ' catch skips the whole load, and _loading is then cleared.
             Dim userkeys = DirectCast(Parent, mse_submain_KeySubMacro_BF3)._mseBF3UserOptions
             normal_color.numericValue = userkeys.Macro_Normal_Color
             ' _stateON is set directly and then CheckStateON is called. Click-to-all uses the same
@@ -216,9 +216,10 @@ Public Class mse_control_Keybinding_submacros_BF3
             AimMacro_Color._stateON = userkeys.Macro_Aim_Color_ON
             AimMacro_Color.CheckStateON()
             AimMacro_Key.key = userkeys.Macro_Aim_Key
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
