@@ -60,7 +60,7 @@ Public Class mse_control_Keybinding_submacros_BF4
 
     Public Sub New()
         Me.InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.SupportsTransparentBackColor And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor Or ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         Init_mse_control()
     End Sub
@@ -198,10 +198,10 @@ Public Class mse_control_Keybinding_submacros_BF4
 
             AimMacro_Key.key = mseBF4UserOptions.Macro_Aim_Key
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
