@@ -181,8 +181,9 @@ Public Class mse_control_Keybinding_submacros_CSGO
             AimMacro_Color._stateON = options.Macro_Aim_Color_ON
             AimMacro_Color.CheckStateON()
             AimMacro_Key.key = options.Macro_Aim_Key
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
