@@ -58,7 +58,7 @@ Public Class mse_control_Keybinding_wasd_BF1
         ' This call is required by the designer.
         InitializeComponent()
         ' Optimizacion global del control
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.DoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_control()
 
@@ -168,8 +168,9 @@ Public Class mse_control_Keybinding_wasd_BF1
                 right_color.CheckStateON()
                 right_key.key = CType(.StrafeRight_Key, Windows.Forms.Keys)
             End With
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub keylabel_Capture_Start(ByVal sender As mse_control_keylabel) Handles left_key.Capture_Start, backward_key.Capture_Start, foward_key.Capture_Start, right_key.Capture_Start
