@@ -77,7 +77,7 @@ Public Class mse_control_Keybinding_wasd_BF4
         'INICIALIZADORES ESTANDAR
         InitializeComponent()
         'UTILIZACION DE DOUBLE BUFFER TRUE PARA CONTROLAR EL FLICKER
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_control()
     End Sub
@@ -233,6 +233,7 @@ Public Class mse_control_Keybinding_wasd_BF4
             'SETEA EL LOADING STATUS DEL CONTROL FALSE
             Me._loading = False
         Catch ex As Exception
+            Me._loading = False
         End Try
     End Sub
 
