@@ -72,7 +72,7 @@ Public Class mse_control_Keybinding_wasd_CSGO
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         'init client values
         Init_mse_control()
@@ -177,6 +177,8 @@ Public Class mse_control_Keybinding_wasd_CSGO
 
             _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
