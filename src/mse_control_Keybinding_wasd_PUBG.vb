@@ -134,7 +134,7 @@ Public Class mse_control_Keybinding_wasd_PUBG
 
             ' The shadow is drawn first so the background image is layered on top of it; the hover
             ' flag picks the coloured shadow or the black one.
-            If _hover Then
+            If _hover AndAlso _mse_control_ShadowColor IsNot Nothing Then
                 G.DrawImage(_mse_control_ShadowColor, dRect)
             Else
                 G.DrawImage(_mse_control_ShadowBlack, dRect)
@@ -219,6 +219,8 @@ Public Class mse_control_Keybinding_wasd_PUBG
 
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
