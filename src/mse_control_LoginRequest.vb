@@ -48,7 +48,7 @@ Public Class mse_control_LoginRequest
     Public Sub New()
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint, True)
+        Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
         Init_mse_control_LoginRequest()
     End Sub
@@ -135,7 +135,7 @@ Public Class mse_control_LoginRequest
 
                 'DRAW SHADOWS CORNER
                 .DrawImage(_mse_TopRight_CornerShadow, Width - _mse_TopRight_CornerShadow.Width - _marginCornerShadow, _marginCornerShadow, _mse_TopRight_CornerShadow.Width, _mse_TopRight_CornerShadow.Height)
-                .DrawImage(_mse_TopLeft_CornerShadow, _marginCornerShadow, 0 - _marginCornerShadow, _mse_TopLeft_CornerShadow.Width, _mse_TopLeft_CornerShadow.Height)
+                .DrawImage(_mse_TopLeft_CornerShadow, _marginCornerShadow, _marginCornerShadow, _mse_TopLeft_CornerShadow.Width, _mse_TopLeft_CornerShadow.Height)
 
                 .DrawImage(_mse_BottomLeft_CornerShadow, _marginCornerShadow, Height - _mse_BottomLeft_CornerShadow.Height - _marginCornerShadow, _mse_BottomLeft_CornerShadow.Width, _mse_BottomLeft_CornerShadow.Height)
                 .DrawImage(_mse_BottomRight_CornerShadow, Width - _mse_BottomRight_CornerShadow.Width - _marginCornerShadow, Height - _mse_BottomRight_CornerShadow.Height - _marginCornerShadow, _mse_BottomRight_CornerShadow.Width, _mse_BottomRight_CornerShadow.Height)
@@ -210,6 +210,7 @@ Public Class mse_control_LoginRequest
     End Sub
 
     Public Sub Login_mse()
+        Dim _mseWebservice As MseService.WebServiceSoapClient = Nothing
         Try
             Cursor = Cursors.WaitCursor
             Dim _Dog As Dog = mse_DogWatch.DoWatcher(Application.ExecutablePath)
@@ -218,7 +219,7 @@ Public Class mse_control_LoginRequest
             CType(ParentForm, mse_Login)._rememberUser = txtUserName.Text
             CType(ParentForm, mse_Login)._rememberPassword = txtPassword.Text
 
-            Dim _mseWebservice As New MseService.WebServiceSoapClient
+            _mseWebservice = New MseService.WebServiceSoapClient
 
             _currentClientUser.UserName = ""
             _currentClientUser.UserPassword = ""
@@ -243,6 +244,7 @@ Public Class mse_control_LoginRequest
             RaiseEvent Login_Response(_currentClientUser)
 
         Catch ex As Exception
+            If _mseWebservice IsNot Nothing Then _mseWebservice.Abort()
 
         Finally
             Cursor = Cursors.Default
@@ -352,7 +354,8 @@ Public Class mse_control_LoginRequest
             If (CType(ParentForm, mse_Login).Mse_control_sound1.PressedButton) Then
                 Mse_LocalDB.AudioProvider.Sound.PlayResource("hover")
             End If
-            CType(sender, mseLabel).Font = New Font(CType(sender, mseLabel).Font.Name, 14)
+            If mseFont14 Is Nothing Then mseFont14 = New Font(CType(sender, mseLabel).Font.Name, 14)
+            CType(sender, mseLabel).Font = mseFont14
         Catch ex As Exception
 
         End Try
@@ -361,7 +364,8 @@ Public Class mse_control_LoginRequest
     Private Sub mse_login_button_MouseLeave(sender As System.Object, e As System.EventArgs) Handles mse_login_button.MouseLeave
         Try
             mse_login_button.GlowColor = Color.RoyalBlue
-            CType(sender, mseLabel).Font = New Font(CType(sender, mseLabel).Font.Name, 12)
+            If mseFont12 Is Nothing Then mseFont12 = New Font(CType(sender, mseLabel).Font.Name, 12)
+            CType(sender, mseLabel).Font = mseFont12
 
         Catch ex As Exception
 
