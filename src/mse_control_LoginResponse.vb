@@ -143,9 +143,8 @@ Public Class mse_control_LoginResponse
             '@ Draw corners
             'SHADOWS
             g.DrawImage(_mse_TopRight_CornerShadow, (Me.Width - _mse_TopRight_CornerShadow.Width - _marginCornerShadow), _marginCornerShadow, _mse_TopRight_CornerShadow.Width, _mse_TopRight_CornerShadow.Height)
-            ' The top-left shadow alone is offset upward by the margin, so its top 4 pixels fall
-            ' outside the control.
-            g.DrawImage(_mse_TopLeft_CornerShadow, (0 + _marginCornerShadow), (0 - _marginCornerShadow), _mse_TopLeft_CornerShadow.Width, _mse_TopLeft_CornerShadow.Height)
+            ' The top-left shadow is inset by the margin on both axes, like the other three.
+            g.DrawImage(_mse_TopLeft_CornerShadow, (0 + _marginCornerShadow), (0 + _marginCornerShadow), _mse_TopLeft_CornerShadow.Width, _mse_TopLeft_CornerShadow.Height)
             g.DrawImage(_mse_BottomLeft_CornerShadow, _marginCornerShadow, Me.Height - _mse_BottomLeft_CornerShadow.Height - _marginCornerShadow, _mse_BottomLeft_CornerShadow.Width, _mse_BottomLeft_CornerShadow.Height)
             g.DrawImage(_mse_BottomRight_CornerShadow, (Me.Width - _mse_BottomRight_CornerShadow.Width - _marginCornerShadow), (Me.Height - _mse_BottomRight_CornerShadow.Height - _marginCornerShadow), _mse_BottomRight_CornerShadow.Width, _mse_BottomRight_CornerShadow.Height)
 
