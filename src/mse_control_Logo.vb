@@ -152,7 +152,9 @@ Public Class mse_control_Logo
             OpacityFilter.opacityvalue = Opacity
             ' Opacity is applied to the provider's image first, so the resize that follows works
             ' on the translucent result.
-            _mse_common_Logo_Image = OpacityFilter.ExecuteFilter(mod_mse_SkinProvider.GetLogo(LogoImage))
+            Dim sourceLogo As Drawing.Image = mod_mse_SkinProvider.GetLogo(LogoImage)
+            Dim translucentLogo As Drawing.Image = OpacityFilter.ExecuteFilter(sourceLogo)
+            If sourceLogo IsNot Nothing AndAlso sourceLogo IsNot translucentLogo Then sourceLogo.Dispose()
 
 
             'rimuovo il provider
@@ -169,7 +171,11 @@ Public Class mse_control_Logo
             ' OnPaint stretches this image to the new size rather than rebuilding it.
             ResizeFilter.Height = Me.Height
             'imposto come immagine di sfondo quella così elaborata
-            _mse_common_Logo_Image = ResizeFilter.ExecuteFilter(_mse_common_Logo_Image)
+            Dim resizedLogo As Drawing.Image = ResizeFilter.ExecuteFilter(translucentLogo)
+            If translucentLogo IsNot Nothing AndAlso translucentLogo IsNot resizedLogo Then translucentLogo.Dispose()
+            Dim previousLogo As Drawing.Image = _mse_common_Logo_Image
+            _mse_common_Logo_Image = resizedLogo
+            If previousLogo IsNot Nothing AndAlso previousLogo IsNot resizedLogo Then previousLogo.Dispose()
 
             'disposo del filtro
             CType(ResizeFilter, BasicFilter).Dispose()
