@@ -76,10 +76,10 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
 
     Private Sub mse_control_ImageButton_Click(sender As Object, e As EventArgs) Handles Me.Click
         Try
-            ' The cast assumes the parent is mse_Main_1024; for any other parent, or a failed
-            ' settings lookup, the exception lands in the empty Catch and ImageButton_Click is not
-            ' raised either, because the RaiseEvent comes after.
-            If CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface = True Then
+            ' The sound is considered only when the parent is mse_Main_1024; a failed settings
+            ' lookup lands in the empty Catch and ImageButton_Click is not raised either, because
+            ' the RaiseEvent comes after.
+            If TypeOf Me.ParentForm Is mse_Main_1024 AndAlso CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface = True Then
                 Mse_LocalDB.AudioProvider.Sound.PlayResource("click", False)
             End If
             RaiseEvent ImageButton_Click(sender, e)
@@ -290,8 +290,9 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
 #End Region
 
     Private Overloads Sub SetSkinImages() Implements mse_interface_common_controlButton.SetSkinImages
+        Dim skin As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim OpacityFilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
-            Dim skin As New Mse_LocalDB.mse_SkinProvider
             ' Chooses the provider's source: the subscription skin when the type is
             ' mse_skin_subscription, otherwise the custom Point.
             If Me.mse_skin_type = Mse_LocalDB.mse_Type_Skin.mse_skin_subscription Then
@@ -303,8 +304,10 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
             ' The pressed light value is derived from the normal one: with mse_light_color 0 it is
             ' -180, with 20 it is -200.
             _InvertedColor = -180 - _InitialColor
-            Dim OpacityFilter As New Mse_LocalDB.OpacityFilter
+            OpacityFilter = New Mse_LocalDB.OpacityFilter
             OpacityFilter.opacityvalue = CSng(Me.Opacity)
+            Dim previousImage As Image = _mse_common_Painted_Image
+            Dim previousShadow As Image = _mse_common_Painted_ImageShadow
             ' When PressedButton is False the main image is left untouched, so it keeps its last
             ' filtered version or stays Nothing.
             If PressedButton = True Then
@@ -317,6 +320,8 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
             Else
                 _mse_common_Painted_ImageShadow = OpacityFilter.ExecuteFilter(skin.GetMinimizeShadowImage(_InitialColor, Nothing))
             End If
+            If previousImage IsNot Nothing AndAlso previousImage IsNot _mse_common_Painted_Image Then previousImage.Dispose()
+            If previousShadow IsNot Nothing AndAlso previousShadow IsNot _mse_common_Painted_ImageShadow Then previousShadow.Dispose()
             skin.Dispose()
             OpacityFilter.Dispose()
             skin = Nothing
@@ -324,7 +329,8 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
 
             Me.Invalidate()
         Catch ex As Exception
-
+            If skin IsNot Nothing Then skin.Dispose()
+            If OpacityFilter IsNot Nothing Then OpacityFilter.Dispose()
         End Try
     End Sub
     ''' <summary>
