@@ -52,9 +52,9 @@ Public Class mse_control_MultiScreenButton
     Private Sub mse_control_ImageButton_Click(sender As Object, e As EventArgs) Handles Me.Click
         Try
             ' Only a parent of type mse_Main_1024 has the user settings read here; under any other
-            ' parent the cast throws and the empty catch ends the handler, so ImageButton_Click is
-            ' not raised and no click sound plays.
-            If CType(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface() Then
+            ' parent no click sound plays, but ImageButton_Click is still raised.
+            Dim mainForm As mse_Main_1024 = TryCast(ParentForm, mse_Main_1024)
+            If mainForm IsNot Nothing AndAlso mainForm.clientUser.mseUserSettings(0).Sound_Interface() Then
                 AudioProvider.Sound.PlayResource("click", False)
             End If
             RaiseEvent ImageButton_Click(sender, e)
@@ -273,15 +273,15 @@ Public Class mse_control_MultiScreenButton
             Opacity.opacityvalue = Me.Opacity
 
             If PressedButton Then
-                _mse_common_Painted_Image = Opacity.ExecuteFilter(skin.GetMultiScreenImage(Nothing))
+                ReplaceImage(_mse_common_Painted_Image, Opacity.ExecuteFilter(skin.GetMultiScreenImage(Nothing)))
             Else
 
             End If
 
             If (_mse_Mouse_Down) Then
-                _mse_common_Painted_ImageShadow = Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InvertedColor, Nothing))
+                ReplaceImage(_mse_common_Painted_ImageShadow, Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InvertedColor, Nothing)))
             Else
-                _mse_common_Painted_ImageShadow = Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InitialColor, Nothing))
+                ReplaceImage(_mse_common_Painted_ImageShadow, Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InitialColor, Nothing)))
             End If
 
             ' The provider and filter are disposed only after both images have been produced; on
@@ -295,6 +295,11 @@ Public Class mse_control_MultiScreenButton
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    Private Sub ReplaceImage(ByRef target As Image, ByVal newImage As Image)
+        If target IsNot Nothing AndAlso target IsNot newImage Then target.Dispose()
+        target = newImage
     End Sub
 
     ''' <summary>
