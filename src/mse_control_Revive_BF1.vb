@@ -195,10 +195,10 @@ Public Class mse_control_Revive_BF1
             Dim _LightEffect As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
             effect_type.Text = _LightEffect.ToString
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
@@ -312,6 +312,8 @@ Public Class mse_control_Revive_BF1
             Dim DoubleBuffered As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
 
             For Each item As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler item.MouseLeave, AddressOf mse_control_Keybinding_MouseLeave
                 Try
                     DoubleBuffered.SetValue(item, True, Nothing)
                 Catch ex As Exception
