@@ -140,9 +140,10 @@ Public Class mse_control_Revive_BF3
             ' effect_type_Click, so clicking it will not cycle.
             Dim _string As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString()
             effect_type.Text = _string.ToString
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -243,6 +244,8 @@ Public Class mse_control_Revive_BF3
             ' direct child. Controls nested inside those children are not reached.
             Dim doubleBufferPropertyInfo As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
             For Each c As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_Keybinding_MouseLeave
                 ' The inner Try lets one failing control be skipped without stopping the loop for
                 ' the rest.
                 Try
