@@ -67,9 +67,9 @@ Public Class mse_control_Revive_BF4
         InitializeComponent()
         ' Sets the user-paint and double-buffer styles on the panel itself; UpdateStyles then
         ' applies them to the window.
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And _
-                    ControlStyles.DoubleBuffer And _
-                    ControlStyles.ResizeRedraw And _
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or _
+                    ControlStyles.DoubleBuffer Or _
+                    ControlStyles.ResizeRedraw Or _
                     ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         ' Makes the panel's background transparent right after construction, before the host
@@ -214,6 +214,8 @@ Public Class mse_control_Revive_BF4
             Dim prop = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
             For Each Obj As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler Obj.MouseLeave, AddressOf mse_control_Keybinding_MouseLeave
                 Try
                     prop.SetValue(Obj, True, Nothing)
                 Catch ex As Exception
@@ -336,8 +338,9 @@ Public Class mse_control_Revive_BF4
             Dim effect As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
             effect_type.Text = effect.ToString
 
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
