@@ -229,7 +229,7 @@ Public Class mse_control_SoundButton
     ''' </summary>
     Private Sub SetSkinImages() Implements mse_interface_common_controlButton.SetSkinImages
         Try
-            Dim _mse_skin As New Mse_LocalDB.mse_SkinProvider
+            Dim _mse_skin As Mse_LocalDB.mse_SkinProvider
 
             If mse_skin_type = Mse_LocalDB.mse_Type_Skin.mse_skin_subscription Then
                 _mse_skin = New Mse_LocalDB.mse_SkinProvider(mse_skin_subscription)
@@ -244,6 +244,9 @@ Public Class mse_control_SoundButton
 
             Dim _op As New Mse_LocalDB.OpacityFilter
             _op.opacityvalue = Opacity
+
+            Dim _oldImage As Image = _mse_common_Painted_Image
+            Dim _oldImageShadow As Image = _mse_common_Painted_ImageShadow
 
             ' Mouse down inverts the choice below: a pressed button shows its off images and vice
             ' versa.
@@ -265,6 +268,9 @@ Public Class mse_control_SoundButton
                     _mse_common_Painted_ImageShadow = _op.ExecuteFilter(_mse_skin.GetSoundButtonImageShadow(False, _InvertedColor))
                 End If
             End If
+
+            If _oldImage IsNot Nothing AndAlso _oldImage IsNot _mse_common_Painted_Image Then _oldImage.Dispose()
+            If _oldImageShadow IsNot Nothing AndAlso _oldImageShadow IsNot _mse_common_Painted_ImageShadow Then _oldImageShadow.Dispose()
 
             _mse_skin.Dispose()
             _op.Dispose()
