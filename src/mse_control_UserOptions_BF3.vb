@@ -83,7 +83,7 @@ Public Class mse_control_UserOptions_BF3
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.ResizeRedraw And ControlStyles.SupportsTransparentBackColor, True)
+        Me.SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
         Me.UpdateStyles()
 
         ' Runs after InitializeComponent, so the labels already exist when the control's own setup
@@ -232,9 +232,10 @@ Public Class mse_control_UserOptions_BF3
             Dim effectType As String = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             effect_type.Text = effectType.ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
@@ -376,6 +377,8 @@ Public Class mse_control_UserOptions_BF3
                 Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
 
             For Each control As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler control.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     pi.SetValue(control, True, Nothing)
                 Catch ex As Exception
