@@ -45,7 +45,7 @@ Public Class mse_control_UserOptions_BF4
     Private Const CS_DROPSHADOW As Integer = &H20000
     ''' <summary>
     ''' True only while LoadUserOptions runs; the click handlers check it before raising
-    ''' Value_Changed. If a load step throws, it is left True, and later clicks raise no event.
+    ''' Value_Changed. If a load step throws, the Finally still clears it.
     ''' </summary>
     Private _loading As Boolean = False
 
@@ -218,8 +218,9 @@ Public Class mse_control_UserOptions_BF4
             effect_type.Text = ll.ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
@@ -340,6 +341,8 @@ Public Class mse_control_UserOptions_BF4
             ' failure does not skip the rest.
             Dim doubleBufferPropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
             For Each c As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     doubleBufferPropertyInfo.SetValue(c, True, Nothing)
                 Catch ex As Exception
