@@ -57,7 +57,7 @@ Public Class mse_control_UserOptions_PUBG
     Dim _hover As Boolean = False
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.SupportsTransparentBackColor And ControlStyles.Opaque And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
         Init_mse_control()
     End Sub
@@ -180,8 +180,9 @@ Public Class mse_control_UserOptions_PUBG
             effect_type.Text = FromElement.ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -279,6 +280,8 @@ Public Class mse_control_UserOptions_PUBG
             '---------------- Fixing label flickering
             Dim piInfo As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each c As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 ' The try inside the loop lets one control's failure leave the others still
                 ' processed.
                 Try
