@@ -148,9 +148,10 @@ Public Class mse_control_bursted_macro_BF3
                 Me.burst_value.numericValue = _localMacro.Secondary_Normal_BurstValue
                 Me.time_value.numericValue = _localMacro.Secondary_Normal_BurstTime
             End If
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -205,6 +206,8 @@ Public Class mse_control_bursted_macro_BF3
             ' child; the inner Try lets a failing child be skipped without stopping the others.
             Dim propertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     propertyInfo.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
