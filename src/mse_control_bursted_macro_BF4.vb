@@ -48,7 +48,7 @@ Public Class mse_control_bursted_macro_BF4
     Private Const CS_DROPSHADOW As Integer = &H20000
     ''' <summary>
     ''' Set only while LoadNormalBursted writes into the boxes, so those writes are not reported as
-    ''' edits. If loading throws after the flag is set, it stays True and later edits raise nothing.
+    ''' edits. If loading throws, the Finally still clears it.
     ''' </summary>
     Private _loading As Boolean = False
     Public _localMacro As mseBF4MacroDto
@@ -80,7 +80,7 @@ Public Class mse_control_bursted_macro_BF4
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         ' draw all ocntrol canvas
-        Me.SetStyle(False, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
         Init_mse_control()
 
@@ -209,9 +209,10 @@ Public Class mse_control_bursted_macro_BF4
                 time_value.numericValue = Me._localMacro.Secondary_Normal_BurstTime
 
             End If
-            Me._loading = False
         Catch ex As Exception
 
+        Finally
+            Me._loading = False
         End Try
     End Sub
 
@@ -271,6 +272,8 @@ Public Class mse_control_bursted_macro_BF4
                 System.Reflection.BindingFlags.Instance Or _
                 System.Reflection.BindingFlags.NonPublic)
             For Each ctl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     aProp.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
