@@ -169,8 +169,9 @@ Public Class mse_control_classes_BF1
     '-
     'Set class images
     Public Sub SetClassImages()
+        Dim _sp As mse_LocalDB.mse_SkinProvider = Nothing
         Try
-            Dim _sp As New mse_LocalDB.mse_SkinProvider
+            _sp = New mse_LocalDB.mse_SkinProvider
             ' The selected overlays use this fixed value as the second argument to
             ' GetClassImageShadow. The hover shadows use the user's Skin_LightColor setting
             ' instead.
@@ -216,14 +217,32 @@ Public Class mse_control_classes_BF1
 
             End If
 
-            ' The drawn selection is put back on the Assault row whenever the class images are
+            ' The drawn selection follows the selected label whenever the class images are
             ' reloaded.
-            _selectedImageClass = _mse_control_ImageAssault_Selected
+            Select Case SelectedClass.Name
+                Case lblAssault.Name
+                    _selectedImageClass = _mse_control_ImageAssault_Selected
+                Case lblMedic.Name
+                    _selectedImageClass = _mse_control_ImageMedic_Selected
+                Case lblSupport.Name
+                    _selectedImageClass = _mse_control_ImageSupport_Selected
+                Case lblSniper.Name
+                    _selectedImageClass = _mse_control_ImageSniper_Selected
+                Case lblTankerPilot.Name
+                    _selectedImageClass = _mse_control_ImageTankerPilot_Selected
+                Case lblEliteCavalry.Name
+                    _selectedImageClass = _mse_control_ImageElite_Selected
+            End Select
 
             _sp.Dispose()
             _sp = Nothing
         Catch ex As Exception
 
+        Finally
+            If Not _sp Is Nothing Then
+                _sp.Dispose()
+                _sp = Nothing
+            End If
         End Try
     End Sub
     '-
@@ -389,6 +408,8 @@ Public Class mse_control_classes_BF1
                     Call mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
                 End If
 
+            Else
+                _hoverImageClass = Nothing
             End If
         Catch ex As Exception
 
@@ -398,8 +419,7 @@ Public Class mse_control_classes_BF1
     'Mouse Leave
     Private Sub lblAssault_MouseLeave(sender As Object, e As EventArgs) Handles lblAssault.MouseLeave, lblMedic.MouseLeave, lblSupport.MouseLeave, lblSniper.MouseLeave, lblTankerPilot.MouseLeave, lblEliteCavalry.MouseLeave
         Try
-            ' Leaving the selected label keeps its glow and does not clear a hover overlay that
-            ' may still be drawn.
+            ' Leaving the selected label keeps its glow; entering it set no hover overlay.
             If Not sender Is SelectedClass Then
                 CType(sender, mseLabel).GlowColor = Color.LightSteelBlue
                 _hoverImageClass = Nothing
