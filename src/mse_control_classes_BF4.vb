@@ -75,7 +75,7 @@ Public Class mse_control_classes_BF4
     Public Sub New()
 
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or
                     ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_control_classes()
@@ -156,9 +156,18 @@ Public Class mse_control_classes_BF4
                 _mse_control_ImageSniper_Selected = skinprovider.GetClassImageShadow(_mse_classes(3).mse_image, LightGreen, size_ShadowClass)
             End If
 
-            ' Always points the selected halo at Assault, even if another role was clicked before
-            ' this call.
-            _selectedImageClass = _mse_control_ImageAssault_Selected
+            ' The selected halo follows the selected label, whose row _selectedPointClass_y already
+            ' holds.
+            Select Case SelectedClass.Name
+                Case lblAssault.Name
+                    _selectedImageClass = _mse_control_ImageAssault_Selected
+                Case lblEngineer.Name
+                    _selectedImageClass = _mse_control_ImageMedic_Selected
+                Case lblSupport.Name
+                    _selectedImageClass = _mse_control_ImageSupport_Selected
+                Case lblSniper.Name
+                    _selectedImageClass = _mse_control_ImageSniper_Selected
+            End Select
             skinprovider.Dispose()
             skinprovider = Nothing
         Catch ex As Exception
@@ -262,8 +271,11 @@ Public Class mse_control_classes_BF4
                 ' matches.
                 With DirectCast(Parent(), mse_main_Configure_BF4).Mse_control_Keyboard1
                     Dim bf4Profile = (From p In DirectCast(Parent(), mse_main_Configure_BF4)._mseBF4Profiles Where p.Class_Id = _class.Id Select p).FirstOrDefault
-                    _hk = (From k In .HighLightedKey Where CInt(k.msekeyCode) = bf4Profile.Class_Key).FirstOrDefault
-                    .PulseKey(_hk)
+                    _hk = Nothing
+                    If bf4Profile IsNot Nothing Then
+                        _hk = (From k In .HighLightedKey Where CInt(k.msekeyCode) = bf4Profile.Class_Key).FirstOrDefault
+                        .PulseKey(_hk)
+                    End If
                 End With
             End If
             ' The selected label keeps its DarkRed glow and plays no hover sound.
@@ -272,6 +284,8 @@ Public Class mse_control_classes_BF4
                 HoverClass = DirectCast(sender, mseLabel)
                 Invalidate()
                 If DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface = True Then Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
+            Else
+                _hoverImageClass = Nothing
             End If
 
         Catch ex As Exception
