@@ -9,7 +9,7 @@ Public Class mse_control_classes_CSGO
         InitializeComponent()
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        Me.SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         Me.UpdateStyles()
 
         Init_mse_control_classes()
@@ -99,9 +99,22 @@ Public Class mse_control_classes_CSGO
                 _mse_control_ImageElite_Selected = SkinProvider.GetClassImageShadow(_mse_classes.Item(5).mse_image, lighten_color, shadow_size)
             End If
 
-            ' The default selection is the first role, to agree with SelectedClass = lblAssault
-            ' set in Init_mse_control_classes.
-            _selectedImageClass = _mse_control_ImageAssault_Selected
+            ' The selected highlight follows the selected label, whose row _selectedPointClass_y
+            ' already holds.
+            Select Case SelectedClass.Name
+                Case lblAssault.Name
+                    _selectedImageClass = _mse_control_ImageAssault_Selected
+                Case lblMedic.Name
+                    _selectedImageClass = _mse_control_ImageMedic_Selected
+                Case lblSupport.Name
+                    _selectedImageClass = _mse_control_ImageSupport_Selected
+                Case lblSniper.Name
+                    _selectedImageClass = _mse_control_ImageSniper_Selected
+                Case lblTankerPilot.Name
+                    _selectedImageClass = _mse_control_ImageTankerPilot_Selected
+                Case lblEliteCavalry.Name
+                    _selectedImageClass = _mse_control_ImageElite_Selected
+            End Select
             SkinProvider.Dispose()
             SkinProvider = Nothing
         Catch ex As Exception
@@ -364,6 +377,8 @@ Public Class mse_control_classes_CSGO
                 If CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface = True Then
                     AudioProvider.Sound.PlayResource("hover", False)
                 End If
+            Else
+                _hoverImageClass = Nothing
             End If
 
         Catch ex As Exception
