@@ -132,8 +132,9 @@ Public Class mse_control_classes_PUBG
     ''' the empty Catch swallows it, and no icons load.
     ''' </summary>
     Public Sub SetClassImages()
+        Dim mse_provider As Mse_LocalDB.mse_SkinProvider = Nothing
         Try
-            Dim mse_provider As New Mse_LocalDB.mse_SkinProvider
+            mse_provider = New Mse_LocalDB.mse_SkinProvider
             Dim colorSelected As Integer = 180
             ' The hover glow is tinted with the user's first settings entry, Skin_LightColor. The
             ' selected glow uses the fixed 180, so the same provider call yields two different
@@ -166,13 +167,27 @@ Public Class mse_control_classes_PUBG
                 _mse_control_ImageSniper_Selected = mse_provider.GetClassImageShadow(_mse_classes(3).Mse_image, colorSelected, shadow_Size)
 
             End If
-            ' This sits outside the If, so with an empty list it assigns Nothing and OnPaint draws
-            ' no selected glow.
-            _selectedImageClass = _mse_control_ImageAssault_Selected
+            ' The selected glow follows the selected label, whose row _selectedPointClass_y already
+            ' holds. This sits outside the If, so with an empty list it assigns Nothing.
+            Select Case SelectedClass.Name
+                Case lblAssault.Name
+                    _selectedImageClass = _mse_control_ImageAssault_Selected
+                Case lblMedic.Name
+                    _selectedImageClass = _mse_control_ImageMedic_Selected
+                Case lblSupport.Name
+                    _selectedImageClass = _mse_control_ImageSupport_Selected
+                Case lblSniper.Name
+                    _selectedImageClass = _mse_control_ImageSniper_Selected
+            End Select
             mse_provider.Dispose()
             mse_provider = Nothing
         Catch ex As Exception
 
+        Finally
+            If mse_provider IsNot Nothing Then
+                mse_provider.Dispose()
+                mse_provider = Nothing
+            End If
         End Try
     End Sub
     ''' <summary>
@@ -314,7 +329,11 @@ Public Class mse_control_classes_PUBG
 
             ' The selected label still pulses its key above, but keeps its DarkRed glow and plays
             ' no hover sound.
-            If sender Is SelectedClass Then Exit Sub
+            If sender Is SelectedClass Then
+                _hoverImageClass = Nothing
+                Me.Invalidate()
+                Exit Sub
+            End If
             CType(sender, mseLabel).GlowColor = Color.RoyalBlue
             HoverClass = sender
             Me.Invalidate()
