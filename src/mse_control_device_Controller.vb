@@ -122,7 +122,9 @@ Public Class mse_control_device_Controller
             Dim _mse_skin As New mse_SkinProvider
             Dim _opacity_filter As New OpacityFilter
             _opacity_filter.opacityvalue = Opacity
+            Dim _previous_Image As Image = _mse_common_device_Image
             _mse_common_device_Image = _opacity_filter.ExecuteFilter(_mse_skin.GetDevice(_deviceImage))
+            If _previous_Image IsNot Nothing AndAlso _previous_Image IsNot _mse_common_device_Image Then _previous_Image.Dispose()
 
             _mse_skin.Dispose()
             _opacity_filter.Dispose()
