@@ -111,11 +111,17 @@ Public Class mse_control_device_Keyboard
     End Property
 
     Private Sub SetSkinImages()
+        Dim skinprovider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim opacityfilter As Mse_LocalDB.OpacityFilter = Nothing
         Try
-            Dim skinprovider As New Mse_LocalDB.mse_SkinProvider
-            Dim opacityfilter As New Mse_LocalDB.OpacityFilter
+            skinprovider = New Mse_LocalDB.mse_SkinProvider
+            opacityfilter = New Mse_LocalDB.OpacityFilter
             opacityfilter.opacityvalue = Opacity
-            _mse_common_device_Image = opacityfilter.ExecuteFilter(skinprovider.GetDevice(_deviceImage))
+            Dim sourceImage As Image = skinprovider.GetDevice(_deviceImage)
+            Dim oldImage As Image = _mse_common_device_Image
+            _mse_common_device_Image = opacityfilter.ExecuteFilter(sourceImage)
+            If sourceImage IsNot Nothing AndAlso sourceImage IsNot _mse_common_device_Image Then sourceImage.Dispose()
+            If oldImage IsNot Nothing AndAlso oldImage IsNot _mse_common_device_Image Then oldImage.Dispose()
             ' Both helpers are disposed once the filtered image exists, and only the image is kept
             ' in the field.
             skinprovider.Dispose()
@@ -125,6 +131,9 @@ Public Class mse_control_device_Keyboard
             Invalidate()
         Catch ex As Exception
 
+        Finally
+            If skinprovider IsNot Nothing Then skinprovider.Dispose()
+            If opacityfilter IsNot Nothing Then DirectCast(opacityfilter, Mse_LocalDB.BasicFilter).Dispose()
         End Try
     End Sub
 
