@@ -114,10 +114,18 @@ Public Class mse_control_device_Mouse
             Dim _skinProvider As New mse_SkinProvider
             Dim OpacityFilter As New OpacityFilter
             OpacityFilter.opacityvalue = Opacity
-            _mse_common_device_Image = OpacityFilter.ExecuteFilter(_skinProvider.GetDevice(_deviceImage))
+            Dim oldImage As Image = _mse_common_device_Image
+            Dim oldImageZ As Image = _mse_common_device_Image_z
+            Dim src = _skinProvider.GetDevice(_deviceImage)
+            _mse_common_device_Image = OpacityFilter.ExecuteFilter(src)
+            If src IsNot Nothing AndAlso src IsNot _mse_common_device_Image Then src.Dispose()
+            If oldImage IsNot Nothing AndAlso oldImage IsNot _mse_common_device_Image Then oldImage.Dispose()
             ' Applies the same opacity filter to the "_z" variant so the two pictures stay matched
             ' when they swap.
-            _mse_common_device_Image_z = OpacityFilter.ExecuteFilter(_skinProvider.GetDevice(_deviceImage & "_z"))
+            Dim srcZ = _skinProvider.GetDevice(_deviceImage & "_z")
+            _mse_common_device_Image_z = OpacityFilter.ExecuteFilter(srcZ)
+            If srcZ IsNot Nothing AndAlso srcZ IsNot _mse_common_device_Image_z Then srcZ.Dispose()
+            If oldImageZ IsNot Nothing AndAlso oldImageZ IsNot _mse_common_device_Image_z Then oldImageZ.Dispose()
             _skinProvider.Dispose()
             OpacityFilter.Dispose()
 
