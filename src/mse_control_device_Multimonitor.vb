@@ -176,8 +176,9 @@ Public Class mse_control_device_Multimonitor
     ''' image sizes, so a differently sized skin image is not re-centred.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim _mse_skin As mse_SkinProvider = Nothing
         Try
-            Dim _mse_skin As New mse_SkinProvider
+            _mse_skin = New mse_SkinProvider
 
             _mse_common_background_Image = _mse_skin.GetMultimonitorBackground
 
@@ -245,8 +246,8 @@ Public Class mse_control_device_Multimonitor
                     End Select
             End Select
 
-            ' Released only after all images and positions are set; an exception before this point
-            ' leaves the fields partly updated and no repaint queued.
+            ' Released here once all images and positions are set, or in Finally if an exception
+            ' comes first; an exception before this point leaves the fields partly updated and no repaint queued.
             _mse_skin.Dispose()
             _mse_skin = Nothing
 
@@ -254,6 +255,11 @@ Public Class mse_control_device_Multimonitor
 
         Catch ex As Exception
 
+        Finally
+            If _mse_skin IsNot Nothing Then
+                _mse_skin.Dispose()
+                _mse_skin = Nothing
+            End If
         End Try
     End Sub
 End Class
