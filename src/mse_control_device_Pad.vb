@@ -115,7 +115,9 @@ Public Class mse_control_device_Pad
             Dim _skinProvider As New mse_SkinProvider
             Dim OpacityFilter As New OpacityFilter
             OpacityFilter.opacityvalue = Opacity
+            Dim _previousImage As Image = _mse_common_device_Image
             _mse_common_device_Image = OpacityFilter.ExecuteFilter(_skinProvider.GetDevice(_deviceImage))
+            If _previousImage IsNot Nothing AndAlso _previousImage IsNot _mse_common_device_Image Then _previousImage.Dispose()
 
             _skinProvider.Dispose()
             OpacityFilter.Dispose()
