@@ -188,9 +188,9 @@ Public Class mse_control_keylabel
 
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And
-  ControlStyles.OptimizedDoubleBuffer And
-  ControlStyles.ResizeRedraw And
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or
+  ControlStyles.OptimizedDoubleBuffer Or
+  ControlStyles.ResizeRedraw Or
   ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         ' Runs after InitializeComponent, so it overrides designer values: collapsed width and a
@@ -371,6 +371,8 @@ Public Class mse_control_keylabel
             ' for each child; a failure on one child does not stop the others.
             Dim dbProp As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each c As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_keylabel_MouseLeave
                 Try
                     dbProp.SetValue(c, True, Nothing)
                 Catch ex As Exception
@@ -421,6 +423,7 @@ Public Class mse_control_keylabel
                 Dim _clientinfo = CType(Me.ParentForm, mse_Main_1024)
                 ' A new dialog on each capture also rebinds the WithEvents field, so the Closing
                 ' handler follows the current dialog.
+                If _tempKeyboard IsNot Nothing Then _tempKeyboard.Dispose()
                 _tempKeyboard = New mse_Keyboard
                 With _tempKeyboard
                     ' Places the dialog beside the change label on the roomier side: to its right
