@@ -417,7 +417,7 @@ Public Class mse_control_loadout_BF1
 
     End Sub
 
-    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave
+    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave, lblWeaponName.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child label. Returning while the
             ' cursor is still inside keeps the hover state, text and pulse alive over lblSelect.
@@ -454,7 +454,7 @@ Public Class mse_control_loadout_BF1
         Try
 
             ' Highlights the label and replays the hover sound when the cursor moves from the card
-            ' onto it; MouseLeave below restores RoyalBlue.
+            ' onto it; MouseLeave below restores the selection's colour.
             lblSelect.GlowColor = System.Drawing.Color.DarkRed
             If CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("hover", False)
             Me.Invalidate()
@@ -467,7 +467,8 @@ Public Class mse_control_loadout_BF1
 
     Private Sub lblSelect_MouseLeave(sender As Object, e As EventArgs) Handles lblSelect.MouseLeave
         Try
-            lblSelect.GlowColor = System.Drawing.Color.RoyalBlue
+            lblSelect.GlowColor = If(_isSelected, System.Drawing.Color.DarkRed, System.Drawing.Color.RoyalBlue)
+            mse_control_loadout_MouseLeave(sender, e)
         Catch ex As Exception
 
         End Try
