@@ -360,7 +360,7 @@ Public Class mse_control_loadout_BF3
         End Try
     End Sub
 
-    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, lblSelect.MouseLeave, lblWeaponName.MouseLeave
         Try
 
             ' Moving onto a child label raises MouseLeave on the tile even though the pointer is
@@ -410,7 +410,7 @@ Public Class mse_control_loadout_BF3
     End Sub
     Private Sub lblSelect_MouseLeave(sender As Object, e As EventArgs) Handles lblSelect.MouseLeave
         Try
-            Me.lblSelect.GlowColor = Drawing.Color.RoyalBlue
+            Me.lblSelect.GlowColor = If(_isSelected, Drawing.Color.DarkRed, Drawing.Color.RoyalBlue)
         Catch ex As Exception
 
         End Try
