@@ -379,7 +379,7 @@ Public Class mse_control_loadout_CSGO
 
     End Sub
 
-    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave
+    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave, lblSelect.MouseLeave, lblWeaponName.MouseLeave
         Try
 
 
@@ -430,7 +430,7 @@ Public Class mse_control_loadout_CSGO
     Private Sub lblSelect_MouseLeave(sender As Object, e As EventArgs) Handles lblSelect.MouseLeave
 
         Try
-            Me.lblSelect.GlowColor = Drawing.Color.RoyalBlue
+            Me.lblSelect.GlowColor = If(Me.isSelected, Drawing.Color.DarkRed, Drawing.Color.RoyalBlue)
         Catch ex As Exception
 
         End Try
