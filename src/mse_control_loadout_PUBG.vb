@@ -376,7 +376,7 @@ Public Class mse_control_loadout_PUBG
 
     End Sub
 
-    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, lblSelect.MouseLeave, lblWeaponName.MouseLeave
 
         Try
 
@@ -436,8 +436,8 @@ Public Class mse_control_loadout_PUBG
 
     Private Sub lblSelect_MouseLeave(sender As Object, e As EventArgs) Handles lblSelect.MouseLeave
         Try
-            ' Always restores RoyalBlue, whatever the selection state.
-            lblSelect.GlowColor = Color.RoyalBlue
+            ' Restores the glow colour that matches the selection state.
+            lblSelect.GlowColor = If(_isSelected, Color.DarkRed, Color.RoyalBlue)
         Catch ex As Exception
         End Try
     End Sub
