@@ -69,6 +69,10 @@ Public Class mse_control_selectedclass_BF1
     ''' cursor is really outside.
     ''' </summary>
     Private _hover As Boolean = False
+    ''' <summary>
+    ''' The save button's designer text, shown again after a successful save.
+    ''' </summary>
+    Private _saveText As String = Nothing
 
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
@@ -98,6 +102,7 @@ Public Class mse_control_selectedclass_BF1
             Me.BackColor = Color.Transparent
 
             button_save.Visible = False
+            _saveText = button_save.Text
 
         Catch ex As Exception
         End Try
@@ -302,6 +307,7 @@ Public Class mse_control_selectedclass_BF1
     ''' On False it shows save labelled ERROR.
     ''' </summary>
     Private Sub SaveClass()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             _selectedProfile.Class_Color = lbl_class_color.numericValue
             _selectedProfile.Class_Key = lbl_class_key.key
@@ -309,10 +315,11 @@ Public Class mse_control_selectedclass_BF1
             _selectedProfile.Class_SMWI = lbl_class_smwi.Text
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
 
             If client.UpdatemseBF1Profile(DirectCast(ParentForm, mse_Main_1024).clientUser, _selectedProfile) = True Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 DirectCast(Parent, mse_main_Configure_BF1).LoadProfiles()
                 DirectCast(Parent, mse_main_Configure_BF1).LoadKeyboardControl()
                 DirectCast(Parent, mse_main_Configure_BF1).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -323,6 +330,9 @@ Public Class mse_control_selectedclass_BF1
 
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -441,6 +451,7 @@ Public Class mse_control_selectedclass_BF1
     ''' reloaded, not the profile list.
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_class_key.Key_Changed
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
 
@@ -448,11 +459,13 @@ Public Class mse_control_selectedclass_BF1
                 _selectedProfile.Class_Key = lbl_class_key.key
                 _selectedProfile.Class_SKI = lbl_class_ski.Text
                 _selectedProfile.Class_SMWI = lbl_class_smwi.Text
+                _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-                Dim client As New MseService.WebServiceSoapClient
+                client = New MseService.WebServiceSoapClient
 
                 If client.UpdatemseBF1Profile(DirectCast(ParentForm, mse_Main_1024).clientUser, _selectedProfile) = True Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     DirectCast(Parent, mse_main_Configure_BF1).LoadKeyboardControl()
                     DirectCast(Parent, mse_main_Configure_BF1).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -463,6 +476,9 @@ Public Class mse_control_selectedclass_BF1
                 client.Close()
             End If
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
