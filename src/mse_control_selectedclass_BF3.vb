@@ -66,6 +66,10 @@ Public Class mse_control_selectedclass_BF3
     ''' when the cursor really leaves or when key capture ends.
     ''' </summary>
     Dim _hover As Boolean = False
+    ''' <summary>
+    ''' The Save button's designer text, shown again once a save succeeds after an ERROR.
+    ''' </summary>
+    Dim _saveText As String = Nothing
 
 #End Region
 
@@ -91,6 +95,7 @@ Public Class mse_control_selectedclass_BF3
           
             ' The Save button stays hidden until a value changes after loading.
             button_save.Visible = False
+            _saveText = button_save.Text
 
         Catch ex As Exception
 
@@ -319,6 +324,7 @@ Public Class mse_control_selectedclass_BF3
     ''' profiles and the keyboard, then replay the key animation.
     ''' </summary>
     Private Sub SaveClass()
+        Dim _wsService As MseService.WebServiceSoapClient = Nothing
         Try
             _selectedProfile.Class_Color = lbl_class_color.numericValue
             _selectedProfile.Class_Key = lbl_class_key.key
@@ -326,9 +332,10 @@ Public Class mse_control_selectedclass_BF3
             _selectedProfile.Class_SMWI = lbl_class_smwi.Text
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            Dim _wsService As New MseService.WebServiceSoapClient
+            _wsService = New MseService.WebServiceSoapClient
             If _wsService.UpdatemseBF3Profile(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile) = True Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 DirectCast(Me.Parent, mse_main_Configure_BF3).LoadProfiles()
                 DirectCast(Me.Parent, mse_main_Configure_BF3).LoadKeyboardControl()
                 DirectCast(Me.Parent, mse_main_Configure_BF3).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -341,7 +348,9 @@ Public Class mse_control_selectedclass_BF3
             _wsService.Close()
 
         Catch ex As Exception
-
+            If _wsService IsNot Nothing Then _wsService.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -464,10 +473,10 @@ Public Class mse_control_selectedclass_BF3
 
     ''' <summary>
     ''' Saves straight away when the key changes, without waiting for Save. Unlike SaveClass, it
-    ''' leaves Class_Color_ON unchanged and does not reload the parent's profiles, only the
-    ''' keyboard.
+    ''' does not reload the parent's profiles, only the keyboard.
     ''' </summary>
     Private Sub Key_Changed(_key As System.Windows.Forms.Keys) Handles lbl_class_key.Key_Changed
+        Dim _wsService As MseService.WebServiceSoapClient = Nothing
         Try
             If _loading = False Then
 
@@ -475,9 +484,11 @@ Public Class mse_control_selectedclass_BF3
                 _selectedProfile.Class_Key = lbl_class_key.key
                 _selectedProfile.Class_SKI = lbl_class_ski.Text
                 _selectedProfile.Class_SMWI = lbl_class_smwi.Text
-                Dim _wsService As New MseService.WebServiceSoapClient
+                _selectedProfile.Class_Color_ON = lbl_class_color._stateON
+                _wsService = New MseService.WebServiceSoapClient
                 If _wsService.UpdatemseBF3Profile(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile) = True Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     DirectCast(Me.Parent, mse_main_Configure_BF3).LoadKeyboardControl()
                     DirectCast(Me.Parent, mse_main_Configure_BF3).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -487,7 +498,9 @@ Public Class mse_control_selectedclass_BF3
                 _wsService.Close()
             End If
         Catch ex As Exception
-
+            If _wsService IsNot Nothing Then _wsService.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
