@@ -79,9 +79,11 @@ Public Class mse_control_selectedclass_BF4
         ' are loaded later, by InitClientValues and Load.
         Init_mse_control_classes()
     End Sub
+    Private _saveText As String = ""
     Private Sub Init_mse_control_classes()
         Try
             Me.BackColor = Color.Transparent
+            _saveText = button_save.Text
             button_save.Visible = False
         Catch ex As Exception
 
@@ -270,7 +272,10 @@ Public Class mse_control_selectedclass_BF4
         Try
             ' A colour change from the user shows the save button. During LoadClass the flag hides
             ' it.
-            If _loading = False Then button_save.Visible = True
+            If _loading = False Then
+                button_save.Text = _saveText
+                button_save.Visible = True
+            End If
         Catch ex As Exception
 
         End Try
@@ -283,6 +288,7 @@ Public Class mse_control_selectedclass_BF4
         End Try
     End Sub
     Private Sub SaveClass()
+        Dim service As MseService.WebServiceSoapClient = Nothing
         Try
             ' Copies all five editable values from the controls into the profile before sending
             ' it, so the server receives the whole current state of the panel.
@@ -292,7 +298,7 @@ Public Class mse_control_selectedclass_BF4
             _selectedProfile.Class_SMWI = lbl_class_smwi.Text
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            Dim service As New MseService.WebServiceSoapClient
+            service = New MseService.WebServiceSoapClient
             ' On success the parent reloads the profiles and the keyboard view, then replays the
             ' key animation so the new binding shows. On failure the button stays visible and
             ' reads ERROR.
@@ -309,7 +315,9 @@ Public Class mse_control_selectedclass_BF4
             service.Close()
 
         Catch ex As Exception
-
+            If service IsNot Nothing Then service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
     Private _hk As mseKeyboard_Key = Nothing
@@ -387,7 +395,10 @@ Public Class mse_control_selectedclass_BF4
             Else
                 DirectCast(sender, mseLabel).GlowColor = Color.DarkRed
             End If
-            If _loading = False Then button_save.Visible = True
+            If _loading = False Then
+                button_save.Text = _saveText
+                button_save.Visible = True
+            End If
         Catch ex As Exception
 
         End Try
@@ -420,17 +431,19 @@ Public Class mse_control_selectedclass_BF4
 
     ''' <summary>
     ''' A key change is saved at once instead of waiting for the save button. This path copies every
-    ''' field except Class_Color_ON and does not call LoadProfiles, unlike SaveClass.
+    ''' field but does not call LoadProfiles, unlike SaveClass.
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_class_key.Key_Changed
+        Dim service As MseService.WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
                 _selectedProfile.Class_Color = lbl_class_color.numericValue
                 _selectedProfile.Class_Key = lbl_class_key.key
                 _selectedProfile.Class_SKI = lbl_class_ski.Text
                 _selectedProfile.Class_SMWI = lbl_class_smwi.Text
+                _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-                Dim service As New MseService.WebServiceSoapClient
+                service = New MseService.WebServiceSoapClient
                 If service.UpdatemseBF4Profile(DirectCast(ParentForm, mse_Main_1024).clientUser, _selectedProfile) = True Then
                     button_save.Visible = False
                     DirectCast(Parent, mse_main_Configure_BF4).LoadKeyboardControl()
@@ -444,7 +457,9 @@ Public Class mse_control_selectedclass_BF4
                 service.Close()
             End If
         Catch ex As Exception
-
+            If service IsNot Nothing Then service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
