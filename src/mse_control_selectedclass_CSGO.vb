@@ -68,6 +68,10 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
     ''' control.
     ''' </summary>
     Private _hover As Boolean = False
+    ''' <summary>
+    ''' The Save button's designer text, shown again once a save succeeds after an ERROR.
+    ''' </summary>
+    Private _saveText As String = Nothing
 #End Region
 #Region " CONSTRUCTORS"
     Public Sub New()
@@ -77,8 +81,8 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.''
-        Me.SetStyle(ControlStyles.DoubleBuffer And _
-                    ControlStyles.UserPaint And _
+        Me.SetStyle(ControlStyles.DoubleBuffer Or _
+                    ControlStyles.UserPaint Or _
                     ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
 
@@ -93,6 +97,7 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
         Try
             Me.BackColor = Color.Transparent
             button_save.Visible = False
+            _saveText = button_save.Text
         Catch ex As Exception
 
         End Try
@@ -314,6 +319,7 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
     ''' False reply leaves Save visible with the text "ERROR".
     ''' </summary>
     Private Sub SaveClass()
+        Dim Service As MseService.WebServiceSoapClient = Nothing
         Try
             _selectedProfile.Class_Color = lbl_class_color.numericValue
             _selectedProfile.Class_Key = lbl_class_key.key
@@ -321,9 +327,10 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
             _selectedProfile.Class_SMWI = lbl_class_smwi.Text
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            Dim Service As New MseService.WebServiceSoapClient
+            Service = New MseService.WebServiceSoapClient
             If Service.UpdatemseCSGOProfile(CType(Me.ParentForm(), mse_Main_1024).clientUser, _selectedProfile) Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 CType(Me.Parent, mse_main_Configure_CSGO).LoadProfiles()
                 CType(Me.Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
                 CType(Me.Parent, mse_main_Configure_CSGO).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -334,6 +341,9 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
             Service.Close()
 
         Catch ex As Exception
+            If Service IsNot Nothing Then Service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
 
     End Sub
@@ -448,18 +458,21 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
     End Sub
     ''' <summary>
     ''' Saves at once when the key changes, without waiting for the Save button; unlike SaveClass it
-    ''' does not copy Class_Color_ON or reload the parent's profiles, only the keyboard display.
+    ''' does not reload the parent's profiles, only the keyboard display.
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_class_key.Key_Changed
+        Dim Service As MseService.WebServiceSoapClient = Nothing
         Try
             If _loading = False Then
                 _selectedProfile.Class_Color = lbl_class_color.numericValue
                 _selectedProfile.Class_Key = lbl_class_key.key
                 _selectedProfile.Class_SKI = lbl_class_ski.Text
                 _selectedProfile.Class_SMWI = lbl_class_smwi.Text
-                Dim Service As New MseService.WebServiceSoapClient
+                _selectedProfile.Class_Color_ON = lbl_class_color._stateON
+                Service = New MseService.WebServiceSoapClient
                 If Service.UpdatemseCSGOProfile(CType(Me.ParentForm(), mse_Main_1024).clientUser, _selectedProfile) Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     CType(Me.Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
                     CType(Me.Parent, mse_main_Configure_CSGO).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -469,6 +482,9 @@ Public Class mse_control_selectedclass_CSGO : Inherits UserControl
                 Service.Close()
             End If
         Catch ex As Exception
+            If Service IsNot Nothing Then Service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 #End Region
