@@ -78,6 +78,10 @@ Public Class mse_control_selectedclass_PUBG
     ''' </summary>
     Dim _hk As mseKeyboard_Key = Nothing
     Dim _hover As Boolean = False
+    ''' <summary>
+    ''' The Save button's designer text, shown again once a save succeeds after an ERROR.
+    ''' </summary>
+    Dim _saveText As String = Nothing
 #End Region
 
 
@@ -103,6 +107,7 @@ Public Class mse_control_selectedclass_PUBG
             ' frame images are transparent.
             Me.BackColor = Color.Transparent
             Me.button_save.Visible = False
+            _saveText = Me.button_save.Text
         Catch ex As Exception
         End Try
     End Sub
@@ -289,6 +294,7 @@ Public Class mse_control_selectedclass_PUBG
     ''' keyboard, and replays the key animation. On failure it leaves the button showing "ERROR".
     ''' </summary>
     Private Sub SaveClass()
+        Dim wsx As MseService.WebServiceSoapClient = Nothing
         Try
             _selectedProfile.Class_Color = lbl_class_color.numericValue
             _selectedProfile.Class_Key = lbl_class_key.key
@@ -296,10 +302,11 @@ Public Class mse_control_selectedclass_PUBG
             _selectedProfile.Class_SMWI = CBool(lbl_class_smwi.Text)
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            Dim wsx As New MseService.WebServiceSoapClient
+            wsx = New MseService.WebServiceSoapClient
             Dim _result As Boolean = wsx.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
             If _result Then
                 Me.button_save.Visible = False
+                Me.button_save.Text = _saveText
                 CType(Me.Parent, mse_main_Configure_PUBG).LoadProfiles()
                 CType(Me.Parent, mse_main_Configure_PUBG).LoadKeyboardControl()
                 CType(Me.Parent, mse_main_Configure_PUBG).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -310,6 +317,9 @@ Public Class mse_control_selectedclass_PUBG
             ' Reached after either branch; if the service call throws, the Catch skips it.
             wsx.Close()
         Catch ex As Exception
+            If wsx IsNot Nothing Then wsx.Abort()
+            Me.button_save.Visible = True
+            Me.button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -447,16 +457,19 @@ Public Class mse_control_selectedclass_PUBG
     ''' profile list.
     ''' </summary>
     Private Sub Key_Changed(_key As System.Windows.Forms.Keys) Handles lbl_class_key.Key_Changed
+        Dim wsx As MseService.WebServiceSoapClient = Nothing
         Try
             If _loading = False Then
                 _selectedProfile.Class_Color = lbl_class_color.numericValue
                 _selectedProfile.Class_Key = lbl_class_key.key
                 _selectedProfile.Class_SKI = CBool(lbl_class_ski.Text)
                 _selectedProfile.Class_SMWI = CBool(lbl_class_smwi.Text)
-                Dim wsx As New MseService.WebServiceSoapClient
+                _selectedProfile.Class_Color_ON = lbl_class_color._stateON
+                wsx = New MseService.WebServiceSoapClient
                 Dim _result As Boolean = wsx.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
                 If _result Then
                     Me.button_save.Visible = False
+                    Me.button_save.Text = _saveText
                     CType(Me.Parent, mse_main_Configure_PUBG).LoadKeyboardControl()
                     CType(Me.Parent, mse_main_Configure_PUBG).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -466,6 +479,9 @@ Public Class mse_control_selectedclass_PUBG
                 wsx.Close()
             End If
         Catch ex As Exception
+            If wsx IsNot Nothing Then wsx.Abort()
+            Me.button_save.Visible = True
+            Me.button_save.Text = "ERROR"
         End Try
     End Sub
 
