@@ -44,6 +44,7 @@ Public Class mse_control_selectedloadout_BF1
     ''' </summary>
     Private _loading As Boolean = False
     Public _loadoutmacro As MseService.mseBF1MacroDto
+    Private _saveText As String = Nothing
 
 #End Region
 
@@ -66,7 +67,7 @@ Public Class mse_control_selectedloadout_BF1
         InitializeComponent()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
-        Me.SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         Me.UpdateStyles()
 
         Init_mse_control()
@@ -76,6 +77,7 @@ Public Class mse_control_selectedloadout_BF1
             Me.BackColor = Color.Transparent
             ' The save button stays hidden until the user changes the colour.
             button_save.Visible = False
+            _saveText = button_save.Text
         Catch ex As Exception
 
         End Try
@@ -217,6 +219,7 @@ Public Class mse_control_selectedloadout_BF1
         End Try
     End Sub
     Private Sub SaveLoadout()
+        Dim _service As MseService.WebServiceSoapClient = Nothing
         Try
 
             ' The control values are copied into the shared record before the upload, so
@@ -225,9 +228,10 @@ Public Class mse_control_selectedloadout_BF1
             _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
 
-            Dim _service As New MseService.WebServiceSoapClient()
+            _service = New MseService.WebServiceSoapClient()
             If _service.UpdatemseBF1Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 ' On success, the parent rebuilds its keyboard control so it shows the new key and
                 ' colour, then plays its show-keys animation.
                 DirectCast(Me.Parent, mse_main_Configure_BF1).LoadKeyboardControl()
@@ -240,7 +244,9 @@ Public Class mse_control_selectedloadout_BF1
             End If
             _service.Close()
         Catch ex As Exception
-
+            If _service IsNot Nothing Then _service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 #End Region
@@ -326,16 +332,19 @@ Public Class mse_control_selectedloadout_BF1
     End Sub
 
     Private Sub Key_Changed(_key As Keys) Handles lbl_loadout_key.Key_Changed
+        Dim _service As MseService.WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
 
                 ' A new key is uploaded at once without the save button, together with the current
-                ' colour value. Unlike SaveLoadout, it does not copy the colour on/off state.
+                ' colour value and colour on/off state.
                 _loadoutmacro.Loadout_Key = lbl_loadout_key.key
                 _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
-                Dim _service As New MseService.WebServiceSoapClient()
+                _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
+                _service = New MseService.WebServiceSoapClient()
                 If _service.UpdatemseBF1Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     DirectCast(Me.Parent, mse_main_Configure_BF1).LoadKeyboardControl()
                     DirectCast(Me.Parent, mse_main_Configure_BF1).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -347,7 +356,9 @@ Public Class mse_control_selectedloadout_BF1
             End If
 
         Catch ex As Exception
-
+            If _service IsNot Nothing Then _service.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 #End Region
