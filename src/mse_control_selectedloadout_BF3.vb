@@ -62,6 +62,10 @@ Public Class mse_control_selectedloadout_BF3
     ''' only on a real leave or when a key capture ends.
     ''' </summary>
     Private _hover As Boolean = False
+    ''' <summary>
+    ''' The Save button's designer text, shown again once a save succeeds after an ERROR.
+    ''' </summary>
+    Private _saveText As String = Nothing
 
     Public Sub New()
 
@@ -100,6 +104,7 @@ Public Class mse_control_selectedloadout_BF3
             ' draws.
             Me.BackColor = Color.Transparent
             button_save.Visible = False
+            _saveText = button_save.Text
         Catch ex As Exception
         End Try
     End Sub
@@ -222,18 +227,20 @@ Public Class mse_control_selectedloadout_BF3
         End Try
     End Sub
     Private Sub SaveLoadout()
+        Dim mseclient As MseService.WebServiceSoapClient = Nothing
         Try
             ' The key, color value and ON flag are copied from the controls back into the macro
             ' before it is sent.
             _loadoutmacro.Loadout_Key = lbl_loadout_key.key
             _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
-            Dim mseclient As New MseService.WebServiceSoapClient
+            mseclient = New MseService.WebServiceSoapClient
             ' On success Save is hidden and the parent's keyboard is rebuilt and animated, so the
             ' new binding appears. On failure Save stays visible with the text "ERROR", so the
             ' user can click it again.
             If mseclient.UpdatemseBF3Macro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 CType(Parent, mse_main_Configure_BF3).LoadKeyboardControl()
                 CType(Parent, mse_main_Configure_BF3).Mse_control_Keyboard1.PlayAnimationShowKeys()
             Else
@@ -243,6 +250,9 @@ Public Class mse_control_selectedloadout_BF3
             ' This line is reached on either result. If the call throws, the Catch skips it.
             mseclient.Close()
         Catch
+            If mseclient IsNot Nothing Then mseclient.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -316,6 +326,7 @@ Public Class mse_control_selectedloadout_BF3
     End Sub
 
     Private Sub Key_Changed(_key As Keys) Handles lbl_loadout_key.Key_Changed
+        Dim mseclient As MseService.WebServiceSoapClient = Nothing
         Try
             ' The guard stops DisplayLoadout's own key assignment from sending a save. A key the
             ' user picks is saved at once, with the same success and error handling as
@@ -323,9 +334,11 @@ Public Class mse_control_selectedloadout_BF3
             If Not _loading Then
                 _loadoutmacro.Loadout_Key = lbl_loadout_key.key
                 _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
-                Dim mseclient As New MseService.WebServiceSoapClient
+                _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
+                mseclient = New MseService.WebServiceSoapClient
                 If mseclient.UpdatemseBF3Macro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     CType(Parent, mse_main_Configure_BF3).LoadKeyboardControl()
                     CType(Parent, mse_main_Configure_BF3).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -335,6 +348,9 @@ Public Class mse_control_selectedloadout_BF3
                 mseclient.Close()
             End If
         Catch
+            If mseclient IsNot Nothing Then mseclient.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
