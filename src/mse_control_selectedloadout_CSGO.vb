@@ -58,6 +58,7 @@ Public Class mse_control_selectedloadout_CSGO
     ''' real leave or a capture end resets it.
     ''' </summary>
     Private _hover As Boolean = False
+    Private _saveText As String
 
 #End Region
 
@@ -76,7 +77,7 @@ Public Class mse_control_selectedloadout_CSGO
     Public Sub New()
         '/// Nothing but required by designer
         InitializeComponent()
-        SetStyle(ControlStyles.OptimizedDoubleBuffer And ControlStyles.SupportsTransparentBackColor, True)
+        SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.SupportsTransparentBackColor, True)
         UpdateStyles()
         Init_mse_control()
     End Sub
@@ -88,6 +89,7 @@ Public Class mse_control_selectedloadout_CSGO
             ' through.
             Me.BackColor = Color.Transparent
             button_save.Visible = False
+            _saveText = button_save.Text
         Catch ex As Exception
 
         End Try
@@ -219,6 +221,7 @@ Public Class mse_control_selectedloadout_CSGO
     Private Sub lbl_loadout_color_Value_Changed() Handles lbl_loadout_color.Value_Changed
         Try
             If Not _loading Then
+                button_save.Text = _saveText
                 button_save.Visible = True
             End If
         Catch ex As Exception
@@ -240,11 +243,12 @@ Public Class mse_control_selectedloadout_CSGO
     ''' still-visible button.
     ''' </summary>
     Private Sub SaveLoadout()
+        Dim x As WebServiceSoapClient = Nothing
         Try
             _loadoutmacro.Loadout_Key = CInt(lbl_loadout_key.key)
             _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
-            Dim x As New WebServiceSoapClient
+            x = New WebServiceSoapClient
             If x.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 button_save.Visible = False
                 CType(Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
@@ -254,10 +258,12 @@ Public Class mse_control_selectedloadout_CSGO
                 button_save.Text = "ERROR"
             End If
 
-            ' Reached only when the call did not throw; on an exception the client is left open.
+            ' Reached only when the call did not throw; on an exception the client is aborted in Catch.
             x.Close()
         Catch ex As Exception
-
+            If x IsNot Nothing Then x.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -343,17 +349,18 @@ Public Class mse_control_selectedloadout_CSGO
     End Sub
 
     ''' <summary>
-    ''' A new key is saved at once; only the key and colour value are copied, so
-    ''' Loadout_Primary_Color_ON keeps whatever the record already holds.
+    ''' A new key is saved at once, with the colour value and its on/off state.
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_loadout_key.Key_Changed
 
+        Dim x As WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
                 _loadoutmacro.Loadout_Key = CInt(lbl_loadout_key.key)
                 _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
+                _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
 
-                Dim x As New WebServiceSoapClient
+                x = New WebServiceSoapClient
                 If x.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                     button_save.Visible = False
                     CType(Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
@@ -367,7 +374,9 @@ Public Class mse_control_selectedloadout_CSGO
             End If
 
         Catch ex As Exception
-
+            If x IsNot Nothing Then x.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
