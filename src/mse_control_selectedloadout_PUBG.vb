@@ -36,6 +36,7 @@ Public Class mse_control_selectedloadout_PUBG
     ''' events do not show Save or send an update to the service.
     ''' </summary>
     Private _loading As Boolean = False
+    Private _saveText As String = Nothing
 
     ''' <summary>
     ''' Must be assigned before InitClientValues. DisplayLoadout reads it, and both save paths write
@@ -73,6 +74,7 @@ Public Class mse_control_selectedloadout_PUBG
     Private Sub Init_mse_control()
         Try
             Me.BackColor = Color.Transparent
+            _saveText = button_save.Text
             button_save.Visible = False
         Catch ex As Exception
 
@@ -205,14 +207,16 @@ Public Class mse_control_selectedloadout_PUBG
     ''' keeps Save visible with the text "ERROR".
     ''' </summary>
     Private Sub SaveLoadout()
+        Dim _service As MseService.WebServiceSoapClient = Nothing
         Try
             _loadoutmacro.Loadout_Key = CInt(Me.lbl_loadout_key.key)
             _loadoutmacro.Loadout_Primary_Color = Me.lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = Me.lbl_loadout_color._stateON
             ' A new client is created for each save and closed after the call.
-            Dim _service As New MseService.WebServiceSoapClient
+            _service = New MseService.WebServiceSoapClient
             If _service.UpdatemsePUBGMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 Me.button_save.Visible = False
+                Me.button_save.Text = _saveText
                 DirectCast(Parent, mse_main_Configure_PUBG).LoadKeyboardControl()
                 DirectCast(Parent, mse_main_Configure_PUBG).Mse_control_Keyboard1.PlayAnimationShowKeys()
             Else
@@ -221,7 +225,9 @@ Public Class mse_control_selectedloadout_PUBG
             End If
             _service.Close()
         Catch ex As Exception
-
+            If _service IsNot Nothing Then _service.Abort()
+            Me.button_save.Visible = True
+            Me.button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -300,16 +306,19 @@ Public Class mse_control_selectedloadout_PUBG
 
     ''' <summary>
     ''' A key change is sent at once, unlike a colour change, which waits for Save. The colour
-    ''' on-state sent is whatever the DTO already holds.
+    ''' and its on-state are sent as the colour label currently holds them.
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_loadout_key.Key_Changed
+        Dim _service As MseService.WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
                 _loadoutmacro.Loadout_Key = CInt(Me.lbl_loadout_key.key)
                 _loadoutmacro.Loadout_Primary_Color = Me.lbl_loadout_color.numericValue
-                Dim _service As New MseService.WebServiceSoapClient
+                _loadoutmacro.Loadout_Primary_Color_ON = Me.lbl_loadout_color._stateON
+                _service = New MseService.WebServiceSoapClient
                 If _service.UpdatemsePUBGMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                     Me.button_save.Visible = False
+                    Me.button_save.Text = _saveText
                     DirectCast(Me.Parent, mse_main_Configure_PUBG).LoadKeyboardControl()
                     DirectCast(Me.Parent, mse_main_Configure_PUBG).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -320,7 +329,9 @@ Public Class mse_control_selectedloadout_PUBG
 
             End If
         Catch ex As Exception
-
+            If _service IsNot Nothing Then _service.Abort()
+            Me.button_save.Visible = True
+            Me.button_save.Text = "ERROR"
         End Try
     End Sub
 
