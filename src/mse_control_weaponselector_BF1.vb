@@ -74,9 +74,11 @@ Public Class mse_control_weaponselector_BF1
     End Sub
 
     Private Sub SetSkinImages()
+        Dim DB As mse_SkinProvider = Nothing
+        Dim fltrOpac As OpacityFilter = Nothing
         Try
-            Dim DB As New mse_SkinProvider
-            Dim fltrOpac As New OpacityFilter
+            DB = New mse_SkinProvider
+            fltrOpac = New OpacityFilter
             fltrOpac.opacityvalue = 0.2
 
             ' If ParentForm is not an mse_Main_1024, the cast on the next lines throws. The Catch
@@ -92,6 +94,9 @@ Public Class mse_control_weaponselector_BF1
             Invalidate()
         Catch ex As Exception
 
+        Finally
+            If fltrOpac IsNot Nothing Then fltrOpac.Dispose()
+            If DB IsNot Nothing Then DB.Dispose()
         End Try
     End Sub
 
@@ -159,7 +164,7 @@ Public Class mse_control_weaponselector_BF1
         End Try
     End Sub
 
-    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, Primary_Macro.MouseLeave, Secondary_Macro.MouseLeave, lbl_selectedweapon_title.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child label. This check keeps the
             ' hover shadow on while the cursor is still inside the control.
