@@ -58,7 +58,7 @@ Public Class mse_control_weaponselector_BF3
 
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.OptimizedDoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.SupportsTransparentBackColor, True)
+        Me.SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.SupportsTransparentBackColor, True)
         Me.UpdateStyles()
         Init_mse_control()
     End Sub
@@ -188,7 +188,7 @@ Public Class mse_control_weaponselector_BF3
         End Try
     End Sub
 
-    Private Sub mse_control_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave, Primary_Macro.MouseLeave, Secondary_Macro.MouseLeave, lbl_selectedweapon_title.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child label; the hover state is
             ' kept while the cursor is still inside the control's area.
