@@ -53,8 +53,8 @@ Public Class mse_control_weaponselector_CSGO
     Public Sub New()
         InitializeComponent()
 
-        SetStyle(ControlStyles.AllPaintingInWmPaint And
-                 ControlStyles.OptimizedDoubleBuffer And
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or
+                 ControlStyles.OptimizedDoubleBuffer Or
                  ControlStyles.UserPaint, True)
 
         UpdateStyles()
@@ -187,7 +187,7 @@ Public Class mse_control_weaponselector_CSGO
         End Try
     End Sub
 
-    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, Primary_Macro.MouseLeave, Secondary_Macro.MouseLeave, lbl_selectedweapon_title.MouseLeave
         Try
             ' Moving onto a child label raises MouseLeave even though the pointer is still inside
             ' the panel; returning early here keeps the glow on instead of flickering.
