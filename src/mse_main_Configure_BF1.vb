@@ -170,16 +170,17 @@ Public Class mse_main_Configure_BF1
 	''' the Catch skips the rest, and the fields not yet set keep their previous values.
 	''' </summary>
 	Private Sub LoadSubMacros()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1AutoSpotMacro = ws.getmseBF1AutoSpotMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			_mseBF1ReviveMacro = ws.getmseBF1ReviveMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			_mseBF1TurnMacro = ws.getmseBF1TurnMacro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 
@@ -217,11 +218,12 @@ Public Class mse_main_Configure_BF1
 
 	'LOADERS
 	Public Sub LoadClasses()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
 			' Each loader creates its own client and closes it after a single call. On a service
 			' error the Catch leaves the field at its previous value, or Nothing on first load.
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1Classes = ws.getmseBF1Class(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
@@ -258,62 +260,67 @@ Public Class mse_main_Configure_BF1
 			Me.Mse_control_classes1.SetClassImages()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 	Public Sub LoadWeapons()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1Weapons = ws.getmseBF1Weapon(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 	Public Sub LoadProfiles()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1Profiles = ws.getmseBF1Profile(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 	Public Sub LoadMacros()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1Macros = ws.getmseBF1Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 	Public Sub LoadKeybinding()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1KeyBinding = ws.getmseBF1KeyBinding(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 	Public Sub LoadUserOptions()
+		Dim ws As WebServiceSoapClient = Nothing
 		Try
 
-			Dim ws As New WebServiceSoapClient()
+			ws = New WebServiceSoapClient()
 			_mseBF1UserOptions = ws.getmseBF1UserOption(DirectCast(Me.ParentForm, mse_Main_1024).clientUser)
 			ws.Close()
 
 		Catch ex As Exception
-
+			If ws IsNot Nothing Then ws.Abort()
 		End Try
 	End Sub
 
@@ -683,6 +690,7 @@ Public Class mse_main_Configure_BF1
 				_p = New mseKeyboard_Key
 				_p.msekeyCode = _mseBF1ReviveMacro.Revive_Key
 				_p.keycolor = _mseBF1ReviveMacro.Revive_Color
+				_p._stateON = _mseBF1ReviveMacro.Revive_Color_ON
 				_p.keyType = enumTypeKey.submacro
 				.AddHighLightedKey(_p)
 
