@@ -215,9 +215,10 @@ Public Class mse_main_Configure_BF3
     ''' </summary>
     Private Sub LoadSubMacros()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3AutoSpotMacro = _WebService.getmseBF3AutoSpotMacro(CType(ParentForm, mse_Main_1024).clientUser)
             _mseBF3ReviveMacro = _WebService.getmseBF3ReviveMacro(CType(ParentForm, mse_Main_1024).clientUser)
@@ -226,6 +227,7 @@ Public Class mse_main_Configure_BF3
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
@@ -269,9 +271,10 @@ Public Class mse_main_Configure_BF3
     ''' </summary>
     Public Sub LoadClasses()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3Classes = _WebService.getmseBF3Class(CType(ParentForm, mse_Main_1024).clientUser)
 
@@ -310,6 +313,7 @@ Public Class mse_main_Configure_BF3
             Mse_control_classes1.SetClassImages()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
@@ -320,39 +324,44 @@ Public Class mse_main_Configure_BF3
     ''' </summary>
     Public Sub LoadWeapons()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3Weapons = _WebService.getmseBF3Weapon(CType(ParentForm, mse_Main_1024).clientUser)
 
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
     End Sub
     Public Sub LoadProfiles()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3Profiles = _WebService.getmseBF3Profile(CType(ParentForm, mse_Main_1024).clientUser)
 
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
     End Sub
     Public Sub LoadMacros()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3Macros = _WebService.getmseBF3Macro(CType(ParentForm, mse_Main_1024).clientUser)
 
@@ -360,36 +369,41 @@ Public Class mse_main_Configure_BF3
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
     End Sub
     Public Sub LoadKeybinding()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3KeyBinding = _WebService.getmseBF3KeyBinding(CType(ParentForm, mse_Main_1024).clientUser)
 
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
     End Sub
     Public Sub LoadUserOptions()
 
+        Dim _WebService As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _WebService As New MseService.WebServiceSoapClient
+            _WebService = New MseService.WebServiceSoapClient
 
             _mseBF3UserOptions = _WebService.getmseBF3UserOption(CType(ParentForm, mse_Main_1024).clientUser)
 
             _WebService.Close()
 
         Catch ex As Exception
+            If _WebService IsNot Nothing Then _WebService.Abort()
 
         End Try
 
@@ -726,6 +740,7 @@ Public Class mse_main_Configure_BF3
                 _key = New mseKeyboard_Key
                 _key.msekeyCode = _mseBF3ReviveMacro.Revive_Key
                 _key.keycolor = _mseBF3ReviveMacro.Revive_Color
+                _key._stateON = _mseBF3ReviveMacro.Revive_Color_ON
                 _key.keyType = enumTypeKey.submacro
                 .AddHighLightedKey(_key)
 
