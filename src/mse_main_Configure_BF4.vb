@@ -225,8 +225,9 @@ Public Class mse_main_Configure_BF4
     ''' fields after it are not updated.
     ''' </summary>
     Private Sub LoadSubMacros()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
 
             _mseBF4AutoSpotMacro = ws.getmseBF4AutoSpotMacro(DirectCast(ParentForm, mse_main_1024).clientUser)
             _mseBF4ReviveMacro = ws.getmseBF4ReviveMacro(DirectCast(ParentForm, mse_main_1024).clientUser)
@@ -234,6 +235,7 @@ Public Class mse_main_Configure_BF4
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -277,9 +279,10 @@ Public Class mse_main_Configure_BF4
     ''' SetClassImages.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
 
             _mseBF4Classes = ws.getmseBF4Class(DirectCast(ParentForm, mse_main_1024).clientUser)
 
@@ -317,6 +320,7 @@ Public Class mse_main_Configure_BF4
 
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -327,13 +331,15 @@ Public Class mse_main_Configure_BF4
     ''' passes them to the loadouts container.
     ''' </summary>
     Public Sub LoadWeapons()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseBF4Weapons = ws.getmseBF4Weapon(DirectCast(ParentForm, mse_main_1024).clientUser)
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -343,14 +349,16 @@ Public Class mse_main_Configure_BF4
     ''' LoadKeyboardControl adds each profile's class key.
     ''' </summary>
     Public Sub LoadProfiles()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseBF4Profiles = ws.getmseBF4Profile(DirectCast(ParentForm, mse_main_1024).clientUser)
             ws.Close()
 
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
 
@@ -361,13 +369,15 @@ Public Class mse_main_Configure_BF4
     ''' IdProfile.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseBF4Macros = ws.getmseBF4Macro(DirectCast(ParentForm, mse_main_1024).clientUser)
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -377,13 +387,15 @@ Public Class mse_main_Configure_BF4
     ''' colour and on state. LoadKeyboardControl reads them.
     ''' </summary>
     Public Sub LoadKeybinding()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseBF4KeyBinding = ws.getmseBF4KeyBinding(DirectCast(ParentForm, mse_main_1024).clientUser)
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -393,12 +405,14 @@ Public Class mse_main_Configure_BF4
     ''' the submacro group.
     ''' </summary>
     Public Sub LoadUserOptions()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseBF4UserOptions = ws.getmseBF4UserOption(DirectCast(ParentForm, mse_main_1024).clientUser)
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -782,6 +796,7 @@ Public Class mse_main_Configure_BF4
                 mseKeyboard = New mseKeyboard_Key
                 mseKeyboard.msekeyCode = _mseBF4ReviveMacro.Revive_Key
                 mseKeyboard.keycolor = _mseBF4ReviveMacro.Revive_Color
+                mseKeyboard._stateON = _mseBF4ReviveMacro.Revive_Color_ON
                 mseKeyboard.keyType = enumTypeKey.submacro
                 .AddHighLightedKey(mseKeyboard)
 
