@@ -183,13 +183,15 @@ Public Class mse_main_Configure_PUBG
     ''' one highlighted key from each.
     ''' </summary>
     Private Sub LoadSubMacros()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGBunnyhopMacro = _proxy.getmsePUBGBunnyHopMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _msePUBGTurnMacro = _proxy.getmsePUBGTurnMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -229,9 +231,10 @@ Public Class mse_main_Configure_PUBG
     ''' InitClientValues is called after its corners are set.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGClasses = _proxy.getmsePUBGClass(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _proxy.Close()
@@ -268,6 +271,7 @@ Public Class mse_main_Configure_PUBG
             Mse_control_classes1.SetClassImages()
 
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -276,12 +280,14 @@ Public Class mse_main_Configure_PUBG
     ''' field, and closes the client. On an exception the field keeps whatever it held before.
     ''' </summary>
     Public Sub LoadWeapons()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGWeapons = _proxy.getmsePUBGWeapon(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -290,12 +296,14 @@ Public Class mse_main_Configure_PUBG
     ''' every profile's class key.
     ''' </summary>
     Public Sub LoadProfiles()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGProfiles = _proxy.getmsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -304,12 +312,14 @@ Public Class mse_main_Configure_PUBG
     ''' chosen class.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGMacros = _proxy.getmsePUBGMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -317,13 +327,15 @@ Public Class mse_main_Configure_PUBG
     ''' Supplies the movement, gear, action and debug keys that LoadKeyboardControl highlights.
     ''' </summary>
     Public Sub LoadKeybinding()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGKeyBinding = _proxy.getmsePUBGKeyBinding(CType(Me.ParentForm, mse_Main_1024).clientUser)
 
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -332,13 +344,15 @@ Public Class mse_main_Configure_PUBG
     ''' sub-macros.
     ''' </summary>
     Public Sub LoadUserOptions()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As New MseService.WebServiceSoapClient
+            _proxy = New MseService.WebServiceSoapClient
 
             _msePUBGUserOptions = _proxy.getmsePUBGUserOption(CType(Me.ParentForm, mse_Main_1024).clientUser)
 
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
