@@ -197,6 +197,7 @@ Partial Public Class mse_main_Live_BF1
             ' Nothing written above is shown until Update sends the page, so this call must stay
             ' after all background and text calls.
             mse_core_logitech_LCD.Update()
+            bmp.Dispose()
 
         Catch ex As Exception
 
@@ -579,7 +580,7 @@ Partial Public Class mse_main_Live_BF1
                 If _mseBF1KeyBinding.Knife2_Color_ON = True Then
                     Dim knife_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Knife_Key2)
 
-                    color = provider.ColorFromHSV(_mseBF1KeyBinding.Knife2_Color_ON + 180, 1.0, 1.0)
+                    color = provider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color2 + 180, 1.0, 1.0)
                     mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(knife_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
