@@ -187,53 +187,53 @@ Partial Public Class mse_main_Live_BF1
                 If _mseBF1KeyBinding.Primary_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.Primary_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 360, 1, 1)
-                    If Active = True Then
-                        Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
-                    Else
-                        Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
-                    End If
+                End If
+                If Active = True Then
+                    Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
+                Else
+                    Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
                 End If
 
             ElseIf ActiveSkiPosition = 2 Then
                 If _mseBF1KeyBinding.Secondary_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.Secondary_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 360, 1, 1)
-                    If Active = True Then
-                        Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
-                    Else
-                        Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
-                    End If
+                End If
+                If Active = True Then
+                    Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
+                Else
+                    Color_active2 = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
                 End If
 
             ElseIf ActiveSkiPosition = 3 Then
                 If _mseBF1KeyBinding.GadgetOne_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.GadgetOne_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 360, 1, 1)
-                    ' Gadget, grenade and knife slots ignore Active and always use mse_light_color
-                    ' +180 for the whole-device colour.
-                    Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                ' Gadget, grenade and knife slots ignore Active and always use mse_light_color
+                ' +180 for the whole-device colour.
+                Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
 
             ElseIf ActiveSkiPosition = 4 Then
                 If _mseBF1KeyBinding.GadgetTwo_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.GadgetTwo_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 360, 1, 1)
-                    Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
 
             ElseIf ActiveSkiPosition = 5 Then
                 If _mseBF1KeyBinding.Grenade_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.Grenade_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 360, 1, 1)
-                    Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
 
             ElseIf ActiveSkiPosition = 6 Then
                 If _mseBF1KeyBinding.Knife_Color_ON = True Then
                     key_Active = m_helper.getLogitechKey(_mseBF1KeyBinding.Knife_Key)
                     color_Active = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 360, 1, 1)
-                    Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                Color_active2 = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
             End If
 
             ' The mouse is written first and the thread sleeps, then the keyboard key is written,
