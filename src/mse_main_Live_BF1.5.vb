@@ -92,6 +92,7 @@ Partial Public Class mse_main_Live_BF1
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
                 Dim mouseRazer = Chroma.Instance.Mouse
+                Try
                 ' Each half of the sweep is skipped when its colour flag is off, and those
                 ' LEDs keep whatever colour they had.
                 If _selectedLoadout.Loadout_Primary_Color_ON Then
@@ -140,10 +141,12 @@ Partial Public Class mse_main_Live_BF1
                     Threading.Thread.Sleep(speedRazerAnimation)
                 End If
                 mouseRazer = Nothing
+                Finally
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
                 core_logi.Dispose()
                 core_logi = Nothing
+                End Try
             End If
             ' This runs after the sweep whether or not Chroma was initialised; the pad method
             ' makes its own Initialized check.
