@@ -137,6 +137,7 @@ Partial Public Class mse_main_Live_BF1
             ' Shows the panel modally with this window as owner. The handler blocks here, and
             ' closing the panel runs the FormClosed refresh below.
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
@@ -230,6 +231,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
@@ -299,6 +301,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
@@ -367,6 +370,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
