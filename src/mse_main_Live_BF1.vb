@@ -94,10 +94,11 @@ Partial Public Class mse_main_Live_BF1
             If _modeKeyboard = ModeDevice.Razer Then
 
                 ' Interrupt only signals the running thread, raising ThreadInterruptedException
-                ' when it next sleeps, waits or joins. There is no Join, so the old and new
-                ' threads can overlap until the old one reacts.
+                ' when it next sleeps, waits or joins. Join then waits for the old thread to end
+                ' before the new one starts.
                 If tRazer.IsAlive Then
                     tRazer.Interrupt()
+                    tRazer.Join()
                     tRazer = New System.Threading.Thread(AddressOf InitLightForRazer_Chroma)
                     tRazer.Start()
                 Else
@@ -215,6 +216,7 @@ Partial Public Class mse_main_Live_BF1
             ' has been set. If an earlier call throws, the exception is swallowed and Update is
             ' never reached.
             mse_core_logitech_LCD.Update()
+            temp_provider.Dispose()
 
         Catch ex As Exception
 
@@ -255,6 +257,8 @@ Partial Public Class mse_main_Live_BF1
             ' As with the enable path, nothing reaches the device until Update runs after all the
             ' lines are set.
             mse_core_logitech_LCD.Update()
+            temp_provider.Dispose()
+            image.Dispose()
 
         Catch ex As Exception
 
