@@ -150,11 +150,13 @@ Partial Public Class mse_main_Live_BF3
     ''' _clientuser, then Close. Any exception skips Close and leaves the target field as it was.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3Classes = client.getmseBF3Class(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -461,6 +463,7 @@ Partial Public Class mse_main_Live_BF3
             ' default position.
             _local_anchorTuning.StartPosition = FormStartPosition.Manual
             _local_anchorTuning.ShowDialog(Me)
+            _local_anchorTuning.Dispose()
 
         Catch ex As Exception
 
@@ -526,7 +529,9 @@ Partial Public Class mse_main_Live_BF3
         ' Restores the glow colour saved on enter, then clears Tag so the next hover saves a fresh
         ' value.
         Try
-            DirectCast(sender, mseLabel).GlowColor = CType(DirectCast(sender, mseLabel).Tag, Color)
+            If TypeOf DirectCast(sender, mseLabel).Tag Is Color Then
+                DirectCast(sender, mseLabel).GlowColor = CType(DirectCast(sender, mseLabel).Tag, Color)
+            End If
             DirectCast(sender, mseLabel).Tag = Nothing
         Catch ex As Exception
         End Try
@@ -558,8 +563,8 @@ Partial Public Class mse_main_Live_BF3
     End Property
 
     ''' <summary>
-    ''' Logs the user out on the service before closing. If Logout throws, the catch skips Me.Close
-    ''' and the window stays open.
+    ''' Logs the user out on the service before closing. If Logout throws, the catch closes the
+    ''' window all the same.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
         Try
@@ -571,6 +576,7 @@ Partial Public Class mse_main_Live_BF3
             client.Close()
             Me.Close()
         Catch ex As Exception
+            Me.Close()
         End Try
     End Sub
 
@@ -697,6 +703,7 @@ Partial Public Class mse_main_Live_BF3
             ' Shown modally with this form as owner. Closing it triggers the FormClosed refresh of
             ' the LEDs and macros.
             _local_anchorTuning.ShowDialog(Me)
+            _local_anchorTuning.Dispose()
 
         Catch ex As Exception
         End Try
