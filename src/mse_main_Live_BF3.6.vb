@@ -98,6 +98,7 @@ Partial Public Class mse_main_Live_BF3
 
                 _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
                 _local_anchorTuning_Options.ShowDialog(Me)
+                _local_anchorTuning_Options.Dispose()
 
             End If
         Catch ex As Exception
@@ -203,6 +204,7 @@ Partial Public Class mse_main_Live_BF3
 
                 _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
                 _local_anchorTuning_Options.ShowDialog(Me)
+                _local_anchorTuning_Options.Dispose()
 
             End If
         Catch ex As Exception
@@ -290,6 +292,7 @@ Partial Public Class mse_main_Live_BF3
 
                 _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
                 _local_anchorTuning_Options.ShowDialog(Me)
+                _local_anchorTuning_Options.Dispose()
 
             End If
         Catch ex As Exception
@@ -376,6 +379,7 @@ Partial Public Class mse_main_Live_BF3
 
                 _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
                 _local_anchorTuning_Options.ShowDialog(Me)
+                _local_anchorTuning_Options.Dispose()
 
             End If
         Catch ex As Exception
