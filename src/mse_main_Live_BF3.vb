@@ -405,7 +405,7 @@ Partial Public Class mse_main_Live_BF3
                 End If
                 If _mseBF3KeyBinding.Knife2_Color_ON Then
                     Dim __Key As keyboardNames = _lhelper.getLogitechKey(_mseBF3KeyBinding.Knife_Key2)
-                    __color = _skinProvider.ColorFromHSV(_mseBF3KeyBinding.Knife2_Color_ON + 180, 1, 1)
+                    __color = _skinProvider.ColorFromHSV(_mseBF3KeyBinding.Knife_Color2 + 180, 1, 1)
                     mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(__Key, __color.R * 100 \ 255, __color.G * 100 \ 255, __color.B * 100 \ 255)
                     Thread.Sleep(speedLogitechAnimation)
                 End If
