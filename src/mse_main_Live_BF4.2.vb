@@ -96,13 +96,15 @@ Partial Public Class mse_main_Live_BF4
     ''' swallowed and ends the method before Update, so the screen is not refreshed.
     ''' </summary>
     Private Sub Lcd_UpdateEnabledLoadout()
+        Dim mse_core_lcg_skin_provider As Mse_LocalDB.mse_SkinProvider = Nothing
+        Dim startBitmap As Bitmap = Nothing
         Try
             ' A new skin provider is created on each call and is used only for its ColorFromHSV
             ' conversion.
-            Dim mse_core_lcg_skin_provider As New Mse_LocalDB.mse_SkinProvider
+            mse_core_lcg_skin_provider = New Mse_LocalDB.mse_SkinProvider
             ' A 320 by 240 bitmap cleared to black is the background in both paths, so the text is
             ' drawn over a blank screen rather than an earlier image.
-            Dim startBitmap = New Bitmap(320, 240)
+            startBitmap = New Bitmap(320, 240)
             ' The Using block disposes only the Graphics after the clear; the bitmap stays alive
             ' for the background calls below.
             Using g As Graphics = Graphics.FromImage(startBitmap)
@@ -169,6 +171,13 @@ Partial Public Class mse_main_Live_BF4
             mse_core_logitech_LCD.Update()
         Catch ex As Exception
 
+        Finally
+            If mse_core_lcg_skin_provider IsNot Nothing Then
+                mse_core_lcg_skin_provider.Dispose()
+            End If
+            If startBitmap IsNot Nothing Then
+                startBitmap.Dispose()
+            End If
         End Try
     End Sub
 
@@ -183,11 +192,13 @@ Partial Public Class mse_main_Live_BF4
     ''' swallowed, leaving the keys written so far lit.
     ''' </summary>
     Private Sub InitLightForLogitech_RGBxKey()
+        Dim mse_core_helper As mse_core_helper = Nothing
+        Dim mse_core_lcg_skin_provider As Mse_LocalDB.mse_SkinProvider = Nothing
         Try
             ' Translates each stored key value into the keyboardNames entry that the LED call
             ' takes, through getLogitechKey.
-            Dim mse_core_helper As New mse_core_helper
-            Dim mse_core_lcg_skin_provider As New Mse_LocalDB.mse_SkinProvider
+            mse_core_helper = New mse_core_helper
+            mse_core_lcg_skin_provider = New Mse_LocalDB.mse_SkinProvider
             ' Holds the colour of the key being written. Every write scales R, G and B with (x *
             ' 100) \ 255; for example, a converted colour of 255, 64, 0 is sent as 100, 25, 0.
             Dim completeC As Color
@@ -467,7 +478,7 @@ Partial Public Class mse_main_Live_BF4
                 If (_mseBF4KeyBinding.Knife2_Color_ON = True) Then
                     Dim toSetOnQwerty As keyboardNames
                     toSetOnQwerty = mse_core_helper.getLogitechKey(_mseBF4KeyBinding.Knife_Key2)
-                    completeC = mse_core_lcg_skin_provider.ColorFromHSV(_mseBF4KeyBinding.Knife2_Color_ON + 180, 1, 1)
+                    completeC = mse_core_lcg_skin_provider.ColorFromHSV(_mseBF4KeyBinding.Knife_Color2 + 180, 1, 1)
                     Call mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(toSetOnQwerty, ((completeC.R * 100) \ 255), ((completeC.G * 100) \ 255), ((completeC.B * 100) \ 255))
                     System.Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
@@ -613,14 +624,21 @@ Partial Public Class mse_main_Live_BF4
                 InitLightForMouseLogitech()
             End If
 
-            ' Both helpers are disposed only on the normal path. An exception earlier jumps
-            ' straight to the Catch and skips these lines.
+            ' Both helpers are disposed here on the normal path. An exception earlier jumps
+            ' to the Catch, and the Finally disposes whichever helper is still set.
             mse_core_lcg_skin_provider.Dispose()
             mse_core_lcg_skin_provider = Nothing
             mse_core_helper.Dispose()
             mse_core_helper = Nothing
         Catch ex As Exception
 
+        Finally
+            If mse_core_lcg_skin_provider IsNot Nothing Then
+                mse_core_lcg_skin_provider.Dispose()
+            End If
+            If mse_core_helper IsNot Nothing Then
+                mse_core_helper.Dispose()
+            End If
         End Try
     End Sub
 #End Region
