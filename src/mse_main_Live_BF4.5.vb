@@ -86,6 +86,7 @@ Partial Public Class mse_main_Live_BF4
                 Dim _Mse_Skin As New mse_SkinProvider
 
                 Dim mouse = Chroma.Instance.Mouse
+                Try
                 If _selectedLoadout.Loadout_Primary_Color_ON Then
                     ' Here the primary color gets the 360 offset and the secondary the 180 offset.
                     ' The disable method below uses the opposite pairing for the two sides.
@@ -130,12 +131,13 @@ Partial Public Class mse_main_Live_BF4
                     Thread.Sleep(speedRazerAnimation)
                 End If
                 mouse = Nothing
+                Finally
+                    _Mse_Skin.Dispose()
+                    _Mse_Skin = Nothing
 
-                _Mse_Skin.Dispose()
-                _Mse_Skin = Nothing
-
-                _mse_razer.Dispose()
-                _mse_razer = Nothing
+                    _mse_razer.Dispose()
+                    _mse_razer = Nothing
+                End Try
             End If
 
             ' The pad step always follows the mouse sweep on the same thread. So the pad changes
