@@ -145,8 +145,8 @@ Public Class mse_control_Keybinding_action_BF4
 
     ''' <summary>
     ''' Parent must be an mse_submain_KeyBinding_BF4. Each picker gets its value and _stateON before
-    ''' CheckStateON, so the check sees the loaded state. Because the reset of _loading sits inside
-    ''' Try, an exception part-way leaves _loading True, and later events stay unforwarded.
+    ''' CheckStateON, so the check sees the loaded state. The reset of _loading sits in Finally, so
+    ''' an exception part-way still lets later events through.
     ''' </summary>
     Private Sub LoadKeyBinding_Action()
         Try
@@ -223,10 +223,11 @@ Public Class mse_control_Keybinding_action_BF4
                 jump_color.CheckStateON()
                 jump_key.key = .Jump_Key
             End With
-            Me._loading = False
 
         Catch ex As Exception
 
+        Finally
+            Me._loading = False
         End Try
     End Sub
 
