@@ -208,8 +208,9 @@ Public Class mse_control_Keybinding_action_CSGO
                 jump_key.key = CType(.Jump_Key, Keys)
 
             End With
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
