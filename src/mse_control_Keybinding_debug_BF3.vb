@@ -153,9 +153,10 @@ Public Class mse_control_Keybinding_debug_BF3
             close_color._stateON = _mseBF3KeyBinding.Debug_Close_Color_ON
             close_color.CheckStateON()
             close_key.key = CType(_mseBF3KeyBinding.Debug_Close_Key, Keys)
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub keylabel_Capture_Start(sender As mse_control_keylabel) Handles open_key.Capture_Start, modifier_key.Capture_Start, close_key.Capture_Start
