@@ -187,9 +187,10 @@ Public Class mse_control_Keybinding_extra_CSGO
             Me.turn_color.CheckStateON()
             Me.turn_key.key = _mseCSGOTurnMacro.Turn_Key
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
