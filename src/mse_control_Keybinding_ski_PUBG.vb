@@ -166,8 +166,9 @@ Public Class mse_control_Keybinding_ski_PUBG
             grenade_color._stateON = _keybindingdto.Grenade_Color_ON
             grenade_color.CheckStateON()
             grenade_key.key = _keybindingdto.Grenade_Key
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
