@@ -208,8 +208,9 @@ Public Class mse_control_Keybinding_submacros_PUBG
          AimMacro_Color._stateON = usrOpt.Macro_Aim_Color_ON
          AimMacro_Color.CheckStateON()
          AimMacro_Key.key = usrOpt.Macro_Aim_Key
-         _loading = False
       Catch ex As Exception
+      Finally
+         _loading = False
       End Try
    End Sub
 #End Region
