@@ -26,6 +26,28 @@ Public Class PUBGTests
         End Using
     End Sub
 
+    ''' <summary>Changing the prone colour shows SAVE, as every other action's colour does, and SAVE keeps it.</summary>
+    <Fact>
+    Public Sub AProneColourChangedOnTheKeyBindingPageShowsSaveAndIsSaved()
+        Using main As New mse_Main_1024(Login())
+            main.Show()
+            Dim body As Control = main.Controls.Find("mse_MainBody_container", True)(0)
+            Dim page As New mse_submain_KeyBinding_PUBG
+            body.Controls.Add(page)
+            page.EndMainAnimation()
+            Dim save As Control = page.Controls("button_save")
+            Assert.False(save.Visible)
+            CType(page.Controls.OfType(Of mse_control_Keybinding_action_PUBG).First().Controls("prone_color"), mse_small_colorpicker).numericValue = 40
+            Assert.True(save.Visible)
+            Click(save)
+
+            Dim again As New mse_submain_KeyBinding_PUBG
+            body.Controls.Add(again)
+            again.EndMainAnimation()
+            Assert.Equal(40, again._msePUBGKeyBinding.Prone_Color)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheLiveWindowLightsTheClassKeyFiresTheKickbackAndSendsTheControllersKeys()
         Using live As New mse_main_Live_PUBG(LiveUser())
