@@ -14,6 +14,10 @@ Public Class KeyboardTests
             End Get
         End Property
 
+        Public Sub Press(k As Keys)
+            OnKeyDown(New KeyEventArgs(k))
+        End Sub
+
         Public Sub Release(k As Keys)
             OnKeyUp(New KeyEventArgs(k))
         End Sub
@@ -68,6 +72,39 @@ Public Class KeyboardTests
             DirectCast(d.Keyboard.Controls("lbl_Debug"), mseLabel).Checked = True
             d.Keyboard.ShowKeys()
             Assert.Equal({True, True, True}, d.Keyboard.HighLightedKey.Select(Function(k) k.isvisible).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HoldingEscUnassignsTheBindingAndLeavesNoneOnEsc()
+        Using d = Capture(Keys.F1, enumTypeKey.macro, Bound(Keys.F1, enumTypeKey.macro), Bound(Keys.W, enumTypeKey.wasd))
+            d.Press(Keys.Escape)
+            Threading.Thread.Sleep(600)
+            d.Release(Keys.Escape)
+            Assert.Equal({Keys.W, Keys.None}, Codes(d))
+            Assert.Equal(Keys.None, d.capturedKey.msekeyCode)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AShortEscAfterALongShiftMovesTheBindingToEsc()
+        Using d = Capture(Keys.F1, enumTypeKey.macro, Bound(Keys.F1, enumTypeKey.macro))
+            d.Press(Keys.ShiftKey)
+            Threading.Thread.Sleep(600)
+            d.Release(Keys.ShiftKey)
+            d.Press(Keys.Escape)
+            d.Release(Keys.Escape)
+            Assert.Equal({Keys.Escape}, Codes(d))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShownKeysFadeInFullyBesideAnUnassignedBinding()
+        Dim lit As New mseKeyboard_Key With {.msekeyCode = Keys.W, .keyType = enumTypeKey.wasd, .keyImageLeftOriginal = New Bitmap(10, 30), .keyImageRightOriginal = New Bitmap(10, 30)}
+        Using d = Capture(Keys.W, enumTypeKey.wasd, lit, Bound(Keys.None, enumTypeKey.wasd))
+            d.Keyboard.PlayAnimationShowKeys()
+            Assert.True(Eventually(Function() d.Keyboard.endAnimationShowKeys))
+            Assert.Equal(1.0F, lit.opacity)
         End Using
     End Sub
 
