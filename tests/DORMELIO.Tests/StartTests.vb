@@ -56,4 +56,16 @@ Public Class StartTests
         Assert.Empty(Opened())
     End Sub
 
+    <Fact>
+    Public Sub TheLoginWindowsMinimizeAndScreenButtonsPassTheirClicksOn()
+        Dim clicked As New List(Of Object)
+        Dim minimize = Shown(Of mse_control_MinimizeButton)(_login)
+        Dim screens = Shown(Of mse_control_MultiScreenButton)(_login)
+        AddHandler minimize.ImageButton_Click, Sub(sender, e) clicked.Add(minimize)
+        AddHandler screens.ImageButton_Click, Sub(sender, e) clicked.Add(screens)
+        Click(minimize)
+        Click(screens)
+        Assert.Equal({CObj(minimize), screens}, clicked)
+    End Sub
+
 End Class
