@@ -134,6 +134,7 @@ Public Class mse_container_loadouts_BF4
                     i += 1
                 Next
 
+                If Me.Controls.Count = 0 Then endAnimationShow = True
                 If endAnimationShow = False Then
                     TimerAnimationLoadouts.Start()
                 Else
@@ -163,9 +164,9 @@ Public Class mse_container_loadouts_BF4
                     End If
 
                     If (i = Me.Controls.Count - 1) Then
-                        ' Hiding ends only when the last card lands exactly at 120 + its height +
-                        ' 20.
-                        If currentControl.Location.Y = yfPosition(i \ 4) + currentControl.Height + 20 Then
+                        ' Hiding ends once the last card is its height + 20 beyond its row: above
+                        ' it for the top row, below it for the bottom row.
+                        If If(i < 4, currentControl.Location.Y <= yfPosition(i \ 4) - currentControl.Height - 20, currentControl.Location.Y >= yfPosition(i \ 4) + currentControl.Height + 20) Then
                             endAnimationHide = True
                         End If
                     End If
