@@ -398,7 +398,7 @@ Public Class mse_control_loadout_BF4
         End Try
     End Sub
 
-    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave
+    Private Sub mse_control_loadout_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave, lblSelect.MouseLeave, lblWeaponName.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child label. Checking the cursor
             ' against DisplayRectangle keeps the hover state in that case, so only a real exit
@@ -451,9 +451,8 @@ Public Class mse_control_loadout_BF4
     Private Sub lblSelect_MouseLeave(sender As Object, e As EventArgs) Handles lblSelect.MouseLeave
         Try
 
-            ' Sets RoyalBlue on every leave, including for a selected tile, until isSelected or
-            ' InitClientValues sets the glow again.
-            lblSelect.GlowColor = Color.RoyalBlue
+            ' Restores the glow colour that matches the selection state.
+            lblSelect.GlowColor = If(_isSelected, Color.DarkRed, Color.RoyalBlue)
 
         Catch ex As Exception
 
