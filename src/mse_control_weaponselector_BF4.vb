@@ -220,7 +220,7 @@ Public Class mse_control_weaponselector_BF4
         End Try
     End Sub
 
-    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, Primary_Macro.MouseLeave, Secondary_Macro.MouseLeave, lbl_selectedweapon_title.MouseLeave
         Try
             ' MouseLeave also fires when the pointer moves onto a child label. Converting the
             ' screen cursor to client coordinates keeps the glow while the pointer is still inside
