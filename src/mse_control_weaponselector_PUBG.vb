@@ -184,7 +184,7 @@ Public Class mse_control_weaponselector_PUBG
     End Try
   End Sub
 
-  Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+  Private Sub mse_control_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, Primary_Macro.MouseLeave, Secondary_Macro.MouseLeave, SideArm_Macro.MouseLeave, lbl_selectedweapon_title.MouseLeave
     Try
       ' Moving the cursor onto a child label raises MouseLeave although the cursor is still
       ' inside, so hover is cleared only once the cursor is really outside.
