@@ -80,4 +80,26 @@ Public Class PUBGTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ThreeLoadoutsOfAnotherClassTakeThePlaceOfThreeShownOnes()
+        Using main As New mse_Main_1024(Login())
+            Dim client As New MseService.WebServiceSoapClient
+            Dim macros As List(Of MseService.msePUBGMacroDto) = client.getmsePUBGMacro(main.clientUser).ToList()
+            Dim loadouts As New mse_container_loadouts_PUBG With {._weapons = client.getmsePUBGWeapon(main.clientUser)}
+            client.Close()
+            main.Controls.Find("mse_MainBody_container", True)(0).Controls.Add(loadouts)
+            ' The cards of a class with three loadouts, all in the top row, once slid in.
+            Dim shown = Function(profile As Integer) Eventually(Function() loadouts.endAnimationShow AndAlso loadouts.Controls.Count = 3 AndAlso
+                                                                       loadouts.Controls.OfType(Of mse_control_loadout_PUBG).All(Function(card) card._loadoutmacro.IdProfile = profile))
+            loadouts._loadoutmacros = macros.Where(Function(m) m.IdProfile = 1).Take(3).ToList()
+            loadouts.PlayAnimationLoadouts()
+            Assert.True(shown(1))
+
+            ' Another class's three: the shown cards slide out and the new ones in.
+            loadouts._loadoutmacros = macros.Where(Function(m) m.IdProfile = 2).Take(3).ToList()
+            loadouts.PlayAnimationLoadouts()
+            Assert.True(shown(2))
+        End Using
+    End Sub
+
 End Class
