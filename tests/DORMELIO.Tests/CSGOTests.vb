@@ -74,4 +74,26 @@ Public Class CSGOTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ThreeLoadoutsOfAnotherRoleTakeThePlaceOfThreeShownOnes()
+        Using main As New mse_Main_1024(_user)
+            Dim client As New MseService.WebServiceSoapClient
+            Dim macros As List(Of MseService.mseCSGOMacroDto) = client.getmseCSGOMacro(_user).ToList()
+            Dim loadouts As New mse_container_loadouts_CSGO With {._weapons = client.getmseCSGOWeapon(_user)}
+            client.Close()
+            main.Controls.Find("mse_MainBody_container", True)(0).Controls.Add(loadouts)
+            ' The tiles of a role with three loadouts, all in the top row, once slid in.
+            Dim shown = Function(profile As Integer) Eventually(Function() loadouts.endAnimationShow AndAlso loadouts.Controls.Count = 3 AndAlso
+                                                                       loadouts.Controls.OfType(Of mse_control_loadout_CSGO).All(Function(tile) tile._loadoutmacro.IdProfile = profile))
+            loadouts._loadoutmacros = macros.Where(Function(m) m.IdProfile = 1).Take(3).ToList()
+            loadouts.PlayAnimationLoadouts()
+            Assert.True(shown(1))
+
+            ' Another role's three: the shown tiles slide out and the new ones in.
+            loadouts._loadoutmacros = macros.Where(Function(m) m.IdProfile = 2).Take(3).ToList()
+            loadouts.PlayAnimationLoadouts()
+            Assert.True(shown(2))
+        End Using
+    End Sub
+
 End Class
