@@ -62,6 +62,10 @@ Public Class mse_control_selectedloadout_BF4
     ''' </summary>
     Private _hk As mseKeyboard_Key = Nothing
     Private _hover As Boolean = False
+    ''' <summary>
+    ''' The Save button's designer text, shown again once a save succeeds after an ERROR.
+    ''' </summary>
+    Private _saveText As String = Nothing
 
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
@@ -85,6 +89,7 @@ Public Class mse_control_selectedloadout_BF4
         Try
             Me.BackColor = Color.Transparent
             button_save.Visible = False
+            _saveText = button_save.Text
         Catch ex As Exception
 
         End Try
@@ -228,14 +233,16 @@ Public Class mse_control_selectedloadout_BF4
     ''' stays visible and reads "ERROR".
     ''' </summary>
     Private Sub SaveLoadout()
+        Dim mseWS As MseService.WebServiceSoapClient = Nothing
         Try
             _loadoutmacro.Loadout_Key = lbl_loadout_key.key
             _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
 
-            Dim mseWS As New MseService.WebServiceSoapClient
+            mseWS = New MseService.WebServiceSoapClient
             If mseWS.UpdatemseBF4Macro(CType(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) = True Then
                 button_save.Visible = False
+                button_save.Text = _saveText
                 CType(Me.Parent, mse_main_Configure_BF4).LoadKeyboardControl()
                 CType(Me.Parent, mse_main_Configure_BF4).Mse_control_Keyboard1.PlayAnimationShowKeys()
             Else
@@ -245,7 +252,9 @@ Public Class mse_control_selectedloadout_BF4
             mseWS.Close()
 
         Catch ex As Exception
-
+            If mseWS IsNot Nothing Then mseWS.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
@@ -331,18 +340,21 @@ Public Class mse_control_selectedloadout_BF4
     End Sub
 
     ''' <summary>
-    ''' Unlike a color change, a key change is saved immediately. Only the key and the color value
-    ''' are copied before the call; the success and failure handling matches SaveLoadout.
+    ''' Unlike a color change, a key change is saved immediately. The key, the color value and its
+    ''' on/off state are copied before the call; the success and failure handling matches SaveLoadout.
     ''' </summary>
     Private Sub Key_Changed(_key As System.Windows.Forms.Keys) Handles lbl_loadout_key.Key_Changed
+        Dim mseWS As MseService.WebServiceSoapClient = Nothing
         Try
             If _loading = False Then
                 _loadoutmacro.Loadout_Key = lbl_loadout_key.key
                 _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
+                _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
 
-                Dim mseWS As New MseService.WebServiceSoapClient
+                mseWS = New MseService.WebServiceSoapClient
                 If mseWS.UpdatemseBF4Macro(CType(Me.ParentForm, mse_Main_1024).clientUser, _loadoutmacro) = True Then
                     button_save.Visible = False
+                    button_save.Text = _saveText
                     CType(Me.Parent, mse_main_Configure_BF4).LoadKeyboardControl()
                     CType(Me.Parent, mse_main_Configure_BF4).Mse_control_Keyboard1.PlayAnimationShowKeys()
                 Else
@@ -354,7 +366,9 @@ Public Class mse_control_selectedloadout_BF4
             End If
 
         Catch ex As Exception
-
+            If mseWS IsNot Nothing Then mseWS.Abort()
+            button_save.Visible = True
+            button_save.Text = "ERROR"
         End Try
     End Sub
 
