@@ -161,14 +161,16 @@ Public Class mse_main_Configure_CSGO
     ''' LoadKeyboardControl. One service client serves both calls and is closed afterwards.
     ''' </summary>
     Private Sub LoadSubMacros()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
             ' If either call throws, Close is skipped and the two fields keep whatever they held
             ' before.
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOBunnyhopMacro = _svr.getmseCSGOBunnyHopMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _mseCSGOTurnMacro = _svr.getmseCSGOTurnMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
@@ -215,11 +217,12 @@ Public Class mse_main_Configure_CSGO
     ''' classes to the classes control and set their images.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
             ' A new SOAP client is created per call and closed right after. An exception skips
             ' Close and leaves _mseCSGOClasses unchanged, and the catch at the end also skips all
             ' the panel set-up below.
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOClasses = _svr.getmseCSGOClass(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
 
@@ -251,6 +254,7 @@ Public Class mse_main_Configure_CSGO
             Me.Mse_control_classes1.mse_classes = _mseCSGOClasses
             Me.Mse_control_classes1.SetClassImages()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
     End Sub
@@ -260,11 +264,13 @@ Public Class mse_main_Configure_CSGO
     ''' the old value on failure. LoadLoadoutMacros passes this list to the loadout container.
     ''' </summary>
     Public Sub LoadWeapons()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOWeapons = _svr.getmseCSGOWeapon(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
@@ -275,11 +281,13 @@ Public Class mse_main_Configure_CSGO
     ''' LoadKeyboardControl.
     ''' </summary>
     Public Sub LoadProfiles()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOProfiles = _svr.getmseCSGOProfile(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
@@ -289,11 +297,13 @@ Public Class mse_main_Configure_CSGO
     ''' SelectClass filters this full macro list down to the selected profile's loadouts.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOMacros = _svr.getmseCSGOMacro(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
@@ -304,11 +314,13 @@ Public Class mse_main_Configure_CSGO
     ''' reads it field by field.
     ''' </summary>
     Public Sub LoadKeybinding()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOKeyBinding = _svr.getmseCSGOKeyBinding(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
@@ -318,11 +330,13 @@ Public Class mse_main_Configure_CSGO
     ''' A single DTO holding the sub-macro and fire-button bindings used by LoadKeyboardControl.
     ''' </summary>
     Public Sub LoadUserOptions()
+        Dim _svr As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _svr As New MseService.WebServiceSoapClient
+            _svr = New MseService.WebServiceSoapClient
             _mseCSGOUserOptions = _svr.getmseCSGOUserOption(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _svr.Close()
         Catch ex As Exception
+            If _svr IsNot Nothing Then _svr.Abort()
             Dim _ex As Exception = ex
         End Try
 
