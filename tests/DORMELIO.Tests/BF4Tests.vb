@@ -59,6 +59,54 @@ Public Class BF4Tests
     End Sub
 
     <Fact>
+    Public Sub AColourTurnedOffOnTheLoadoutPageStaysOffWhenTheKeyIsChangedBeforeSaving()
+        Using main As New mse_Main_1024(Login())
+            Dim page As New mse_main_Configure_BF4
+            main.Controls.Find("mse_MainBody_container", True)(0).Controls.Add(page)
+            page.EndMainAnimation()
+            page.initClass()
+            Dim loadout As mse_control_selectedloadout_BF4 = page.Controls("Mse_control_selectedloadout1")
+            Dim selectedClass As Control = page.Controls("Mse_control_selectedclass1")
+            Click(page.Controls("Mse_control_classes1").Controls("lblSniper"))
+            Assert.True(Eventually(Function() page.endAnimationShow_loadout AndAlso If(loadout._loadoutmacro?.IdProfile, 0) = 4))
+
+            ' On the class panel and on the loadout panel the user double-clicks the colour to turn it
+            ' off, then picks a new key, which is saved at once.
+            Dim doubleClick = Sub(picker As Control) GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(picker, {EventArgs.Empty})
+            doubleClick(selectedClass.Controls("lbl_class_color"))
+            CObj(selectedClass.Controls("lbl_class_key")).key = Keys.J
+            doubleClick(loadout.Controls("lbl_loadout_color"))
+            CObj(loadout.Controls("lbl_loadout_key")).key = Keys.K
+
+            Dim client As New MseService.WebServiceSoapClient
+            Assert.False(client.getmseBF4Profile(main.clientUser).Single(Function(p) p.Class_Key = Keys.J).Class_Color_ON)
+            Assert.False(client.getmseBF4Macro(main.clientUser).Single(Function(m) m.Loadout_Key = Keys.K).Loadout_Primary_Color_ON)
+            client.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ARevivesColourTurnedOffShowsGreyOnTheLoadoutPagesKeyboard()
+        Using main As New mse_Main_1024(Login())
+            Dim client As New MseService.WebServiceSoapClient
+            Dim revive As MseService.mseBF4ReviveMacroDto = client.getmseBF4ReviveMacro(main.clientUser)
+            revive.Revive_Color_ON = False
+            client.UpdatemseBF4ReviveMacro(main.clientUser, revive)
+            client.Close()
+
+            Dim page As New mse_main_Configure_BF4
+            main.Controls.Find("mse_MainBody_container", True)(0).Controls.Add(page)
+            page.EndMainAnimation()
+            page.initClass()
+            ' The keyboard's highlights, once rebuilt after the loadout panel slides in.
+            Dim keyboard As mse_control_Keyboard = page.Controls("Mse_control_Keyboard1")
+            Dim reviveKey = Function() keyboard.HighLightedKey?.FirstOrDefault(Function(k) k.msekeyCode = revive.Revive_Key AndAlso k.keyType = enumTypeKey.submacro)
+            Assert.True(Eventually(Function() reviveKey() IsNot Nothing))
+            Assert.False(reviveKey()._stateON)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheLiveWindowFollowsTheClassAndLoadoutKeysAndTurnsFireAndControllerIntoInput()
         Using live As New mse_main_Live_BF4(LiveUser())
             ShowLive(live)
