@@ -34,7 +34,7 @@ Public Enum keyboardNames
     D9 = 10
     D0 = 11
     OemMinus = 12
-    Oem6 = 13
+    Oemplus = 13
     Back = 14
     Insert = 338
     Home = 327
@@ -55,7 +55,7 @@ Public Enum keyboardNames
     O = 24
     P = 25
     OemOpenBrackets = 26
-    Oemplus = 27
+    Oem6 = 27
     Enter = 28
     Delete = 339
     [End] = 335
