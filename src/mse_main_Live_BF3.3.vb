@@ -194,13 +194,13 @@ Partial Public Class mse_main_Live_BF3
                 If _mseBF3KeyBinding.Primary_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.Primary_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.Primary_Color + 360, 1, 1)
-                    ' Active only decides between +360 and +180 for the loadout hue. The key
-                    ' colour is always lit in this phase.
-                    If Active Then
-                        second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
-                    Else
-                        second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
-                    End If
+                End If
+                ' Active only decides between +360 and +180 for the loadout hue. The key
+                ' colour is always lit in this phase.
+                If Active Then
+                    second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
+                Else
+                    second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 2 Then
                 ' Slot 2 follows the same pattern as slot 1, using the secondary key and the
@@ -208,38 +208,38 @@ Partial Public Class mse_main_Live_BF3
                 If _mseBF3KeyBinding.Secondary_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.Secondary_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.Secondary_Color + 360, 1, 1)
-                    If Active Then
-                        second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
-                    Else
-                        second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
-                    End If
+                End If
+                If Active Then
+                    second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
+                Else
+                    second_color = mse_skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 3 Then
                 If _mseBF3KeyBinding.GadgetOne_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.GadgetOne_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.GadgetOne_Color + 360, 1, 1)
-                    ' Gadget, grenade and knife slots have no loadout hue, so the mouse takes
-                    ' mse_light_color dimmed, whatever Active says.
-                    second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                ' Gadget, grenade and knife slots have no loadout hue, so the mouse takes
+                ' mse_light_color dimmed, whatever Active says.
+                second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 4 Then
                 If _mseBF3KeyBinding.GadgetTwo_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.GadgetTwo_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.GadgetTwo_Color + 360, 1, 1)
-                    second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 5 Then
                 If _mseBF3KeyBinding.Grenade_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.Grenade_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.Grenade_Color + 360, 1, 1)
-                    second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 6 Then
                 If _mseBF3KeyBinding.Knife_Color_ON Then
                     keyName = mse_core_helper.getLogitechKey(_mseBF3KeyBinding.Knife_Key)
                     main_color = mse_skin.ColorFromHSV(_mseBF3KeyBinding.Knife_Color + 360, 1, 1)
-                    second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                second_color = mse_skin.ColorFromHSV(mse_light_color + 180, 1, 1)
             End If
             ' On the combined device, the mouse colour goes first, followed by a pause of
             ' speedLogitechAnimation milliseconds and then the key. On other devices, only the
