@@ -190,50 +190,50 @@ Partial Public Class mse_main_Live_BF4
                 If (_mseBF4KeyBinding.Primary_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.Primary_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.Primary_Color + 360, 1.0, 1.0)
-                    ' With Active True the loadout hue gets plus 360, otherwise plus 180, so the
-                    ' same slot can show two mouse colors depending on Active.
-                    If Active = True Then
-                        color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1.0, 1.0)
-                    Else
-                        color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1.0, 1.0)
-                    End If
+                End If
+                ' With Active True the loadout hue gets plus 360, otherwise plus 180, so the
+                ' same slot can show two mouse colors depending on Active.
+                If Active = True Then
+                    color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1.0, 1.0)
+                Else
+                    color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1.0, 1.0)
                 End If
             ElseIf ActiveSkiPosition = 2 Then
                 If (_mseBF4KeyBinding.Secondary_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.Secondary_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.Secondary_Color + 360, 1.0, 1.0)
-                    If Active = True Then
-                        color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1.0, 1.0)
-                    Else
-                        color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1.0, 1.0)
-                    End If
+                End If
+                If Active = True Then
+                    color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1.0, 1.0)
+                Else
+                    color1 = Skin.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1.0, 1.0)
                 End If
             ElseIf ActiveSkiPosition = 3 Then
                 If (_mseBF4KeyBinding.GadgetOne_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.GadgetOne_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetOne_Color + 360, 1.0, 1.0)
-                    ' Gadget, grenade and knife slots share one mouse color, so moving among slots
-                    ' 3 to 6 leaves the mouse unchanged.
-                    color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
                 End If
+                ' Gadget, grenade and knife slots share one mouse color, so moving among slots
+                ' 3 to 6 leaves the mouse unchanged.
+                color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
             ElseIf ActiveSkiPosition = 4 Then
                 If (_mseBF4KeyBinding.GadgetTwo_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.GadgetTwo_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetTwo_Color + 360, 1.0, 1.0)
-                    color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
                 End If
+                color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
             ElseIf ActiveSkiPosition = 5 Then
                 If (_mseBF4KeyBinding.Grenade_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.Grenade_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.Grenade_Color + 360, 1.0, 1.0)
-                    color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
                 End If
+                color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
             ElseIf ActiveSkiPosition = 6 Then
                 If (_mseBF4KeyBinding.Knife_Color_ON) Then
                     _keyname = CoreLogitech.getLogitechKey(_mseBF4KeyBinding.Knife_Key)
                     color = Skin.ColorFromHSV(_mseBF4KeyBinding.Knife_Color + 360, 1.0, 1.0)
-                    color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
                 End If
+                color1 = Skin.ColorFromHSV(mse_light_color + 180, 1.0, 1.0)
             End If
 
             ' On the per-key path the mouse (if Logitech) takes color1 and the key takes color;
