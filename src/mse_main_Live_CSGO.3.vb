@@ -94,50 +94,50 @@ Partial Public Class mse_main_Live_CSGO
                     ' The highlight uses +360 against the +180 of the restore pass, so the active
                     ' and resting keys get different requested hues from the same stored value.
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Primary_Color + 360, 1, 1)
-                    ' For primary and secondary, the mouse colour follows Active: the loadout hue
-                    ' +360 when True, +180 when False.
-                    If Active Then
-                        OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
-                    Else
-                        OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
-                    End If
+                End If
+                ' For primary and secondary, the mouse colour follows Active: the loadout hue
+                ' +360 when True, +180 when False.
+                If Active Then
+                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
+                Else
+                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 2 Then 'SECONDARY
                 If _mseCSGOKeyBinding.Secondary_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.Secondary_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Secondary_Color + 360, 1, 1)
-                    If Active Then
-                        OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
-                    Else
-                        OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
-                    End If
+                End If
+                If Active Then
+                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
+                Else
+                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 3 Then 'gadget1
                 If _mseCSGOKeyBinding.GadgetOne_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.GadgetOne_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.GadgetOne_Color + 360, 1, 1)
-                    ' Gadget, grenade and knife slots have no loadout hue, so the mouse falls back
-                    ' to mse_light_color +180 whatever Active holds.
-                    OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                ' Gadget, grenade and knife slots have no loadout hue, so the mouse falls back
+                ' to mse_light_color +180 whatever Active holds.
+                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 4 Then 'gadget2
                 If _mseCSGOKeyBinding.GadgetTwo_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.GadgetTwo_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.GadgetTwo_Color + 360, 1, 1)
-                    OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 5 Then 'grenade
                 If _mseCSGOKeyBinding.Grenade_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.Grenade_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Grenade_Color + 360, 1, 1)
-                    OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 6 Then 'knife
                 If _mseCSGOKeyBinding.Knife_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.Knife_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Knife_Color + 360, 1, 1)
-                    OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
+                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             End If
             'EXECUTION
             'SWITCH TARGET KEYBOARD
