@@ -97,48 +97,48 @@ Partial Public Class mse_main_Live_PUBG
                 If _msePUBGKeyBinding.Primary_Color_ON = True Then
                     keyboardName = core.getLogitechKey(_msePUBGKeyBinding.Primary_Key)
                     color = mseSkinProvider.ColorFromHSV(CDbl(_msePUBGKeyBinding.Primary_Color + 360), 1, 1)
-                    ' Mouse colour: when Active, this slot's loadout colour plus 360; otherwise
-                    ' Loadout_Primary_Color plus 180, the same fallback used for slots 2 and 3.
-                    If Active = True Then
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 360), 1, 1)
-                    Else
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
-                    End If
+                End If
+                ' Mouse colour: when Active, this slot's loadout colour plus 360; otherwise
+                ' Loadout_Primary_Color plus 180, the same fallback used for slots 2 and 3.
+                If Active = True Then
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 360), 1, 1)
+                Else
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 2 Then
                 If _msePUBGKeyBinding.Secondary_Color_ON = True Then
                     keyboardName = core.getLogitechKey(_msePUBGKeyBinding.Secondary_Key)
                     color = mseSkinProvider.ColorFromHSV(CDbl(_msePUBGKeyBinding.Secondary_Color + 360), 1, 1)
-                    If Active = True Then
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + 360), 1, 1)
-                    Else
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
-                    End If
+                End If
+                If Active = True Then
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + 360), 1, 1)
+                Else
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 3 Then
                 If _msePUBGKeyBinding.SideArm_Color_ON = True Then
                     keyboardName = core.getLogitechKey(_msePUBGKeyBinding.SideArm_Key)
                     color = mseSkinProvider.ColorFromHSV(CDbl(_msePUBGKeyBinding.SideArm_Color + 360), 1, 1)
-                    If Active = True Then
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + 360), 1, 1)
-                    Else
-                        OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
-                    End If
+                End If
+                If Active = True Then
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + 360), 1, 1)
+                Else
+                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + 180), 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 4 Then
                 If _msePUBGKeyBinding.Knife_Color_ON = True Then
                     keyboardName = core.getLogitechKey(_msePUBGKeyBinding.Knife_Key)
                     color = mseSkinProvider.ColorFromHSV(CDbl(_msePUBGKeyBinding.Knife_Color + 360), 1, 1)
-                    ' Knife and grenade have no loadout colour, so the mouse gets mse_light_color
-                    ' plus 180 whatever Active is.
-                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
                 End If
+                ' Knife and grenade have no loadout colour, so the mouse gets mse_light_color
+                ' plus 180 whatever Active is.
+                OldColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
             ElseIf ActiveSkiPosition = 5 Then
                 If _msePUBGKeyBinding.Grenade_Color_ON = True Then
                     keyboardName = core.getLogitechKey(_msePUBGKeyBinding.Grenade_Key)
                     color = mseSkinProvider.ColorFromHSV(CDbl(_msePUBGKeyBinding.Grenade_Color + 360), 1, 1)
-                    OldColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
                 End If
+                OldColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
             End If
             ' On a per-key keyboard the mouse is written first, then the selected key. Otherwise
             ' there is no per-key target, so only the mouse colour is applied and the selected
