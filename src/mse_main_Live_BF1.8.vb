@@ -284,6 +284,7 @@ Partial Public Class mse_main_Live_BF1
         End If
         _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
         _local_anchorTuning_Options.ShowDialog(Me)
+        _local_anchorTuning_Options.Dispose()
     End Sub
 
 #End Region
@@ -333,6 +334,7 @@ Partial Public Class mse_main_Live_BF1
         Try
             If Not Active Then mse_core_LiveWindow.Logout(Me, clientUser)
         Catch ex As Exception
+            Me.Close()
         End Try
     End Sub
 
