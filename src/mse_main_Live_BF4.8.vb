@@ -148,6 +148,7 @@ Partial Public Class mse_main_Live_BF4
         If Active Then Exit Sub
         _local_anchorTuning = New mse_anchorTuning_BF4 With {._save = _save}
         _local_anchorTuning.ShowBeside(Me, _control)
+        _local_anchorTuning.Dispose()
     End Sub
 
     ''' <summary>
@@ -213,6 +214,7 @@ Partial Public Class mse_main_Live_BF4
         Try
             If Not Active Then mse_core_LiveWindow.Logout(Me, clientUser)
         Catch ex As Exception
+            Me.Close()
         End Try
     End Sub
 
