@@ -386,6 +386,7 @@ Partial Public Class mse_main_Live_CSGO
             ' ShowDialog blocks here until the panel closes; FormClosed then runs
             ' _local_anchorTuning_FormClosed before this call returns.
             _local_anchorTuning.ShowDialog(Me)
+            _local_anchorTuning.Dispose()
 
         Catch ex As Exception
 
@@ -454,8 +455,8 @@ Partial Public Class mse_main_Live_CSGO
 
         Try
 
-            ' While Active is set the close button does nothing. Logout comes before Close, so a
-            ' service failure throws first and the window stays open.
+            ' While Active is set the close button does nothing. Logout comes before Close; a
+            ' service failure still closes the window.
             If Active Then Return
 
             Dim client As New MseService.WebServiceSoapClient
@@ -463,7 +464,7 @@ Partial Public Class mse_main_Live_CSGO
             client.Close()
             Me.Close()
         Catch ex As Exception
-
+            Me.Close()
         End Try
 
     End Sub
@@ -590,6 +591,7 @@ Partial Public Class mse_main_Live_CSGO
             ' Blocks until the aim-mode panel closes, after which the FormClosed handler refreshes
             ' the LEDs and macros.
             _local_anchorTuning.ShowDialog(Me)
+            _local_anchorTuning.Dispose()
 
 
         Catch ex As Exception
