@@ -111,6 +111,7 @@ Partial Public Class mse_main_Live_CSGO
             _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
             ' Modal with this form as owner; the handler returns only after the dialog closes.
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
@@ -199,6 +200,7 @@ Partial Public Class mse_main_Live_CSGO
 
             _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
@@ -271,6 +273,7 @@ Partial Public Class mse_main_Live_CSGO
 
             _local_anchorTuning_Options.StartPosition = FormStartPosition.Manual
             _local_anchorTuning_Options.ShowDialog(Me)
+            _local_anchorTuning_Options.Dispose()
 
         Catch ex As Exception
 
