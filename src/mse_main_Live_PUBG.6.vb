@@ -386,6 +386,7 @@ Partial Public Class mse_main_Live_PUBG
             ' handler until the tuning window closes.
             _local_anchorTuning.StartPosition = FormStartPosition.Manual
             _local_anchorTuning.ShowDialog(Me)
+            _local_anchorTuning.Dispose()
 
 
 
@@ -546,8 +547,7 @@ Partial Public Class mse_main_Live_PUBG
 #Region "Close-Minzimze"
     ''' <summary>
     ''' Does nothing while Active is True. Otherwise it logs the user out through the service before
-    ''' closing the form. If the logout call throws, the exception is ignored and the form stays
-    ''' open.
+    ''' closing the form. If the logout call throws, the form closes all the same.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(sender As Object, e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
         Try
@@ -559,7 +559,7 @@ Partial Public Class mse_main_Live_PUBG
 
             Me.Close()
         Catch ex As Exception
-
+            Me.Close()
         End Try
     End Sub
     ''' <summary>
