@@ -504,6 +504,7 @@ Partial Public Class mse_main_Live_PUBG
     Private Sub ShowTuning(ByVal _dialog As mse_anchorTuning_PUBG, ByVal _control As Object)
         Try
             If Not Active Then _dialog.ShowBeside(Me, _control)
+            _dialog.Dispose()
         Catch ex As Exception
         End Try
     End Sub
