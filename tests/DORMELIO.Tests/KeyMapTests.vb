@@ -9,4 +9,20 @@ Public Class KeyMapTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OnTheRazerKeyboardEqualsFollowsMinusAndTheClosingBracketFollowsTheOpeningOne()
+        Using razer As New mse_core_razer()
+            Assert.Equal(razer.getRazerKey(Keys.OemMinus) + 1, razer.getRazerKey(Keys.Oemplus))
+            Assert.Equal(razer.getRazerKey(Keys.OemOpenBrackets) + 1, razer.getRazerKey(Keys.Oem6))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnTheLogitechKeyboardEqualsFollowsMinusAndTheClosingBracketFollowsTheOpeningOne()
+        Using logitech As New mse_core_helper()
+            Assert.Equal(CInt(logitech.getLogitechKey(Keys.OemMinus)) + 1, CInt(logitech.getLogitechKey(Keys.Oemplus)))
+            Assert.Equal(CInt(logitech.getLogitechKey(Keys.OemOpenBrackets)) + 1, CInt(logitech.getLogitechKey(Keys.Oem6)))
+        End Using
+    End Sub
+
 End Class
