@@ -91,4 +91,66 @@ Public Class BF1Tests
         End SyncLock
     End Sub
 
+    <Fact>
+    Public Sub OnTheLogitechKeyboardTheSecondKnifeKeyShowsItsOwnColour()
+        Dim user As MseService.mseUserDto = LiveUser()
+        user.mseUserDevices(0).IdSupportedKeyboard = 4
+        Dim client As New MseService.WebServiceSoapClient
+        Dim bindings As MseService.mseBF1KeyBindingDto = client.getmseBF1KeyBinding(user)
+        Dim unbound As Integer = bindings.Knife_Key2
+        bindings.Knife_Key2 = Keys.K
+        client.UpdatemseBF1KeyBinding(user, bindings)
+        Try
+            Using live As New mse_main_Live_BF1(user)
+                ShowLive(live)
+                Assert.True(LogitechLit(Keys.K, bindings.Knife_Color2 + 180))
+            End Using
+        Finally
+            bindings.Knife_Key2 = unbound
+            client.UpdatemseBF1KeyBinding(user, bindings)
+            client.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OnLogitechDevicesTheMouseTakesTheSecondaryColourWhenTheSecondaryKeyIsUnlit()
+        Dim user As MseService.mseUserDto = LiveUser()
+        user.mseUserDevices(0).IdSupportedKeyboard = 4
+        user.mseUserDevices(0).IdSupportedMouse = 4
+        user.mseUserDevices(0).Mouse_LightEnabled = True
+        Dim client As New MseService.WebServiceSoapClient
+        Dim assault As MseService.mseBF1ProfileDto = client.getmseBF1Profile(user)(0)
+        Dim bindings As MseService.mseBF1KeyBindingDto = client.getmseBF1KeyBinding(user)
+        Dim ski As Boolean = assault.Class_SKI
+        Dim secondaryLit As Boolean = bindings.Secondary_Color_ON
+        ' The class switches weapons with their keys (SKI); the secondary weapon's key is not lit.
+        assault.Class_SKI = True
+        bindings.Secondary_Color_ON = False
+        client.UpdatemseBF1Profile(user, assault)
+        client.UpdatemseBF1KeyBinding(user, bindings)
+        Try
+            Using live As New mse_main_Live_BF1(user)
+                ShowLive(live)
+                Dim hook As GlobalMouseKeyboardLibrary.GlobalKeyboardHook = Member(live, "_localKeyboardHook")
+                ' The loadout's key starts the macro, then the secondary weapon's key takes that slot
+                ' (ShowLive waits each time for the lighting threads).
+                Press(hook, CType(live._loadoutmacros(0).Loadout_Key, Keys))
+                ShowLive(live)
+                Press(hook, CType(bindings.Secondary_Key, Keys))
+                ShowLive(live)
+                ' The macro runs, so the mouse shows the loadout's secondary colour lit (+360).
+                Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(live._selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
+                SyncLock mse_core_Logitech.Lighting
+                    Assert.Equal((lit.R * 100 \ 255, lit.G * 100 \ 255, lit.B * 100 \ 255), mse_core_Logitech.Lighting(mse_core_Logitech.LOGI_DEVICETYPE_RGB_ORD))
+                End SyncLock
+            End Using
+        Finally
+            assault.Class_SKI = ski
+            bindings.Secondary_Color_ON = secondaryLit
+            client.UpdatemseBF1Profile(user, assault)
+            client.UpdatemseBF1KeyBinding(user, bindings)
+            client.Close()
+        End Try
+    End Sub
+
 End Class

@@ -78,4 +78,25 @@ Public Class BF3Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OnTheLogitechKeyboardTheSecondKnifeKeyShowsItsOwnColour()
+        Dim user As MseService.mseUserDto = LiveUser()
+        user.mseUserDevices(0).IdSupportedKeyboard = 4
+        Dim client As New MseService.WebServiceSoapClient
+        Dim bindings As MseService.mseBF3KeyBindingDto = client.getmseBF3KeyBinding(user)
+        Dim unbound As Integer = bindings.Knife_Key2
+        bindings.Knife_Key2 = Keys.K
+        client.UpdatemseBF3KeyBinding(user, bindings)
+        Try
+            Using live As New mse_main_Live_BF3(user)
+                ShowLive(live)
+                Assert.True(LogitechLit(Keys.K, bindings.Knife_Color2 + 180))
+            End Using
+        Finally
+            bindings.Knife_Key2 = unbound
+            client.UpdatemseBF3KeyBinding(user, bindings)
+            client.Close()
+        End Try
+    End Sub
+
 End Class

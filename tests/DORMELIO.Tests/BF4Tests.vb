@@ -191,4 +191,25 @@ Public Class BF4Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OnTheLogitechKeyboardTheSecondKnifeKeyShowsItsOwnColour()
+        Dim user As MseService.mseUserDto = LiveUser()
+        user.mseUserDevices(0).IdSupportedKeyboard = 4
+        Dim client As New MseService.WebServiceSoapClient
+        Dim bindings As MseService.mseBF4KeyBindingDto = client.getmseBF4KeyBinding(user)
+        Dim unbound As Integer = bindings.Knife_Key2
+        bindings.Knife_Key2 = Keys.K
+        client.UpdatemseBF4KeyBinding(user, bindings)
+        Try
+            Using live As New mse_main_Live_BF4(user)
+                ShowLive(live)
+                Assert.True(LogitechLit(Keys.K, bindings.Knife_Color2 + 180))
+            End Using
+        Finally
+            bindings.Knife_Key2 = unbound
+            client.UpdatemseBF4KeyBinding(user, bindings)
+            client.Close()
+        End Try
+    End Sub
+
 End Class

@@ -88,6 +88,17 @@ Public Module ServiceHelpers
         Return Eventually(Function() Corale.Colore.Core.Keyboard.Instance(razerKey).R = lit.R AndAlso Corale.Colore.Core.Keyboard.Instance(razerKey).B = lit.B)
     End Function
 
+    ''' <summary>Whether the key comes to show the hue on the Logitech keyboard stand-in (in percent, as the program hands it).</summary>
+    Public Function LogitechLit(key As Integer, hue As Integer) As Boolean
+        Dim lit As Color = New Mse_LocalDB.mse_SkinProvider().ColorFromHSV(hue, 1, 1)
+        Dim name As keyboardNames = New mse_core_helper().getLogitechKey(key)
+        Return Eventually(Function()
+                              SyncLock mse_core_Logitech.Lighting
+                                  Return mse_core_Logitech.KeyLighting.ContainsKey(name) AndAlso mse_core_Logitech.KeyLighting(name).Equals((lit.R * 100 \ 255, lit.G * 100 \ 255, lit.B * 100 \ 255))
+                              End SyncLock
+                          End Function)
+    End Function
+
     ''' <summary>The user clicking the control.</summary>
     Public Sub Click(target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
