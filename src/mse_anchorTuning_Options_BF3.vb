@@ -94,7 +94,7 @@ Public Class mse_anchorTuning_Options_BF3
 
         ' Requests custom painting and double buffering so the skin drawn in OnPaint does not
         ' flicker while the form resizes.
-        Me.SetStyle(ControlStyles.UserPaint And ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
 
         ' Aggiungere il codice di inizializzazione dopo la chiamata InitializeComponent().
