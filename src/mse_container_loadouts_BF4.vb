@@ -59,7 +59,7 @@ Public Class mse_container_loadouts_BF4
         ' Chiamata richiesta da Progettazione componenti.
         InitializeComponent()
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
         Init_mse_control()
     End Sub
