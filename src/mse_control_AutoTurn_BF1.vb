@@ -105,8 +105,8 @@ Public Class mse_control_AutoTurn_BF1
 
         ' Set optimization so double buffering works.
         SetStyle(ControlStyles.AllPaintingInWmPaint _
-                 And ControlStyles.DoubleBuffer _
-                 And ControlStyles.UserPaint, True)
+                 Or ControlStyles.DoubleBuffer _
+                 Or ControlStyles.UserPaint, True)
 
         ' Apply the styles.
         UpdateStyles()
