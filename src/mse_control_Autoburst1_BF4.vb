@@ -74,7 +74,7 @@ Public Class mse_control_Autoburst1_BF4
         ' This call is required by the designer.
         InitializeComponent()
 
-        Me.SetStyle(ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint, True)
+        Me.SetStyle(ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
         Me.UpdateStyles()
 
         ' Add any initialization after the InitializeComponent() call.
