@@ -73,7 +73,7 @@ Public Class mse_control_Keybinding_extra2_CSGO
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.Opaque And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         Init_mse_control()
     End Sub
