@@ -78,7 +78,7 @@ Public Class mse_control_selectedloadout_BF4
 
     Public Sub New()
         Me.InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.DoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
         Me.UpdateStyles()
         Call Init_mse_control()
     End Sub
