@@ -43,15 +43,15 @@ Public Class mse_main_devices_controller
     End Property
 
     ''' <summary>
-    ''' SetStyle is given the And of three flags, so only the flag bits they share are set to True.
+    ''' SetStyle is given the Or of three flags, so all three are set to True.
     ''' </summary>
     Public Sub New()
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Bitte fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.DoubleBuffer _
-        And ControlStyles.UserPaint, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer _
+        Or ControlStyles.UserPaint, True)
         UpdateStyles()
 
         Init_mse_main_devices()
