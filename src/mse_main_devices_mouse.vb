@@ -30,11 +30,11 @@ Public Class mse_main_devices_mouse
     Public Sub New()
         InitializeComponent()
 
-        SetStyle(ControlStyles.UserMouse And _
-                 ControlStyles.UserPaint And _
-                 ControlStyles.AllPaintingInWmPaint And _
-                 ControlStyles.ResizeRedraw And _
-                 ControlStyles.DoubleBuffer And _
+        SetStyle(ControlStyles.UserMouse Or _
+                 ControlStyles.UserPaint Or _
+                 ControlStyles.AllPaintingInWmPaint Or _
+                 ControlStyles.ResizeRedraw Or _
+                 ControlStyles.DoubleBuffer Or _
                  ControlStyles.SupportsTransparentBackColor, True)
 
         UpdateStyles()
