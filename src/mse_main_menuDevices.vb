@@ -33,7 +33,7 @@ Public Class mse_main_menuDevices
         InitializeComponent()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
-        Me.SetStyle(ControlStyles.ResizeRedraw And ControlStyles.AllPaintingInWmPaint, True) 'restrict zone paint
+        Me.SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.AllPaintingInWmPaint, True) 'restrict zone paint
         Me.UpdateStyles()
         Init_mse_MainMenu()
 
