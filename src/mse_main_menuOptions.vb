@@ -21,7 +21,7 @@ Public Class mse_main_menuOptions
 
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_MainMenu()
     End Sub
