@@ -48,7 +48,7 @@ Public Class mse_main_options_display
         ' Cet appel est requis par le concepteur.
         InitializeComponent()
 
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.UserPaint And ControlStyles.DoubleBuffer, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.DoubleBuffer, True)
         UpdateStyles()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
