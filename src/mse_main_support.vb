@@ -20,7 +20,7 @@ Public Class mse_main_support
     End Property
     Sub New()
         InitializeComponent()
-        SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.SupportsTransparentBackColor And ControlStyles.OptimizedDoubleBuffer, True)
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
 
         ' Ajouter une initialisation quelconque après l'appel InitializeComponent().
