@@ -16,7 +16,7 @@ Public Class mse_numeric_Horizontal
         InitializeComponent()
 
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
-        Me.SetStyle(ControlStyles.UserPaint And ControlStyles.AllPaintingInWmPaint And ControlStyles.ResizeRedraw And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
 
         InitClientValues()
