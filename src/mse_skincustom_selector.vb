@@ -12,7 +12,7 @@ Public Class mse_skincustom_selector
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
 
         'Setto lo stile del controllo per avere la DoubleBuffered
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         ' In the constructor the control has no parent form yet, so the settings lookup inside
         ' InitClientValues fails before SetSkinImages runs; Load calls InitClientValues again once
