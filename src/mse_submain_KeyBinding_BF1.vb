@@ -81,9 +81,9 @@ Public Class mse_submain_KeyBinding_BF1
         ' This call is required by the designer.
         InitializeComponent()
 
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And
-                     ControlStyles.UserPaint And
-                     ControlStyles.DoubleBuffer And
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or
+                     ControlStyles.UserPaint Or
+                     ControlStyles.DoubleBuffer Or
                      ControlStyles.Selectable, True)
 
         Me.UpdateStyles()
