@@ -106,7 +106,7 @@ Public Class mse_submain_KeyBinding_BF4
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint And ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         ' Runs after InitializeComponent so the designer-created children exist and can be hidden
         ' until EndMainAnimation shows them.
