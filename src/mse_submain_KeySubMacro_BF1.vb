@@ -86,7 +86,7 @@ Public Class mse_submain_KeySubMacro_BF1
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.OptimizedDoubleBuffer And ControlStyles.DoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.DoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_main_devices()
     End Sub
