@@ -65,7 +65,7 @@ Public Class mse_submain_KeySubMacro_BF3
     Sub New()
         'Form-Cntor
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.DoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.DoubleBuffer, True)
         Me.UpdateStyles()
         Init_mse_main_devices()
     End Sub
