@@ -77,7 +77,7 @@ Public Class mse_submain_KeySubMacro_BF4
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
-        Me.SetStyle(ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         Me.UpdateStyles()
         ' Add any initialization after the InitializeComponent() call.
         Init_mse_main_devices()
