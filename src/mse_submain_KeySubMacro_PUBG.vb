@@ -80,7 +80,7 @@ Public Class mse_submain_KeySubMacro_PUBG
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        SetStyle(ControlStyles.ResizeRedraw And ControlStyles.DoubleBuffer And ControlStyles.AllPaintingInWmPaint And ControlStyles.UserPaint And ControlStyles.SupportsTransparentBackColor, True)
+        SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.DoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.SupportsTransparentBackColor, True)
         UpdateStyles()
 
         ' Hiding the children here keeps the panels from appearing at their designed spots before
