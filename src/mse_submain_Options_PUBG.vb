@@ -52,7 +52,7 @@ Public Class mse_submain_Options_PUBG
 
 
     ''' <summary>
-    ''' The flags passed to SetStyle are joined with And before being applied with True.
+    ''' The flags passed to SetStyle are joined with Or before being applied with True.
     ''' Init_mse_main_devices then hides every child, so the page shows nothing until
     ''' EndMainAnimation runs.
     ''' </summary>
@@ -62,9 +62,9 @@ Public Class mse_submain_Options_PUBG
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        SetStyle(ControlStyles.AllPaintingInWmPaint And
-        ControlStyles.OptimizedDoubleBuffer And
-        ControlStyles.UserPaint And
+        SetStyle(ControlStyles.AllPaintingInWmPaint Or
+        ControlStyles.OptimizedDoubleBuffer Or
+        ControlStyles.UserPaint Or
         ControlStyles.SupportsTransparentBackColor, True)
         UpdateStyles()
         Init_mse_main_devices()
