@@ -133,6 +133,8 @@ Public Class mse_control_AimMode_macro_BF3
             ' skip the rest.
             myPropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each c As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     myPropertyInfo.SetValue(c, True, Nothing)
                 Catch ex As Exception
@@ -220,9 +222,10 @@ Public Class mse_control_AimMode_macro_BF3
             End If
 
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 #End Region
