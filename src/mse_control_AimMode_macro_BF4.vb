@@ -197,9 +197,10 @@ Public Class mse_control_AimMode_macro_BF4
                 lbl_AimMode_isenabled_value.Text = _localMacro.Secondary_AimMode_isEnabled.ToString.ToLower
             End If
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -312,6 +313,8 @@ Public Class mse_control_AimMode_macro_BF4
             Dim doubleBufferPropertyInfo = GetType(System.Windows.Forms.Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     doubleBufferPropertyInfo.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
