@@ -148,9 +148,10 @@ Public Class mse_control_AimMode_macro_CSGO
                 lbl_AimMode_isenabled_value.Text = _localMacro.Secondary_AimMode_isEnabled.ToString.ToLower
             End If
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -256,6 +257,8 @@ Public Class mse_control_AimMode_macro_CSGO
             Dim pDoubleBuffered As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.NonPublic Or BindingFlags.Instance)
 
             For Each childControl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler childControl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     pDoubleBuffered.SetValue(childControl, True, Nothing)
                 Catch ex As Exception
