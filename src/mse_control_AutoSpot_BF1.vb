@@ -151,9 +151,10 @@ Public Class mse_control_AutoSpot_BF1
             ' defined member shows as its number and matches no case in effect_type_Click.
             Dim _strText As String = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
             effect_type.Text = _strText.ToString
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -274,6 +275,8 @@ Public Class mse_control_AutoSpot_BF1
             ' are still set.
             Dim DoubleBuffered As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     DoubleBuffered.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
