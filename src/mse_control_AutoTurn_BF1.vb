@@ -248,11 +248,11 @@ Public Class mse_control_AutoTurn_BF1
             sniperassault_value.Text = _localUserOptions.SniperAssult_isEnabled.ToString.ToLower
             quickscope_ms.numericValue = _localUserOptions.SniperAssult_QuickScope
 
-            'set loading to false
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            'set loading to false
+            _loading = False
         End Try
     End Sub
 
@@ -489,6 +489,8 @@ Public Class mse_control_AutoTurn_BF1
             ' nested deeper are not reached.
             p = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
             For Each ctrl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     p.SetValue(ctrl, True, Nothing)
                 Catch
