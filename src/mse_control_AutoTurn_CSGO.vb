@@ -188,9 +188,10 @@ Public Class mse_control_AutoTurn_CSGO
             ' The designer limits this control to the range 1 to 3000.
             quickscope_ms.numericValue = _localUserOptions.SniperAssult_QuickScope
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -363,6 +364,8 @@ Public Class mse_control_AutoTurn_CSGO
             Const Flags As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic
             Dim DoubleBufferPropertyInfo As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Flags)
             For Each ctl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     DoubleBufferPropertyInfo.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
