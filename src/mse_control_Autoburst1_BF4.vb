@@ -189,9 +189,10 @@ Public Class mse_control_Autoburst1_BF4
                 stop_value.numericValue = _localMacro.Secondary_Autoburst1_Stop
                 stop_value.maxSize = _localMacro.Secondary_MagSize
             End If
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
     ''' <summary>
@@ -349,6 +350,8 @@ Public Class mse_control_Autoburst1_BF4
             Dim doubleBuffered As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
 
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
 
                     ' Each child has its own Try, so one failing control does not stop the rest
