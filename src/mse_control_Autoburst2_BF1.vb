@@ -195,9 +195,10 @@ Public Class mse_control_Autoburst2_BF1
                 stop_value.numericValue = _localMacro.Secondary_Autoburst2_Stop
                 stop_value.maxSize = _localMacro.Secondary_MagSize
             End If
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub mse_control_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
@@ -338,6 +339,8 @@ Public Class mse_control_Autoburst2_BF1
             ' direct child; the inner Try lets one failing child not stop the rest.
             Dim info As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctrl As Control In Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctrl.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     info.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
