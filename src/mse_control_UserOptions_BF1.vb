@@ -188,11 +188,11 @@ Public Class mse_control_UserOptions_BF1
             Dim lt = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             effect_type.Text = lt.ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
-            ' If any earlier line throws, _loading stays True, and no later click raises
-            ' Value_Changed.
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            ' Cleared even if an earlier line throws, so later clicks still raise Value_Changed.
+            _loading = False
         End Try
     End Sub
 
@@ -299,6 +299,8 @@ Public Class mse_control_UserOptions_BF1
                           System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
 
             For Each ctl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     dbm.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
