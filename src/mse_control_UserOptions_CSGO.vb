@@ -181,7 +181,7 @@ Public Class mse_control_UserOptions_CSGO
     Public Sub LoadUserOptions()
         Try
             ' Setting Text here raises TextChanged, which recolours the glows, but not Click; if a
-            ' line below throws, _loading stays True and later clicks raise no Value_Changed.
+            ' line below throws, the Finally still clears _loading.
             _loading = True
 
             ' Lower-cased Boolean text matches what Push_TextChanged compares and what the click
@@ -200,9 +200,10 @@ Public Class mse_control_UserOptions_CSGO
             effect_type.Text = effectname.ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
-            _loading = False
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -343,6 +344,8 @@ Public Class mse_control_UserOptions_CSGO
             Dim propInfo As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
             For Each itm As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler itm.MouseLeave, AddressOf mse_control_Keybinding_wasd_MouseLeave
                 Try
                     propInfo.SetValue(itm, True, Nothing)
                 Catch ex As Exception
