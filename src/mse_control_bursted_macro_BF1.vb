@@ -223,10 +223,10 @@ Public Class mse_control_bursted_macro_BF1
                 time_value.numericValue = _localMacro.Secondary_Normal_BurstTime
             End If
 
-            _loading = False
-
         Catch ex As Exception
 
+        Finally
+            _loading = False
         End Try
 
     End Sub
@@ -322,6 +322,8 @@ Public Class mse_control_bursted_macro_BF1
             ' reflection. The inner Try lets the loop continue past a child that rejects it.
             Dim propertyInfo As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each _control As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler _control.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     propertyInfo.SetValue(_control, True, Nothing)
                 Catch ex As Exception
