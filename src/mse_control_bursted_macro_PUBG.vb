@@ -107,8 +107,9 @@ Public Class mse_control_bursted_macro_PUBG
                 Me.burst_value.numericValue = _localMacro.SideArm_Normal_BurstValue
                 Me.time_value.numericValue = _localMacro.SideArm_Normal_BurstTime
             End If
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub mse_control_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
@@ -151,6 +152,8 @@ Public Class mse_control_bursted_macro_PUBG
         Try
             Dim aProp As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             For Each c As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler c.MouseLeave, AddressOf mse_control_MouseLeave
                 Try
                     aProp.SetValue(c, True, Nothing)
                 Catch ex As Exception
