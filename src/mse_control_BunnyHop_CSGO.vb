@@ -143,8 +143,9 @@ Public Class mse_control_BunnyHop_CSGO
             ' effect_type_Click matches.
             Dim _duplicatElement As String = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
             effect_type.Text = _duplicatElement.ToString
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
     Private Sub mse_control_Keybinding_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
@@ -251,6 +252,8 @@ Public Class mse_control_BunnyHop_CSGO
             ' reaches only direct children, not controls nested deeper.
             Dim _dbProperty As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             For Each _control As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler _control.MouseLeave, AddressOf mse_control_Keybinding_MouseLeave
                 Try
                     _dbProperty.SetValue(_control, True, Nothing)
                 Catch ex As Exception
