@@ -161,8 +161,9 @@ Class mse_control_BunnyHop_PUBG
             ' member shows as digits, which effect_type_Click's cycle does not match.
             Dim effect As String = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
             effect_type.Text = effect.ToString
-            _loading = False
         Catch ex As Exception
+        Finally
+            _loading = False
         End Try
     End Sub
 
@@ -280,6 +281,8 @@ Class mse_control_BunnyHop_PUBG
             Dim doubleBufferPropertyInfo As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
             For Each ctl As Control In Me.Controls
+                ' Leaving the panel straight from a child raises MouseLeave only on that child.
+                AddHandler ctl.MouseLeave, AddressOf mse_control_Keybinding_MouseLeave
                 Try
                     doubleBufferPropertyInfo.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
