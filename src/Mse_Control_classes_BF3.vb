@@ -172,16 +172,7 @@ Public Class mse_control_classes_BF3
 
             ' The selected glow follows the selected label, whose row _selectedPointClass_y already
             ' holds.
-            Select Case SelectedClass.Name
-                Case lblAssault.Name
-                    _selectedImageClass = _mse_control_ImageAssault_Selected
-                Case lblEngineer.Name
-                    _selectedImageClass = _mse_control_ImageMedic_Selected
-                Case lblSupport.Name
-                    _selectedImageClass = _mse_control_ImageSupport_Selected
-                Case lblSniper.Name
-                    _selectedImageClass = _mse_control_ImageSniper_Selected
-            End Select
+            _selectedImageClass = SelectedImage(SelectedClass)
 
             my_Mse_SkinProvider_.Dispose()
             my_Mse_SkinProvider_ = Nothing
@@ -191,6 +182,20 @@ Public Class mse_control_classes_BF3
             If my_Mse_SkinProvider_ IsNot Nothing Then my_Mse_SkinProvider_.Dispose()
         End Try
     End Sub
+    ''' <summary>The selected glow of a class label.</summary>
+    Private Function SelectedImage(_label As Object) As Image
+        Select Case _label.Name
+            Case lblAssault.Name
+                Return _mse_control_ImageAssault_Selected
+            Case lblEngineer.Name
+                Return _mse_control_ImageMedic_Selected
+            Case lblSupport.Name
+                Return _mse_control_ImageSupport_Selected
+            Case lblSniper.Name
+                Return _mse_control_ImageSniper_Selected
+        End Select
+        Return Nothing
+    End Function
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Try
 
@@ -436,33 +441,30 @@ Public Class mse_control_classes_BF3
 
                     Case lblAssault.Name
 
-                        _selectedImageClass = _mse_control_ImageAssault_Selected
                         _selectedPointClass_y = _imagesclasses_y_assult
 
                         _class = _mse_classes(0)
 
                     Case lblEngineer.Name
 
-                        _selectedImageClass = _mse_control_ImageMedic_Selected
                         _selectedPointClass_y = _imagesclasses_y_medic
 
                         _class = _mse_classes(1)
 
                     Case lblSupport.Name
 
-                        _selectedImageClass = _mse_control_ImageSupport_Selected
                         _selectedPointClass_y = _imagesclasses_y_support
 
                         _class = _mse_classes(2)
 
                     Case lblSniper.Name
 
-                        _selectedImageClass = _mse_control_ImageSniper_Selected
                         _selectedPointClass_y = _imagesclasses_y_sniper
 
                         _class = _mse_classes(3)
 
                 End Select
+                _selectedImageClass = SelectedImage(sender)
 
                 ' The clicked label is now selected, so MouseLeave will not clear its hover. It is
                 ' cleared here instead.

@@ -219,20 +219,7 @@ Public Class mse_control_classes_BF1
 
             ' The drawn selection follows the selected label whenever the class images are
             ' reloaded.
-            Select Case SelectedClass.Name
-                Case lblAssault.Name
-                    _selectedImageClass = _mse_control_ImageAssault_Selected
-                Case lblMedic.Name
-                    _selectedImageClass = _mse_control_ImageMedic_Selected
-                Case lblSupport.Name
-                    _selectedImageClass = _mse_control_ImageSupport_Selected
-                Case lblSniper.Name
-                    _selectedImageClass = _mse_control_ImageSniper_Selected
-                Case lblTankerPilot.Name
-                    _selectedImageClass = _mse_control_ImageTankerPilot_Selected
-                Case lblEliteCavalry.Name
-                    _selectedImageClass = _mse_control_ImageElite_Selected
-            End Select
+            _selectedImageClass = SelectedImage(SelectedClass)
 
             _sp.Dispose()
             _sp = Nothing
@@ -245,6 +232,24 @@ Public Class mse_control_classes_BF1
             End If
         End Try
     End Sub
+    ''' <summary>The selected glow of a class label.</summary>
+    Private Function SelectedImage(_label As Object) As Image
+        Select Case _label.Name
+            Case lblAssault.Name
+                Return _mse_control_ImageAssault_Selected
+            Case lblMedic.Name
+                Return _mse_control_ImageMedic_Selected
+            Case lblSupport.Name
+                Return _mse_control_ImageSupport_Selected
+            Case lblSniper.Name
+                Return _mse_control_ImageSniper_Selected
+            Case lblTankerPilot.Name
+                Return _mse_control_ImageTankerPilot_Selected
+            Case lblEliteCavalry.Name
+                Return _mse_control_ImageElite_Selected
+        End Select
+        Return Nothing
+    End Function
     '-
     'Painting the control
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -498,30 +503,25 @@ Public Class mse_control_classes_BF1
                     ' be the class for that row.
                     Select Case sender.name
                         Case lblAssault.Name
-                            _selectedImageClass = _mse_control_ImageAssault_Selected
                             _selectedPointClass_y = _imagesclasses_y_assult
                             _asendclassclick = _mse_classes.Item(0)
                         Case lblMedic.Name
-                            _selectedImageClass = _mse_control_ImageMedic_Selected
                             _selectedPointClass_y = _imagesclasses_y_medic
                             _asendclassclick = _mse_classes.Item(1)
                         Case lblSupport.Name
-                            _selectedImageClass = _mse_control_ImageSupport_Selected
                             _selectedPointClass_y = _imagesclasses_y_support
                             _asendclassclick = _mse_classes.Item(2)
                         Case lblSniper.Name
-                            _selectedImageClass = _mse_control_ImageSniper_Selected
                             _selectedPointClass_y = _imagesclasses_y_sniper
                             _asendclassclick = _mse_classes.Item(3)
                         Case lblTankerPilot.Name
-                            _selectedImageClass = _mse_control_ImageTankerPilot_Selected
                             _selectedPointClass_y = _imagesclasses_y_tankerpilot
                             _asendclassclick = _mse_classes.Item(4)
                         Case lblEliteCavalry.Name
-                            _selectedImageClass = _mse_control_ImageElite_Selected
                             _selectedPointClass_y = _imagesclasses_y_elite
                             _asendclassclick = _mse_classes.Item(5)
                     End Select
+                    _selectedImageClass = SelectedImage(sender)
 
 
                     ' The clicked row now shows its selected overlay, so the hover overlay is

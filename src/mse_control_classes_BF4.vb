@@ -158,16 +158,7 @@ Public Class mse_control_classes_BF4
 
             ' The selected halo follows the selected label, whose row _selectedPointClass_y already
             ' holds.
-            Select Case SelectedClass.Name
-                Case lblAssault.Name
-                    _selectedImageClass = _mse_control_ImageAssault_Selected
-                Case lblEngineer.Name
-                    _selectedImageClass = _mse_control_ImageMedic_Selected
-                Case lblSupport.Name
-                    _selectedImageClass = _mse_control_ImageSupport_Selected
-                Case lblSniper.Name
-                    _selectedImageClass = _mse_control_ImageSniper_Selected
-            End Select
+            _selectedImageClass = SelectedImage(SelectedClass)
             skinprovider.Dispose()
             skinprovider = Nothing
         Catch ex As Exception
@@ -175,6 +166,20 @@ Public Class mse_control_classes_BF4
         End Try
     End Sub
 
+    ''' <summary>The selected glow of a class label.</summary>
+    Private Function SelectedImage(_label As Object) As Image
+        Select Case _label.Name
+            Case lblAssault.Name
+                Return _mse_control_ImageAssault_Selected
+            Case lblEngineer.Name
+                Return _mse_control_ImageMedic_Selected
+            Case lblSupport.Name
+                Return _mse_control_ImageSupport_Selected
+            Case lblSniper.Name
+                Return _mse_control_ImageSniper_Selected
+        End Select
+        Return Nothing
+    End Function
     ''' <summary>
     ''' Until InitClientValues has loaded the background, the Nothing image throws inside the Try
     ''' and only MyBase.OnPaint runs.
@@ -357,22 +362,19 @@ Public Class mse_control_classes_BF4
                 Dim _class As Object = Nothing
                 Select Case sender.name
                     Case lblAssault.Name
-                        _selectedImageClass = _mse_control_ImageAssault_Selected
                         _selectedPointClass_y = _imagesclasses_y_assult
                         _class = _mse_classes(0)
                     Case lblEngineer.Name
-                        _selectedImageClass = _mse_control_ImageMedic_Selected
                         _selectedPointClass_y = _imagesclasses_y_medic
                         _class = _mse_classes(1)
                     Case lblSupport.Name
-                        _selectedImageClass = _mse_control_ImageSupport_Selected
                         _selectedPointClass_y = _imagesclasses_y_support
                         _class = _mse_classes(2)
                     Case lblSniper.Name
-                        _selectedImageClass = _mse_control_ImageSniper_Selected
                         _selectedPointClass_y = _imagesclasses_y_sniper
                         _class = _mse_classes(3)
                 End Select
+                _selectedImageClass = SelectedImage(sender)
 
 
                 ' Clears hover state because the clicked label is now selected and its halo

@@ -101,26 +101,31 @@ Public Class mse_control_classes_CSGO
 
             ' The selected highlight follows the selected label, whose row _selectedPointClass_y
             ' already holds.
-            Select Case SelectedClass.Name
-                Case lblAssault.Name
-                    _selectedImageClass = _mse_control_ImageAssault_Selected
-                Case lblMedic.Name
-                    _selectedImageClass = _mse_control_ImageMedic_Selected
-                Case lblSupport.Name
-                    _selectedImageClass = _mse_control_ImageSupport_Selected
-                Case lblSniper.Name
-                    _selectedImageClass = _mse_control_ImageSniper_Selected
-                Case lblTankerPilot.Name
-                    _selectedImageClass = _mse_control_ImageTankerPilot_Selected
-                Case lblEliteCavalry.Name
-                    _selectedImageClass = _mse_control_ImageElite_Selected
-            End Select
+            _selectedImageClass = SelectedImage(SelectedClass)
             SkinProvider.Dispose()
             SkinProvider = Nothing
         Catch ex As Exception
 
         End Try
     End Sub
+    ''' <summary>The selected glow of a class label.</summary>
+    Private Function SelectedImage(_label As Object) As Image
+        Select Case _label.Name
+            Case lblAssault.Name
+                Return _mse_control_ImageAssault_Selected
+            Case lblMedic.Name
+                Return _mse_control_ImageMedic_Selected
+            Case lblSupport.Name
+                Return _mse_control_ImageSupport_Selected
+            Case lblSniper.Name
+                Return _mse_control_ImageSniper_Selected
+            Case lblTankerPilot.Name
+                Return _mse_control_ImageTankerPilot_Selected
+            Case lblEliteCavalry.Name
+                Return _mse_control_ImageElite_Selected
+        End Select
+        Return Nothing
+    End Function
 
 #End Region
 
@@ -470,30 +475,25 @@ Public Class mse_control_classes_CSGO
                 'Set Class Image
                 Select Case sender.name
                     Case lblAssault.Name
-                        _selectedImageClass = _mse_control_ImageAssault_Selected
                         _selectedPointClass_y = _imagesclasses_y_assult
                         _class_temp = Me.mse_classes(0)
                     Case lblMedic.Name
-                        _selectedImageClass = _mse_control_ImageMedic_Selected
                         _selectedPointClass_y = _imagesclasses_y_medic
                         _class_temp = Me.mse_classes(1)
                     Case lblSupport.Name
-                        _selectedImageClass = _mse_control_ImageSupport_Selected
                         _selectedPointClass_y = _imagesclasses_y_support
                         _class_temp = Me.mse_classes(2)
                     Case lblSniper.Name
-                        _selectedImageClass = _mse_control_ImageSniper_Selected
                         _selectedPointClass_y = _imagesclasses_y_sniper
                         _class_temp = Me.mse_classes(3)
                     Case lblTankerPilot.Name
-                        _selectedImageClass = _mse_control_ImageTankerPilot_Selected
                         _selectedPointClass_y = _imagesclasses_y_tankerpilot
                         _class_temp = Me.mse_classes(4)
                     Case lblEliteCavalry.Name
-                        _selectedImageClass = _mse_control_ImageElite_Selected
                         _selectedPointClass_y = _imagesclasses_y_elite
                         _class_temp = Me.mse_classes(5)
                 End Select
+                _selectedImageClass = SelectedImage(sender)
 
                 ' The hover highlight is dropped because the selected highlight now marks this
                 ' row, and without this both would be drawn over each other.

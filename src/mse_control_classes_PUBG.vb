@@ -169,16 +169,7 @@ Public Class mse_control_classes_PUBG
             End If
             ' The selected glow follows the selected label, whose row _selectedPointClass_y already
             ' holds. This sits outside the If, so with an empty list it assigns Nothing.
-            Select Case SelectedClass.Name
-                Case lblAssault.Name
-                    _selectedImageClass = _mse_control_ImageAssault_Selected
-                Case lblMedic.Name
-                    _selectedImageClass = _mse_control_ImageMedic_Selected
-                Case lblSupport.Name
-                    _selectedImageClass = _mse_control_ImageSupport_Selected
-                Case lblSniper.Name
-                    _selectedImageClass = _mse_control_ImageSniper_Selected
-            End Select
+            _selectedImageClass = SelectedImage(SelectedClass)
             mse_provider.Dispose()
             mse_provider = Nothing
         Catch ex As Exception
@@ -190,6 +181,20 @@ Public Class mse_control_classes_PUBG
             End If
         End Try
     End Sub
+    ''' <summary>The selected glow of a class label.</summary>
+    Private Function SelectedImage(_label As Object) As Image
+        Select Case _label.Name
+            Case lblAssault.Name
+                Return _mse_control_ImageAssault_Selected
+            Case lblMedic.Name
+                Return _mse_control_ImageMedic_Selected
+            Case lblSupport.Name
+                Return _mse_control_ImageSupport_Selected
+            Case lblSniper.Name
+                Return _mse_control_ImageSniper_Selected
+        End Select
+        Return Nothing
+    End Function
     ''' <summary>
     ''' Draw order is background, corners, selected glow, hover glow, then icons, so glows sit
     ''' behind the 48x48 icons they outline. Example: with a 185-wide background and a 20x20
@@ -422,26 +427,23 @@ Public Class mse_control_classes_PUBG
                 Select Case sender.name
 
                     Case lblAssault.Name
-                        _selectedImageClass = _mse_control_ImageAssault_Selected
                         _selectedPointClass_y = _imagesclasses_y_assult
                         _class = _mse_classes(0)
 
                     Case lblMedic.Name
-                        _selectedImageClass = _mse_control_ImageMedic_Selected
                         _selectedPointClass_y = _imagesclasses_y_medic
                         _class = _mse_classes(1)
 
                     Case lblSupport.Name
-                        _selectedImageClass = _mse_control_ImageSupport_Selected
                         _selectedPointClass_y = _imagesclasses_y_support
                         _class = _mse_classes(2)
 
                     Case lblSniper.Name
-                        _selectedImageClass = _mse_control_ImageSniper_Selected
                         _selectedPointClass_y = _imagesclasses_y_sniper
                         _class = _mse_classes(3)
 
                 End Select
+                _selectedImageClass = SelectedImage(sender)
 
                 ' The hover glow is cleared because the clicked label now shows its selected glow
                 ' in the same row.
