@@ -132,15 +132,8 @@ Public Class mse_control_GraphRecoil_BF1
 
     Public Sub LoadBullets()
         Try
-            SyncLock _bulletsLock
             _loading = True
-            ' Clearing the existing list keeps any holder of Bullets pointing at the same
-            ' instance.
-            If _Bullets Is Nothing Then
-                _Bullets = New List(Of Graph_bullet)
-            Else
-                _Bullets.Clear()
-            End If
+            Dim built As New List(Of Graph_bullet)
             Dim X As Integer = 0
             Dim Y As Integer = 0
 
@@ -184,13 +177,22 @@ Public Class mse_control_GraphRecoil_BF1
                 ' Each shot is offset from the previous one, so the sideways drift accumulates
                 ' along the spray.
                 oLastbullet = tmpReturn
-                _Bullets.Add(tmpReturn)
+                built.Add(tmpReturn)
                 Threading.Thread.Sleep(1)
             Next
 
+            ' Clearing the existing list keeps any holder of Bullets pointing at the same
+            ' instance.
+            SyncLock _bulletsLock
+                If _Bullets Is Nothing Then
+                    _Bullets = built
+                Else
+                    _Bullets.Clear()
+                    _Bullets.AddRange(built)
+                End If
+            End SyncLock
             _loading = False
             Me.Invalidate()
-            End SyncLock
         Catch ex As Exception
 
         End Try

@@ -162,12 +162,10 @@ Public Class mse_control_GraphRecoil_BF4
 
 
         Try
-            SyncLock _bulletsLock
             Me._loading = True
 
 
-            ' Reuses the existing list, so earlier points are dropped before new ones are added.
-            If _Bullets Is Nothing Then _Bullets = New List(Of Graph_bullet) Else _Bullets.Clear()
+            Dim built As New List(Of Graph_bullet)
 
             Dim bulletheight As Integer = 0
             Dim bulletwidth As Integer = 0
@@ -200,14 +198,22 @@ Public Class mse_control_GraphRecoil_BF4
                 thisbullet.isVisible = True
 
                 anchorBullet = thisbullet
-                _Bullets.Add(thisbullet)
+                built.Add(thisbullet)
                 Thread.Sleep(1)
             Next
 
 
+            ' Reuses the existing list, so earlier points are dropped before new ones are added.
+            SyncLock _bulletsLock
+                If _Bullets Is Nothing Then
+                    _Bullets = built
+                Else
+                    _Bullets.Clear()
+                    _Bullets.AddRange(built)
+                End If
+            End SyncLock
             Me._loading = False
             Me.Invalidate()
-            End SyncLock
 
         Catch ex As Exception
 

@@ -9,7 +9,6 @@ Public Class mse_control_GraphRecoil_PUBG
     Private Const CS_DROPSHADOW = &H20000
     Dim _loading As Boolean = False
     Private ReadOnly _bulletsLock As New Object
-    Private ReadOnly _random As New Random()
     Public _weapon As MseService.msePUBGWeaponDto
 
     Public Property Bullets As List(Of Graph_bullet)
@@ -113,13 +112,8 @@ Public Class mse_control_GraphRecoil_PUBG
 
     Public Sub LoadBullets()
         Try
-            SyncLock _bulletsLock
             _loading = True
-            If _Bullets_Graph Is Nothing Then
-                _Bullets_Graph = New List(Of Graph_bullet)
-            Else
-                _Bullets_Graph.Clear()
-            End If
+            Dim built As New List(Of Graph_bullet)
             Dim posXprevious As Integer = 0
             Dim posYprevious As Integer = 0
 
@@ -127,6 +121,7 @@ Public Class mse_control_GraphRecoil_PUBG
             Dim recoilXleft As Integer = 20
 
             Dim previusBullet As New Graph_bullet
+            Dim rnd As New Random()
             For index As Integer = 1 To _weapon.MagSize
 
                 Randomize()
@@ -137,22 +132,29 @@ Public Class mse_control_GraphRecoil_PUBG
                 ElseIf index = 2 Then
                     '/// Second shot ///
                     posYprevious = _weapon.RecoilUp * _weapon.RecoilFirstShot * Recoil + _mse_control_Bullet.Height
-                    posXprevious = _random.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 Else
                     posYprevious = _weapon.RecoilUp * Recoil + _mse_control_Bullet.Height
-                    posXprevious = _random.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
                     If previusBullet.graph_point.Y - posYprevious < 0 Then Exit For
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 End If
                 bullet.isVisible = True
                 previusBullet = bullet
-                _Bullets_Graph.Add(bullet)
+                built.Add(bullet)
                 Threading.Thread.Sleep(1)
             Next
 
-            _loading = False
+            SyncLock _bulletsLock
+                If _Bullets_Graph Is Nothing Then
+                    _Bullets_Graph = built
+                Else
+                    _Bullets_Graph.Clear()
+                    _Bullets_Graph.AddRange(built)
+                End If
             End SyncLock
+            _loading = False
             Me.Invalidate()
         Catch ex As Exception
         End Try
