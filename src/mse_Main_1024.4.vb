@@ -143,6 +143,16 @@ Partial Public Class mse_Main_1024
 
 #End Region
 
+    ''' <summary>
+    ''' A page that failed to build leaves the body panel, and the animation runs with no next
+    ''' page, as for the custom entry, so the current page stays and the menus answer again.
+    ''' </summary>
+    Private Sub DropNextMain()
+        If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
+        Me.NextMain = Nothing
+        Me.PlayAnimationMain()
+    End Sub
+
 #Region "Database"
     ''' <summary>
     ''' First of the two events a database sub-menu raises. It only resets the animation state, and
@@ -200,9 +210,7 @@ Partial Public Class mse_Main_1024
             End If
             Me.PlayAnimationMain()
         Catch ex As Exception
-            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
-            Me.NextMain = Nothing
-            Me.PlayAnimationMain()
+            Me.DropNextMain()
         End Try
     End Sub
 #End Region
@@ -296,9 +304,7 @@ Partial Public Class mse_Main_1024
             Me.PlayAnimationMain()
 
         Catch ex As Exception
-            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
-            Me.NextMain = Nothing
-            Me.PlayAnimationMain()
+            Me.DropNextMain()
         End Try
     End Sub
 
@@ -378,9 +384,7 @@ Partial Public Class mse_Main_1024
             Me.PlayAnimationMain()
 
         Catch ex As Exception
-            If Me.NextMain IsNot Nothing AndAlso Me.NextMain IsNot Me.CurrentMain Then Me.mse_MainBody_container.Controls.Remove(Me.NextMain)
-            Me.NextMain = Nothing
-            Me.PlayAnimationMain()
+            Me.DropNextMain()
         End Try
     End Sub
 
