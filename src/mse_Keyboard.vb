@@ -408,11 +408,8 @@ Public Class mse_Keyboard
             If _KeyDelay2 = Nothing Then
                 _KeyDelay2 = Now
             End If
-            ' A bare Shift, Ctrl or Alt release resets the timestamps and exits here, before
-            ' EvaluateKeyUp.
+            ' A bare Shift, Ctrl or Alt release exits here, before EvaluateKeyUp.
             If e.KeyCode = Keys.ShiftKey Or e.KeyCode = Keys.ControlKey Or e.KeyCode = Keys.Menu Then
-                _KeyDelay1 = Nothing
-                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             ' With a modifier held only the arrows count: Left and Right choose the left or right
@@ -424,8 +421,6 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(161)
                 End If
-                _KeyDelay1 = Nothing
-                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             If e.Control Then
@@ -434,8 +429,6 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(163)
                 End If
-                _KeyDelay1 = Nothing
-                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             If e.Alt Then
@@ -444,8 +437,6 @@ Public Class mse_Keyboard
                 ElseIf e.KeyCode = Keys.Right Then
                     EvaluateKeyDown(165)
                 End If
-                _KeyDelay1 = Nothing
-                _KeyDelay2 = Nothing
                 Exit Sub
             End If
             ' The binding move runs first, then the hold check; a long Esc hold therefore first
@@ -454,6 +445,11 @@ Public Class mse_Keyboard
             EvaluateKeyUp(e.KeyCode)
         Catch ex As Exception
 
+        Finally
+            ' Every release ends the timing, the early exits too, so a later Esc is timed from its own
+            ' press.
+            _KeyDelay1 = Nothing
+            _KeyDelay2 = Nothing
         End Try
     End Sub
 End Class
