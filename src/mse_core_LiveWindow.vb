@@ -223,12 +223,15 @@ Public NotInheritable Class mse_core_LiveWindow
         If user.mseUserSettings(0).Sound_Macro Then Mse_LocalDB.AudioProvider.Sound.PlayResource("LiveShutdownLOW", False)
     End Sub
 
-    ''' <summary>The close button: the user is logged out and the window closes.</summary>
+    ''' <summary>The close button: the user is logged out and the window closes, even when the service fails.</summary>
     Public Shared Sub Logout(window As Form, user As MseService.mseUserDto)
-        Dim client As New MseService.WebServiceSoapClient
-        client.Logout(user)
-        client.Close()
-        window.Close()
+        Try
+            Dim client As New MseService.WebServiceSoapClient
+            client.Logout(user)
+            client.Close()
+        Finally
+            window.Close()
+        End Try
     End Sub
 
     ''' <summary>

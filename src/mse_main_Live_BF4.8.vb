@@ -214,7 +214,6 @@ Partial Public Class mse_main_Live_BF4
         Try
             If Not Active Then mse_core_LiveWindow.Logout(Me, clientUser)
         Catch ex As Exception
-            Me.Close()
         End Try
     End Sub
 
