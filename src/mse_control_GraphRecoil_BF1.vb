@@ -183,14 +183,7 @@ Public Class mse_control_GraphRecoil_BF1
 
             ' Clearing the existing list keeps any holder of Bullets pointing at the same
             ' instance.
-            SyncLock _bulletsLock
-                If _Bullets Is Nothing Then
-                    _Bullets = built
-                Else
-                    _Bullets.Clear()
-                    _Bullets.AddRange(built)
-                End If
-            End SyncLock
+            Graph_bullet.Replace(_Bullets, built, _bulletsLock)
             _loading = False
             Me.Invalidate()
         Catch ex As Exception

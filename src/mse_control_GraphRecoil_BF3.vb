@@ -166,14 +166,7 @@ Public Class mse_control_GraphRecoil_BF3
                 built.Add(newbullet)
                 Threading.Thread.Sleep(1)
             Next
-            SyncLock _bulletsLock
-                If _Bullets Is Nothing Then
-                    _Bullets = built
-                Else
-                    _Bullets.Clear()
-                    _Bullets.AddRange(built)
-                End If
-            End SyncLock
+            Graph_bullet.Replace(_Bullets, built, _bulletsLock)
             _loading = False
             Invalidate()
         Catch ex As Exception

@@ -204,14 +204,7 @@ Public Class mse_control_GraphRecoil_BF4
 
 
             ' Reuses the existing list, so earlier points are dropped before new ones are added.
-            SyncLock _bulletsLock
-                If _Bullets Is Nothing Then
-                    _Bullets = built
-                Else
-                    _Bullets.Clear()
-                    _Bullets.AddRange(built)
-                End If
-            End SyncLock
+            Graph_bullet.Replace(_Bullets, built, _bulletsLock)
             Me._loading = False
             Me.Invalidate()
 

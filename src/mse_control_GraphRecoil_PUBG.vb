@@ -146,14 +146,7 @@ Public Class mse_control_GraphRecoil_PUBG
                 Threading.Thread.Sleep(1)
             Next
 
-            SyncLock _bulletsLock
-                If _Bullets_Graph Is Nothing Then
-                    _Bullets_Graph = built
-                Else
-                    _Bullets_Graph.Clear()
-                    _Bullets_Graph.AddRange(built)
-                End If
-            End SyncLock
+            Graph_bullet.Replace(_Bullets_Graph, built, _bulletsLock)
             _loading = False
             Me.Invalidate()
         Catch ex As Exception
