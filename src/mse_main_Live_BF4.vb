@@ -207,10 +207,12 @@ Partial Public Class mse_main_Live_BF4
 
 
             End If
+            Provider.Dispose()
 
             ' Update sends the staged background and text to the panel in one step. It must come
             ' after every Set call, or the panel shows a partial screen.
             mse_core_logitech_LCD.Update()
+            bitmap_temp.Dispose()
 
 
         Catch ex As Exception
@@ -231,6 +233,7 @@ Partial Public Class mse_main_Live_BF4
             Using grfx = Graphics.FromImage(bitmap_temp)
                 grfx.Clear(Color.Black)
             End Using
+            bitmap_temp.Dispose()
 
             If _localLCDTYPE = LCD_TYPE.COLOR Then
                 mse_core_logitech_LCD.SetColorBackground(Provider.GetLogoLCD(mse_Logo_LCD.COLOR))
@@ -249,6 +252,7 @@ Partial Public Class mse_main_Live_BF4
                 mse_core_logitech_LCD.SetMonoText(MONO_TEXT_LINE.LINE_2, "")
                 mse_core_logitech_LCD.SetMonoText(MONO_TEXT_LINE.LINE_3, "")
             End If
+            Provider.Dispose()
 
             ' Pushes the logo and the empty lines to the panel together.
             mse_core_logitech_LCD.Update()
