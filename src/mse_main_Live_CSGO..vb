@@ -245,6 +245,8 @@ Partial Public Class mse_main_Live_CSGO
             ' Pushes the background and text set above to the device. If any earlier call throws,
             ' this update is skipped.
             mse_core_logitech_LCD.Update()
+            bmp.Dispose()
+            Mse_SkinProvider.Dispose()
         Catch ex As Exception
 
         End Try
@@ -263,6 +265,7 @@ Partial Public Class mse_main_Live_CSGO
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(Color.Black)
             End Using
+            bmp.Dispose()
             If _localLCDTYPE = LCD_TYPE.COLOR Then
 
                 ' The background is a black logo image from the skin provider. The four lines are
@@ -284,6 +287,7 @@ Partial Public Class mse_main_Live_CSGO
             End If
             ' Sends the blanked screen to the device, after which it shows only the logo.
             mse_core_logitech_LCD.Update()
+            Mse_SkinProvider.Dispose()
         Catch ex As Exception
 
         End Try
