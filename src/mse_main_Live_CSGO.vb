@@ -33,10 +33,12 @@ Partial Public Class mse_main_Live_CSGO
     Public _loadoutmacros As List(Of mseCSGOMacroDto)
 
     Private Sub Lcd_UpdateEnabledLoadout()
+        Dim mseSkinProvider As mse_SkinProvider = Nothing
+        Dim img As Bitmap = Nothing
         Try
-            Dim mseSkinProvider As New mse_SkinProvider
+            mseSkinProvider = New mse_SkinProvider
             Dim backgroundcolor As Color
-            Dim img As New Bitmap(320, 240)
+            img = New Bitmap(320, 240)
             Using g As Graphics = Graphics.FromImage(img)
                 g.Clear(Color.Black)
             End Using
@@ -78,13 +80,18 @@ Partial Public Class mse_main_Live_CSGO
             End If
             mse_core_logitech_LCD.Update()
         Catch ex As Exception
+        Finally
+            If img IsNot Nothing Then img.Dispose()
+            If mseSkinProvider IsNot Nothing Then mseSkinProvider.Dispose()
         End Try
     End Sub
 
     Private Sub InitLightForLogitech_RGBxKey()
+        Dim mseProviderKeys As mse_core_helper = Nothing
+        Dim colorfromkey As mse_SkinProvider = Nothing
         Try
-            Dim mseProviderKeys As New mse_core_helper
-            Dim colorfromkey As New mse_SkinProvider
+            mseProviderKeys = New mse_core_helper
+            colorfromkey = New mse_SkinProvider
             Dim rgbKeyColor As System.Drawing.Color
 
             If _findkeyb.Logitech_DeviceType = DeviceType.KEYBOARDRGB Then
@@ -362,11 +369,12 @@ Partial Public Class mse_main_Live_CSGO
             If _modeMouse = ModeDevice.Logitech Then
                 InitLightForMouseLogitech()
             End If
-            colorfromkey.Dispose()
-            colorfromkey = Nothing
-            mseProviderKeys.Dispose()
-            mseProviderKeys = Nothing
         Catch ex As Exception
+        Finally
+            If colorfromkey IsNot Nothing Then colorfromkey.Dispose()
+            colorfromkey = Nothing
+            If mseProviderKeys IsNot Nothing Then mseProviderKeys.Dispose()
+            mseProviderKeys = Nothing
         End Try
     End Sub
 
