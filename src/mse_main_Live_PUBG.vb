@@ -133,10 +133,12 @@ Partial Public Class mse_main_Live_PUBG
     ''' ones on the same key, which is how the selected class and loadout stand out.
     ''' </summary>
     Private Sub InitLightForLogitech_RGBxKey()
+        Dim mse_helper As mse_core_helper = Nothing
+        Dim mse_skin As mse_SkinProvider = Nothing
         Try
 
-            Dim mse_helper As New mse_core_helper
-            Dim mse_skin As New mse_SkinProvider
+            mse_helper = New mse_core_helper
+            mse_skin = New mse_SkinProvider
             Dim color As Color
 
             ' Device type 4 takes the per-key path; any other value falls through to the
@@ -477,8 +479,8 @@ Partial Public Class mse_main_Live_PUBG
                 Me.InitLightForMouseLogitech()
             End If
 
-            ' Both helper objects are created on each call and are disposed at the end of each
-            ' pass that completes.
+            ' Both helper objects are created on each call and are disposed here, or in the
+            ' Finally block when the pass does not complete.
             mse_skin.Dispose()
             mse_skin = Nothing
 
@@ -487,6 +489,9 @@ Partial Public Class mse_main_Live_PUBG
 
         Catch ex As Exception
 
+        Finally
+            If mse_skin IsNot Nothing Then mse_skin.Dispose()
+            If mse_helper IsNot Nothing Then mse_helper.Dispose()
         End Try
     End Sub
 
