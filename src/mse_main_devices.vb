@@ -184,7 +184,7 @@ Public Class mse_main_devices
             ' index 2 hides the right arrow, and index 1 shows both arrows.
             If _selectedIndex = 0 Then
                 LeftArrow.Visible = False
-                RightArrow.Visible = True
+                RightArrow.Visible = _mseKeyboards.Count > 1
                 lblLightSettings.Visible = False
                 isLightEnabled_value.Visible = False
                 lblisLightEnabled.Visible = False
@@ -472,17 +472,18 @@ Public Class mse_main_devices
     End Sub
 
     ''' <summary>
-    ''' Copies the label texts into the user's first device and replaces the parent's clientUser
-    ''' with what UpdateKeyboard returns. The displayed keyboard's Id is written whatever
-    ''' isSelected_value reads. If the call throws, the save label stays visible.
+    ''' Copies the label texts into a copy of the user and replaces the parent's clientUser
+    ''' with what UpdateKeyboard returns. The displayed keyboard's Id is written only when
+    ''' isSelected_value reads true. If the call throws, the save label stays visible.
     ''' </summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim _service As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _service As New MseService.WebServiceSoapClient
-            Dim _user As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser
+            _service = New MseService.WebServiceSoapClient
+            Dim _user As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser.Copy()
 
             With _user
-                .mseUserDevices(0).IdSupportedKeyboard = Me._mseKeyboards(_selectedIndex).Id
+                If CBool(isSelected_value.Text) Then .mseUserDevices(0).IdSupportedKeyboard = Me._mseKeyboards(_selectedIndex).Id
                 .mseUserDevices(0).Keyboard_LCDEnabled = LCDEnabled_value.Text
                 .mseUserDevices(0).Keyboard_LightEnabled = isLightEnabled_value.Text
                 ' Uppercased so the stored layout is "UK" or "US" whatever case the label shows.
@@ -496,6 +497,7 @@ Public Class mse_main_devices
             button_save.Visible = False
 
         Catch ex As Exception
+            If _service IsNot Nothing Then _service.Abort()
         End Try
     End Sub
 
