@@ -6,8 +6,8 @@ Imports DORMELIO.MseService
 ''' the control must sit on that form first. Each arrow click calls DisplayDevice for the
 ''' neighbouring index, which runs a two-phase animation: the current picture slides out left and is
 ''' disposed, then the new one slides in. The toggle labels show button_save, whose click sends the
-''' shown pad and light flag to the web service and keeps its reply. Every handler swallows its
-''' errors, so a failing step just stops that handler silently.
+''' light flag, and the shown pad if marked selected, to the web service and keeps its reply.
+''' Every handler swallows its errors, so a failing step just stops that handler silently.
 ''' </summary>
 Public Class mse_main_devices_pad
 
@@ -188,7 +188,7 @@ Public Class mse_main_devices_pad
             ' arrow; with a single pad the first case applies.
             If Me._selectedIndex = 0 Then
                 Me.LeftArrow.Visible = False
-                Me.RightArrow.Visible = True
+                Me.RightArrow.Visible = Me._msePads.Count > 1
                 Me.lblLightSettings.Visible = False
                 Me.isLightEnabled_value.Visible = False
                 Me.lblisLightEnabled.Visible = False
@@ -439,16 +439,17 @@ Public Class mse_main_devices_pad
     End Sub
 
     ''' <summary>
-    ''' Always saves the pad on show as the user's pad, whether or not isSelected_value was clicked,
-    ''' together with the shown light flag.
+    ''' Saves the pad on show as the user's pad only when isSelected_value reads true, together
+    ''' with the shown light flag.
     ''' </summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim webservice As WebServiceSoapClient = Nothing
         Try
 
-            Dim webservice As WebServiceSoapClient = New WebServiceSoapClient()
-            Dim oldClient = DirectCast(Me.ParentForm, mse_Main_1024).clientUser
+            webservice = New WebServiceSoapClient()
+            Dim oldClient = DirectCast(Me.ParentForm, mse_Main_1024).clientUser.Copy()
             With oldClient
-                .mseUserDevices(0).IdSupportedPad = _msePads(Me._selectedIndex).Id
+                If CBool(Me.isSelected_value.Text) Then .mseUserDevices(0).IdSupportedPad = _msePads(Me._selectedIndex).Id
                 ' CBool accepts "True", "False" and the lower-case "true" written by
                 ' isSelected_value_Click.
                 .mseUserDevices(0).Pad_LightEnabled = CBool(Me.isLightEnabled_value.Text)
@@ -459,6 +460,7 @@ Public Class mse_main_devices_pad
             webservice.Close()
             Me.button_save.Visible = False
         Catch ex As Exception
+            If webservice IsNot Nothing Then webservice.Abort()
 
         End Try
     End Sub

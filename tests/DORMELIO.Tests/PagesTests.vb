@@ -43,7 +43,7 @@ Public Class PagesTests
         Click(keyboards, "Layout_value", "button_save")
         Dim mice = Open(New mse_main_devices_mouse With {.mseMice = client.getMseSupportedMice(_main.clientUser)})
         Click(mice, "isLeftHandled_value", "YInverted_value", "button_save")
-        ' The arrow takes the next pad once the first one has slid in; the pad saved is the one shown.
+        ' The arrow takes the next pad once the first one has slid in; the pad saved is the one shown and marked selected.
         Dim pads = Open(New mse_main_devices_pad With {.msePads = client.getMseSupportedPads(_main.clientUser)})
         Dim shown As Control = pads.Controls.Find("Name_value", True).Single()
         Dim timeout = Date.Now.AddSeconds(20)
@@ -51,7 +51,7 @@ Public Class PagesTests
             Application.DoEvents()
             Click(pads, "RightArrow")
         Loop
-        Click(pads, "isLightEnabled_value", "button_save")
+        Click(pads, "isLightEnabled_value", "isSelected_value", "button_save")
         client.Close()
 
         With LogIn().mseUserDevices(0)
