@@ -295,13 +295,14 @@ Public Class mse_main_options_live
 #End Region
 
     Private Sub button_save_Click(sender As System.Object, e As System.EventArgs) Handles button_save.Click
+        Dim clientRegister As MseService.WebServiceSoapClient = Nothing
         Try
             ' A new service client is created for each save and closed once the update returns.
-            Dim clientRegister As New MseService.WebServiceSoapClient
-            Dim UserClient As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser
+            clientRegister = New MseService.WebServiceSoapClient
+            Dim UserClient As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser.Copy()
 
-            ' This is the settings object held by the parent's clientUser, so the assignments
-            ' below change the in-memory user before the service is called.
+            ' This is the settings object of a copy of the parent's clientUser, so the assignments
+            ' below leave the parent's user as it was if the service call fails.
             Dim optionSettings As MseService.mseUserSettingDto = UserClient.mseUserSettings(0)
             With optionSettings
                 ' CType of "true" or "false" to Boolean succeeds; text that is neither throws,
@@ -337,7 +338,7 @@ Public Class mse_main_options_live
             End If
 
         Catch ex As Exception
-
+            If clientRegister IsNot Nothing Then clientRegister.Abort()
         End Try
     End Sub
 
