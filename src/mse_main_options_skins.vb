@@ -121,8 +121,8 @@ Public Class mse_main_options_skins
     ''' bar, the arrow layers and the top-left corner.
     ''' </summary>
     Private Sub SetSkinImages()
+        Dim provider As Mse_LocalDB.mse_SkinProvider = Nothing
         Try
-            Dim provider As New Mse_LocalDB.mse_SkinProvider
             If mse_skin_type = mse_Type_Skin.skins Then
                 provider = New Mse_LocalDB.mse_SkinProvider(mse_skin_subscription)
             Else
@@ -160,6 +160,8 @@ Public Class mse_main_options_skins
             provider = Nothing
         Catch ex As Exception
 
+        Finally
+            If provider IsNot Nothing Then provider.Dispose()
         End Try
 
 
@@ -282,12 +284,10 @@ Public Class mse_main_options_skins
                 skinCustom.isSelected = True
             End If
             SetSkinImages()
-
-            _loading = False
         Catch ex As Exception
 
         Finally
-
+            _loading = False
         End Try
     End Sub
 
@@ -529,15 +529,16 @@ Public Class mse_main_options_skins
     End Sub
 
     ''' <summary>
-    ''' Copies the working values into the parent's user settings and sends them to the service. The
+    ''' Copies the working values into a copy of the parent's user and sends it to the service. The
     ''' returned user replaces the parent's clientUser, and the parent, this control and the tile
     ''' selector are then reinitialised from it. If any step throws, the Catch skips the rest, so
     ''' button_save stays visible.
     ''' </summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim mse_client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim mse_client As New MseService.WebServiceSoapClient
-            Dim mse_clientuser As MseService.mseUserDto = DirectCast(Me.ParentForm, mse_Main_1024).clientUser
+            mse_client = New MseService.WebServiceSoapClient
+            Dim mse_clientuser As MseService.mseUserDto = DirectCast(Me.ParentForm, mse_Main_1024).clientUser.Copy()
             With mse_clientuser.mseUserSettings(0)
                 .Skin_Type = mse_skin_type
                 .Skin_Subscription = mse_skin_subscription
@@ -565,7 +566,7 @@ Public Class mse_main_options_skins
             skinCustomSelector.InitClientValues()
             SaveSettings()
         Catch ex As Exception
-
+            If mse_client IsNot Nothing Then mse_client.Abort()
         End Try
     End Sub
 
