@@ -201,7 +201,7 @@ Public Class mse_numeric_colorpicker : Inherits Windows.Forms.UserControl
         End Try
     End Sub
 
-    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As System.EventArgs) Handles Me.MouseLeave, LeftArrow.MouseLeave, RightArrow.MouseLeave, numeric_value.MouseLeave
         Try
             ' Moving onto a child raises MouseLeave on the parent, so the arrows are hidden only
             ' when the cursor is really outside the control.
