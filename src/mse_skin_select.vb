@@ -182,6 +182,7 @@ Public Class mse_skin_select
     ''' </summary>
     Private Sub SetSkinImages()
         Try
+            Dim oldImages() As Image = {_mse_skinImage, _mse_skinImage_Shadow, _mse_skinImage_ShadowColor, _mse_skinTitle, _mse_skinTitle_Shadow, _mse_skinTitle_ShadowColor}
             Dim SkinProvider As New Mse_LocalDB.mse_SkinProvider
             _mse_skinImage = SkinProvider.GetSkinImage(CType(_mseSubscription, Mse_LocalDB.mse_Skin_Subscription))
             _mse_skinImage_Shadow = SkinProvider.GetSkinImageShadow(CType(_mseSubscription, Mse_LocalDB.mse_Skin_Subscription))
@@ -194,24 +195,33 @@ Public Class mse_skin_select
             Dim resizeFilter As New Mse_LocalDB.ResizeFilter
             resizeFilter.Width = _mse_skinImage_size.Width
             resizeFilter.Height = _mse_skinImage_size.Height
-            _mse_skinImage = resizeFilter.ExecuteFilter(_mse_skinImage)
-            _mse_skinImage_Shadow = resizeFilter.ExecuteFilter(_mse_skinImage_Shadow)
-            _mse_skinImage_ShadowColor = resizeFilter.ExecuteFilter(_mse_skinImage_ShadowColor)
+            _mse_skinImage = ResizeAndRelease(resizeFilter, _mse_skinImage)
+            _mse_skinImage_Shadow = ResizeAndRelease(resizeFilter, _mse_skinImage_Shadow)
+            _mse_skinImage_ShadowColor = ResizeAndRelease(resizeFilter, _mse_skinImage_ShadowColor)
             resizeFilter.Width = _mse_skinTitle_size.Width
             resizeFilter.Height = _mse_skinTitle_size.Height
-            _mse_skinTitle = resizeFilter.ExecuteFilter(_mse_skinTitle)
-            _mse_skinTitle_Shadow = resizeFilter.ExecuteFilter(_mse_skinTitle_Shadow)
-            _mse_skinTitle_ShadowColor = resizeFilter.ExecuteFilter(_mse_skinTitle_ShadowColor)
+            _mse_skinTitle = ResizeAndRelease(resizeFilter, _mse_skinTitle)
+            _mse_skinTitle_Shadow = ResizeAndRelease(resizeFilter, _mse_skinTitle_Shadow)
+            _mse_skinTitle_ShadowColor = ResizeAndRelease(resizeFilter, _mse_skinTitle_ShadowColor)
             resizeFilter.Dispose()
             resizeFilter = Nothing
             SkinProvider.Dispose()
             SkinProvider = Nothing
+            For Each oldImage As Image In oldImages
+                If oldImage IsNot Nothing Then oldImage.Dispose()
+            Next
             Invalidate()
         Catch ex As Exception
 
         End Try
 
     End Sub
+
+    Private Function ResizeAndRelease(filter As Mse_LocalDB.ResizeFilter, source As Image) As Image
+        Dim result As Image = filter.ExecuteFilter(source)
+        If source IsNot Nothing AndAlso result IsNot source Then source.Dispose()
+        Return result
+    End Function
 #End Region
 
 #Region "Mouse_Events"
