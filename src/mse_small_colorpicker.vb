@@ -103,8 +103,12 @@ Public Class mse_small_colorpicker
             Dim myFilter = New BlackWhiteFilter
             ' The grayscale copy is derived from the same bitmap, so both images always match the
             ' same value; this runs on every label text change.
+            Dim oldImage As Image = mse_image_colorpicker
+            Dim oldImageBW As Image = mse_image_colorpicker_BW
             mse_image_colorpicker = myProvider.GetGlowColor(_numericValue)
             mse_image_colorpicker_BW = myFilter.MakeGrayscale(DirectCast(mse_image_colorpicker, Bitmap))
+            If oldImage IsNot Nothing AndAlso oldImage IsNot mse_image_colorpicker Then oldImage.Dispose()
+            If oldImageBW IsNot Nothing AndAlso oldImageBW IsNot mse_image_colorpicker_BW Then oldImageBW.Dispose()
             myProvider.Dispose()
             myFilter.Dispose()
             myProvider = Nothing
