@@ -166,7 +166,7 @@ Public Class mse_small_numeric_Horizontal
         End Try
     End Sub
 
-    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, RightArrow.MouseLeave, LeftArrow.MouseLeave, numeric_value.MouseLeave
         Try
             ' Moving onto a child also raises MouseLeave on this control, so the arrows are hidden
             ' only when the cursor is really outside its area.
