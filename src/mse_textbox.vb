@@ -102,8 +102,8 @@ Public Class mse_textbox
     End Property
 
     ''' <summary>
-    ''' True means no slide in that direction is running. Clicks need EndAnimationEdit, and hover
-    ''' effects need both flags.
+    ''' True means no slide in that direction is running. Cancel needs EndAnimationEdit; the
+    ''' Change/Accept button and the hover effects need both flags.
     ''' </summary>
     Private EndAnimationHide As Boolean = True
     Private EndAnimationEdit As Boolean = True
@@ -190,7 +190,7 @@ Public Class mse_textbox
 
     Private Sub btnChange_Click(sender As Object, e As EventArgs) Handles btnAction.Click
         Try
-            If EndAnimationEdit Then
+            If EndAnimationEdit And EndAnimationHide Then
                 ' If ParentForm is not mse_Main_1024, this cast throws before the animation check,
                 ' so the catch swallows the click entirely.
                 If CType(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("click", False)

@@ -140,4 +140,17 @@ Public Class PagesTests
         Assert.Equal(Mse_LocalDB.mse_Skin_Subscription.gold, CType(_main, mse_interface_common_form).mse_skin_subscription)
     End Sub
 
+    ''' <summary>The password entry: Cancel slides the button back, and a click on it before it is home saves nothing.</summary>
+    <Fact>
+    Public Sub AnEntryCancelledIsNotSavedByAClickOnTheButtonSlidingHome()
+        Dim entry As New mse_textbox
+        _main.Controls.Add(entry)
+        Dim saves As Integer = 0
+        AddHandler entry.SaveValue, Sub() saves += 1
+        Click(entry, "btnAction")
+        Assert.True(Eventually(Function() entry.Controls.Find("btnAction", True).Single().Text = "Accept"))
+        Click(entry, "btnCancel", "btnAction")
+        Assert.Equal(0, saves)
+    End Sub
+
 End Class
