@@ -12,6 +12,19 @@ Namespace MseService
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property Response_Server As String
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property UserName As String
         <System.Runtime.Serialization.DataMemberAttribute()> Public Property UserPassword As String
+
+        ''' <summary>
+        ''' A copy made through the serializer that carries the user, for a page to change and send, so
+        ''' the window's user stays as the service last gave it when a save fails.
+        ''' </summary>
+        Public Function Copy() As mseUserDto
+            Dim serializer As New System.Runtime.Serialization.DataContractSerializer(GetType(mseUserDto))
+            Using stream As New System.IO.MemoryStream
+                serializer.WriteObject(stream, Me)
+                stream.Position = 0
+                Return DirectCast(serializer.ReadObject(stream), mseUserDto)
+            End Using
+        End Function
     End Class
     
     <System.Runtime.Serialization.DataContractAttribute(Name:="mseUserDeviceDto", [Namespace]:="http://tempuri.org/")>  _
