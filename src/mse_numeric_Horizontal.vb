@@ -29,6 +29,7 @@ Public Class mse_numeric_Horizontal
         Try
             'INSERIRE QUI VALORI DI DEFAULT PROPRIETA PANNELLO
             Me.BackColor = Color.Transparent
+            numeric_value.Text = _numericValue.ToString
 
             With LeftArrow
                 .Orientation = mse_Orientation.oLeft
@@ -163,7 +164,7 @@ Public Class mse_numeric_Horizontal
         End Try
     End Sub
 
-    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave
+    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles MyBase.MouseLeave, numeric_value.MouseLeave, LeftArrow.MouseLeave, RightArrow.MouseLeave
         Try
             ' Skips hiding while the cursor is still inside, which happens when it has only moved
             ' onto a child control.
