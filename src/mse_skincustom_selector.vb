@@ -131,10 +131,12 @@ Public Class mse_skincustom_selector
             ' it is drawn at (33-13+120, 33-13+45) = (140, 65).
             g.DrawImage(_mse_skinselector_ShadowColor, _mse_skinselector_location.X - 13 + (_skinXValue * _skinSize.Width), _mse_skinselector_location.Y - 13 + (_skinYValue * _skinSize.Height), _mse_skinselector_ShadowColor.Width, _mse_skinselector_ShadowColor.Height)
 
-            g.DrawRectangle(New Pen(_SelectionColor, 1.5), _rectSelected)
-            If _hoverSkin Then
-                g.DrawRectangle(New Pen(_SelectionColor, 1.5), _rectHover)
-            End If
+            Using selectionPen As New Pen(_SelectionColor, 1.5)
+                g.DrawRectangle(selectionPen, _rectSelected)
+                If _hoverSkin Then
+                    g.DrawRectangle(selectionPen, _rectHover)
+                End If
+            End Using
         Catch ex As Exception
 
         Finally
@@ -259,14 +261,20 @@ Public Class mse_skincustom_selector
                 Dim myFilter As BlackWhiteFilter = New BlackWhiteFilter
                 ' The grey copy is made from a fresh palette image on each call, not from the
                 ' cached one.
-                _mse_skinselector_ImageBW = myFilter.MakeGrayscale(myProvider.GetSkinSelector)
+                Dim sourceImage As Image = myProvider.GetSkinSelector
+                Dim oldImageBW As Image = _mse_skinselector_ImageBW
+                _mse_skinselector_ImageBW = myFilter.MakeGrayscale(sourceImage)
+                sourceImage.Dispose()
+                If Not oldImageBW Is Nothing Then oldImageBW.Dispose()
                 myFilter.Dispose()
                 myFilter = Nothing
             End If
 
             ' Example: cell (2, 3) gives a frame at (153, 78) sized 60 by 15.
             _rectSelected = New Rectangle(New Point(_skinXValue * _skinSize.Width + _mse_skinselector_location.X, _skinYValue * _skinSize.Height + _mse_skinselector_location.Y), _skinSize)
+            Dim oldShadowColor As Image = _mse_skinselector_ShadowColor
             _mse_skinselector_ShadowColor = myProvider.GetSkinSelectorShadowColor(_skinLightColor)
+            If Not oldShadowColor Is Nothing AndAlso Not oldShadowColor Is _mse_skinselector_ShadowColor Then oldShadowColor.Dispose()
 
             ' The frame hue is the light colour plus 180, so a light colour of 30 gives hue 210 at
             ' full saturation and value.
