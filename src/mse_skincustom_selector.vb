@@ -307,7 +307,7 @@ Public Class mse_skincustom_selector
 
         End Try
     End Sub
-    Private Sub mse_skincustom_selector_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_skincustom_selector_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, RightArrow.MouseLeave, LeftArrow.MouseLeave, SkinY_value.MouseLeave, SkinX_value.MouseLeave, TopArrow.MouseLeave, BottomArrow.MouseLeave
         Try
             ' MouseLeave also fires when the cursor moves onto a child control; the arrows hide
             ' only when the cursor is truly outside the control's area.
