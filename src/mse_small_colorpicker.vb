@@ -239,7 +239,7 @@ Public Class mse_small_colorpicker
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub mse_numeric_Horizontal_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave, RightArrow.MouseLeave, LeftArrow.MouseLeave, numeric_value.MouseLeave
         Try
             If _stateON = False Then Exit Sub
 
