@@ -217,6 +217,7 @@ Partial Public Class mse_main_Live_BF1
             ' never reached.
             mse_core_logitech_LCD.Update()
             temp_provider.Dispose()
+            image.Dispose()
 
         Catch ex As Exception
 
