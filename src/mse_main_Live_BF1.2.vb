@@ -198,6 +198,7 @@ Partial Public Class mse_main_Live_BF1
             ' after all background and text calls.
             mse_core_logitech_LCD.Update()
             bmp.Dispose()
+            provider.Dispose()
 
         Catch ex As Exception
 
