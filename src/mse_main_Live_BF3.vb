@@ -157,6 +157,8 @@ Partial Public Class mse_main_Live_BF3
             ' Nothing written above is visible until this call; any exception skips it and is
             ' swallowed, so the display keeps its previous contents.
             mse_core_logitech_LCD.Update()
+            bitm.Dispose()
+            __localskinProvider.Dispose()
 
         Catch ex As Exception
 
