@@ -120,6 +120,8 @@ Partial Public Class mse_main_Live_PUBG
             ' The background and text calls only stage content, and Update pushes it to the
             ' device, so it must come after every Set call.
             Me.mse_core_logitech_LCD.Update()
+            bmp.Dispose()
+            mse_skin.Dispose()
         Catch ex As Exception
 
         End Try
