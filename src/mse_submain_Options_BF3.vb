@@ -227,12 +227,13 @@ Public Class mse_submain_Options_BF3
 
     ''' <summary>
     ''' Four separate service calls: if one throws, the fields fetched before it keep the new
-    ''' values, the later ones keep whatever they held before, and the client is not closed.
+    ''' values, the later ones keep whatever they held before, and the client is aborted.
     ''' </summary>
     Private Sub LoadDataBase()
 
+        Dim SQL As WebServiceSoapClient = Nothing
         Try
-            Dim SQL As New WebServiceSoapClient
+            SQL = New WebServiceSoapClient
             Dim _mainform = DirectCast(Me.ParentForm, mse_Main_1024)
             ' Every call is keyed by the client user held on the main form.
             _mseBF3UserOptions = SQL.getmseBF3UserOption(_mainform.clientUser)
@@ -242,6 +243,7 @@ Public Class mse_submain_Options_BF3
             SQL.Close()
 
         Catch ex As Exception
+            If SQL IsNot Nothing Then SQL.Abort()
 
         End Try
 
@@ -298,11 +300,12 @@ Public Class mse_submain_Options_BF3
     ''' </summary>
     Public Sub SaveUserOptions()
 
+        Dim SQL As WebServiceSoapClient = Nothing
         Try
 
             'Save user options BF3 to database
 
-            Dim SQL As New WebServiceSoapClient
+            SQL = New WebServiceSoapClient
 
 
             With Mse_control_UserOptions_BF31
@@ -490,10 +493,11 @@ Public Class mse_submain_Options_BF3
             End If
 
 
-            ' Only reached when nothing above threw; an exception skips the Close.
+            ' Only reached when nothing above threw; on an exception the Catch aborts the client.
             SQL.Close()
 
         Catch ex As Exception
+            If SQL IsNot Nothing Then SQL.Abort()
 
         End Try
 
