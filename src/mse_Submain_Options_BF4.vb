@@ -232,8 +232,9 @@ Public Class mse_submain_Options_BF4
     ''' the rest keep their previous values.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim Client_mse_service As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim Client_mse_service As New MseService.WebServiceSoapClient
+            Client_mse_service = New MseService.WebServiceSoapClient
 
             With CType(Me.ParentForm, mse_Main_1024)
                 _mseBF4UserOptions = Client_mse_service.getmseBF4UserOption(.clientUser)
@@ -246,6 +247,7 @@ Public Class mse_submain_Options_BF4
             Client_mse_service.Close()
 
         Catch ex As Exception
+            If Client_mse_service IsNot Nothing Then Client_mse_service.Abort()
 
         End Try
     End Sub
@@ -294,9 +296,10 @@ Public Class mse_submain_Options_BF4
     ''' </summary>
     Public Sub SaveUserOptions()
 
+        Dim Client_mse_service As WebServiceSoapClient = Nothing
         Try
 
-            Dim Client_mse_service As New WebServiceSoapClient
+            Client_mse_service = New WebServiceSoapClient
 
             ReadUserOptions(Me.Mse_control_UserOptions_BF41, _mseBF4UserOptions)
             ReadTurnMacro(Me.Mse_control_AutoTurn_BF41, _mseBF4TurnMacro, _mseBF4UserOptions)
@@ -329,6 +332,7 @@ Public Class mse_submain_Options_BF4
             Client_mse_service.Close()
 
         Catch ex As Exception
+            If Client_mse_service IsNot Nothing Then Client_mse_service.Abort()
 
         End Try
 
