@@ -178,11 +178,12 @@ Public Class mse_submain_Options_CSGO
     ''' <summary>
     ''' Fetches the three settings groups for the parent form's client user with one SOAP client,
     ''' then closes it. If a call throws, the fields after it keep their earlier values and the
-    ''' client is left unclosed.
+    ''' client is aborted.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim mseClient As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim mseClient As New MseService.WebServiceSoapClient
+            mseClient = New MseService.WebServiceSoapClient
 
             Dim mainReference As mse_Main_1024 = Me.ParentForm
 
@@ -193,6 +194,7 @@ Public Class mse_submain_Options_CSGO
 
             mseClient.Close()
         Catch ex As Exception
+            If mseClient IsNot Nothing Then mseClient.Abort()
 
         End Try
     End Sub
@@ -230,8 +232,9 @@ Public Class mse_submain_Options_CSGO
     ''' "true". An effect or mode text that matches no Case leaves the stored number unchanged.
     ''' </summary>
     Public Sub SaveUserOptions()
+        Dim mseClient As mseSERVICE.WebServiceSoapClient = Nothing
         Try
-            Dim mseClient As New mseSERVICE.WebServiceSoapClient
+            mseClient = New mseSERVICE.WebServiceSoapClient
 
             With Mse_control_UserOptions_CSGO1
                 _mseCSGOUserOptions.Macro_OneKeyStart_Enabled = .oks_enabled.Text.ToLower
@@ -335,6 +338,7 @@ Public Class mse_submain_Options_CSGO
             End If
             mseClient.Close()
         Catch ex As Exception
+            If mseClient IsNot Nothing Then mseClient.Abort()
 
         End Try
     End Sub
