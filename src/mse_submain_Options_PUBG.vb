@@ -187,11 +187,12 @@ Public Class mse_submain_Options_PUBG
     ''' <summary>
     ''' Makes three calls to the service for the parent form's client user and replaces the three
     ''' public data objects. Any failure is swallowed, which leaves the earlier objects, or Nothing
-    ''' on first load, in place and skips Close.
+    ''' on first load, in place and aborts the client.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim mse_client As WebServiceSoapClient = Nothing
         Try
-            Dim mse_client As New WebServiceSoapClient
+            mse_client = New WebServiceSoapClient
             With DirectCast(Me.ParentForm, mse_Main_1024)
                 _msePUBGUserOptions = mse_client.getmsePUBGUserOption(.clientUser)
                 _msePUBGBunnyHop = mse_client.getmsePUBGBunnyHopMacro(.clientUser)
@@ -199,6 +200,7 @@ Public Class mse_submain_Options_PUBG
             End With
             mse_client.Close()
         Catch ex As Exception
+            If mse_client IsNot Nothing Then mse_client.Abort()
 
         End Try
     End Sub
@@ -234,8 +236,9 @@ Public Class mse_submain_Options_PUBG
     ''' only if all three calls return True.
     ''' </summary>
     Sub SaveUserOptions()
+        Dim m_mseclient As WebServiceSoapClient = Nothing
         Try
-            Dim m_mseclient As New WebServiceSoapClient
+            m_mseclient = New WebServiceSoapClient
 
             ReadUserOptions(Mse_control_UserOptions_PUBG1, _msePUBGUserOptions)
             ReadTurnMacro(Mse_control_AutoTurn_PUBG1, _msePUBGTurnMacro, _msePUBGUserOptions)
@@ -262,6 +265,7 @@ Public Class mse_submain_Options_PUBG
             m_mseclient.Close()
 
         Catch ex As Exception
+            If m_mseclient IsNot Nothing Then m_mseclient.Abort()
         End Try
     End Sub
 
