@@ -153,9 +153,10 @@ Public Class mse_submain_Configure
 
     ''' <summary>Sends the loadout with what the controls show; a refused save leaves SAVE up, reading ERROR.</summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             StoreMacroControls()
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             If CallByName(ws, "Updatemse" & _game & "Macro", CallType.Method, DirectCast(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 button_save.Visible = False
             Else
@@ -163,6 +164,7 @@ Public Class mse_submain_Configure
             End If
             ws.Close()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         End Try
     End Sub
 
