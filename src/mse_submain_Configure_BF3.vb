@@ -58,9 +58,10 @@ Public Class mse_submain_Configure_BF3
     ''' controls for the primary weapon.
     ''' </summary>
     Public Sub EndMainAnimation()
+        Dim SQL As MseService.WebServiceSoapClient = Nothing
         Try
             Dim _mainform As mse_Main_1024 = DirectCast(Me.ParentForm, mse_Main_1024)
-            Dim SQL As New MseService.WebServiceSoapClient
+            SQL = New MseService.WebServiceSoapClient
             _mseBF3Weapons = SQL.getmseBF3Weapon(_mainform.clientUser)
             _selectedLoadout = SQL.getmseBF3Macro(_mainform.clientUser).First(Function(m) m.Id = _selectedLoadout.Id)
             SQL.Close()
@@ -78,6 +79,7 @@ Public Class mse_submain_Configure_BF3
             Mse_control_GraphRecoil_BF31.InitClientValues()
             LoadMacroControls()
         Catch ex As Exception
+            If SQL IsNot Nothing Then SQL.Abort()
 
         End Try
     End Sub
@@ -136,11 +138,12 @@ Public Class mse_submain_Configure_BF3
     ''' loadout as saved. A refused save shows ERROR until the pointer leaves the button.
     ''' </summary>
     Public Sub SaveMacro()
+        Dim SQL As MseService.WebServiceSoapClient = Nothing
         Try
             For Each _control In _changed
                 SaveMacroControl(_control, _selectedLoadout, _isPrimary)
             Next
-            Dim SQL As New MseService.WebServiceSoapClient
+            SQL = New MseService.WebServiceSoapClient
             Dim _saved As Boolean = SQL.UpdatemseBF3Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _selectedLoadout)
             SQL.Close()
             If _saved Then
@@ -149,6 +152,7 @@ Public Class mse_submain_Configure_BF3
                 button_save.Text = "ERROR"
             End If
         Catch ex As Exception
+            If SQL IsNot Nothing Then SQL.Abort()
 
         End Try
     End Sub
