@@ -31,6 +31,7 @@ Partial Public Class mse_Main_1024
     ''' from the top while the main menu slides in from the right.
     ''' </summary>
     Private Sub mse_Main_1024_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             _mse_iniSettings_FileName = "Mse_Settings.ini"
 
@@ -68,7 +69,7 @@ Partial Public Class mse_Main_1024
             End With
             InitClientValues()
 
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseGamesCollection = client.getMseGames(clientUser)
             _mseKeyboardsCollection = client.getMseSupportedKeyboards(clientUser)
             _mseMiceCollection = client.getMseSupportedMice(clientUser)
@@ -83,6 +84,7 @@ Partial Public Class mse_Main_1024
                 _timer.Start()
             Next
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
@@ -246,11 +248,13 @@ Partial Public Class mse_Main_1024
     ''' program.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(sender As Object, e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             client.Logout(clientUser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
         Me.Close()
     End Sub
@@ -411,12 +415,14 @@ Partial Public Class mse_Main_1024
     ''' The game chosen to go live is kept in the user's settings on the service.
     ''' </summary>
     Private Sub mse_GoLive(ByVal sender As mse_control_game_database, ByVal idGame As Integer)
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             clientUser.mseUserSettings(0).Live_IdGame = idGame
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             clientUser = client.UpdateLiveGame(clientUser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
