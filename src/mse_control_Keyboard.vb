@@ -67,13 +67,15 @@ Public Class mse_control_Keyboard
     ''' is tried again on the next call.
     ''' </summary>
     Public Sub LoadKeyboardLayout()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             If _mseKeyboardLayouts IsNot Nothing Then Exit Sub
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseKeyboardLayouts = ws.getMseKeyboardLayout(_clientUser)
             ws.Close()
             Me.Invalidate()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
