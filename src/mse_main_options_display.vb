@@ -536,15 +536,16 @@ Public Class mse_main_options_display
     End Sub
 
     ''' <summary>
-    ''' Writes every displayed choice into the parent's first settings entry, sends the whole user
-    ''' to UpdateOptions_display and keeps the returned user as the new clientUser.
+    ''' Writes every displayed choice into the first settings entry of a copy of the parent's user,
+    ''' sends that whole user to UpdateOptions_display and keeps the returned user as the new clientUser.
     ''' </summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim Client As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim Client As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient
+            Client = New MseService.WebServiceSoapClient
 
-            Dim _mse_user As MseService.mseUserDto = DirectCast(Me.ParentForm, Mse_Main_1024).clientUser
+            Dim _mse_user As MseService.mseUserDto = DirectCast(Me.ParentForm, Mse_Main_1024).clientUser.Copy()
             Dim mse_userSettings As MseService.mseUserSettingDto = _mse_user.mseUserSettings(0)
 
 
@@ -598,13 +599,14 @@ Public Class mse_main_options_display
             mse_userSettings = Nothing
             ' The returned user replaces clientUser, so later reads, including the sound check
             ' below, see what the service sent back. An exception here skips Close and the hiding
-            ' of button_save, which therefore stays visible.
+            ' of button_save, which therefore stays visible; the Catch aborts the client instead.
             DirectCast(Me.ParentForm, Mse_Main_1024).clientUser = Client.UpdateOptions_display(_mse_user)
 
             Client.Close()
             button_save.Visible = False
             If DirectCast(Me.ParentForm, Mse_Main_1024).clientUser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("click", False)
         Catch ex As Exception
+            If Client IsNot Nothing Then Client.Abort()
         End Try
     End Sub
 
