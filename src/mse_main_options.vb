@@ -316,10 +316,11 @@ MacroFX_value.MouseLeave,
 
 #Region "Save"
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim sWcf As DORMELIO.MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim sWcf As New DORMELIO.MseService.WebServiceSoapClient
-            Dim clientUser As DORMELIO.MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser
+            sWcf = New DORMELIO.MseService.WebServiceSoapClient
+            Dim clientUser As DORMELIO.MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser.Copy()
             With clientUser.mseUserSettings(0)
 
                 .Login_RememberMe = Remember_me_value.Text.ToLower
@@ -391,7 +392,7 @@ CType(ParentForm, mse_Main_1024).clientUser.Email.ToString
                 AudioProvider.Sound.PlayResource("click", False)
             End If
         Catch ex As Exception
-
+            If sWcf IsNot Nothing Then sWcf.Abort()
 
         End Try
     End Sub
@@ -401,6 +402,7 @@ CType(ParentForm, mse_Main_1024).clientUser.Email.ToString
 #Region "Change Pass/NickName"
 
     Private Sub Mse_txtPassword_SaveValue() Handles Mse_txtPassword.SaveValue
+        Dim sWcf As DORMELIO.MseService.WebServiceSoapClient = Nothing
         Try
             If Mse_txtPassword.txtControl.TextLength < 8 Then
 
@@ -412,8 +414,8 @@ CType(ParentForm, mse_Main_1024).clientUser.Email.ToString
                           MessageBoxIcon.Question) =
                  System.Windows.Forms.DialogResult.Yes Then
 
-                    Dim sWcf As New DORMELIO.MseService.WebServiceSoapClient
-                    Dim clientUser As DORMELIO.MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser
+                    sWcf = New DORMELIO.MseService.WebServiceSoapClient
+                    Dim clientUser As DORMELIO.MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser.Copy()
                     With clientUser
                         .UserPassword = Mse_txtPassword.txtControl.Text
                     End With
@@ -432,6 +434,7 @@ CType(ParentForm, mse_Main_1024).clientUser.Email.ToString
 
             End If
         Catch ex As Exception
+            If sWcf IsNot Nothing Then sWcf.Abort()
         End Try
     End Sub
     ''' <summary>
