@@ -86,13 +86,15 @@ Partial Public Class mse_main_Live_CSGO
     ''' reported.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             ' The result is keyed by _clientuser, so that field must be set before any loader
             ' runs.
             _mseCSGOClasses = client.getmseCSGOClass(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
 
@@ -100,71 +102,84 @@ Partial Public Class mse_main_Live_CSGO
     End Sub
 
     Public Sub LoadWeapons()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseCSGOWeapons = client.getmseCSGOWeapon(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadProfiles()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseCSGOProfiles = client.getmseCSGOProfile(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseCSGOMacros = client.getmseCSGOMacro(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadKeybinding()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseCSGOKeyBinding = client.getmseCSGOKeyBinding(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadUserOptions()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseCSGOUserOptions = client.getmseCSGOUserOption(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Private Sub LoadSubMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             ' Both sub-macro lists come from one client; if the first call throws, the second
             ' field is not updated either.
             _mseCSGOBunnyHop = client.getmseCSGOBunnyHopMacro(_clientuser)
             _mseCSGOTurnMacro = client.getmseCSGOTurnMacro(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Private Sub LoadSupportedDevices()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             ' Calls run in order, so a failure part way leaves the earlier device lists new and
             ' the later ones old.
             _mseSupportedKeyboards = client.getMseSupportedKeyboards(_clientuser)
@@ -175,6 +190,7 @@ Partial Public Class mse_main_Live_CSGO
 
 
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -453,17 +469,19 @@ Partial Public Class mse_main_Live_CSGO
 
     Private Sub Mse_control_CloseButton1_ImageButton_Click(sender As Object, e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
 
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
 
             ' While Active is set the close button does nothing. Logout comes before Close; a
             ' service failure still closes the window.
             If Active Then Return
 
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             client.Logout(clientUser)
             client.Close()
             Me.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
             Me.Close()
         End Try
 
