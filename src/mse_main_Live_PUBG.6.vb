@@ -174,21 +174,25 @@ Partial Public Class mse_main_Live_PUBG
     ''' field keeps its earlier value.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGClasses = proxy.getmsePUBGClass(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadWeapons()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGWeapons = proxy.getmsePUBGWeapon(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -196,11 +200,13 @@ Partial Public Class mse_main_Live_PUBG
     ''' Fills _msePUBGProfiles from the service for the current user.
     ''' </summary>
     Public Sub LoadProfiles()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGProfiles = proxy.getmsePUBGProfile(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -209,11 +215,13 @@ Partial Public Class mse_main_Live_PUBG
     ''' picks up any macro changes made there.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGMacros = proxy.getmsePUBGMacro(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -222,21 +230,25 @@ Partial Public Class mse_main_Live_PUBG
     ''' so those labels depend on this having run first.
     ''' </summary>
     Public Sub LoadKeybinding()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGKeyBinding = proxy.getmsePUBGKeyBinding(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadUserOptions()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGUserOptions = proxy.getmsePUBGUserOption(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -245,12 +257,14 @@ Partial Public Class mse_main_Live_PUBG
     ''' turn-macro field is not refreshed either.
     ''' </summary>
     Private Sub LoadSubMacros()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _msePUBGBunnyHop = proxy.getmsePUBGBunnyHopMacro(_clientuser)
             _msePUBGTurnMacro = proxy.getmsePUBGTurnMacro(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -259,14 +273,16 @@ Partial Public Class mse_main_Live_PUBG
     ''' leaves the later lists with their previous values.
     ''' </summary>
     Private Sub LoadSupportedDevices()
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             _mseSupportedKeyboards = proxy.getMseSupportedKeyboards(_clientuser)
             _mseSupportedMice = proxy.getMseSupportedMice(_clientuser)
             _mseSupportedPads = proxy.getMseSupportedPads(_clientuser)
             _mseSupportedControllers = proxy.getMseSupportedControllers(_clientuser)
             proxy.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
 
         End Try
     End Sub
@@ -550,15 +566,17 @@ Partial Public Class mse_main_Live_PUBG
     ''' closing the form. If the logout call throws, the form closes all the same.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(sender As Object, e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
             If Me.Active = True Then Exit Sub
 
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
             proxy.Logout(clientUser)
             proxy.Close()
 
             Me.Close()
         Catch ex As Exception
+            If proxy IsNot Nothing Then proxy.Abort()
             Me.Close()
         End Try
     End Sub
