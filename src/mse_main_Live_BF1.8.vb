@@ -57,31 +57,37 @@ Partial Public Class mse_main_Live_BF1
     ''' the client; if the call throws, the field keeps its earlier value.
     ''' </summary>
     Public Sub LoadClasses()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1Classes = client.getmseBF1Class(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadWeapons()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1Weapons = client.getmseBF1Weapon(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadProfiles()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1Profiles = client.getmseBF1Profile(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -92,8 +98,9 @@ Partial Public Class mse_main_Live_BF1
     ''' from the new list.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1Macros = client.getmseBF1Macro(_clientuser)
             client.Close()
             _macros.KeyBinding = _mseBF1KeyBinding
@@ -106,50 +113,59 @@ Partial Public Class mse_main_Live_BF1
             _selectedLoadout = If(_loadoutmacros.FirstOrDefault(Function(m) _selectedLoadout IsNot Nothing AndAlso m.Id = _selectedLoadout.Id), _loadoutmacros.FirstOrDefault())
             _macros.Macro = _selectedLoadout
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadKeybinding()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1KeyBinding = client.getmseBF1KeyBinding(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Public Sub LoadUserOptions()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1UserOptions = client.getmseBF1UserOption(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Private Sub LoadSubMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF1AutoSpotMacro = client.getmseBF1AutoSpotMacro(_clientuser)
             _mseBF1ReviveMacro = client.getmseBF1ReviveMacro(_clientuser)
             _mseBF1TurnMacro = client.getmseBF1TurnMacro(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
 
     Private Sub LoadSupportedDevices()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseSupportedKeyboards = client.getMseSupportedKeyboards(_clientuser)
             _mseSupportedMice = client.getMseSupportedMice(_clientuser)
             _mseSupportedPads = client.getMseSupportedPads(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
