@@ -147,7 +147,7 @@ Partial Public Class mse_main_Live_BF3
 
     ''' <summary>
     ''' All Load methods follow one pattern: a fresh SOAP client, one or more calls keyed by
-    ''' _clientuser, then Close. Any exception skips Close and leaves the target field as it was.
+    ''' _clientuser, then Close. Any exception aborts the client and leaves the target field as it was.
     ''' </summary>
     Public Sub LoadClasses()
         Dim client As MseService.WebServiceSoapClient = Nothing
@@ -164,11 +164,13 @@ Partial Public Class mse_main_Live_BF3
     ''' Fills _mseBF3Weapons from the service for _clientuser.
     ''' </summary>
     Public Sub LoadWeapons()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3Weapons = client.getmseBF3Weapon(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -176,11 +178,13 @@ Partial Public Class mse_main_Live_BF3
     ''' Fills _mseBF3Profiles from the service for _clientuser.
     ''' </summary>
     Public Sub LoadProfiles()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3Profiles = client.getmseBF3Profile(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -189,11 +193,13 @@ Partial Public Class mse_main_Live_BF3
     ''' dialog.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3Macros = client.getmseBF3Macro(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -201,11 +207,13 @@ Partial Public Class mse_main_Live_BF3
     ''' Fills _mseBF3KeyBinding, which DisplayKnives reads for the knife key label.
     ''' </summary>
     Public Sub LoadKeybinding()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3KeyBinding = client.getmseBF3KeyBinding(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -213,11 +221,13 @@ Partial Public Class mse_main_Live_BF3
     ''' Fills _mseBF3UserOptions from the service for _clientuser.
     ''' </summary>
     Public Sub LoadUserOptions()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3UserOptions = client.getmseBF3UserOption(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -226,13 +236,15 @@ Partial Public Class mse_main_Live_BF3
     ''' already updated while Revive and Turn keep their old values.
     ''' </summary>
     Private Sub LoadSubMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseBF3AutoSpotMacro = client.getmseBF3AutoSpotMacro(_clientuser)
             Me._mseBF3ReviveMacro = client.getmseBF3ReviveMacro(_clientuser)
             Me._mseBF3TurnMacro = client.getmseBF3TurnMacro(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -242,14 +254,16 @@ Partial Public Class mse_main_Live_BF3
     ''' earlier lists refreshed and the later ones stale.
     ''' </summary>
     Private Sub LoadSupportedDevices()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Me._mseSupportedKeyboards = client.getMseSupportedKeyboards(_clientuser)
             Me._mseSupportedMice = client.getMseSupportedMice(_clientuser)
             Me._mseSupportedPads = client.getMseSupportedPads(_clientuser)
             Me._mseSupportedControllers = client.getMseSupportedControllers(_clientuser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -567,15 +581,17 @@ Partial Public Class mse_main_Live_BF3
     ''' window all the same.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             If Active Then
                 Exit Sub
             End If
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             client.Logout(Me.clientUser)
             client.Close()
             Me.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
             Me.Close()
         End Try
     End Sub
