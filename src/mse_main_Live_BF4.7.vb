@@ -130,8 +130,9 @@ Partial Public Class mse_main_Live_BF4
     ''' fields after it as they were.
     ''' </summary>
     Private Sub LoadClientValues()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF4Classes = client.getmseBF4Class(_clientuser)
             _mseBF4Weapons = client.getmseBF4Weapon(_clientuser)
             _mseBF4Profiles = client.getmseBF4Profile(_clientuser)
@@ -146,6 +147,7 @@ Partial Public Class mse_main_Live_BF4
             client.Close()
             SetMacroSettings()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
@@ -154,8 +156,9 @@ Partial Public Class mse_main_Live_BF4
     ''' class's list and the active loadout taken from the new copies.
     ''' </summary>
     Public Sub LoadMacros()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             _mseBF4Macros = client.getmseBF4Macro(_clientuser)
             client.Close()
             If _selectedprofile IsNot Nothing Then
@@ -164,6 +167,7 @@ Partial Public Class mse_main_Live_BF4
                 DisplayPrimaryWeapon()
             End If
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
