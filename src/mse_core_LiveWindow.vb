@@ -225,10 +225,13 @@ Public NotInheritable Class mse_core_LiveWindow
 
     ''' <summary>The close button: the user is logged out and the window closes, even when the service fails.</summary>
     Public Shared Sub Logout(window As Form, user As MseService.mseUserDto)
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             client.Logout(user)
             client.Close()
+        Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         Finally
             window.Close()
         End Try
