@@ -166,8 +166,9 @@ Public Class mse_anchorTuning
     ''' reading ERROR, and a click on it tries again.
     ''' </summary>
     Private Sub lbl_Accept_Click(sender As Object, e As EventArgs) Handles lbl_Accept.Click
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Dim _saved As Boolean = Save(client)
             client.Close()
             If _saved Then
@@ -176,6 +177,7 @@ Public Class mse_anchorTuning
                 lbl_Accept.Text = "ERROR"
             End If
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
             lbl_Accept.Text = "ERROR"
         End Try
     End Sub
