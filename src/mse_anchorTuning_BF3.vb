@@ -33,9 +33,10 @@ Public Class mse_anchorTuning_BF3
     ''' A refused or failed save leaves the dialog open with Accept reading ERROR.
     ''' </summary>
     Protected Overrides Sub lbl_Accept_Click(sender As Object, e As EventArgs)
+        Dim serviceClient As MseService.WebServiceSoapClient = Nothing
         Try
             mse_submain_Configure_BF3.SaveMacroControl(_macroControl, _macroControl._localMacro, _macroControl._isPrimary)
-            Dim serviceClient As New MseService.WebServiceSoapClient
+            serviceClient = New MseService.WebServiceSoapClient
             Dim _saved As MseService.mseBF3MacroDto = serviceClient.LiveUpdatemseBF3Macro(clientuser, _macroControl._localMacro)
             serviceClient.Close()
             If _saved Is Nothing Then
@@ -47,6 +48,7 @@ Public Class mse_anchorTuning_BF3
                 Me.Close()
             End If
         Catch ex As Exception
+            If serviceClient IsNot Nothing Then serviceClient.Abort()
         End Try
     End Sub
 
