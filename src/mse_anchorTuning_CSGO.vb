@@ -40,10 +40,11 @@ Public Class mse_anchorTuning_CSGO
     ''' save leaves the dialog open with Accept reading ERROR.
     ''' </summary>
     Private Sub lbl_Accept_Macro_Click(sender As Object, e As EventArgs) Handles lbl_Accept.Click
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             Dim _macro As Object = MacroControl
             mse_core_LiveMacros.StoreMacroControl(_macro, _macro._localMacro, If(_macro._isPrimary, "Primary_", "Secondary_"))
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             Dim _saved As Boolean = ws.UpdatemseCSGOMacro(clientuser, _macro._localMacro)
             ws.Close()
             If _saved Then
@@ -53,6 +54,7 @@ Public Class mse_anchorTuning_CSGO
                 lbl_Accept.Text = "ERROR"
             End If
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         End Try
     End Sub
 
