@@ -409,11 +409,12 @@ Public Class mse_anchorTuning_Options_BF1
     ''' result keeps Accept visible, and the end of the method treats that as failure.
     ''' </summary>
     Private Sub lbl_Accept_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Accept.Click
+        Dim DBOptionsService As WebServiceSoapClient = Nothing
         Try
 
             ' A new service client is created on every click; it is closed after the branches run
             ' and before the result is acted on.
-            Dim DBOptionsService As New WebServiceSoapClient
+            DBOptionsService = New WebServiceSoapClient
 
             If senderLive.Name = _localMain.primary_led.Name Then
                 ' write me a primary_led config
@@ -587,6 +588,7 @@ Public Class mse_anchorTuning_Options_BF1
             End If
 
         Catch ex As Exception
+            If DBOptionsService IsNot Nothing Then DBOptionsService.Abort()
 
         End Try
     End Sub
