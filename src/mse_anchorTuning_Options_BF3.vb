@@ -390,8 +390,9 @@ Public Class mse_anchorTuning_Options_BF3
     ''' visible, its text becomes ERROR, and the form stays open.
     ''' </summary>
     Protected Overridable Sub lbl_Accept_Click(sender As Object, e As EventArgs) Handles lbl_Accept.Click
+        Dim serviceClient As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim serviceClient As New MseService.WebServiceSoapClient
+            serviceClient = New MseService.WebServiceSoapClient
 
             If senderLive.Name = _localMain.primary_led.Name Then
 
@@ -529,7 +530,7 @@ Public Class mse_anchorTuning_Options_BF3
 
 
             ' Reached only when no exception was thrown. If a service call throws, the catch below
-            ' swallows it, the client is not closed and the dialog stays open unchanged.
+            ' swallows it and aborts the client, and the dialog stays open unchanged.
             serviceClient.Close()
             If lbl_Accept.Visible Then
                 ' Accept doubles as the error indicator. Clicking it again retries the save with
@@ -542,6 +543,7 @@ Public Class mse_anchorTuning_Options_BF3
                 Me.Close()
             End If
         Catch ex As Exception
+            If serviceClient IsNot Nothing Then serviceClient.Abort()
         End Try
 
     End Sub
