@@ -236,8 +236,9 @@ Public Class mse_submain_KeyBinding_BF1
     ''' keep their previous values, or Nothing on the first load, and the exception is swallowed.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim _serviceMse As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _serviceMse As New MseService.WebServiceSoapClient
+            _serviceMse = New MseService.WebServiceSoapClient
 
             Dim mainparent As mse_Main_1024 = Me.ParentForm
 
@@ -251,6 +252,7 @@ Public Class mse_submain_KeyBinding_BF1
 
             _serviceMse.Close()
         Catch ex As Exception
+            If _serviceMse IsNot Nothing Then _serviceMse.Abort()
 
         End Try
 
@@ -263,9 +265,10 @@ Public Class mse_submain_KeyBinding_BF1
     ''' again. On failure the previous object is kept.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim _serviceMse As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _serviceMse As New MseService.WebServiceSoapClient
+            _serviceMse = New MseService.WebServiceSoapClient
 
             Dim mainparent As mse_Main_1024 = Me.ParentForm
 
@@ -273,6 +276,7 @@ Public Class mse_submain_KeyBinding_BF1
 
             _serviceMse.Close()
         Catch ex As Exception
+            If _serviceMse IsNot Nothing Then _serviceMse.Abort()
 
         End Try
 
@@ -912,8 +916,9 @@ Public Class mse_submain_KeyBinding_BF1
     ''' sent.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim _serviceMse As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _serviceMse As New MseService.WebServiceSoapClient
+            _serviceMse = New MseService.WebServiceSoapClient
 
             Dim _ControlActions = Mse_control_Keybinding_action1
             'keys
@@ -1036,6 +1041,7 @@ Public Class mse_submain_KeyBinding_BF1
 
             _serviceMse.Close()
         Catch ex As Exception
+            If _serviceMse IsNot Nothing Then _serviceMse.Abort()
 
         End Try
 
