@@ -260,13 +260,14 @@ Public Class mse_submain_KeyBinding_BF3
     ''' <summary>
     ''' Fetches everything except the key binding for the parent form's clientUser over one SOAP
     ''' client. The calls run in sequence, so a failure keeps fields set by earlier calls, leaves
-    ''' later ones unchanged, and skips Close. This runs only from EndMainAnimation. The key binding
-    ''' is fetched separately in LoadKeybindings so that each glow rebuild reads it fresh.
+    ''' later ones unchanged, and aborts the client. This runs only from EndMainAnimation. The key
+    ''' binding is fetched separately in LoadKeybindings so that each glow rebuild reads it fresh.
     ''' </summary>
     Private Sub LoadDataBase()
 
+        Dim _client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _client = New MseService.WebServiceSoapClient()
+            _client = New MseService.WebServiceSoapClient()
 
             With CType(Me.ParentForm, mse_Main_1024)
                 _mseBF3Profiles = _client.getmseBF3Profile(.clientUser)
@@ -280,6 +281,7 @@ Public Class mse_submain_KeyBinding_BF3
 
             _client.Close()
         Catch ex As Exception
+            If _client IsNot Nothing Then _client.Abort()
 
         End Try
 
@@ -290,11 +292,13 @@ Public Class mse_submain_KeyBinding_BF3
     ''' so a failed fetch leaves the previous instance in place, or Nothing on the first call.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim _client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _client = New MseService.WebServiceSoapClient()
+            _client = New MseService.WebServiceSoapClient()
             _mseBF3KeyBinding = _client.getmseBF3KeyBinding(CType(Me.ParentForm, mse_Main_1024).clientUser)
             _client.Close()
         Catch ex As Exception
+            If _client IsNot Nothing Then _client.Abort()
 
         End Try
     End Sub
@@ -815,11 +819,12 @@ Public Class mse_submain_KeyBinding_BF3
     ''' Copies every key and colour from the three panels into the loaded _mseBF3KeyBinding object,
     ''' then sends that object to the service. Its precondition is that LoadKeybindings has
     ''' succeeded: with Nothing loaded, the first assignment throws, nothing is sent, and the client
-    ''' is never closed. Fields not shown in the panels keep the values last fetched.
+    ''' is aborted. Fields not shown in the panels keep the values last fetched.
     ''' </summary>
     Sub SaveKeyBinding()
+        Dim _client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _client = New MseService.WebServiceSoapClient()
+            _client = New MseService.WebServiceSoapClient()
 
             ' Action-panel controls map to the second grenade and knife fields, Grenade_Key2 and
             ' Knife_Key2, not to the ski ones.
@@ -925,6 +930,7 @@ Public Class mse_submain_KeyBinding_BF3
             _client.Close()
 
         Catch ex As Exception
+            If _client IsNot Nothing Then _client.Abort()
 
         End Try
     End Sub
