@@ -253,8 +253,9 @@ Public Class mse_submain_KeyBinding_BF4
     ''' that later loops over them fails inside its own Try.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim _soap As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _soap As New MseService.WebServiceSoapClient
+            _soap = New MseService.WebServiceSoapClient
             Dim _u = CType(Me.ParentForm, Mse_Main_1024)
 
             _mseBF4Profiles = _soap.getmseBF4Profile(_u.clientUser)
@@ -267,6 +268,7 @@ Public Class mse_submain_KeyBinding_BF4
             _soap.Close()
 
         Catch ex As Exception
+            If _soap IsNot Nothing Then _soap.Abort()
             'ignore
         End Try
     End Sub
@@ -275,13 +277,15 @@ Public Class mse_submain_KeyBinding_BF4
     ''' by SaveKeyBinding rather than the copy from page load.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim _soap As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _soap As New MseService.WebServiceSoapClient
+            _soap = New MseService.WebServiceSoapClient
             Dim _u = CType(Me.ParentForm, Mse_Main_1024)
 
             _mseBF4KeyBinding = _soap.getmseBF4KeyBinding(_u.clientUser)
             _soap.Close()
         Catch ex As Exception
+            If _soap IsNot Nothing Then _soap.Abort()
             'ignore
         End Try
     End Sub
@@ -797,8 +801,9 @@ Public Class mse_submain_KeyBinding_BF4
     ''' not set here, such as Grenade_Key and Primary_Key, go back with whatever was loaded.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim _soap As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _soap As New MseService.WebServiceSoapClient
+            _soap = New MseService.WebServiceSoapClient
             Dim _result As Boolean
             With Mse_control_Keybinding_action1
                 ' The action panel's grenade and knife edit the second slots.
@@ -903,6 +908,7 @@ Public Class mse_submain_KeyBinding_BF4
             _soap.Close()
 
         Catch ex As Exception
+            If _soap IsNot Nothing Then _soap.Abort()
         End Try
     End Sub
 
