@@ -201,8 +201,9 @@ Public Class mse_submain_KeyBinding_CSGO
     End Sub
 
     Private Sub LoadDataBase()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            _proxy = New MseService.WebServiceSoapClient()
             Dim _mainForm = CType(Me.ParentForm, mse_Main_1024)
             Me._mseCSGOProfiles = _proxy.getmseCSGOProfile(_mainForm.clientUser)
             Me._mseCSGOMacros = _proxy.getmseCSGOMacro(_mainForm.clientUser)
@@ -214,17 +215,20 @@ Public Class mse_submain_KeyBinding_CSGO
             _proxy.Close()
 
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
 
     Private Sub LoadKeybindings()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim _proxy As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            _proxy = New MseService.WebServiceSoapClient()
             Dim _mainForm = CType(Me.ParentForm, mse_Main_1024)
             Me._mseCSGOKeyBinding = _proxy.getmseCSGOKeyBinding(_mainForm.clientUser)
             _proxy.Close()
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
@@ -694,9 +698,10 @@ Public Class mse_submain_KeyBinding_CSGO
 
 
     Public Sub SaveKeyBinding()
+        Dim _proxy As MseService.WebServiceSoapClient = Nothing
         Try
 
-            Dim _proxy As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            _proxy = New MseService.WebServiceSoapClient()
 
             With Mse_control_Keybinding_action1
 
@@ -782,6 +787,7 @@ Public Class mse_submain_KeyBinding_CSGO
             _proxy.Close()
 
         Catch ex As Exception
+            If _proxy IsNot Nothing Then _proxy.Abort()
 
         End Try
     End Sub
