@@ -77,9 +77,10 @@ Public Class mse_submain_KeyBinding_PUBG
     ''' sub-macros), from the service; the panels then show the bindings.
     ''' </summary>
     Private Sub LoadHighLightedKeys()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             _loading = True
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             Dim user As MseService.mseUserDto = DirectCast(ParentForm, mse_Main_1024).clientUser
             _msePUBGKeyBinding = ws.getmsePUBGKeyBinding(user)
             _HighLightedKey.Clear()
@@ -93,6 +94,7 @@ Public Class mse_submain_KeyBinding_PUBG
                 _panel.InitClientValues()
             Next
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         Finally
             _loading = False
         End Try
@@ -108,19 +110,21 @@ Public Class mse_submain_KeyBinding_PUBG
     ''' goes on success and reads ERROR on a refusal. True when the service took them.
     ''' </summary>
     Public Function SaveKeyBinding() As Boolean
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             For Each _binding In Bindings
                 CallByName(_msePUBGKeyBinding, _binding.Field & "_Color", CallType.Let, _binding.Color.numericValue)
                 CallByName(_msePUBGKeyBinding, _binding.Field & "_Color_ON", CallType.Let, _binding.Color._stateON)
                 CallByName(_msePUBGKeyBinding, _binding.Field & "_Key", CallType.Let, CInt(_binding.Key.key))
             Next
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             Dim _saved As Boolean = ws.UpdatemsePUBGKeyBinding(DirectCast(ParentForm, mse_Main_1024).clientUser, _msePUBGKeyBinding)
             ws.Close()
             button_save.Visible = Not _saved
             If Not _saved Then button_save.Text = "ERROR"
             Return _saved
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
             Return False
         End Try
     End Function
