@@ -234,14 +234,16 @@ Public Class mse_submain_KeySubMacro_BF1
     ''' first load.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            client = New MseService.WebServiceSoapClient()
             Dim parent As mse_Main_1024 = Me.ParentForm
             _mseBF1Profiles = client.getmseBF1Profile(parent.clientUser)
             _mseBF1Macros = client.getmseBF1Macro(parent.clientUser)
             _mseKeyboardLayouts = client.getMseKeyboardLayout(parent.clientUser)
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
@@ -250,8 +252,9 @@ Public Class mse_submain_KeySubMacro_BF1
     ''' back what the service now stores. A failing call leaves the later fields as they were.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            client = New MseService.WebServiceSoapClient()
             Dim parent As mse_Main_1024 = Me.ParentForm
 
 
@@ -263,6 +266,7 @@ Public Class mse_submain_KeySubMacro_BF1
             client.Close()
 
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
@@ -792,8 +796,9 @@ Public Class mse_submain_KeySubMacro_BF1
     ''' and nothing is sent.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim client As MseService.WebServiceSoapClient = New MseService.WebServiceSoapClient()
+            client = New MseService.WebServiceSoapClient()
 
             With Mse_control_Keybinding_submacros1
                 ' Colours are stored as the picker's numeric value, with its on-state alongside.
@@ -899,6 +904,7 @@ Public Class mse_submain_KeySubMacro_BF1
 
             client.Close()
         Catch ex As Exception
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
