@@ -200,10 +200,11 @@ Public Class mse_submain_KeySubMacro_BF3
     ''' that LoadKeybindings reads again.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim wcfclient As MseService.WebServiceSoapClient = Nothing
         Try
             REM -> Laden Loadouts
 
-            Dim wcfclient As New MseService.WebServiceSoapClient
+            wcfclient = New MseService.WebServiceSoapClient
             Dim OwnerForm As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
 
             ' The calls run one after another on one client. If one throws, the fields after it
@@ -214,6 +215,7 @@ Public Class mse_submain_KeySubMacro_BF3
             wcfclient.Close()
 
         Catch ex As Exception
+            If wcfclient IsNot Nothing Then wcfclient.Abort()
 
         End Try
     End Sub
@@ -224,8 +226,9 @@ Public Class mse_submain_KeySubMacro_BF3
     ''' panel values.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim wcfclient As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim wcfclient As New MseService.WebServiceSoapClient
+            wcfclient = New MseService.WebServiceSoapClient
             Dim OwnerForm As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
 
             _mseBF3UserOptions = wcfclient.getmseBF3UserOption(OwnerForm.clientUser)
@@ -237,6 +240,7 @@ Public Class mse_submain_KeySubMacro_BF3
 
 
         Catch ex As Exception
+            If wcfclient IsNot Nothing Then wcfclient.Abort()
 
         End Try
     End Sub
@@ -786,8 +790,9 @@ Public Class mse_submain_KeySubMacro_BF3
     ''' nothing is sent.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim wcfclient As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim wcfclient As New MseService.WebServiceSoapClient
+            wcfclient = New MseService.WebServiceSoapClient
             Dim OwnerForm As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
 
             ' Colour pickers supply numericValue and _stateON, key pickers supply key. The
@@ -901,6 +906,7 @@ Public Class mse_submain_KeySubMacro_BF3
             wcfclient.Close()
 
         Catch ex As Exception
+            If wcfclient IsNot Nothing Then wcfclient.Abort()
 
         End Try
     End Sub
