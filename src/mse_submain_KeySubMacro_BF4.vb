@@ -198,9 +198,10 @@ Public Class mse_submain_KeySubMacro_BF4
     ''' they held before.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim ws As WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New WebServiceSoapClient
+            ws = New WebServiceSoapClient
             Dim mform As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
 
             Me._mseBF4Profiles = ws.getmseBF4Profile(mform.clientUser)
@@ -209,6 +210,7 @@ Public Class mse_submain_KeySubMacro_BF4
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -219,9 +221,10 @@ Public Class mse_submain_KeySubMacro_BF4
     ''' values.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim ws As WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New WebServiceSoapClient
+            ws = New WebServiceSoapClient
             Dim mform As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
             Me._mseBF4UserOptions = ws.getmseBF4UserOption(mform.clientUser)
             Me._mseBF4KeyBinding = ws.getmseBF4KeyBinding(mform.clientUser)
@@ -231,6 +234,7 @@ Public Class mse_submain_KeySubMacro_BF4
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
@@ -701,9 +705,10 @@ Public Class mse_submain_KeySubMacro_BF4
     ''' callers read that visibility as the result.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim ws As WebServiceSoapClient = Nothing
         Try
 
-            Dim ws As New WebServiceSoapClient
+            ws = New WebServiceSoapClient
 
 
             ' The sub-macro panel feeds six user-option macros. numericValue holds the colour
@@ -807,6 +812,7 @@ Public Class mse_submain_KeySubMacro_BF4
             ws.Close()
 
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
