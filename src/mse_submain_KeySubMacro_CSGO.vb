@@ -66,10 +66,11 @@ Public Class mse_submain_KeySubMacro_CSGO
     ''' The user's CSGO data from the service, the bound keys for the key labels, then the panels.
     ''' </summary>
     Private Sub LoadKeyBindings()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             _loading = True
             Dim clientUser As MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             _mseCSGOProfiles = ws.getmseCSGOProfile(clientUser)
             _mseCSGOMacros = ws.getmseCSGOMacro(clientUser)
             _mseCSGOKeyBinding = ws.getmseCSGOKeyBinding(clientUser)
@@ -89,6 +90,7 @@ Public Class mse_submain_KeySubMacro_CSGO
             Next
             button_save.Visible = False
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         Finally
             _loading = False
@@ -136,6 +138,7 @@ Public Class mse_submain_KeySubMacro_CSGO
     ''' were taken, otherwise it reads ERROR.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
             For Each _binding In Bindings()
                 CallByName(_binding(0), _binding(1) & "_Color", CallType.Let, _binding(2).numericValue)
@@ -146,7 +149,7 @@ Public Class mse_submain_KeySubMacro_CSGO
             _mseCSGOUserOptions.Keyboard_FireButton_Enabled = Mse_control_Keybinding_extra21.keyboardfire_color._stateON
 
             Dim clientUser As MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             If ws.UpdatemseCSGOUserOption(clientUser, _mseCSGOUserOptions) AndAlso ws.UpdatemseCSGOBunnyHop(clientUser, _mseCSGOBunnyHopMacro) AndAlso
                ws.UpdatemseCSGOTurnMacro(clientUser, _mseCSGOTurnMacro) AndAlso ws.UpdatemseCSGOKeyBinding(clientUser, _mseCSGOKeyBinding) Then
                 button_save.Visible = False
@@ -156,6 +159,7 @@ Public Class mse_submain_KeySubMacro_CSGO
             End If
             ws.Close()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
 
         End Try
     End Sub
