@@ -210,8 +210,9 @@ Public Class mse_submain_KeySubMacro_PUBG
     ''' call is swallowed and leaves the earlier values, or Nothing on the first call.
     ''' </summary>
     Private Sub LoadDataBase()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             Dim mainForm As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
             ' clientUser on the main form identifies the account in every service call made by
             ' this control.
@@ -220,6 +221,7 @@ Public Class mse_submain_KeySubMacro_PUBG
             _mseKeyboardLayouts = ws.getMseKeyboardLayout(mainForm.clientUser)
             ws.Close()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         End Try
     End Sub
 
@@ -229,8 +231,9 @@ Public Class mse_submain_KeySubMacro_PUBG
     ''' then.
     ''' </summary>
     Private Sub LoadKeybindings()
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim ws As New MseService.WebServiceSoapClient
+            ws = New MseService.WebServiceSoapClient
             Dim mainForm As mse_Main_1024 = CType(Me.ParentForm, mse_Main_1024)
             _msePUBGUserOptions = ws.getmsePUBGUserOption(mainForm.clientUser)
             _msePUBGKeyBinding = ws.getmsePUBGKeyBinding(mainForm.clientUser)
@@ -238,6 +241,7 @@ Public Class mse_submain_KeySubMacro_PUBG
             _msePUBGTurnMacro = ws.getmsePUBGTurnMacro(mainForm.clientUser)
             ws.Close()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         End Try
     End Sub
 
@@ -753,8 +757,9 @@ Public Class mse_submain_KeySubMacro_PUBG
     ''' otherwise it keeps whatever visibility it had.
     ''' </summary>
     Public Sub SaveKeyBinding()
+        Dim mseWS As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim mseWS As New MseService.WebServiceSoapClient
+            mseWS = New MseService.WebServiceSoapClient
 
             ' If any cached DTO is Nothing, the first assignment into it throws before any update
             ' is sent, and the catch ends the save silently.
@@ -847,6 +852,7 @@ Public Class mse_submain_KeySubMacro_PUBG
             mseWS.Close()
 
         Catch ex As Exception
+            If mseWS IsNot Nothing Then mseWS.Abort()
 
 
         End Try
