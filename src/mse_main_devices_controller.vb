@@ -174,7 +174,7 @@ Public Class mse_main_devices_controller
             ' list. The first controller also hides the enable/integration controls.
             If _selectedIndex = 0 Then
                 LeftArrow.Visible = False
-                RightArrow.Visible = True
+                RightArrow.Visible = _mseControllers.Count > 1
 
                 lblMseIntegration.Visible = False
                 iscontrollerEnabled_value.Visible = False
@@ -396,19 +396,20 @@ Public Class mse_main_devices_controller
     End Sub
 
     ''' <summary>
-    ''' Saves the browsed controller's Id (_selectedIndex) and the enabled text into the user's
-    ''' first device. It then replaces clientUser with the server's returned user. CBool accepts the
-    ''' "True"/"False"/"true" texts the labels hold. On any failure the Catch skips hiding save, so
-    ''' it stays visible.
+    ''' Saves the enabled text, and the browsed controller's Id (_selectedIndex) when it is marked
+    ''' selected, into a copy of the user. It then replaces clientUser with the server's returned
+    ''' user. CBool accepts the "True"/"False"/"true" texts the labels hold. On any failure the
+    ''' Catch skips hiding save, so it stays visible.
     ''' </summary>
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
+        Dim proxy As MseService.WebServiceSoapClient = Nothing
         Try
-            Dim proxy As New MseService.WebServiceSoapClient
+            proxy = New MseService.WebServiceSoapClient
 
             'post
-            Dim User As MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser
+            Dim User As MseService.mseUserDto = CType(ParentForm, mse_Main_1024).clientUser.Copy()
             With User
-                .mseUserDevices(0).IdSupportedController = _mseControllers(_selectedIndex).Id
+                If CBool(isSelected_value.Text) Then .mseUserDevices(0).IdSupportedController = _mseControllers(_selectedIndex).Id
                 .mseUserDevices(0).Controller_isEnabled = CBool(iscontrollerEnabled_value.Text)
             End With
 
@@ -421,7 +422,7 @@ Public Class mse_main_devices_controller
             button_save.Visible = False
 
         Catch ex As Exception
-
+            If proxy IsNot Nothing Then proxy.Abort()
         End Try
     End Sub
 End Class
