@@ -6,7 +6,7 @@ Imports Mse_LocalDB
 ''' InitClientValues opens the model stored in the user's first device entry. DisplayDevice fills
 ''' the labels and queues a new picture control, and a single timer drives the slide. The arrows
 ''' step _selectedIndex by one, the value labels toggle between true and false, and button_save
-''' writes the labels back into the user object held by the parent mse_Main_1024 form.
+''' writes the labels into a copy of the user object held by the parent mse_Main_1024 form.
 ''' </summary>
 Public Class mse_main_devices_mouse
 
@@ -191,7 +191,7 @@ Public Class mse_main_devices_mouse
             ' last position only the right arrow is hidden.
             If _selectedIndex = 0 Then
                 LeftArrow.Visible = False
-                RightArrow.Visible = True
+                RightArrow.Visible = _mseMice.Count > 1
 
                 lblLightSettings.Visible = False
                 isLightEnabled_value.Visible = False
@@ -488,17 +488,18 @@ Public Class mse_main_devices_mouse
 #Region " Save User Values "
     Private Sub button_save_Click(sender As Object, e As EventArgs) Handles button_save.Click
 
+        Dim ws As MseService.WebServiceSoapClient = Nothing
         Try
 
             ' A new SOAP client is made for each save and closed after the call.
-            Dim ws As New MseService.WebServiceSoapClient
-            Dim objUser As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser
+            ws = New MseService.WebServiceSoapClient
+            Dim objUser As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser.Copy()
 
             With objUser
 
-                ' The saved model is always the one currently shown, whatever isSelected_value
-                ' displays.
-                .mseUserDevices(0).IdSupportedMouse = _mseMice(_selectedIndex).Id
+                ' The saved model becomes the one currently shown only when isSelected_value
+                ' displays true.
+                If CBool(isSelected_value.Text) Then .mseUserDevices(0).IdSupportedMouse = _mseMice(_selectedIndex).Id
                 ' CBool accepts both the "True" written by the toggle and the lowercase "true"
                 ' written by isSelected_value_Click.
                 .mseUserDevices(0).Mouse_isLeftHandled = CBool(isLeftHandled_value.Text)
@@ -514,6 +515,7 @@ Public Class mse_main_devices_mouse
 
             button_save.Visible = False
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
         End Try
     End Sub
 #End Region

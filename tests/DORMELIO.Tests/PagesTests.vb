@@ -64,6 +64,27 @@ Public Class PagesTests
         End With
     End Sub
 
+    ''' <summary>A mouse browsed to but not marked selected stays unsaved; the setting changed beside it is saved.</summary>
+    <Fact>
+    Public Sub ASettingSavedBesideAnotherMouseKeepsTheUsersMouse()
+        Dim mouse As Integer = _main.clientUser.mseUserDevices(0).IdSupportedMouse
+        Dim client As New MseService.WebServiceSoapClient()
+        Dim mice = Open(New mse_main_devices_mouse With {.mseMice = client.getMseSupportedMice(_main.clientUser)})
+        client.Close()
+        Dim shown As Control = mice.Controls.Find("Name_value", True).Single()
+        Dim timeout = Date.Now.AddSeconds(20)
+        Do While shown.Text = "Standard mouse" AndAlso Date.Now < timeout
+            Application.DoEvents()
+            Click(mice, "RightArrow")
+        Loop
+        Click(mice, "isLightEnabled_value", "button_save")
+
+        With LogIn().mseUserDevices(0)
+            Assert.Equal(mouse, .IdSupportedMouse)
+            Assert.True(.Mouse_LightEnabled)
+        End With
+    End Sub
+
     <Fact>
     Public Sub GeneralOptionsChangedComeBack()
         Dim page = Open(New mse_main_options)
