@@ -31,6 +31,7 @@ Public Class mse_small_numeric_Horizontal
     Private Sub InitClientValues()
         Try
             Me.BackColor = Color.Transparent
+            Me.numeric_value.Text = _numericValue.ToString
 
             With LeftArrow
                 .Orientation = mse_Orientation.Left
