@@ -248,15 +248,7 @@ Partial Public Class mse_Main_1024
     ''' program.
     ''' </summary>
     Private Sub Mse_control_CloseButton1_ImageButton_Click(sender As Object, e As EventArgs) Handles Mse_control_CloseButton1.ImageButton_Click
-        Dim client As MseService.WebServiceSoapClient = Nothing
-        Try
-            client = New MseService.WebServiceSoapClient
-            client.Logout(clientUser)
-            client.Close()
-        Catch ex As Exception
-            If client IsNot Nothing Then client.Abort()
-        End Try
-        Me.Close()
+        mse_core_LiveWindow.Logout(Me, clientUser)
     End Sub
 #End Region
 
