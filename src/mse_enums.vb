@@ -3,7 +3,7 @@
 ' spell them. Where a stored Integer is cast to an enum, the values follow the codes the callers
 ' write (mse_Submain_Options_BF4.vb: light effects, turn modes, aim mode).
 
-' Main menu and sub-menus (mse_main_menu*.vb, mse_Main_1024.4.vb).
+' Main menu and sub-menus (mse_main_menu*.vb, mse_Main_1024.SubMenus.vb).
 Public Enum mnuClick
     mnuDatabase_click
     mnuDevices_click
