@@ -58,13 +58,13 @@ Public Class mse_submain_Configure_BF3
     ''' controls for the primary weapon.
     ''' </summary>
     Public Sub EndMainAnimation()
-        Dim SQL As MseService.WebServiceSoapClient = Nothing
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             Dim _mainform As mse_Main_1024 = DirectCast(Me.ParentForm, mse_Main_1024)
-            SQL = New MseService.WebServiceSoapClient
-            _mseBF3Weapons = SQL.getmseBF3Weapon(_mainform.clientUser)
-            _selectedLoadout = SQL.getmseBF3Macro(_mainform.clientUser).First(Function(m) m.Id = _selectedLoadout.Id)
-            SQL.Close()
+            client = New MseService.WebServiceSoapClient
+            _mseBF3Weapons = client.getmseBF3Weapon(_mainform.clientUser)
+            _selectedLoadout = client.getmseBF3Macro(_mainform.clientUser).First(Function(m) m.Id = _selectedLoadout.Id)
+            client.Close()
 
             For Each C As Control In Me.Controls
                 C.Visible = C IsNot button_save
@@ -79,7 +79,7 @@ Public Class mse_submain_Configure_BF3
             Mse_control_GraphRecoil_BF31.InitClientValues()
             LoadMacroControls()
         Catch ex As Exception
-            If SQL IsNot Nothing Then SQL.Abort()
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
@@ -138,21 +138,21 @@ Public Class mse_submain_Configure_BF3
     ''' loadout as saved. A refused save shows ERROR until the pointer leaves the button.
     ''' </summary>
     Public Sub SaveMacro()
-        Dim SQL As MseService.WebServiceSoapClient = Nothing
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             For Each _control In _changed
                 SaveMacroControl(_control, _selectedLoadout, _isPrimary)
             Next
-            SQL = New MseService.WebServiceSoapClient
-            Dim _saved As Boolean = SQL.UpdatemseBF3Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _selectedLoadout)
-            SQL.Close()
+            client = New MseService.WebServiceSoapClient
+            Dim _saved As Boolean = client.UpdatemseBF3Macro(DirectCast(Me.ParentForm, mse_Main_1024).clientUser, _selectedLoadout)
+            client.Close()
             If _saved Then
                 LoadMacroControls()
             Else
                 button_save.Text = "ERROR"
             End If
         Catch ex As Exception
-            If SQL IsNot Nothing Then SQL.Abort()
+            If client IsNot Nothing Then client.Abort()
 
         End Try
     End Sub
