@@ -231,19 +231,19 @@ Public Class mse_submain_Options_BF3
     ''' </summary>
     Private Sub LoadDataBase()
 
-        Dim SQL As WebServiceSoapClient = Nothing
+        Dim client As WebServiceSoapClient = Nothing
         Try
-            SQL = New WebServiceSoapClient
+            client = New WebServiceSoapClient
             Dim _mainform = DirectCast(Me.ParentForm, mse_Main_1024)
             ' Every call is keyed by the client user held on the main form.
-            _mseBF3UserOptions = SQL.getmseBF3UserOption(_mainform.clientUser)
-            _mseBF3AutoSpotMacro = SQL.getmseBF3AutoSpotMacro(_mainform.clientUser)
-            _mseBF3ReviveMacro = SQL.getmseBF3ReviveMacro(_mainform.clientUser)
-            _mseBF3TurnMacro = SQL.getmseBF3TurnMacro(_mainform.clientUser)
-            SQL.Close()
+            _mseBF3UserOptions = client.getmseBF3UserOption(_mainform.clientUser)
+            _mseBF3AutoSpotMacro = client.getmseBF3AutoSpotMacro(_mainform.clientUser)
+            _mseBF3ReviveMacro = client.getmseBF3ReviveMacro(_mainform.clientUser)
+            _mseBF3TurnMacro = client.getmseBF3TurnMacro(_mainform.clientUser)
+            client.Close()
 
         Catch ex As Exception
-            If SQL IsNot Nothing Then SQL.Abort()
+            If client IsNot Nothing Then client.Abort()
 
         End Try
 
@@ -300,12 +300,12 @@ Public Class mse_submain_Options_BF3
     ''' </summary>
     Public Sub SaveUserOptions()
 
-        Dim SQL As WebServiceSoapClient = Nothing
+        Dim client As WebServiceSoapClient = Nothing
         Try
 
             'Save user options BF3 to database
 
-            SQL = New WebServiceSoapClient
+            client = New WebServiceSoapClient
 
 
             With Mse_control_UserOptions_BF31
@@ -468,13 +468,13 @@ Public Class mse_submain_Options_BF3
 
 
             'Save on wcf
-            If SQL.UpdatemseBF3UserOption(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3UserOptions) Then
+            If client.UpdatemseBF3UserOption(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3UserOptions) Then
                 ' The updates are nested, so each runs only if the previous one returned True. The
                 ' button is hidden only when all four succeed; a False result stops the chain and
                 ' leaves the later DTOs unsent.
-                If SQL.UpdatemseBF3AutoSpotMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3AutoSpotMacro) Then
-                    If SQL.UpdatemseBF3ReviveMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3ReviveMacro) Then
-                        If SQL.UpdatemseBF3TurnMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3TurnMacro) Then
+                If client.UpdatemseBF3AutoSpotMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3AutoSpotMacro) Then
+                    If client.UpdatemseBF3ReviveMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3ReviveMacro) Then
+                        If client.UpdatemseBF3TurnMacro(DirectCast(ParentForm, mse_Main_1024).clientUser, _mseBF3TurnMacro) Then
 
                             button_save.Visible = False
 
@@ -494,10 +494,10 @@ Public Class mse_submain_Options_BF3
 
 
             ' Only reached when nothing above threw; on an exception the Catch aborts the client.
-            SQL.Close()
+            client.Close()
 
         Catch ex As Exception
-            If SQL IsNot Nothing Then SQL.Abort()
+            If client IsNot Nothing Then client.Abort()
 
         End Try
 
