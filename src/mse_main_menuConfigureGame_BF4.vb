@@ -164,8 +164,8 @@ Public Class mse_main_menuConfigureGame_BF4
             TimerAnimationLight.Start()
 
             If Not target Is SelectedMenu Then
-                Dim m_serverCore = CType(Me.ParentForm, mse_Main_1024)
-                If m_serverCore.clientUser.mseUserSettings(0).Sound_Interface = True Then
+                Dim mParent = CType(Me.ParentForm, mse_Main_1024)
+                If mParent.clientUser.mseUserSettings(0).Sound_Interface = True Then
                     Mse_LocalDB.AudioProvider.Sound.PlayResource("MenuHighlightFXLOW", False)
                 End If
                 speedMenuLight = speedMenuLightInitial
@@ -275,8 +275,8 @@ Public Class mse_main_menuConfigureGame_BF4
                 currentdirection = MoveDirection.rightToleft
             End If
             If Not target Is SelectedMenu Then
-                Dim m_serverCore = CType(Me.ParentForm, mse_Main_1024)
-                If m_serverCore.clientUser.mseUserSettings(0).Sound_Interface = True Then
+                Dim mParent = CType(Me.ParentForm, mse_Main_1024)
+                If mParent.clientUser.mseUserSettings(0).Sound_Interface = True Then
                     Mse_LocalDB.AudioProvider.Sound.PlayResource("MenuHighlightFXLOW", False)
                 End If
                 speedMenuLight = speedMenuLightInitial
@@ -314,8 +314,8 @@ Public Class mse_main_menuConfigureGame_BF4
         Try
             If Not sender Is target Then
                 CType(sender, mseLabel).Glow = 12
-                Dim m_serverCore = CType(Me.ParentForm, mse_Main_1024)
-                If m_serverCore.clientUser.mseUserSettings(0).Sound_Interface = True Then
+                Dim mParent = CType(Me.ParentForm, mse_Main_1024)
+                If mParent.clientUser.mseUserSettings(0).Sound_Interface = True Then
                     Mse_LocalDB.AudioProvider.Sound.PlayResource("hover", False)
                 End If
             End If
