@@ -75,22 +75,22 @@ Public Class mse_main_menuConfigureGame_BF4
     Private EndAnimationLight As Boolean = True
     Private Sub SetSkinImages()
         Try
-            Dim objDealer = New Mse_LocalDB.mse_SkinProvider()
-            _mse_game_cover = objDealer.GetGameCover(_msegame.Skin_Cover, True)
-            _mse_shadowcolor = objDealer.GetGameCoverShadow(_mse_light_color)
-            Dim objtrans As New Mse_LocalDB.ResizeFilter()
-            objtrans.Width = _sizeCover.Width
-            objtrans.Height = _sizeCover.Height
-            _mse_game_cover = objtrans.ExecuteFilter(_mse_game_cover)
-            objtrans.Width = _sizeShadow.Width
-            objtrans.Height = _sizeShadow.Height
-            _mse_shadowcolor = objtrans.ExecuteFilter(_mse_shadowcolor)
-            objtrans.Dispose()
-            objtrans = Nothing
-            _mse_control_highlight = objDealer.GetHighLightmenu(Mse_LocalDB.mse_Orientation.horizontal, _mse_light_color, picHighLightMenu.Size)
+            Dim skinProvider = New Mse_LocalDB.mse_SkinProvider()
+            _mse_game_cover = skinProvider.GetGameCover(_msegame.Skin_Cover, True)
+            _mse_shadowcolor = skinProvider.GetGameCoverShadow(_mse_light_color)
+            Dim resizeFilter As New Mse_LocalDB.ResizeFilter()
+            resizeFilter.Width = _sizeCover.Width
+            resizeFilter.Height = _sizeCover.Height
+            _mse_game_cover = resizeFilter.ExecuteFilter(_mse_game_cover)
+            resizeFilter.Width = _sizeShadow.Width
+            resizeFilter.Height = _sizeShadow.Height
+            _mse_shadowcolor = resizeFilter.ExecuteFilter(_mse_shadowcolor)
+            resizeFilter.Dispose()
+            resizeFilter = Nothing
+            _mse_control_highlight = skinProvider.GetHighLightmenu(Mse_LocalDB.mse_Orientation.horizontal, _mse_light_color, picHighLightMenu.Size)
             picHighLightMenu.Image = _mse_control_highlight
-            objDealer.Dispose()
-            objDealer = Nothing
+            skinProvider.Dispose()
+            skinProvider = Nothing
         Catch ex As Exception
 
         End Try
