@@ -542,11 +542,11 @@ Public Class mse_main_Configure_BF1
 					.AddHighLightedKey(_key)
 				Next
 
-				For Each iteramacro In _loadoutmacros
+				For Each _macro In _loadoutmacros
 					Dim _key As New mseKeyboard_Key
-					_key.msekeyCode = iteramacro.Loadout_Key
-					_key.keycolor = iteramacro.Loadout_Primary_Color
-					_key._stateON = iteramacro.Loadout_Primary_Color_ON
+					_key.msekeyCode = _macro.Loadout_Key
+					_key.keycolor = _macro.Loadout_Primary_Color
+					_key._stateON = _macro.Loadout_Primary_Color_ON
 					_key.keyType = enumTypeKey.macro
 					.AddHighLightedKey(_key)
 				Next
@@ -925,12 +925,12 @@ Public Class mse_main_Configure_BF1
 		Try
 
 			'release all the other selection already
-			For Each iteruct In Me.Mse_container_loadouts1.Controls
+			For Each _loadout In Me.Mse_container_loadouts1.Controls
 				' Every child's selection is recomputed by Id, so only loadouts whose macro Id
 				' matches value end up selected. Any previously selected one is cleared in the
 				' same pass.
-				DirectCast(iteruct, mse_control_loadout_BF1).isSelected = (DirectCast(iteruct, mse_control_loadout_BF1)._loadoutmacro.Id = value.Id)
-				DirectCast(iteruct, mse_control_loadout_BF1).Invalidate()
+				DirectCast(_loadout, mse_control_loadout_BF1).isSelected = (DirectCast(_loadout, mse_control_loadout_BF1)._loadoutmacro.Id = value.Id)
+				DirectCast(_loadout, mse_control_loadout_BF1).Invalidate()
 			Next
 
 			'load the selected macro
