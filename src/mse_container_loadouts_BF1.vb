@@ -138,10 +138,10 @@ Public Class mse_container_loadouts_BF1
                     ' PlayAnimationLoadouts then finds no controls and takes the show branch.
                     Dim cards(Controls.Count - 1) As Control
                     Controls.CopyTo(cards, 0)
-                    For Each sw In cards
-                        RemoveHandler DirectCast(sw, mse_control_loadout_BF1).Select_Loadout, AddressOf control_Select_Loadout
-                        Controls.Remove(sw)
-                        DirectCast(sw, Control).Dispose()
+                    For Each card In cards
+                        RemoveHandler DirectCast(card, mse_control_loadout_BF1).Select_Loadout, AddressOf control_Select_Loadout
+                        Controls.Remove(card)
+                        DirectCast(card, Control).Dispose()
                     Next
                     Controls.Clear()
                     PlayAnimationLoadouts()
@@ -167,18 +167,18 @@ Public Class mse_container_loadouts_BF1
                 _speed = 40
                 endAnimationShow = False
                 Dim i As Integer = 0
-                For Each ctrl In _loadoutmacros
-                    Dim ctrlb As New mse_control_loadout_BF1
+                For Each macro In _loadoutmacros
+                    Dim card As New mse_control_loadout_BF1
                     If i < 4 Then
                         ' Cards start 39 pixels beyond a card height outside their row. A top card
                         ' of height 100 starts at 0 - 100 - 39 = -139.
-                        ctrlb.Location = New Point(xfPosition(i), yfPosition(i \ 4) - ctrlb.Height - 39)
-                        Me.Controls.Add(ctrlb)
+                        card.Location = New Point(xfPosition(i), yfPosition(i \ 4) - card.Height - 39)
+                        Me.Controls.Add(card)
                     Else
-                        ctrlb.Location = New Point(xfPosition(i - 4), yfPosition(i \ 4) + ctrlb.Height + 39)
-                        Me.Controls.Add(ctrlb)
+                        card.Location = New Point(xfPosition(i - 4), yfPosition(i \ 4) + card.Height + 39)
+                        Me.Controls.Add(card)
                     End If
-                    With ctrlb
+                    With card
                         ' Each card copies the parent form's colour and corner settings and
                         ' receives the shared weapon list and its own macro before
                         ' InitClientValues.
@@ -188,11 +188,11 @@ Public Class mse_container_loadouts_BF1
                         ._mse_TopLeft_Corner = DirectCast(ParentForm, mse_Main_1024)._mse_TopLeft_Corner
                         ._mse_TopRight_Corner = DirectCast(ParentForm, mse_Main_1024)._mse_TopRight_Corner
                         ._weapons = _weapons
-                        ._loadoutmacro = ctrl
+                        ._loadoutmacro = macro
                         .InitClientValues()
                     End With
-                    AddHandler ctrlb.Select_Loadout, AddressOf control_Select_Loadout
-                    Me.Controls.Add(ctrlb)
+                    AddHandler card.Select_Loadout, AddressOf control_Select_Loadout
+                    Me.Controls.Add(card)
                     i += 1
                 Next
 
