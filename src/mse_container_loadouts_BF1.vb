@@ -141,7 +141,7 @@ Public Class mse_container_loadouts_BF1
                     For Each card In cards
                         RemoveHandler DirectCast(card, mse_control_loadout_BF1).Select_Loadout, AddressOf control_Select_Loadout
                         Controls.Remove(card)
-                        DirectCast(card, Control).Dispose()
+                        card.Dispose()
                     Next
                     Controls.Clear()
                     PlayAnimationLoadouts()
