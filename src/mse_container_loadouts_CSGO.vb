@@ -283,11 +283,11 @@ Public Class mse_container_loadouts_CSGO
                 _animationmode = AnimationMode.show
                 ' Reflection reaches Control's non-public DoubleBuffered property so it can be
                 ' switched on for each child tile.
-                Dim setAutoScrollMargin As System.Reflection.PropertyInfo = GetType(System.Windows.Forms.Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+                Dim prop As System.Reflection.PropertyInfo = GetType(System.Windows.Forms.Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
 
                 For Each widget As Control In Me.Controls
                     Try
-                        setAutoScrollMargin.SetValue(widget, True, Nothing)
+                        prop.SetValue(widget, True, Nothing)
                     Catch ex As Exception
 
                     End Try
@@ -326,11 +326,11 @@ Public Class mse_container_loadouts_CSGO
         Try
             ' Same reflection step as in PlayAnimationLoadouts, applied to whatever children exist
             ' when the control first loads.
-            Dim setAutoScrollMargin As System.Reflection.PropertyInfo = GetType(System.Windows.Forms.Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+            Dim prop As System.Reflection.PropertyInfo = GetType(System.Windows.Forms.Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
 
             For Each widget As Control In Me.Controls
                 Try
-                    setAutoScrollMargin.SetValue(widget, True, Nothing)
+                    prop.SetValue(widget, True, Nothing)
                 Catch ex As Exception
 
                 End Try
