@@ -88,7 +88,7 @@ Public Class mse_container_loadouts_PUBG
             TimerAnimationLoadouts.Stop()
             'Boardwindow Enter
             If _animationmode = AnimationMode.show Then
-                Dim intercontrol As Integer = 0
+                Dim i As Integer = 0
                 For Each ctl As Object In Me.Controls
 
                     ' Top-row cards start above row 0 and move down. The shared speed is halved
@@ -96,35 +96,35 @@ Public Class mse_container_loadouts_PUBG
                     ' card at -59 gives -59 + 40 > 0 - 40, so the speed drops to 20 and the card
                     ' moves to -39. At -39 it drops to 10, and so on, until steps of 1 land
                     ' exactly on 0.
-                    If intercontrol < 4 Then
+                    If i < 4 Then
                         'Shiftspeed to fit
-                        Do While ctl.Location.Y + _speed > (yfPosition(intercontrol \ 4) - _speed) And _speed <> 1
+                        Do While ctl.Location.Y + _speed > (yfPosition(i \ 4) - _speed) And _speed <> 1
                             _speed \= 2
                         Loop
-                        If ctl.Location.Y < yfPosition(intercontrol \ 4) Then
-                            ctl.Location = New System.Drawing.Point(xfPosition(intercontrol), ctl.Location.Y + _speed)
+                        If ctl.Location.Y < yfPosition(i \ 4) Then
+                            ctl.Location = New System.Drawing.Point(xfPosition(i), ctl.Location.Y + _speed)
                         End If
                     Else
                         'Shiftspeed to fit
-                        Do While ctl.Location.Y - _speed < (yfPosition(intercontrol \ 4) + _speed) And _speed <> 1
+                        Do While ctl.Location.Y - _speed < (yfPosition(i \ 4) + _speed) And _speed <> 1
                             _speed \= 2
                         Loop
                         ' Bottom-row cards mirror the top row: they start below row 1 and move up
                         ' until their Y reaches 120.
-                        If ctl.Location.Y > yfPosition(intercontrol \ 4) Then
-                            ctl.Location = New System.Drawing.Point(xfPosition(intercontrol - 4), ctl.Location.Y - _speed)
+                        If ctl.Location.Y > yfPosition(i \ 4) Then
+                            ctl.Location = New System.Drawing.Point(xfPosition(i - 4), ctl.Location.Y - _speed)
                         End If
 
                     End If
                     'check if last connector reached start position
 
-                    If intercontrol = Me.Controls.Count - 1 And ctl.Location.Y = yfPosition(intercontrol \ 4) Then
+                    If i = Me.Controls.Count - 1 And ctl.Location.Y = yfPosition(i \ 4) Then
                         ' Only the last card is checked. Every card starts the same distance from
                         ' its row and all share one speed, so they arrive on the same tick.
                         endAnimationShow = True
                     End If
 
-                    intercontrol += 1
+                    i += 1
                 Next
                 If Me.Controls.Count = 0 Then endAnimationShow = True
                 If endAnimationShow = False Then
@@ -138,37 +138,37 @@ Public Class mse_container_loadouts_PUBG
             'Boardwindow exit
             If _animationmode = AnimationMode.hide Then
 
-                Dim intercontrol As Integer = 0
+                Dim i As Integer = 0
                 For Each ctl As Object In Me.Controls
 
                     ' Hide mode moves top-row cards up and bottom-row cards down until each is a
                     ' card height plus 20 pixels past its row, halving the shared speed on its own
                     ' test.
-                    If intercontrol < 4 Then
+                    If i < 4 Then
                         'Shiftspeed to fit
-                        Do While ctl.Location.Y - _speed < (yfPosition(intercontrol \ 4) - ctl.Height - _speed) And _speed <> 1
+                        Do While ctl.Location.Y - _speed < (yfPosition(i \ 4) - ctl.Height - _speed) And _speed <> 1
                             _speed \= 2
                         Loop
-                        If ctl.Location.Y > (yfPosition(intercontrol \ 4) - ctl.Height - 20) Then
-                            ctl.Location = New System.Drawing.Point(xfPosition(intercontrol), ctl.Location.Y - _speed)
+                        If ctl.Location.Y > (yfPosition(i \ 4) - ctl.Height - 20) Then
+                            ctl.Location = New System.Drawing.Point(xfPosition(i), ctl.Location.Y - _speed)
                         End If
                     Else
                         'Shiftspeed to fit
-                        Do While ctl.Location.Y + _speed > ((yfPosition(intercontrol \ 4) + ctl.Height + _speed)) And _speed <> 1
+                        Do While ctl.Location.Y + _speed > ((yfPosition(i \ 4) + ctl.Height + _speed)) And _speed <> 1
                             _speed \= 2
                         Loop
-                        If ctl.Location.Y < (yfPosition(intercontrol \ 4) + ctl.Height + 20) Then
-                            ctl.Location = New System.Drawing.Point(xfPosition(intercontrol - 4), ctl.Location.Y + _speed)
+                        If ctl.Location.Y < (yfPosition(i \ 4) + ctl.Height + 20) Then
+                            ctl.Location = New System.Drawing.Point(xfPosition(i - 4), ctl.Location.Y + _speed)
                         End If
                     End If
 
                     'check if last connector reached end position
-                    If intercontrol = Me.Controls.Count - 1 Then
-                        If If(intercontrol < 4, ctl.Location.Y <= yfPosition(intercontrol \ 4) - ctl.Height - 20, ctl.Location.Y >= yfPosition(intercontrol \ 4) + ctl.Height + 20) Then
+                    If i = Me.Controls.Count - 1 Then
+                        If If(i < 4, ctl.Location.Y <= yfPosition(i \ 4) - ctl.Height - 20, ctl.Location.Y >= yfPosition(i \ 4) + ctl.Height + 20) Then
                             endAnimationHide = True
                         End If
                     End If
-                    intercontrol += 1
+                    i += 1
                 Next
                 If endAnimationHide = False Then
                     TimerAnimationLoadouts.Start()
@@ -212,17 +212,17 @@ Public Class mse_container_loadouts_PUBG
                 End If
                 _speed = 40
                 endAnimationShow = False
-                Dim intercontrol As Integer = 0
+                Dim i As Integer = 0
                 For Each macro In _loadoutmacros
                     Dim newloadout As New mse_control_loadout_PUBG
-                    If intercontrol < 4 Then
+                    If i < 4 Then
                         ' Each card starts its own height plus 39 pixels outside its row, above
                         ' row 0 or below row 1, so it begins out of place and travels that
                         ' distance.
-                        newloadout.Location = New System.Drawing.Point(xfPosition(intercontrol), yfPosition(intercontrol \ 4) - newloadout.Height - 39)
+                        newloadout.Location = New System.Drawing.Point(xfPosition(i), yfPosition(i \ 4) - newloadout.Height - 39)
                         Me.Controls.Add(newloadout)
                     Else
-                        newloadout.Location = New System.Drawing.Point(xfPosition(intercontrol - 4), yfPosition(intercontrol \ 4) + newloadout.Height + 39)
+                        newloadout.Location = New System.Drawing.Point(xfPosition(i - 4), yfPosition(i \ 4) + newloadout.Height + 39)
                         Me.Controls.Add(newloadout)
                     End If
                     With newloadout
@@ -239,7 +239,7 @@ Public Class mse_container_loadouts_PUBG
                     ' Detached in the tick handler when the cards are hidden.
                     AddHandler newloadout.Select_Loadout, AddressOf control_Select_Loadout
                     Me.Controls.Add(newloadout)
-                    intercontrol += 1
+                    i += 1
                 Next
                 _animationmode = AnimationMode.show
                 'Decrease Gui lags
