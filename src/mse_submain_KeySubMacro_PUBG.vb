@@ -631,12 +631,12 @@ Public Class mse_submain_KeySubMacro_PUBG
                 If (.msekeyCode = Keys.Add) Then
                     .keyRectangle = New Rectangle(New Point(.keyGlowLeft.X + 7, .keyGlowLeft.Y), New Size(.keyGlowRight.X - .keyGlowLeft.X + 4, _mse_KeyGlow_LongLeft.Height))
 
-                    Dim Masker_Left = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
-                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(Masker_Left)
+                    Dim colorGlowLeft = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
+                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(colorGlowLeft)
                     .keyImageLeftOriginal = _mse_KeyGlow_LongLeft
 
-                    Dim Masker_Right = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
-                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(Masker_Right)
+                    Dim colorGlowRight = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
+                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(colorGlowRight)
                     .keyImageRightOriginal = _mse_KeyGlow_LongRight
 
                     _HighLightedKey.Add(_key)
@@ -647,12 +647,12 @@ Public Class mse_submain_KeySubMacro_PUBG
                     ' Keys.NumPad0.
                     .keyRectangle = New Rectangle(New Point(.keyGlowLeft.X + 7, .keyGlowLeft.Y), New Size(.keyGlowRight.X - .keyGlowLeft.X + 4, _mse_KeyGlow_LongLeft.Height))
 
-                    Dim Masker_Left = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
-                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(Masker_Left)
+                    Dim colorGlowLeft = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
+                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(colorGlowLeft)
                     .keyImageLeftOriginal = _mse_KeyGlow_LongLeft
 
-                    Dim Masker_Right = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
-                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(Masker_Right)
+                    Dim colorGlowRight = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
+                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(colorGlowRight)
                     .keyImageRightOriginal = _mse_KeyGlow_LongRight
 
                     _HighLightedKey.Add(_key)
@@ -674,12 +674,12 @@ Public Class mse_submain_KeySubMacro_PUBG
                         key2.keyGlowRight = New Point(_keyLayouts(1).KeyGlowRight, _keyLayouts(1).KeyGlowY)
                         key2.keyRectangle = New Rectangle(New Point(key2.keyGlowLeft.X + 7, key2.keyGlowLeft.Y), New Size(key2.keyGlowRight.X - key2.keyGlowLeft.X + 4, _mse_KeyGlow_LongLeft.Height))
 
-                        Dim Masker_Left2 = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, key2.keycolor)
-                        key2.keyImageLeft = New BlackWhiteFilter().MakeGrayscale(Masker_Left2)
+                        Dim colorGlowLeft2 = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, key2.keycolor)
+                        key2.keyImageLeft = New BlackWhiteFilter().MakeGrayscale(colorGlowLeft2)
                         key2.keyImageLeftOriginal = _mse_KeyGlow_LongLeft
 
-                        Dim Masker_Right2 = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, key2.keycolor)
-                        key2.keyImageRight = New BlackWhiteFilter().MakeGrayscale(Masker_Right2)
+                        Dim colorGlowRight2 = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, key2.keycolor)
+                        key2.keyImageRight = New BlackWhiteFilter().MakeGrayscale(colorGlowRight2)
                         key2.keyImageRightOriginal = _mse_KeyGlow_LongRight
 
                         key2._stateON = _key._stateON
@@ -693,12 +693,12 @@ Public Class mse_submain_KeySubMacro_PUBG
                     .keyRectangle = New Rectangle(0, 0, 0, 0)
 
 
-                    Dim Masker_Left = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
-                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(Masker_Left)
+                    Dim colorGlowLeft = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Left, _key.keycolor)
+                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(colorGlowLeft)
                     .keyImageLeftOriginal = _mse_KeyGlow_LongLeft
 
-                    Dim Masker_Right = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
-                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(Masker_Right)
+                    Dim colorGlowRight = New mse_SkinProvider().GetKeyGlowLong(Mse_Orientation.Right, _key.keycolor)
+                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(colorGlowRight)
                     .keyImageRightOriginal = _mse_KeyGlow_LongRight
 
                     _HighLightedKey.Add(_key)
@@ -707,12 +707,12 @@ Public Class mse_submain_KeySubMacro_PUBG
                     ' base glow.
                     .keyRectangle = New Rectangle(New Point(.keyGlowLeft.X + 7, .keyGlowLeft.Y), New Size(.keyGlowRight.X - .keyGlowLeft.X + 4, _mse_KeyGlow_Left.Height))
 
-                    Dim Masker_Left = New mse_SkinProvider().GetKeyGlow(Mse_Orientation.Left, _key.keycolor)
-                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(Masker_Left)
+                    Dim colorGlowLeft = New mse_SkinProvider().GetKeyGlow(Mse_Orientation.Left, _key.keycolor)
+                    .keyImageLeft = New BlackWhiteFilter().MakeGrayscale(colorGlowLeft)
                     .keyImageLeftOriginal = _mse_KeyGlow_Left
 
-                    Dim Masker_Right = New mse_SkinProvider().GetKeyGlow(Mse_Orientation.Right, _key.keycolor)
-                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(Masker_Right)
+                    Dim colorGlowRight = New mse_SkinProvider().GetKeyGlow(Mse_Orientation.Right, _key.keycolor)
+                    .keyImageRight = New BlackWhiteFilter().MakeGrayscale(colorGlowRight)
                     .keyImageRightOriginal = _mse_KeyGlow_Right
 
                     _HighLightedKey.Add(_key)
