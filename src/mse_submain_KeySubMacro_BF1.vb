@@ -286,7 +286,7 @@ Public Class mse_submain_KeySubMacro_BF1
 
             LoadKeybindings()
 
-            Dim keycolor As mseKeyboard_Key
+            Dim _key As mseKeyboard_Key
             ' Cleared in place rather than replaced, because the key labels hold this same list.
             If _HighLightedKey Is Nothing Then _HighLightedKey = New List(Of mseKeyboard_Key) Else _HighLightedKey.Clear()
 
@@ -294,320 +294,320 @@ Public Class mse_submain_KeySubMacro_BF1
             For Each _mseBF1Profile As MseService.mseBF1ProfileDto In _mseBF1Profiles
                 ' One entry per profile; a Nothing profile list makes For Each throw and the whole
                 ' rebuild stops in the catch.
-                keycolor = New mseKeyboard_Key
-                keycolor.msekeyCode = _mseBF1Profile.Class_Key
-                keycolor.keycolor = _mseBF1Profile.Class_Color
-                keycolor._stateON = _mseBF1Profile.Class_Color_ON
-                keycolor.keyType = enumTypeKey.loadout
-                AddHighLightedKey(keycolor)
+                _key = New mseKeyboard_Key
+                _key.msekeyCode = _mseBF1Profile.Class_Key
+                _key.keycolor = _mseBF1Profile.Class_Color
+                _key._stateON = _mseBF1Profile.Class_Color_ON
+                _key.keyType = enumTypeKey.loadout
+                AddHighLightedKey(_key)
             Next
 
             'MACROS
             For Each _mseBF1Macro As MseService.mseBF1MacroDto In _mseBF1Macros
-                keycolor = New mseKeyboard_Key
-                keycolor.msekeyCode = _mseBF1Macro.Loadout_Key
-                keycolor.keycolor = _mseBF1Macro.Loadout_Primary_Color
-                keycolor._stateON = _mseBF1Macro.Loadout_Primary_Color_ON
-                keycolor.keyType = enumTypeKey.macro
-                AddHighLightedKey(keycolor)
+                _key = New mseKeyboard_Key
+                _key.msekeyCode = _mseBF1Macro.Loadout_Key
+                _key.keycolor = _mseBF1Macro.Loadout_Primary_Color
+                _key._stateON = _mseBF1Macro.Loadout_Primary_Color_ON
+                _key.keyType = enumTypeKey.macro
+                AddHighLightedKey(_key)
             Next
 
             'WASD
-            keycolor = New mseKeyboard_Key
+            _key = New mseKeyboard_Key
             ' Each block copies key code, colour and on-state from one set of service fields into
             ' a new key and hands it to AddHighLightedKey, which drops it if the key has no layout
             ' row. Movement keys are only displayed; SaveKeyBinding sends them back unchanged
             ' inside the key binding object.
-            keycolor.msekeyCode = _mseBF1KeyBinding.Foward_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Foward_Color
-            keycolor._stateON = _mseBF1KeyBinding.Foward_Color_ON
-            keycolor.keyType = enumTypeKey.wasd
-            AddHighLightedKey(keycolor)
+            _key.msekeyCode = _mseBF1KeyBinding.Foward_Key
+            _key.keycolor = _mseBF1KeyBinding.Foward_Color
+            _key._stateON = _mseBF1KeyBinding.Foward_Color_ON
+            _key.keyType = enumTypeKey.wasd
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Backward_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Backward_Color
-            keycolor._stateON = _mseBF1KeyBinding.Backward_Color_ON
-            keycolor.keyType = enumTypeKey.wasd
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Backward_Key
+            _key.keycolor = _mseBF1KeyBinding.Backward_Color
+            _key._stateON = _mseBF1KeyBinding.Backward_Color_ON
+            _key.keyType = enumTypeKey.wasd
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.StrafeLeft_Key
-            keycolor.keycolor = _mseBF1KeyBinding.StrafeLeft_Color
-            keycolor._stateON = _mseBF1KeyBinding.StrafeLeft_Color_ON
-            keycolor.keyType = enumTypeKey.wasd
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.StrafeLeft_Key
+            _key.keycolor = _mseBF1KeyBinding.StrafeLeft_Color
+            _key._stateON = _mseBF1KeyBinding.StrafeLeft_Color_ON
+            _key.keyType = enumTypeKey.wasd
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.StrafeRight_Key
-            keycolor.keycolor = _mseBF1KeyBinding.StrafeRight_Color
-            keycolor._stateON = _mseBF1KeyBinding.StrafeRight_Color_ON
-            keycolor.keyType = enumTypeKey.wasd
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.StrafeRight_Key
+            _key.keycolor = _mseBF1KeyBinding.StrafeRight_Color
+            _key._stateON = _mseBF1KeyBinding.StrafeRight_Color_ON
+            _key.keyType = enumTypeKey.wasd
+            AddHighLightedKey(_key)
             'WASD
             'JOB1
 
-            keycolor = New mseKeyboard_Key
+            _key = New mseKeyboard_Key
             ' Weapon and gadget slots, tagged ski; SaveKeyBinding writes these same six key,
             ' colour and on-state triples from Mse_control_Keybinding_ski1.
-            keycolor.msekeyCode = _mseBF1KeyBinding.Primary_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Primary_Color
-            keycolor._stateON = _mseBF1KeyBinding.Primary_Color_ON
-            keycolor.keyType = enumTypeKey.ski
-            AddHighLightedKey(keycolor)
+            _key.msekeyCode = _mseBF1KeyBinding.Primary_Key
+            _key.keycolor = _mseBF1KeyBinding.Primary_Color
+            _key._stateON = _mseBF1KeyBinding.Primary_Color_ON
+            _key.keyType = enumTypeKey.ski
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Secondary_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Secondary_Color
-            keycolor._stateON = _mseBF1KeyBinding.Secondary_Color_ON
-            keycolor.keyType = enumTypeKey.ski
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Secondary_Key
+            _key.keycolor = _mseBF1KeyBinding.Secondary_Color
+            _key._stateON = _mseBF1KeyBinding.Secondary_Color_ON
+            _key.keyType = enumTypeKey.ski
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.GadgetOne_Key
-            keycolor.keycolor = _mseBF1KeyBinding.GadgetOne_Color
-            keycolor._stateON = _mseBF1KeyBinding.GadgetOne_Color_ON
-            keycolor.keyType = enumTypeKey.ski
-
-
-            AddHighLightedKey(keycolor)
-
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.GadgetTwo_Key
-            keycolor.keycolor = _mseBF1KeyBinding.GadgetTwo_Color
-            keycolor._stateON = _mseBF1KeyBinding.GadgetTwo_Color_ON
-            keycolor.keyType = enumTypeKey.ski
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.GadgetOne_Key
+            _key.keycolor = _mseBF1KeyBinding.GadgetOne_Color
+            _key._stateON = _mseBF1KeyBinding.GadgetOne_Color_ON
+            _key.keyType = enumTypeKey.ski
 
 
-            AddHighLightedKey(keycolor)
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Grenade_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Grenade_Color
-            keycolor._stateON = _mseBF1KeyBinding.Grenade_Color_ON
-            keycolor.keyType = enumTypeKey.ski
-            AddHighLightedKey(keycolor)
-
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Knife_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Knife_Color
-            keycolor._stateON = _mseBF1KeyBinding.Knife_Color_ON
-            keycolor.keyType = enumTypeKey.ski
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.GadgetTwo_Key
+            _key.keycolor = _mseBF1KeyBinding.GadgetTwo_Color
+            _key._stateON = _mseBF1KeyBinding.GadgetTwo_Color_ON
+            _key.keyType = enumTypeKey.ski
 
 
-            AddHighLightedKey(keycolor)
+            AddHighLightedKey(_key)
+
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Grenade_Key
+            _key.keycolor = _mseBF1KeyBinding.Grenade_Color
+            _key._stateON = _mseBF1KeyBinding.Grenade_Color_ON
+            _key.keyType = enumTypeKey.ski
+            AddHighLightedKey(_key)
+
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Knife_Key
+            _key.keycolor = _mseBF1KeyBinding.Knife_Color
+            _key._stateON = _mseBF1KeyBinding.Knife_Color_ON
+            _key.keyType = enumTypeKey.ski
+
+
+            AddHighLightedKey(_key)
             'JOB1
 
 
-            keycolor = New mseKeyboard_Key
+            _key = New mseKeyboard_Key
             ' Macro triggers come from four service objects: user options first, then the
             ' auto-spot, revive and turn objects.
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_Aim_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_Aim_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_Aim_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key.msekeyCode = _mseBF1UserOptions.Macro_Aim_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_Aim_Color
+            _key._stateON = _mseBF1UserOptions.Macro_Aim_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_Autoburst1_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_Autoburst1_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_Autoburst1_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_Autoburst1_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_Autoburst1_Color
+            _key._stateON = _mseBF1UserOptions.Macro_Autoburst1_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_Autoburst2_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_Autoburst2_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_Autoburst2_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_Autoburst2_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_Autoburst2_Color
+            _key._stateON = _mseBF1UserOptions.Macro_Autoburst2_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_Expert_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_Expert_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_Expert_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_Expert_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_Expert_Color
+            _key._stateON = _mseBF1UserOptions.Macro_Expert_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_Normal_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_Normal_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_Normal_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_Normal_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_Normal_Color
+            _key._stateON = _mseBF1UserOptions.Macro_Normal_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_NormalBurst_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_NormalBurst_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_NormalBurst_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_NormalBurst_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_NormalBurst_Color
+            _key._stateON = _mseBF1UserOptions.Macro_NormalBurst_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Macro_OneKeyStart_Key
-            keycolor.keycolor = _mseBF1UserOptions.Macro_OneKeyStart_Color
-            keycolor._stateON = _mseBF1UserOptions.Macro_OneKeyStart_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Macro_OneKeyStart_Key
+            _key.keycolor = _mseBF1UserOptions.Macro_OneKeyStart_Color
+            _key._stateON = _mseBF1UserOptions.Macro_OneKeyStart_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1UserOptions.Keyboard_FireButton_Key
-            keycolor.keycolor = _mseBF1UserOptions.Keyboard_FireButton_Color
-            keycolor._stateON = _mseBF1UserOptions.Keyboard_FireButton_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1UserOptions.Keyboard_FireButton_Key
+            _key.keycolor = _mseBF1UserOptions.Keyboard_FireButton_Color
+            _key._stateON = _mseBF1UserOptions.Keyboard_FireButton_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1AutoSpotMacro.AutoSpot_Key
-            keycolor.keycolor = _mseBF1AutoSpotMacro.Autospot_Color
-            keycolor._stateON = _mseBF1AutoSpotMacro.Autospot_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1AutoSpotMacro.AutoSpot_Key
+            _key.keycolor = _mseBF1AutoSpotMacro.Autospot_Color
+            _key._stateON = _mseBF1AutoSpotMacro.Autospot_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1ReviveMacro.Revive_Key
-            keycolor.keycolor = _mseBF1ReviveMacro.Revive_Color
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1ReviveMacro.Revive_Key
+            _key.keycolor = _mseBF1ReviveMacro.Revive_Color
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1TurnMacro.Turn_Key
-            keycolor.keycolor = _mseBF1TurnMacro.Turn_Color
-            keycolor._stateON = _mseBF1TurnMacro.Turn_Color_ON
-            keycolor.keyType = enumTypeKey.submacro
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1TurnMacro.Turn_Key
+            _key.keycolor = _mseBF1TurnMacro.Turn_Color
+            _key._stateON = _mseBF1TurnMacro.Turn_Color_ON
+            _key.keyType = enumTypeKey.submacro
+            AddHighLightedKey(_key)
 
 
             'STANDALONE action
 
-            keycolor = New mseKeyboard_Key
+            _key = New mseKeyboard_Key
             ' Second binding slots for grenade and knife are tagged action, separate from the
             ' first slots tagged ski above.
-            keycolor.msekeyCode = _mseBF1KeyBinding.Grenade_Key2
-            keycolor.keycolor = _mseBF1KeyBinding.Grenade_Color2
-            keycolor._stateON = _mseBF1KeyBinding.Grenade2_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key.msekeyCode = _mseBF1KeyBinding.Grenade_Key2
+            _key.keycolor = _mseBF1KeyBinding.Grenade_Color2
+            _key._stateON = _mseBF1KeyBinding.Grenade2_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Knife_Key2
-            keycolor.keycolor = _mseBF1KeyBinding.Knife_Color2
-            keycolor._stateON = _mseBF1KeyBinding.Knife2_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Knife_Key2
+            _key.keycolor = _mseBF1KeyBinding.Knife_Color2
+            _key._stateON = _mseBF1KeyBinding.Knife2_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Crouch_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Crouch_Color
-            keycolor._stateON = _mseBF1KeyBinding.Crouch_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
-
-
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Prone_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Prone_Color
-            keycolor._stateON = _mseBF1KeyBinding.Prone_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Crouch_Key
+            _key.keycolor = _mseBF1KeyBinding.Crouch_Color
+            _key._stateON = _mseBF1KeyBinding.Crouch_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Reload_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Reload_Color
-            keycolor._stateON = _mseBF1KeyBinding.Reload_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Prone_Key
+            _key.keycolor = _mseBF1KeyBinding.Prone_Color
+            _key._stateON = _mseBF1KeyBinding.Prone_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.FireMode_Key
-            keycolor.keycolor = _mseBF1KeyBinding.FireMode_Color
-            keycolor._stateON = _mseBF1KeyBinding.FireMode_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.GasMask_Key
-            keycolor.keycolor = _mseBF1KeyBinding.GasMask_Color
-            keycolor._stateON = _mseBF1KeyBinding.GasMask_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Reload_Key
+            _key.keycolor = _mseBF1KeyBinding.Reload_Color
+            _key._stateON = _mseBF1KeyBinding.Reload_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.EAction_Key
-            keycolor.keycolor = _mseBF1KeyBinding.EAction_Color
-            keycolor._stateON = _mseBF1KeyBinding.EAction_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.FireMode_Key
+            _key.keycolor = _mseBF1KeyBinding.FireMode_Color
+            _key._stateON = _mseBF1KeyBinding.FireMode_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.ScoreBoard_Key
-            keycolor.keycolor = _mseBF1KeyBinding.ScoreBoard_Color
-            keycolor._stateON = _mseBF1KeyBinding.Scoreboard_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.GasMask_Key
+            _key.keycolor = _mseBF1KeyBinding.GasMask_Color
+            _key._stateON = _mseBF1KeyBinding.GasMask_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Menu_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Menu_Color
-            keycolor._stateON = _mseBF1KeyBinding.Menu_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.EAction_Key
+            _key.keycolor = _mseBF1KeyBinding.EAction_Color
+            _key._stateON = _mseBF1KeyBinding.EAction_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.MapZoom_Key
-            keycolor.keycolor = _mseBF1KeyBinding.MapZoom_Color
-            keycolor._stateON = _mseBF1KeyBinding.MapZoom_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.ScoreBoard_Key
+            _key.keycolor = _mseBF1KeyBinding.ScoreBoard_Color
+            _key._stateON = _mseBF1KeyBinding.Scoreboard_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.FullMap_Key
-            keycolor.keycolor = _mseBF1KeyBinding.FullMap_Color
-            keycolor._stateON = _mseBF1KeyBinding.FullMap_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Menu_Key
+            _key.keycolor = _mseBF1KeyBinding.Menu_Color
+            _key._stateON = _mseBF1KeyBinding.Menu_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.SteadyScope_Key
-            keycolor.keycolor = _mseBF1KeyBinding.SteadyScope_Color
-            keycolor._stateON = _mseBF1KeyBinding.SteadyScope_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.MapZoom_Key
+            _key.keycolor = _mseBF1KeyBinding.MapZoom_Color
+            _key._stateON = _mseBF1KeyBinding.MapZoom_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Jump_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Jump_Color
-            keycolor._stateON = _mseBF1KeyBinding.Jump_Color_ON
-            keycolor.keyType = enumTypeKey.action
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.FullMap_Key
+            _key.keycolor = _mseBF1KeyBinding.FullMap_Color
+            _key._stateON = _mseBF1KeyBinding.FullMap_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
+
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.SteadyScope_Key
+            _key.keycolor = _mseBF1KeyBinding.SteadyScope_Color
+            _key._stateON = _mseBF1KeyBinding.SteadyScope_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
+
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Jump_Key
+            _key.keycolor = _mseBF1KeyBinding.Jump_Color
+            _key._stateON = _mseBF1KeyBinding.Jump_Color_ON
+            _key.keyType = enumTypeKey.action
+            AddHighLightedKey(_key)
 
 
             'DEBUG
-            keycolor = New mseKeyboard_Key
+            _key = New mseKeyboard_Key
             ' Debug keys are only displayed here; SaveKeyBinding sends them back unchanged within
             ' the key binding object.
-            keycolor.msekeyCode = _mseBF1KeyBinding.Debug_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Debug_Color
-            keycolor._stateON = _mseBF1KeyBinding.Debug_Color_ON
-            keycolor.keyType = enumTypeKey.debug
-            AddHighLightedKey(keycolor)
+            _key.msekeyCode = _mseBF1KeyBinding.Debug_Key
+            _key.keycolor = _mseBF1KeyBinding.Debug_Color
+            _key._stateON = _mseBF1KeyBinding.Debug_Color_ON
+            _key.keyType = enumTypeKey.debug
+            AddHighLightedKey(_key)
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Debug_Modifier_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Debug_Modifier_Color
-            keycolor._stateON = _mseBF1KeyBinding.Debug_Modifier_Color_ON
-            keycolor.keyType = enumTypeKey.debug
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Debug_Modifier_Key
+            _key.keycolor = _mseBF1KeyBinding.Debug_Modifier_Color
+            _key._stateON = _mseBF1KeyBinding.Debug_Modifier_Color_ON
+            _key.keyType = enumTypeKey.debug
+            AddHighLightedKey(_key)
 
 
-            keycolor = New mseKeyboard_Key
-            keycolor.msekeyCode = _mseBF1KeyBinding.Debug_Close_Key
-            keycolor.keycolor = _mseBF1KeyBinding.Debug_Close_Color
-            keycolor._stateON = _mseBF1KeyBinding.Debug_Close_Color_ON
-            keycolor.keyType = enumTypeKey.debug
-            AddHighLightedKey(keycolor)
+            _key = New mseKeyboard_Key
+            _key.msekeyCode = _mseBF1KeyBinding.Debug_Close_Key
+            _key.keycolor = _mseBF1KeyBinding.Debug_Close_Color
+            _key._stateON = _mseBF1KeyBinding.Debug_Close_Color_ON
+            _key.keyType = enumTypeKey.debug
+            AddHighLightedKey(_key)
 
 
             ' Hands the shared list to every direct child whose type is exactly
