@@ -213,26 +213,26 @@ Public Class mse_submain_KeyBinding_BF4
 
             ' Requires the parent form to be Mse_Main_1024. Otherwise the cast throws and the
             ' Catch skips the rest of the setup, including the data load.
-            Dim _s As Mse_Main_1024 = CType(Me.ParentForm, Mse_Main_1024)
+            Dim mainForm As Mse_Main_1024 = CType(Me.ParentForm, Mse_Main_1024)
             ' Each panel draws with the same corner images that the main form uses for its own
             ' skin.
             With Mse_control_Keybinding_action1
-                ._mse_BottomLeft_Corner = _s._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = _s._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = _s._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = _s._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
             End With
             With Mse_control_Keybinding_wasd1
-                ._mse_BottomLeft_Corner = _s._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = _s._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = _s._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = _s._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
             End With
             With Mse_control_Keybinding_debug1
-                ._mse_BottomLeft_Corner = _s._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = _s._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = _s._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = _s._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
             End With
             ' Fixed order: LoadDataBase supplies layouts, profiles, macros and options,
             ' SetSkinImages above supplies the image heights, and only then can
@@ -256,15 +256,15 @@ Public Class mse_submain_KeyBinding_BF4
         Dim _soap As MseService.WebServiceSoapClient = Nothing
         Try
             _soap = New MseService.WebServiceSoapClient
-            Dim _u = CType(Me.ParentForm, Mse_Main_1024)
+            Dim mainForm = CType(Me.ParentForm, Mse_Main_1024)
 
-            _mseBF4Profiles = _soap.getmseBF4Profile(_u.clientUser)
-            _mseBF4Macros = _soap.getmseBF4Macro(_u.clientUser)
-            _mseBF4UserOptions = _soap.getmseBF4UserOption(_u.clientUser)
-            _mseBF4AutoSpotMacro = _soap.getmseBF4AutoSpotMacro(_u.clientUser)
-            _mseBF4ReviveMacro = _soap.getmseBF4ReviveMacro(_u.clientUser)
-            _mseBF4TurnMacro = _soap.getmseBF4TurnMacro(_u.clientUser)
-            _mseKeyboardLayouts = _soap.getMseKeyboardLayout(_u.clientUser)
+            _mseBF4Profiles = _soap.getmseBF4Profile(mainForm.clientUser)
+            _mseBF4Macros = _soap.getmseBF4Macro(mainForm.clientUser)
+            _mseBF4UserOptions = _soap.getmseBF4UserOption(mainForm.clientUser)
+            _mseBF4AutoSpotMacro = _soap.getmseBF4AutoSpotMacro(mainForm.clientUser)
+            _mseBF4ReviveMacro = _soap.getmseBF4ReviveMacro(mainForm.clientUser)
+            _mseBF4TurnMacro = _soap.getmseBF4TurnMacro(mainForm.clientUser)
+            _mseKeyboardLayouts = _soap.getMseKeyboardLayout(mainForm.clientUser)
             _soap.Close()
 
         Catch ex As Exception
@@ -280,9 +280,9 @@ Public Class mse_submain_KeyBinding_BF4
         Dim _soap As MseService.WebServiceSoapClient = Nothing
         Try
             _soap = New MseService.WebServiceSoapClient
-            Dim _u = CType(Me.ParentForm, Mse_Main_1024)
+            Dim mainForm = CType(Me.ParentForm, Mse_Main_1024)
 
-            _mseBF4KeyBinding = _soap.getmseBF4KeyBinding(_u.clientUser)
+            _mseBF4KeyBinding = _soap.getmseBF4KeyBinding(mainForm.clientUser)
             _soap.Close()
         Catch ex As Exception
             If _soap IsNot Nothing Then _soap.Abort()
