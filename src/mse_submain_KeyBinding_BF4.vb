@@ -317,7 +317,7 @@ Public Class mse_submain_KeyBinding_BF4
             For Each _item In _mseBF4Profiles
                 _k = New mseKeyboard_Key
                 _k.msekeyCode = CType(_item.Class_Key, Keys)
-                _k.keycolor = CType(_item.Class_Color, Integer)
+                _k.keycolor = _item.Class_Color
                 _k._stateON = _item.Class_Color_ON
                 _k.keyType = enumTypeKey.loadout
                 AddHighLightedKey(_k)
@@ -327,7 +327,7 @@ Public Class mse_submain_KeyBinding_BF4
             For Each _item In _mseBF4Macros
                 _k = New mseKeyboard_Key
                 _k.msekeyCode = CType(_item.Loadout_Key, Keys)
-                _k.keycolor = CType(_item.Loadout_Primary_Color, Integer)
+                _k.keycolor = _item.Loadout_Primary_Color
                 _k._stateON = _item.Loadout_Primary_Color_ON
                 _k.keyType = enumTypeKey.macro
                 AddHighLightedKey(_k)
@@ -336,28 +336,28 @@ Public Class mse_submain_KeyBinding_BF4
             ' Movement keys come from the binding object just fetched and are typed wasd.
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Foward_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Foward_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Foward_Color
             _k._stateON = _mseBF4KeyBinding.Foward_Color_ON
             _k.keyType = enumTypeKey.wasd
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Backward_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Backward_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Backward_Color
             _k._stateON = _mseBF4KeyBinding.Backward_Color_ON
             _k.keyType = enumTypeKey.wasd
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.StrafeLeft_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.StrafeLeft_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.StrafeLeft_Color
             _k._stateON = _mseBF4KeyBinding.StrafeLeft_Color_ON
             _k.keyType = enumTypeKey.wasd
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.StrafeRight_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.StrafeRight_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.StrafeRight_Color
             _k._stateON = _mseBF4KeyBinding.StrafeRight_Color_ON
             _k.keyType = enumTypeKey.wasd
             AddHighLightedKey(_k)
@@ -366,37 +366,37 @@ Public Class mse_submain_KeyBinding_BF4
             ' ski; the second grenade and knife fields are added further down as action keys.
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Primary_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Primary_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Primary_Color
             _k._stateON = _mseBF4KeyBinding.Primary_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Secondary_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Secondary_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Secondary_Color
             _k._stateON = _mseBF4KeyBinding.Secondary_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.GadgetOne_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.GadgetOne_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.GadgetOne_Color
             _k._stateON = _mseBF4KeyBinding.GadgetOne_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.GadgetTwo_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.GadgetTwo_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.GadgetTwo_Color
             _k._stateON = _mseBF4KeyBinding.GadgetTwo_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Grenade_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Grenade_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Grenade_Color
             _k._stateON = _mseBF4KeyBinding.Grenade_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Knife_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Knife_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Knife_Color
             _k._stateON = _mseBF4KeyBinding.Knife_Color_ON
             _k.keyType = enumTypeKey.ski
             AddHighLightedKey(_k)
@@ -405,56 +405,56 @@ Public Class mse_submain_KeyBinding_BF4
             ' button among them.
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_Aim_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_Aim_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_Aim_Color
             _k._stateON = _mseBF4UserOptions.Macro_Aim_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_Autoburst1_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_Autoburst1_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_Autoburst1_Color
             _k._stateON = _mseBF4UserOptions.Macro_Autoburst1_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_Autoburst2_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_Autoburst2_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_Autoburst2_Color
             _k._stateON = _mseBF4UserOptions.Macro_Autoburst2_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_Expert_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_Expert_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_Expert_Color
             _k._stateON = _mseBF4UserOptions.Macro_Expert_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_Normal_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_Normal_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_Normal_Color
             _k._stateON = _mseBF4UserOptions.Macro_Normal_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_NormalBurst_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_NormalBurst_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_NormalBurst_Color
             _k._stateON = _mseBF4UserOptions.Macro_NormalBurst_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Macro_OneKeyStart_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Macro_OneKeyStart_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Macro_OneKeyStart_Color
             _k._stateON = _mseBF4UserOptions.Macro_OneKeyStart_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4UserOptions.Keyboard_FireButton_Key, Keys)
-            _k.keycolor = CType(_mseBF4UserOptions.Keyboard_FireButton_Color, Integer)
+            _k.keycolor = _mseBF4UserOptions.Keyboard_FireButton_Color
             _k._stateON = _mseBF4UserOptions.Keyboard_FireButton_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
@@ -462,20 +462,20 @@ Public Class mse_submain_KeyBinding_BF4
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4AutoSpotMacro.AutoSpot_Key, Keys)
-            _k.keycolor = CType(_mseBF4AutoSpotMacro.Autospot_Color, Integer)
+            _k.keycolor = _mseBF4AutoSpotMacro.Autospot_Color
             _k._stateON = _mseBF4AutoSpotMacro.Autospot_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4ReviveMacro.Revive_Key, Keys)
-            _k.keycolor = CType(_mseBF4ReviveMacro.Revive_Color, Integer)
+            _k.keycolor = _mseBF4ReviveMacro.Revive_Color
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4TurnMacro.Turn_Key, Keys)
-            _k.keycolor = CType(_mseBF4TurnMacro.Turn_Color, Integer)
+            _k.keycolor = _mseBF4TurnMacro.Turn_Color
             _k._stateON = _mseBF4TurnMacro.Turn_Color_ON
             _k.keyType = enumTypeKey.submacro
             AddHighLightedKey(_k)
@@ -484,98 +484,98 @@ Public Class mse_submain_KeyBinding_BF4
             ' writes back to these, not to Grenade_Key and Knife_Key.
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Grenade_Key2, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Grenade_Color2, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Grenade_Color2
             _k._stateON = _mseBF4KeyBinding.Grenade2_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Knife_Key2, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Knife_Color2, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Knife_Color2
             _k._stateON = _mseBF4KeyBinding.Knife2_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Crouch_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Crouch_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Crouch_Color
             _k._stateON = _mseBF4KeyBinding.Crouch_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Prone_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Prone_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Prone_Color
             _k._stateON = _mseBF4KeyBinding.Prone_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Reload_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Reload_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Reload_Color
             _k._stateON = _mseBF4KeyBinding.Reload_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.FireMode_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.FireMode_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.FireMode_Color
             _k._stateON = _mseBF4KeyBinding.FireMode_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.GasMask_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.GasMask_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.GasMask_Color
             _k._stateON = _mseBF4KeyBinding.GasMask_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.EAction_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.EAction_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.EAction_Color
             _k._stateON = _mseBF4KeyBinding.EAction_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.ScoreBoard_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.ScoreBoard_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.ScoreBoard_Color
             _k._stateON = _mseBF4KeyBinding.Scoreboard_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Menu_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Menu_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Menu_Color
             _k._stateON = _mseBF4KeyBinding.Menu_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.MapZoom_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.MapZoom_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.MapZoom_Color
             _k._stateON = _mseBF4KeyBinding.MapZoom_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.FullMap_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.FullMap_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.FullMap_Color
             _k._stateON = _mseBF4KeyBinding.FullMap_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.SteadyScope_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.SteadyScope_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.SteadyScope_Color
             _k._stateON = _mseBF4KeyBinding.SteadyScope_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Jump_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Jump_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Jump_Color
             _k._stateON = _mseBF4KeyBinding.Jump_Color_ON
             _k.keyType = enumTypeKey.action
             AddHighLightedKey(_k)
@@ -584,21 +584,21 @@ Public Class mse_submain_KeyBinding_BF4
             ' key.
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Debug_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Debug_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Debug_Color
             _k._stateON = _mseBF4KeyBinding.Debug_Color_ON
             _k.keyType = enumTypeKey.debug
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Debug_Modifier_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Debug_Modifier_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Debug_Modifier_Color
             _k._stateON = _mseBF4KeyBinding.Debug_Modifier_Color_ON
             _k.keyType = enumTypeKey.debug
             AddHighLightedKey(_k)
 
             _k = New mseKeyboard_Key
             _k.msekeyCode = CType(_mseBF4KeyBinding.Debug_Close_Key, Keys)
-            _k.keycolor = CType(_mseBF4KeyBinding.Debug_Close_Color, Integer)
+            _k.keycolor = _mseBF4KeyBinding.Debug_Close_Color
             _k._stateON = _mseBF4KeyBinding.Debug_Close_Color_ON
             _k.keyType = enumTypeKey.debug
             AddHighLightedKey(_k)
