@@ -96,7 +96,7 @@ Public Class mse_submain_Options_PUBG
     ''' </summary>
     Public Sub EndMainAnimation()
         'Method for initialization and loading of the panels
-        Dim parentformprofile As mse_Main_1024
+        Dim mainForm As mse_Main_1024
         Try
             If LeftInitialPosition = 0 Then
                 ' Worked example with the designer sizes: a panel 425 wide at Left 5 gives a start
@@ -129,13 +129,13 @@ Public Class mse_submain_Options_PUBG
             ' panels.
             LoadDataBase()
             'Will Pass the Color Scheme
-            parentformprofile = DirectCast(Me.ParentForm, mse_Main_1024)
+            mainForm = DirectCast(Me.ParentForm, mse_Main_1024)
 
             With Mse_control_UserOptions_PUBG1
-                ._mse_BottomLeft_Corner = parentformprofile._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = parentformprofile._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = parentformprofile._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = parentformprofile._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
 
                 ' The panel gets the same object this page later fills in SaveUserOptions, not a
                 ' separate copy. The turn panel below gets this object as well.
@@ -145,10 +145,10 @@ Public Class mse_submain_Options_PUBG
             End With
 
             With Mse_control_AutoTurn_PUBG1
-                ._mse_BottomLeft_Corner = parentformprofile._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = parentformprofile._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = parentformprofile._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = parentformprofile._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
 
                 ._localTurnMacro = _msePUBGTurnMacro
                 ._localUserOptions = _msePUBGUserOptions
@@ -158,20 +158,20 @@ Public Class mse_submain_Options_PUBG
 
             ' This panel receives no data object, and SaveUserOptions reads nothing from it.
             With Mse_control_AutoSpot_PUBG1
-                ._mse_BottomLeft_Corner = parentformprofile._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = parentformprofile._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = parentformprofile._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = parentformprofile._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
 
                 ._clientuser = DirectCast(Me.ParentForm, mse_Main_1024).clientUser
                 .InitClientValues()
             End With
 
             With Mse_control_BunnyHop_PUBG1
-                ._mse_BottomLeft_Corner = parentformprofile._mse_skin_main_LBCorner
-                ._mse_BottomRight_Corner = parentformprofile._mse_skin_main_RBCorner
-                ._mse_TopLeft_Corner = parentformprofile._mse_skin_main_LTCorner
-                ._mse_TopRight_Corner = parentformprofile._mse_skin_main_RTCorner
+                ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
 
                 ._localBunnyHopMacro = _msePUBGBunnyHop
                 ._clientuser = DirectCast(Me.ParentForm, mse_Main_1024).clientUser
