@@ -79,10 +79,10 @@ Public Class GridGraph_Recoil
             g.DrawString(1, lblFont, Brushes.Gold, New Point(startX + 10, startY - 12)) '1 will be index
 
             Dim n As Integer
-            Dim navg As Integer
+            Dim index As Integer
             ' Points 2 to 10 each take one segment; point 1 was already drawn at the start
             ' position.
-            For navg = 2 To 10
+            For index = 2 To 10
                 Randomize()
                 ' Next(1, 12) returns 1 to 11 pixels of drift, and Next(1, 4) returns 1 to 3,
                 ' which picks no drift (1), left (2) or right (3).
@@ -104,7 +104,7 @@ Public Class GridGraph_Recoil
 
 
                 g.DrawEllipse(PointPen, New Rectangle(X2 - 2, Y2 - 4, 4, 4))
-                g.DrawString(navg.ToString, lblFont, Brushes.Gold, New Point(X2 + 10, Y2 - 12))
+                g.DrawString(index.ToString, lblFont, Brushes.Gold, New Point(X2 + 10, Y2 - 12))
 
                 ' The new point becomes the start of the next segment, which chains the path.
                 startX = X2
