@@ -235,13 +235,13 @@ Public Class mse_submain_Options_BF1
                 ' stores 3.
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF1UserOptions.LightEffect_OneStart_Type = 2
+                        _mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF1UserOptions.LightEffect_OneStart_Type = 3
+                        _mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF1UserOptions.LightEffect_OneStart_Type = 0
+                        _mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF1UserOptions.LightEffect_OneStart_Type = 1
+                        _mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                 End Select
                 _mseBF1UserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
             End With
@@ -251,38 +251,38 @@ Public Class mse_submain_Options_BF1
                 ' is 4, Right_180 is 5 and Back_360 is 6.
                 Select Case .turn_mode.Text
                     Case TurnMacroMode.Left_45.ToString
-                        _mseBF1TurnMacro.Turn_mode = 0
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_45
                     Case TurnMacroMode.Right_45.ToString
-                        _mseBF1TurnMacro.Turn_mode = 2
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_45
                     Case TurnMacroMode.Right_90.ToString
-                        _mseBF1TurnMacro.Turn_mode = 3
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_90
                     Case TurnMacroMode.Left_90.ToString
-                        _mseBF1TurnMacro.Turn_mode = 1
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_90
                     Case TurnMacroMode.Right_180.ToString
-                        _mseBF1TurnMacro.Turn_mode = 5
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_180
                     Case TurnMacroMode.Left_180.ToString
-                        _mseBF1TurnMacro.Turn_mode = 4
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_180
                     Case TurnMacroMode.Back_360.ToString
-                        _mseBF1TurnMacro.Turn_mode = 6
+                        _mseBF1TurnMacro.Turn_mode = TurnMacroMode.Back_360
                 End Select
                 _mseBF1TurnMacro.LightEffect_Turn_Enable = .light_enabled.Text.ToString.ToLower
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF1TurnMacro.LightEffect_Turn_Type = 2
+                        _mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF1TurnMacro.LightEffect_Turn_Type = 3
+                        _mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF1TurnMacro.LightEffect_Turn_Type = 0
+                        _mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF1TurnMacro.LightEffect_Turn_Type = 1
+                        _mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                 End Select
                 ' Aim mode and the sniper/quick-scope values are edited in the auto-turn box but
                 ' written to the user-options DTO, not the turn DTO.
                 Select Case .aim_mode.Text
                     Case mse_AimMode.hold.ToString
-                        _mseBF1UserOptions.Macro_Aim_Mode = 0
+                        _mseBF1UserOptions.Macro_Aim_Mode = mse_AimMode.hold
                     Case mse_AimMode.pressed.ToString
-                        _mseBF1UserOptions.Macro_Aim_Mode = 1
+                        _mseBF1UserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                 End Select
                 _mseBF1UserOptions.SniperAssult_isEnabled = .sniperassault_value.Text.ToString.ToLower
                 _mseBF1UserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
@@ -297,13 +297,13 @@ Public Class mse_submain_Options_BF1
                 _mseBF1AutoSpotMacro.LightEffect_Autospot_Enable = .light_enabled.Text.ToString.ToLower
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 2
+                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 3
+                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 0
+                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 1
+                        _mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
                 End Select
             End With
             With Me.Mse_control_Revive_BF11
@@ -314,13 +314,13 @@ Public Class mse_submain_Options_BF1
                 _mseBF1ReviveMacro.LightEffect_Revive_Enable = .light_enabled.Text.ToString.ToLower
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF1ReviveMacro.LightEffect_Revive_Type = 2
+                        _mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF1ReviveMacro.LightEffect_Revive_Type = 3
+                        _mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF1ReviveMacro.LightEffect_Revive_Type = 0
+                        _mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF1ReviveMacro.LightEffect_Revive_Type = 1
+                        _mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
                 End Select
             End With
             ' The updates are nested, so each is sent only if the previous one returned True. The
