@@ -328,16 +328,16 @@ Public Class mse_submain_Options_BF3
                 ' value unchanged; the same holds for every Select below.
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF3UserOptions.LightEffect_OneStart_Type = 2
+                        _mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
 
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF3UserOptions.LightEffect_OneStart_Type = 3
+                        _mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
 
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF3UserOptions.LightEffect_OneStart_Type = 0
+                        _mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
 
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF3UserOptions.LightEffect_OneStart_Type = 1
+                        _mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                 End Select
 
                 _mseBF3UserOptions.LighEffect_ShootTheThrill_Enabled = CBool(.shoot_the_thrill.Text.ToString.ToLower)
@@ -353,25 +353,25 @@ Public Class mse_submain_Options_BF3
                 ' list.
                 Select Case .turn_mode.Text
                     Case TurnMacroMode.Left_45.ToString
-                        _mseBF3TurnMacro.Turn_mode = 0
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_45
 
                     Case TurnMacroMode.Right_45.ToString
-                        _mseBF3TurnMacro.Turn_mode = 2
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_45
 
                     Case TurnMacroMode.Right_90.ToString
-                        _mseBF3TurnMacro.Turn_mode = 3
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_90
 
                     Case TurnMacroMode.Left_90.ToString
-                        _mseBF3TurnMacro.Turn_mode = 1
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_90
 
                     Case TurnMacroMode.Right_180.ToString
-                        _mseBF3TurnMacro.Turn_mode = 5
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_180
 
                     Case TurnMacroMode.Left_180.ToString
-                        _mseBF3TurnMacro.Turn_mode = 4
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_180
 
                     Case TurnMacroMode.Back_360.ToString
-                        _mseBF3TurnMacro.Turn_mode = 6
+                        _mseBF3TurnMacro.Turn_mode = TurnMacroMode.Back_360
 
                 End Select
 
@@ -379,16 +379,16 @@ Public Class mse_submain_Options_BF3
 
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF3TurnMacro.LightEffect_Turn_Type = 2
+                        _mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
 
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF3TurnMacro.LightEffect_Turn_Type = 3
+                        _mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
 
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF3TurnMacro.LightEffect_Turn_Type = 0
+                        _mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
 
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF3TurnMacro.LightEffect_Turn_Type = 1
+                        _mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                 End Select
 
 
@@ -396,10 +396,10 @@ Public Class mse_submain_Options_BF3
                 ' user options DTO, not the turn macro.
                 Select Case .aim_mode.Text
                     Case mse_AimMode.hold.ToString
-                        _mseBF3UserOptions.Macro_Aim_Mode = 0
+                        _mseBF3UserOptions.Macro_Aim_Mode = mse_AimMode.hold
 
                     Case mse_AimMode.pressed.ToString
-                        _mseBF3UserOptions.Macro_Aim_Mode = 1
+                        _mseBF3UserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                 End Select
 
                 _mseBF3UserOptions.SniperAssult_isEnabled = CBool(.sniperassault_value.Text.ToString.ToLower)
@@ -424,16 +424,16 @@ Public Class mse_submain_Options_BF3
 
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 2
+                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_1K
 
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 3
+                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_AK
 
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 0
+                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_1K
 
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 1
+                        _mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
                 End Select
 
             End With
@@ -452,16 +452,16 @@ Public Class mse_submain_Options_BF3
 
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF3ReviveMacro.LightEffect_Revive_Type = 2
+                        _mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_1K
 
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF3ReviveMacro.LightEffect_Revive_Type = 3
+                        _mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_AK
 
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF3ReviveMacro.LightEffect_Revive_Type = 0
+                        _mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_1K
 
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF3ReviveMacro.LightEffect_Revive_Type = 1
+                        _mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
                 End Select
 
             End With
