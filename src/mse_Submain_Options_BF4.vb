@@ -359,13 +359,13 @@ Public Class mse_submain_Options_BF4
                 Select Case .effect_type.Text
 
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF4UserOptions.LightEffect_OneStart_Type = 2
+                        _mseBF4UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF4UserOptions.LightEffect_OneStart_Type = 3
+                        _mseBF4UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF4UserOptions.LightEffect_OneStart_Type = 0
+                        _mseBF4UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF4UserOptions.LightEffect_OneStart_Type = 1
+                        _mseBF4UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                 End Select
 
                 _mseBF4UserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
@@ -388,19 +388,19 @@ Public Class mse_submain_Options_BF4
                 Select Case .turn_mode.Text
 
                     Case TurnMacroMode.Left_45.ToString
-                        _mseBF4TurnMacro.Turn_mode = 0
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Left_45
                     Case TurnMacroMode.Right_45.ToString
-                        _mseBF4TurnMacro.Turn_mode = 2
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Right_45
                     Case TurnMacroMode.Right_90.ToString
-                        _mseBF4TurnMacro.Turn_mode = 3
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Right_90
                     Case TurnMacroMode.Left_90.ToString
-                        _mseBF4TurnMacro.Turn_mode = 1
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Left_90
                     Case TurnMacroMode.Right_180.ToString
-                        _mseBF4TurnMacro.Turn_mode = 5
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Right_180
                     Case TurnMacroMode.Left_180.ToString
-                        _mseBF4TurnMacro.Turn_mode = 4
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Left_180
                     Case TurnMacroMode.Back_360.ToString
-                        _mseBF4TurnMacro.Turn_mode = 6
+                        _mseBF4TurnMacro.Turn_mode = TurnMacroMode.Back_360
                 End Select
 
                 _mseBF4TurnMacro.LightEffect_Turn_Enable = .light_enabled.Text.ToString.ToLower
@@ -408,13 +408,13 @@ Public Class mse_submain_Options_BF4
                 Select Case .effect_type.Text
 
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF4TurnMacro.LightEffect_Turn_Type = 2
+                        _mseBF4TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF4TurnMacro.LightEffect_Turn_Type = 3
+                        _mseBF4TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF4TurnMacro.LightEffect_Turn_Type = 0
+                        _mseBF4TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF4TurnMacro.LightEffect_Turn_Type = 1
+                        _mseBF4TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                 End Select
 
                 ' Aim mode and the sniper-assault values are edited on the auto-turn panel but
@@ -422,9 +422,9 @@ Public Class mse_submain_Options_BF4
                 Select Case .aim_mode.Text
 
                     Case mse_AimMode.hold.ToString
-                        _mseBF4UserOptions.Macro_Aim_Mode = 0
+                        _mseBF4UserOptions.Macro_Aim_Mode = mse_AimMode.hold
                     Case mse_AimMode.pressed.ToString
-                        _mseBF4UserOptions.Macro_Aim_Mode = 1
+                        _mseBF4UserOptions.Macro_Aim_Mode = mse_AimMode.pressed
 
                 End Select
 
@@ -450,13 +450,13 @@ Public Class mse_submain_Options_BF4
                 Select Case .effect_type.Text
 
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = 2
+                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = 3
+                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = 0
+                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = 1
+                        _mseBF4AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
 
                 End Select
 
@@ -480,13 +480,13 @@ Public Class mse_submain_Options_BF4
                 Select Case .effect_type.Text
 
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseBF4ReviveMacro.LightEffect_Revive_Type = 2
+                        _mseBF4ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseBF4ReviveMacro.LightEffect_Revive_Type = 3
+                        _mseBF4ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseBF4ReviveMacro.LightEffect_Revive_Type = 0
+                        _mseBF4ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseBF4ReviveMacro.LightEffect_Revive_Type = 1
+                        _mseBF4ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
 
 
                 End Select
