@@ -250,13 +250,13 @@ Public Class mse_submain_Options_CSGO
                 ' below.
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseCSGOUserOptions.LightEffect_OneStart_Type = 2
+                        _mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseCSGOUserOptions.LightEffect_OneStart_Type = 3
+                        _mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseCSGOUserOptions.LightEffect_OneStart_Type = 0
+                        _mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseCSGOUserOptions.LightEffect_OneStart_Type = 1
+                        _mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                 End Select
                 _mseCSGOUserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
             End With
@@ -267,40 +267,40 @@ Public Class mse_submain_Options_CSGO
                 ' Case lines.
                 Select Case .turn_mode.Text
                     Case TurnMacroMode.Left_45.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 0
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_45
                     Case TurnMacroMode.Right_45.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 2
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_45
                     Case TurnMacroMode.Right_90.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 3
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_90
                     Case TurnMacroMode.Left_90.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 1
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_90
                     Case TurnMacroMode.Right_180.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 5
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_180
                     Case TurnMacroMode.Left_180.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 4
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_180
                     Case TurnMacroMode.Back_360.ToString
-                        _mseCSGOTurnMacro.Turn_mode = 6
+                        _mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Back_360
                 End Select
 
                 _mseCSGOTurnMacro.LightEffect_Turn_Enable = .light_enabled.Text.ToString.ToLower
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseCSGOTurnMacro.LightEffect_Turn_Type = 2
+                        _mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseCSGOTurnMacro.LightEffect_Turn_Type = 3
+                        _mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseCSGOTurnMacro.LightEffect_Turn_Type = 0
+                        _mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseCSGOTurnMacro.LightEffect_Turn_Type = 1
+                        _mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                 End Select
                 ' Aim mode and sniper settings are shown on the turn card but stored in the
                 ' user-options object, so they travel with the first update call rather than with
                 ' the turn macro.
                 Select Case .aim_mode.Text
                     Case mse_AimMode.hold.ToString
-                        _mseCSGOUserOptions.Macro_Aim_Mode = 0
+                        _mseCSGOUserOptions.Macro_Aim_Mode = mse_AimMode.hold
                     Case mse_AimMode.pressed.ToString
-                        _mseCSGOUserOptions.Macro_Aim_Mode = 1
+                        _mseCSGOUserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                 End Select
                 _mseCSGOUserOptions.SniperAssult_isEnabled = .sniperassault_value.Text.ToString.ToLower
                 _mseCSGOUserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
@@ -312,13 +312,13 @@ Public Class mse_submain_Options_CSGO
                 _mseCSGOBunnyHop.LightEffect_BunnyHop_Enable = .light_enabled.Text.ToString.ToLower
                 Select Case .effect_type.Text
                     Case mse_LightEffects.Flash_1K.ToString
-                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 2
+                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_1K
                     Case mse_LightEffects.Flash_AK.ToString
-                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 3
+                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_AK
                     Case mse_LightEffects.Pulse_1K.ToString
-                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 0
+                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_1K
                     Case mse_LightEffects.Pulse_AK.ToString
-                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 1
+                        _mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_AK
                 End Select
             End With
 
