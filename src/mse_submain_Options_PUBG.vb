@@ -288,10 +288,10 @@ Public Class mse_submain_Options_PUBG
                 ' = 3. The same table is used for the turn and bunny hop panels below. If the text
                 ' matches no case, the loaded value is kept.
                 Select Case .effect_type.Text
-                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = 2
-                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = 3
-                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = 0
-                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = 1
+                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
+                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
+                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
+                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                 End Select
 
                 _msePUBGUserOptions.LighEffect_ShootTheThrill_Enabled = CBool(.shoot_the_thrill.Text.ToString.ToLower)
@@ -309,29 +309,29 @@ Public Class mse_submain_Options_PUBG
                 ' Left_180 = 4, Right_180 = 5 and Back_360 = 6. Unmatched text leaves the field
                 ' unchanged.
                 Select Case .turn_mode.Text
-                    Case TurnMacroMode.Left_45.ToString : _msePUBGTurnMacro.Turn_mode = 0
-                    Case TurnMacroMode.Right_45.ToString : _msePUBGTurnMacro.Turn_mode = 2
-                    Case TurnMacroMode.Right_90.ToString : _msePUBGTurnMacro.Turn_mode = 3
-                    Case TurnMacroMode.Left_90.ToString : _msePUBGTurnMacro.Turn_mode = 1
-                    Case TurnMacroMode.Right_180.ToString : _msePUBGTurnMacro.Turn_mode = 5
-                    Case TurnMacroMode.Left_180.ToString : _msePUBGTurnMacro.Turn_mode = 4
-                    Case TurnMacroMode.Back_360.ToString : _msePUBGTurnMacro.Turn_mode = 6
+                    Case TurnMacroMode.Left_45.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Left_45
+                    Case TurnMacroMode.Right_45.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Right_45
+                    Case TurnMacroMode.Right_90.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Right_90
+                    Case TurnMacroMode.Left_90.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Left_90
+                    Case TurnMacroMode.Right_180.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Right_180
+                    Case TurnMacroMode.Left_180.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Left_180
+                    Case TurnMacroMode.Back_360.ToString : _msePUBGTurnMacro.Turn_mode = TurnMacroMode.Back_360
                 End Select
 
                 _msePUBGTurnMacro.LightEffect_Turn_Enable = CBool(.light_enabled.Text.ToString.ToLower)
 
                 Select Case .effect_type.Text
-                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = 2
-                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = 3
-                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = 0
-                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = 1
+                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
+                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
+                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
+                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                 End Select
 
                 ' Aim mode and the sniper settings are read from the turn panel but stored in the
                 ' user options object, so they travel with the first update call.
                 Select Case .aim_mode.Text
-                    Case mse_AimMode.hold.ToString : _msePUBGUserOptions.Macro_Aim_Mode = 0
-                    Case mse_AimMode.pressed.ToString : _msePUBGUserOptions.Macro_Aim_Mode = 1
+                    Case mse_AimMode.hold.ToString : _msePUBGUserOptions.Macro_Aim_Mode = mse_AimMode.hold
+                    Case mse_AimMode.pressed.ToString : _msePUBGUserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                 End Select
 
                 _msePUBGUserOptions.SniperAssult_isEnabled = CBool(.sniperassault_value.Text.ToString.ToLower)
@@ -349,10 +349,10 @@ Public Class mse_submain_Options_PUBG
                 _msePUBGBunnyHop.LightEffect_BunnyHop_Enable = CBool(.light_enabled.Text.ToString.ToLower)
 
                 Select Case .effect_type.Text
-                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 2
-                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 3
-                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 0
-                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = 1
+                    Case mse_LightEffects.Flash_1K.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_1K
+                    Case mse_LightEffects.Flash_AK.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_AK
+                    Case mse_LightEffects.Pulse_1K.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_1K
+                    Case mse_LightEffects.Pulse_AK.ToString : _msePUBGBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_AK
                 End Select
         End With
     End Sub
