@@ -34,7 +34,7 @@ Public Class mse_submain_KeySubMacro_BF1
     ''' </summary>
     Public _HighLightedKey As List(Of mseKeyboard_Key)
     ''' <summary>
-    ''' Only X is used in the shown code: it shifts every glow rectangle 8 pixels right of the
+    ''' Only X is used: it shifts every glow rectangle 8 pixels right of the
     ''' layout's KeyGlowLeft.
     ''' </summary>
     Private _mse_KeyGlow_Offset_Left As New Point(8, 12)
