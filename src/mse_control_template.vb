@@ -94,25 +94,25 @@ Public Class mse_control_template
                 .CompositingQuality = CompositingQuality.HighSpeed
                 ' The frame starts at the control's top-left corner. Both the glow and the
                 ' background are stretched to it, so they always line up.
-                Dim garratixRectangle As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
+                Dim rect As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
                 If _mse_lightON Then
-                    .DrawImage(_mse_control_ShadowColor, garratixRectangle)
+                    .DrawImage(_mse_control_ShadowColor, rect)
                 Else
-                    .DrawImage(_mse_control_ShadowBlack, garratixRectangle)
+                    .DrawImage(_mse_control_ShadowBlack, rect)
                 End If
 
                 ' Drawn after the glow, so the background sits on top of it.
-                .DrawImage(_mse_control_Background, garratixRectangle)
+                .DrawImage(_mse_control_Background, rect)
 
                 '1st top left
-                .DrawImage(_mse_TopLeft_Corner, garratixRectangle.Left + _marginCorner_small, garratixRectangle.Top + _marginCorner_small, _mse_TopLeft_Corner.Width, _mse_TopLeft_Corner.Height)
+                .DrawImage(_mse_TopLeft_Corner, rect.Left + _marginCorner_small, rect.Top + _marginCorner_small, _mse_TopLeft_Corner.Width, _mse_TopLeft_Corner.Height)
                 '2nd top right
-                .DrawImage(_mse_TopRight_Corner, garratixRectangle.Right - _mse_TopRight_Corner.Width - _marginCorner_large, garratixRectangle.Top + _marginCorner_small, _mse_TopRight_Corner.Width, _mse_TopRight_Corner.Height)
+                .DrawImage(_mse_TopRight_Corner, rect.Right - _mse_TopRight_Corner.Width - _marginCorner_large, rect.Top + _marginCorner_small, _mse_TopRight_Corner.Width, _mse_TopRight_Corner.Height)
 
                 '3rd bottom left
-                .DrawImage(_mse_BottomLeft_Corner, garratixRectangle.Left + _marginCorner_small, garratixRectangle.Bottom - _mse_BottomLeft_Corner.Height - _marginCorner_large, _mse_BottomLeft_Corner.Width, _mse_BottomLeft_Corner.Height)
+                .DrawImage(_mse_BottomLeft_Corner, rect.Left + _marginCorner_small, rect.Bottom - _mse_BottomLeft_Corner.Height - _marginCorner_large, _mse_BottomLeft_Corner.Width, _mse_BottomLeft_Corner.Height)
                 '4th bottom right
-                .DrawImage(_mse_BottomRight_Corner, garratixRectangle.Right - _mse_BottomRight_Corner.Width - _marginCorner_large, garratixRectangle.Bottom - _mse_BottomRight_Corner.Height - _marginCorner_large, _mse_BottomRight_Corner.Width, _mse_BottomRight_Corner.Height)
+                .DrawImage(_mse_BottomRight_Corner, rect.Right - _mse_BottomRight_Corner.Width - _marginCorner_large, rect.Bottom - _mse_BottomRight_Corner.Height - _marginCorner_large, _mse_BottomRight_Corner.Width, _mse_BottomRight_Corner.Height)
             End With
         Catch ex As Exception
         Finally
