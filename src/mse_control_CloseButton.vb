@@ -84,7 +84,7 @@ Public Class mse_control_CloseButton
         Me.UpdateStyles()
         ' Setting Opacity to 0 here builds the first pair of images, so the button paints fully
         ' transparent until the pointer enters.
-        Init_mse_control_ImageButton()     'Taktik 2 : Reproduction selon une Base Stable
+        Init_mse_control_ImageButton()
     End Sub
 
 
