@@ -125,7 +125,7 @@ Public Class mse_control_device_Keyboard
             ' Both helpers are disposed once the filtered image exists, and only the image is kept
             ' in the field.
             skinprovider.Dispose()
-            DirectCast(opacityfilter, Mse_LocalDB.BasicFilter).Dispose()
+            opacityfilter.Dispose()
             skinprovider = Nothing
             opacityfilter = Nothing
             Invalidate()
@@ -133,7 +133,7 @@ Public Class mse_control_device_Keyboard
 
         Finally
             If skinprovider IsNot Nothing Then skinprovider.Dispose()
-            If opacityfilter IsNot Nothing Then DirectCast(opacityfilter, Mse_LocalDB.BasicFilter).Dispose()
+            If opacityfilter IsNot Nothing Then opacityfilter.Dispose()
         End Try
     End Sub
 
