@@ -161,7 +161,7 @@ Public Class mse_control_Logo
             mod_mse_SkinProvider.Dispose()
 
             'disposo del filtro
-            CType(OpacityFilter, BasicFilter).Dispose()
+            OpacityFilter.Dispose()
 
             ' creo un nuovo filtro resize
             Dim ResizeFilter As New ResizeFilter
@@ -178,7 +178,7 @@ Public Class mse_control_Logo
             If previousLogo IsNot Nothing AndAlso previousLogo IsNot resizedLogo Then previousLogo.Dispose()
 
             'disposo del filtro
-            CType(ResizeFilter, BasicFilter).Dispose()
+            ResizeFilter.Dispose()
 
 
             mod_mse_SkinProvider = Nothing
