@@ -305,7 +305,7 @@ Public Class mse_control_MinimizeButton : Inherits UserControl : Implements mse_
             ' -180, with 20 it is -200.
             _InvertedColor = -180 - _InitialColor
             OpacityFilter = New Mse_LocalDB.OpacityFilter
-            OpacityFilter.opacityvalue = CSng(Me.Opacity)
+            OpacityFilter.opacityvalue = Me.Opacity
             Dim previousImage As Image = _mse_common_Painted_Image
             Dim previousShadow As Image = _mse_common_Painted_ImageShadow
             ' When PressedButton is False the main image is left untouched, so it keeps its last
