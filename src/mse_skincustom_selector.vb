@@ -406,16 +406,16 @@ Public Class mse_skincustom_selector
                 Me._hoverSkin = True
                 ' Integer division maps pixels to cells: e.X = 200, e.Y = 70 gives ((200-33)\60,
                 ' (70-33)\15) = (2, 2).
-                Dim x As Integer = CType(e.X - _mse_skinselector_location.X, Integer) \ _skinSize.Width
-                Dim y As Integer = CType(e.Y - _mse_skinselector_location.Y, Integer) \ _skinSize.Height
+                Dim x As Integer = (e.X - _mse_skinselector_location.X) \ _skinSize.Width
+                Dim y As Integer = (e.Y - _mse_skinselector_location.Y) \ _skinSize.Height
 
 
                 If x <> _skinXValue Or y <> _skinYValue Then
 
 
-                    Dim rectX As Integer = _mse_skinselector_location.X + (CType(x, Integer) * _skinSize.Width)
+                    Dim rectX As Integer = _mse_skinselector_location.X + (x * _skinSize.Width)
 
-                    Dim rectY As Integer = _mse_skinselector_location.Y + (CType(y, Integer) * _skinSize.Height)
+                    Dim rectY As Integer = _mse_skinselector_location.Y + (y * _skinSize.Height)
 
                     _rectHover = New Rectangle(rectX, rectY, _skinSize.Width, _skinSize.Height)
                 Else
@@ -452,9 +452,9 @@ Public Class mse_skincustom_selector
                 ' X and Y are set one after the other, so the images are rebuilt twice. If a
                 ' computed index is above its maximum, the setter throws and the catch ends the
                 ' handler without raising the event; an X already set stays set.
-                skinXValue = CType(e.X - _mse_skinselector_location.X, Integer) \ _skinSize.Width
+                skinXValue = (e.X - _mse_skinselector_location.X) \ _skinSize.Width
 
-                skinYValue = CType(e.Y - _mse_skinselector_location.Y, Integer) \ _skinSize.Height
+                skinYValue = (e.Y - _mse_skinselector_location.Y) \ _skinSize.Height
                 _rectSelected = New Rectangle(New Point(_skinXValue * _skinSize.Width + _mse_skinselector_location.X, _skinYValue * _skinSize.Height + _mse_skinselector_location.Y), _skinSize)
                 RaiseEvent SelectedSkin(skinXValue, skinYValue)
             End If
