@@ -399,9 +399,9 @@ Public Class mse_skincustom_selector
 
             ' The hit area is the palette image inset by one pixel. It needs the palette image to
             ' be loaded; otherwise the exception is swallowed and nothing changes.
-            Dim mse_rectbay_Selector_1 As New Rectangle(_mse_skinselector_location.X + 1, _mse_skinselector_location.Y + 1, _mse_skinselector_Image.Size.Width - 1, _mse_skinselector_Image.Size.Height - 2)
+            Dim Rect_selector As New Rectangle(_mse_skinselector_location.X + 1, _mse_skinselector_location.Y + 1, _mse_skinselector_Image.Size.Width - 1, _mse_skinselector_Image.Size.Height - 2)
 
-            If (mse_rectbay_Selector_1.Contains(e.Location)) Then
+            If (Rect_selector.Contains(e.Location)) Then
                 Me.Cursor = Cursors.Hand
                 Me._hoverSkin = True
                 ' Integer division maps pixels to cells: e.X = 200, e.Y = 70 gives ((200-33)\60,
