@@ -107,17 +107,14 @@ As CreateParams
             Remember_me_value.Text = clientUser.mseUserSettings(0).Login_RememberMe.ToString.ToLower
             Mse_txtPassword.txtControl.Text = clientUser.UserPassword
 
-            Dim UserInfostr As String = CType(clientUser.mseUserSettings(0).Login_UserInfo, _UserInfo).ToString
-            UserInfo_value.Text = UserInfostr.ToString
+            UserInfo_value.Text = CType(clientUser.mseUserSettings(0).Login_UserInfo, _UserInfo).ToString
             Mse_txtCustomUsername.txtControl.Text = clientUser.mseUserSettings(0).Login_CustomUsername
 
             SoundInterface_value.Text = clientUser.mseUserSettings(0).Sound_Interface.ToString.ToLower
             SoundMacro_value.Text = clientUser.mseUserSettings(0).Sound_Macro.ToString.ToLower
-            Dim soundMacroFxStr As String = CType(clientUser.mseUserSettings(0).Sound_MacroFX, enumSoundMacroFX).ToString
-            MacroFX_value.Text = soundMacroFxStr.ToString
+            MacroFX_value.Text = CType(clientUser.mseUserSettings(0).Sound_MacroFX, enumSoundMacroFX).ToString
 
-            Dim LanguagesStr As String = CType(clientUser.mseUserSettings(0).Common_Language, enumLanguages).ToString
-            Language_value.Text = LanguagesStr.ToString
+            Language_value.Text = CType(clientUser.mseUserSettings(0).Common_Language, enumLanguages).ToString
             Keyb_Antighost_value.Text = clientUser.mseUserSettings(0).Common_Keyb_AntiGhost.ToString.ToLower
             KeyboardDelay_value.numericValue = clientUser.mseUserSettings(0).Common_Keyb_Delay
             MouseDelay_value.numericValue = clientUser.mseUserSettings(0).Common_Mouse_Delay
