@@ -273,7 +273,7 @@ MacroFX_value.MouseLeave,
                 AudioProvider.Sound.PlayResource("click", False)
             End If
             CType(sender, mseLabel).Text =
-                CBool(CType(sender, mseLabel).Text.ToLower = CBool(False).ToString.ToLower).ToString
+                (CType(sender, mseLabel).Text.ToLower = False.ToString.ToLower).ToString
             If Not _loading Then
                 button_save.Visible = True
             End If
