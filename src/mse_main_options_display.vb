@@ -238,8 +238,7 @@ Public Class mse_main_options_display
                 AlwaysonTop_main_value.Text = source.Display_Main_AlwaysonTop.ToString.ToLower
                 ' The stored number is cast to the enum and turned into its member name, which is
                 ' the text every later Select Case compares against.
-                Dim Positionmain As String = CType(source.Display_Main_Position, position_option).ToString
-                Position_main_value.Text = Positionmain
+                Position_main_value.Text = CType(source.Display_Main_Position, position_option).ToString
 
 
                 ' Load calls this before Inti_Screens_Detection, so the cap here is the designer
@@ -251,12 +250,10 @@ Public Class mse_main_options_display
                 End If
 
 
-                Dim MainscreenPosition As String = CType(source.Display_Main_StartPosition, mse_screen_mainposition).ToString
-                StartPosition_main_value.Text = MainscreenPosition
+                StartPosition_main_value.Text = CType(source.Display_Main_StartPosition, mse_screen_mainposition).ToString
 
                 AlwaysonTop_live_value.Text = source.Display_Live_AlwaysonTop.ToString.ToLower
-                Dim Positionlive As String = CType(source.Display_Live_Position, position_option).ToString
-                Position_live_value.Text = Positionlive
+                Position_live_value.Text = CType(source.Display_Live_Position, position_option).ToString
 
 
                 If source.Display_Live_Screen > Me.onScreen_live_value.maxSize Then
@@ -266,8 +263,7 @@ Public Class mse_main_options_display
 
                 End If
 
-                Dim Livescreenposition As String = CType(source.Display_Live_StartPosition, mse_screen_position).ToString
-                StartPosition_live_value.Text = Livescreenposition
+                StartPosition_live_value.Text = CType(source.Display_Live_StartPosition, mse_screen_position).ToString
 
                 source = Nothing
 
