@@ -92,10 +92,10 @@ Public Class mse_main_options_display
             ' DoubleBuffered is protected on Control, so it is set through reflection. Only direct
             ' children are reached, and the inner Try keeps one failing control from stopping the
             ' rest.
-            Dim Fix As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+            Dim doubleBufferPropertyInfo As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
             For Each c As Control In Controls
                 Try
-                    Fix.SetValue(c, True, Nothing)
+                    doubleBufferPropertyInfo.SetValue(c, True, Nothing)
                 Catch ex As Exception
 
                 End Try
