@@ -129,7 +129,7 @@ Public Class mse_main_options_display
             ' Catch leaves every label as it was.
             If CBool(autoresolution_value.Text.ToLower) Then
                 'detection enabled get screens data
-                Dim intscreens As Integer = System.Windows.Forms.Screen.AllScreens.Count.ToString()
+                Dim intscreens As Integer = System.Windows.Forms.Screen.AllScreens.Count
 
                 ScreenDetected_value.Text = intscreens.ToString
                 autoresolution_value.Text = (True).ToString.ToLower
