@@ -122,13 +122,11 @@ Public Class mse_main_options_live
                 ingameonly_value.Text = .Live_InGame.ToString.ToLower
                 enabledock_value.Text = .Live_EnableDock.ToString.ToLower
                 gamesize_value.numericValue = .Live_GameSize
-                Dim positionInt = .Live_DockPosition
                 ' Casting the stored integer to the enum and taking ToString gives its member
                 ' name, such as "right"; an integer with no matching member gives its digits,
                 ' which neither Select below matches, so the preview keeps its position and the
                 ' dock label cannot be toggled.
-                Dim position = CType(positionInt, mse_config_position).ToString
-                dockposition_value.Text = position
+                dockposition_value.Text = CType(.Live_DockPosition, mse_config_position).ToString
                 notifyicon_value.Text = .Live_NotifyIcon.ToString.ToLower
                 shownotify_value.Text = .Live_ShowNotify.ToString.ToLower
 
