@@ -293,10 +293,10 @@ Public Class mse_main_options_live
 #End Region
 
     Private Sub button_save_Click(sender As System.Object, e As System.EventArgs) Handles button_save.Click
-        Dim clientRegister As MseService.WebServiceSoapClient = Nothing
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             ' A new service client is created for each save and closed once the update returns.
-            clientRegister = New MseService.WebServiceSoapClient
+            client = New MseService.WebServiceSoapClient
             Dim UserClient As MseService.mseUserDto = CType(Me.ParentForm, mse_Main_1024).clientUser.Copy()
 
             ' This is the settings object of a copy of the parent's clientUser, so the assignments
@@ -323,9 +323,9 @@ Public Class mse_main_options_live
 
             ' The user returned by the service replaces the parent's copy, so later reads of
             ' mseUserSettings(0), including the sound check below, see what the service sent back.
-            CType(Me.ParentForm, mse_Main_1024).clientUser = clientRegister.UpdateOptions_live(UserClient)
+            CType(Me.ParentForm, mse_Main_1024).clientUser = client.UpdateOptions_live(UserClient)
 
-            clientRegister.Close()
+            client.Close()
 
             ' Reached only when the update and Close succeed; if either throws, the save label
             ' stays visible so the user can try again.
@@ -336,7 +336,7 @@ Public Class mse_main_options_live
             End If
 
         Catch ex As Exception
-            If clientRegister IsNot Nothing Then clientRegister.Abort()
+            If client IsNot Nothing Then client.Abort()
         End Try
     End Sub
 
