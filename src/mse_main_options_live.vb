@@ -135,8 +135,8 @@ Public Class mse_main_options_live
                 ' text unchanged, no TextChanged fires, and only this line turns the preview off.
                 ' The lowercase text reaches the property through Visual Basic's implicit string
                 ' conversion.
-                Mse_control_device_Singlemonitor1.showNotifyMessage = shownotify_value.Text.ToString.ToLower
-                Mse_control_device_Singlemonitor1.showNotifyIcon = notifyicon_value.Text.ToString.ToLower
+                Mse_control_device_Singlemonitor1.showNotifyMessage = shownotify_value.Text.ToLower
+                Mse_control_device_Singlemonitor1.showNotifyIcon = notifyicon_value.Text.ToLower
 
 
                 ' Sets the preview directly for the same reason, since assigning an unchanged
@@ -193,11 +193,11 @@ Public Class mse_main_options_live
             ' Only the two notify labels drive the preview; the other two booleans only change
             ' colour.
             If CType(sender, mseLabel) Is shownotify_value Then
-                Mse_control_device_Singlemonitor1.showNotifyMessage = shownotify_value.Text.ToString.ToLower
+                Mse_control_device_Singlemonitor1.showNotifyMessage = shownotify_value.Text.ToLower
             End If
 
             If CType(sender, mseLabel) Is notifyicon_value Then
-                Mse_control_device_Singlemonitor1.showNotifyIcon = notifyicon_value.Text.ToString.ToLower
+                Mse_control_device_Singlemonitor1.showNotifyIcon = notifyicon_value.Text.ToLower
             End If
 
         Catch ex As Exception
