@@ -314,8 +314,8 @@ Public Class mse_main_devices_controller
         Try
             If endAnimationNextDevice Then
                 ' Safe to index without a check only because LeftArrow is hidden at index 0.
-                Dim newIndex As MseService.mseSupportedControllerDto = _mseControllers(_selectedIndex - 1)
-                DisplayDevice(newIndex.Id)
+                Dim _prevController As MseService.mseSupportedControllerDto = _mseControllers(_selectedIndex - 1)
+                DisplayDevice(_prevController.Id)
             End If
         Catch ex As Exception
 
@@ -325,8 +325,8 @@ Public Class mse_main_devices_controller
         Try
             If endAnimationNextDevice Then
 
-                Dim newIndex As MseService.mseSupportedControllerDto = _mseControllers(_selectedIndex + 1)
-                DisplayDevice(newIndex.Id)
+                Dim _nextController As MseService.mseSupportedControllerDto = _mseControllers(_selectedIndex + 1)
+                DisplayDevice(_nextController.Id)
             End If
         Catch ex As Exception
 
