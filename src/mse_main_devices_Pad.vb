@@ -349,8 +349,8 @@ Public Class mse_main_devices_pad
     Private Sub LeftArrow_Click(sender As Object, e As EventArgs) Handles LeftArrow.Click
         Try
             If endAnimationNextDevice Then
-                Dim findMsdPad = _msePads(_selectedIndex - 1)
-                DisplayDevice(findMsdPad.Id)
+                Dim _prevPad = _msePads(_selectedIndex - 1)
+                DisplayDevice(_prevPad.Id)
             End If
         Catch ex As Exception
 
@@ -360,8 +360,8 @@ Public Class mse_main_devices_pad
     Private Sub RightArrow_Click(sender As Object, e As EventArgs) Handles RightArrow.Click
         Try
             If endAnimationNextDevice Then
-                Dim findMsdPad = _msePads(_selectedIndex + 1)
-                DisplayDevice(findMsdPad.Id)
+                Dim _nextPad = _msePads(_selectedIndex + 1)
+                DisplayDevice(_nextPad.Id)
             End If
         Catch ex As Exception
 
