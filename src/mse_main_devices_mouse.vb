@@ -394,8 +394,8 @@ Public Class mse_main_devices_mouse
             If endAnimationNextDevice = True Then
 
 
-                Dim mseMouseCurrent As MseService.mseSupportedMouseDto = _mseMice(_selectedIndex - 1)
-                DisplayDevice(mseMouseCurrent.Id)
+                Dim _prevMouse As MseService.mseSupportedMouseDto = _mseMice(_selectedIndex - 1)
+                DisplayDevice(_prevMouse.Id)
 
             End If
 
@@ -410,8 +410,8 @@ Public Class mse_main_devices_mouse
             If endAnimationNextDevice = True Then
 
 
-                Dim mseMouseCurrent As MseService.mseSupportedMouseDto = _mseMice(_selectedIndex + 1)
-                DisplayDevice(mseMouseCurrent.Id)
+                Dim _nextMouse As MseService.mseSupportedMouseDto = _mseMice(_selectedIndex + 1)
+                DisplayDevice(_nextMouse.Id)
 
             End If
 
