@@ -65,10 +65,10 @@ Public Class mse_main_devices_mouse
             ' DoubleBuffered is protected on Control, so reflection is the only way to set it on
             ' child controls from here. This loop covers only the direct children present at Load,
             ' so pictures added to mse_device_Container later are not affected.
-            Dim GetProperty = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim doubleBufferPropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             For Each ctl As Control In Controls
                 Try
-                    GetProperty.SetValue(ctl, True, Nothing)
+                    doubleBufferPropertyInfo.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
                 End Try
             Next
