@@ -334,10 +334,10 @@ Public Class mse_control_LoginRequest
 
     Private Sub mse_control_LoginRequest_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
-            Dim pdbl As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-            For Each cnt As Control In Me.Controls
+            Dim doubleBufferPropertyInfo As System.Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            For Each ctl As Control In Me.Controls
                 Try
-                    pdbl.SetValue(cnt, True, Nothing)
+                    doubleBufferPropertyInfo.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
 
                 End Try
