@@ -241,9 +241,9 @@ Public Class mse_control_GoLive
                   "DoubleBuffered",
                   System.Reflection.BindingFlags.Instance Or
                   System.Reflection.BindingFlags.NonPublic)
-            For Each __ctrl As Control In Me.Controls
+            For Each ctrl As Control In Me.Controls
                 Try
-                    doubleBufferPropertyInfo.SetValue(__ctrl, True, Nothing)
+                    doubleBufferPropertyInfo.SetValue(ctrl, True, Nothing)
                 Catch ex As Exception
 
                 End Try
