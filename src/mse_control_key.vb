@@ -53,8 +53,7 @@ Public Class mse_control_key
     ''' </summary>
     Private Sub mse_textbox_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            Dim myType As Type = GetType(Control)
-            Dim pi As PropertyInfo = myType.GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim pi As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
             For Each a As Control In Controls
                 Try : pi.SetValue(a, True, Nothing)
                 Catch ex As Exception
