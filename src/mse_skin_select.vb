@@ -73,8 +73,7 @@ Public Class mse_skin_select
         Try
             If True Then
                 Me.BackColor = Color.Transparent
-                Dim styp As Type = GetType(Control)
-                Dim propInfo As Reflection.PropertyInfo = styp.GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim propInfo As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             End If
         Catch ex As Exception
 
