@@ -116,18 +116,16 @@ Public Class mse_main_support
     End Sub
     Private Sub link_general_Click(sender As Object, e As EventArgs) Handles link_general.Click
         Try
-            Dim sPath As String = "http://www.teamsite.example/forums/"
             ' Passing a URL to Process.Start opens it with the system's default handler. Any
             ' failure, such as no browser, is ignored.
-            Process.Start(sPath)
+            Process.Start("http://www.teamsite.example/forums/")
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub link_support_Click(sender As Object, e As EventArgs) Handles link_support.Click
         Try
-            Dim sPath As String = "http://www.teamsite.example/forums/forum/support/"
-            Process.Start(sPath)
+            Process.Start("http://www.teamsite.example/forums/forum/support/")
         Catch ex As Exception
 
         End Try
@@ -135,8 +133,7 @@ Public Class mse_main_support
 
     Private Sub link_manuals_Click(sender As Object, e As EventArgs) Handles link_manuals.Click
         Try
-            Dim sPath As String = "http://www.teamsite.example/forums/topic/beta-manual/"
-            Process.Start(sPath)
+            Process.Start("http://www.teamsite.example/forums/topic/beta-manual/")
         Catch ex As Exception
 
         End Try
@@ -156,8 +153,7 @@ Public Class mse_main_support
     End Sub
     Private Sub link_website_Click(sender As Object, e As EventArgs) Handles link_website.Click
         Try
-            Dim sPath As String = "http://www.teamsite.example/"
-            Process.Start(sPath)
+            Process.Start("http://www.teamsite.example/")
         Catch ex As Exception
 
         End Try
@@ -166,8 +162,7 @@ Public Class mse_main_support
     Private Sub link_youtube_Click(sender As Object, e As EventArgs) Handles link_youtube.Click
         Try
             ' Opens the video channel in the default handler, the same way as the other links.
-            Dim sPath As String = "https://www.youtube.com/channel/UC0000000000000000000000"
-            Process.Start(sPath)
+            Process.Start("https://www.youtube.com/channel/UC0000000000000000000000")
         Catch ex As Exception
 
         End Try
