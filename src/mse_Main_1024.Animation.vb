@@ -327,7 +327,6 @@ Partial Public Class mse_Main_1024
         Try
             Try
                 Dim CurrentScreen = Screen.FromControl(Me)
-                Dim screencpt = Screen.AllScreens.Length
                 If CurrentScreen.Primary Then
                     Me.Location = New Point((Screen.AllScreens(1).WorkingArea.Width - Me.Width) / 2, (Screen.AllScreens(1).WorkingArea.Height - Me.Height) / 2)
                     Me.Location += Screen.AllScreens(1).Bounds.Location
