@@ -267,29 +267,27 @@ Public Class mse_control_MultiScreenButton
             ' gives -180 - 40 = -220, and 0 gives -180.
             _InvertedColor = -180 - _InitialColor
 
-            ' This local hides the Opacity property inside the method, which is why the property
-            ' is read through Me on the next line.
-            Dim Opacity As New Mse_LocalDB.OpacityFilter()
-            Opacity.opacityvalue = Me.Opacity
+            Dim opacityFilter As New Mse_LocalDB.OpacityFilter()
+            opacityFilter.opacityvalue = Me.Opacity
 
             If PressedButton Then
-                ReplaceImage(_mse_common_Painted_Image, Opacity.ExecuteFilter(skin.GetMultiScreenImage(Nothing)))
+                ReplaceImage(_mse_common_Painted_Image, opacityFilter.ExecuteFilter(skin.GetMultiScreenImage(Nothing)))
             Else
 
             End If
 
             If (_mse_Mouse_Down) Then
-                ReplaceImage(_mse_common_Painted_ImageShadow, Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InvertedColor, Nothing)))
+                ReplaceImage(_mse_common_Painted_ImageShadow, opacityFilter.ExecuteFilter(skin.GetMultiScreenShadowImage(_InvertedColor, Nothing)))
             Else
-                ReplaceImage(_mse_common_Painted_ImageShadow, Opacity.ExecuteFilter(skin.GetMultiScreenShadowImage(_InitialColor, Nothing)))
+                ReplaceImage(_mse_common_Painted_ImageShadow, opacityFilter.ExecuteFilter(skin.GetMultiScreenShadowImage(_InitialColor, Nothing)))
             End If
 
             ' The provider and filter are disposed only after both images have been produced; on
             ' an exception they are skipped and the cached images keep their last values.
             skin.Dispose()
-            Opacity.Dispose()
+            opacityFilter.Dispose()
             skin = Nothing
-            Opacity = Nothing
+            opacityFilter = Nothing
 
             Me.Invalidate()
         Catch ex As Exception
