@@ -420,7 +420,7 @@ Public Class mse_control_keylabel
                 ' sender is lbl_Change, so its Location is relative to this control and
                 ' PointToScreen turns it into screen coordinates for placing the dialog.
                 Dim startposition As Point = Me.PointToScreen(senderLocation)
-                Dim _clientinfo = CType(Me.ParentForm, mse_Main_1024)
+                Dim mainForm = CType(Me.ParentForm, mse_Main_1024)
                 ' A new dialog on each capture also rebinds the WithEvents field, so the Closing
                 ' handler follows the current dialog.
                 If _tempKeyboard IsNot Nothing Then _tempKeyboard.Dispose()
@@ -446,7 +446,7 @@ Public Class mse_control_keylabel
                     ' The inner keyboard gets the user before its init, layout and skin calls; the
                     ' selected key is copied to it only after them, followed by the highlighted
                     ' keys and ShowKeys.
-                    .Mse_control_Keyboard1._clientUser = _clientinfo.clientUser
+                    .Mse_control_Keyboard1._clientUser = mainForm.clientUser
                     ._selectedKey = Me.key
                     ._KeyType = Me.keytype
                     .Mse_control_Keyboard1.lbl_Debug.Checked = True
@@ -476,15 +476,15 @@ Public Class mse_control_keylabel
                     Next
                     .Mse_control_Keyboard1.showMacros = Me.showMacro
                     .Mse_control_Keyboard1.ShowKeys()
-                    ._mse_BottomLeft_Corner = _clientinfo._mse_skin_main_LBCorner
-                    ._mse_BottomRight_Corner = _clientinfo._mse_skin_main_RBCorner
-                    ._mse_TopLeft_Corner = _clientinfo._mse_skin_main_LTCorner
-                    ._mse_TopRight_Corner = _clientinfo._mse_skin_main_RTCorner
-                    ._mse_BottomLeft_CornerShadow = _clientinfo._mse_skin_main_LBSCorner
-                    ._mse_BottomRight_CornerShadow = _clientinfo._mse_skin_main_RBSCorner
-                    ._mse_TopLeft_CornerShadow = _clientinfo._mse_skin_main_LTSCorner
-                    ._mse_TopRight_CornerShadow = _clientinfo._mse_skin_main_RTSCorner
-                    .Owner = _clientinfo
+                    ._mse_BottomLeft_Corner = mainForm._mse_skin_main_LBCorner
+                    ._mse_BottomRight_Corner = mainForm._mse_skin_main_RBCorner
+                    ._mse_TopLeft_Corner = mainForm._mse_skin_main_LTCorner
+                    ._mse_TopRight_Corner = mainForm._mse_skin_main_RTCorner
+                    ._mse_BottomLeft_CornerShadow = mainForm._mse_skin_main_LBSCorner
+                    ._mse_BottomRight_CornerShadow = mainForm._mse_skin_main_RBSCorner
+                    ._mse_TopLeft_CornerShadow = mainForm._mse_skin_main_LTSCorner
+                    ._mse_TopRight_CornerShadow = mainForm._mse_skin_main_RTSCorner
+                    .Owner = mainForm
                     .InitClientValues()
                 End With
 
