@@ -157,28 +157,28 @@ Public Class mse_control_Keybinding_extra_BF3
 
             ' Parent must be mse_submain_KeySubMacro_BF3. If any cast or read here throws, the
             ' remaining values are skipped and Finally still resets _loading.
-            Dim dm1 As MseService.mseBF3AutoSpotMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3AutoSpotMacro
-            Dim dm22 As MseService.mseBF3ReviveMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3ReviveMacro
-            Dim dm23 As MseService.mseBF3TurnMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3TurnMacro
+            Dim autospot As MseService.mseBF3AutoSpotMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3AutoSpotMacro
+            Dim revive As MseService.mseBF3ReviveMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3ReviveMacro
+            Dim turn As MseService.mseBF3TurnMacroDto = DirectCast(Me.Parent, mse_submain_KeySubMacro_BF3)._mseBF3TurnMacro
 
             With Me
-                .autospot_color.numericValue = dm1.Autospot_Color
+                .autospot_color.numericValue = autospot.Autospot_Color
                 ' The on/off state is written straight into the field; CheckStateON then applies
                 ' it to the picker.
-                .autospot_color._stateON = dm1.Autospot_Color_ON
+                .autospot_color._stateON = autospot.Autospot_Color_ON
                 .autospot_color.CheckStateON()
                 ' The stored integer key code is cast to the Keys enum.
-                .autospot_key.key = CType(dm1.AutoSpot_Key, Keys)
+                .autospot_key.key = CType(autospot.AutoSpot_Key, Keys)
 
-                .revive_color.numericValue = dm22.Revive_Color
-                .revive_color._stateON = dm22.Revive_Color_ON
+                .revive_color.numericValue = revive.Revive_Color
+                .revive_color._stateON = revive.Revive_Color_ON
                 .revive_color.CheckStateON()
-                .revive_key.key = CType(dm22.Revive_Key, Keys)
+                .revive_key.key = CType(revive.Revive_Key, Keys)
 
-                .turn_color.numericValue = dm23.Turn_Color
-                .turn_color._stateON = dm23.Turn_Color_ON
+                .turn_color.numericValue = turn.Turn_Color
+                .turn_color._stateON = turn.Turn_Color_ON
                 .turn_color.CheckStateON()
-                .turn_key.key = CType(dm23.Turn_Key, Keys)
+                .turn_key.key = CType(turn.Turn_Key, Keys)
             End With
         Catch ex As Exception
         Finally
