@@ -40,11 +40,11 @@ Public Class mse_control_Keybinding_extra2_BF3
     Private Const CS_DROPSHADOW As Integer = &H20000
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
         Get
-            Dim ___createParam As CreateParams = MyBase.CreateParams
+            Dim cp As CreateParams = MyBase.CreateParams
             ' Adds an extended window style bit on top of the base parameters, leaving all other
             ' flags as they are.
-            ___createParam.ExStyle = ___createParam.ExStyle Or &H2000000
-            Return ___createParam
+            cp.ExStyle = cp.ExStyle Or &H2000000
+            Return cp
         End Get
     End Property
 
@@ -235,12 +235,12 @@ Public Class mse_control_Keybinding_extra2_BF3
                 ' value and on/off state, including the disabled mousefire_color and all_color
                 ' itself. Because _loading is False here, any Value_Changed the two wired pickers
                 ' raise is forwarded to the host.
-                For Each ctl____ As Object In Me.Controls
-                    If GetType(Global.DORMELIO.mse_small_colorpicker) Is ctl____.GetType Then
-                        If Not ctl____ Is sender Then
-                            DirectCast(ctl____, mse_small_colorpicker).numericValue = Me.all_color.numericValue
-                            DirectCast(ctl____, mse_small_colorpicker)._stateON = Me.all_color._stateON
-                            DirectCast(ctl____, mse_small_colorpicker).CheckStateON()
+                For Each ctl As Object In Me.Controls
+                    If GetType(Global.DORMELIO.mse_small_colorpicker) Is ctl.GetType Then
+                        If Not ctl Is sender Then
+                            DirectCast(ctl, mse_small_colorpicker).numericValue = Me.all_color.numericValue
+                            DirectCast(ctl, mse_small_colorpicker)._stateON = Me.all_color._stateON
+                            DirectCast(ctl, mse_small_colorpicker).CheckStateON()
                         End If
                     End If
                 Next
@@ -311,10 +311,10 @@ Public Class mse_control_Keybinding_extra2_BF3
             ' DoubleBuffered is protected on Control, so reflection is used to switch it on for
             ' each direct child. Each control has its own Try so that one failure does not stop
             ' the rest.
-            Dim ___pi As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim pi As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.NonPublic Or BindingFlags.Instance)
             For Each ctl As Control In Me.Controls
                 Try
-                    ___pi.SetValue(ctl, True, Nothing)
+                    pi.SetValue(ctl, True, Nothing)
                 Catch ex As Exception
                     Continue For
                 End Try
