@@ -294,7 +294,7 @@ Public Class mse_control_selectedclass_PUBG
     ''' keyboard, and replays the key animation. On failure it leaves the button showing "ERROR".
     ''' </summary>
     Private Sub SaveClass()
-        Dim wsx As MseService.WebServiceSoapClient = Nothing
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             _selectedProfile.Class_Color = lbl_class_color.numericValue
             _selectedProfile.Class_Key = lbl_class_key.key
@@ -302,8 +302,8 @@ Public Class mse_control_selectedclass_PUBG
             _selectedProfile.Class_SMWI = CBool(lbl_class_smwi.Text)
             _selectedProfile.Class_Color_ON = lbl_class_color._stateON
 
-            wsx = New MseService.WebServiceSoapClient
-            Dim _result As Boolean = wsx.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
+            client = New MseService.WebServiceSoapClient
+            Dim _result As Boolean = client.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
             If _result Then
                 Me.button_save.Visible = False
                 Me.button_save.Text = _saveText
@@ -315,9 +315,9 @@ Public Class mse_control_selectedclass_PUBG
                 Me.button_save.Text = "ERROR"
             End If
             ' Reached after either branch; if the service call throws, the Catch skips it.
-            wsx.Close()
+            client.Close()
         Catch ex As Exception
-            If wsx IsNot Nothing Then wsx.Abort()
+            If client IsNot Nothing Then client.Abort()
             Me.button_save.Visible = True
             Me.button_save.Text = "ERROR"
         End Try
@@ -457,7 +457,7 @@ Public Class mse_control_selectedclass_PUBG
     ''' profile list.
     ''' </summary>
     Private Sub Key_Changed(_key As System.Windows.Forms.Keys) Handles lbl_class_key.Key_Changed
-        Dim wsx As MseService.WebServiceSoapClient = Nothing
+        Dim client As MseService.WebServiceSoapClient = Nothing
         Try
             If _loading = False Then
                 _selectedProfile.Class_Color = lbl_class_color.numericValue
@@ -465,8 +465,8 @@ Public Class mse_control_selectedclass_PUBG
                 _selectedProfile.Class_SKI = CBool(lbl_class_ski.Text)
                 _selectedProfile.Class_SMWI = CBool(lbl_class_smwi.Text)
                 _selectedProfile.Class_Color_ON = lbl_class_color._stateON
-                wsx = New MseService.WebServiceSoapClient
-                Dim _result As Boolean = wsx.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
+                client = New MseService.WebServiceSoapClient
+                Dim _result As Boolean = client.UpdatemsePUBGProfile(CType(Me.ParentForm, mse_Main_1024).clientUser, _selectedProfile)
                 If _result Then
                     Me.button_save.Visible = False
                     Me.button_save.Text = _saveText
@@ -476,10 +476,10 @@ Public Class mse_control_selectedclass_PUBG
                     Me.button_save.Visible = True
                     Me.button_save.Text = "ERROR"
                 End If
-                wsx.Close()
+                client.Close()
             End If
         Catch ex As Exception
-            If wsx IsNot Nothing Then wsx.Abort()
+            If client IsNot Nothing Then client.Abort()
             Me.button_save.Visible = True
             Me.button_save.Text = "ERROR"
         End Try
