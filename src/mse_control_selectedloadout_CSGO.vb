@@ -243,13 +243,13 @@ Public Class mse_control_selectedloadout_CSGO
     ''' still-visible button.
     ''' </summary>
     Private Sub SaveLoadout()
-        Dim x As WebServiceSoapClient = Nothing
+        Dim client As WebServiceSoapClient = Nothing
         Try
             _loadoutmacro.Loadout_Key = CInt(lbl_loadout_key.key)
             _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
             _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
-            x = New WebServiceSoapClient
-            If x.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
+            client = New WebServiceSoapClient
+            If client.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                 button_save.Visible = False
                 CType(Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
                 CType(Parent, mse_main_Configure_CSGO).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -259,9 +259,9 @@ Public Class mse_control_selectedloadout_CSGO
             End If
 
             ' Reached only when the call did not throw; on an exception the client is aborted in Catch.
-            x.Close()
+            client.Close()
         Catch ex As Exception
-            If x IsNot Nothing Then x.Abort()
+            If client IsNot Nothing Then client.Abort()
             button_save.Visible = True
             button_save.Text = "ERROR"
         End Try
@@ -353,15 +353,15 @@ Public Class mse_control_selectedloadout_CSGO
     ''' </summary>
     Private Sub Key_Changed(_key As Keys) Handles lbl_loadout_key.Key_Changed
 
-        Dim x As WebServiceSoapClient = Nothing
+        Dim client As WebServiceSoapClient = Nothing
         Try
             If Not _loading Then
                 _loadoutmacro.Loadout_Key = CInt(lbl_loadout_key.key)
                 _loadoutmacro.Loadout_Primary_Color = lbl_loadout_color.numericValue
                 _loadoutmacro.Loadout_Primary_Color_ON = lbl_loadout_color._stateON
 
-                x = New WebServiceSoapClient
-                If x.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
+                client = New WebServiceSoapClient
+                If client.UpdatemseCSGOMacro(CType(ParentForm, mse_Main_1024).clientUser, _loadoutmacro) Then
                     button_save.Visible = False
                     CType(Parent, mse_main_Configure_CSGO).LoadKeyboardControl()
                     CType(Parent, mse_main_Configure_CSGO).Mse_control_Keyboard1.PlayAnimationShowKeys()
@@ -370,11 +370,11 @@ Public Class mse_control_selectedloadout_CSGO
                     button_save.Text = "ERROR"
                 End If
 
-                x.Close()
+                client.Close()
             End If
 
         Catch ex As Exception
-            If x IsNot Nothing Then x.Abort()
+            If client IsNot Nothing Then client.Abort()
             button_save.Visible = True
             button_save.Text = "ERROR"
         End Try
