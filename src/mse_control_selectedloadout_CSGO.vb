@@ -98,18 +98,18 @@ Public Class mse_control_selectedloadout_CSGO
 
     Private Sub SetSkinImages()
         Try
-            Dim x As New mse_SkinProvider
+            Dim skin As New mse_SkinProvider
             Dim o As New OpacityFilter
             o.opacityvalue = 0.2
-            _mse_control_Background = x.GetBackGround(mse_BackGround.mse_Background_WindowsMessage)
-            _mse_control_ShadowBlack = x.GetSkinSelectedLoadoutShadowBlack
+            _mse_control_Background = skin.GetBackGround(mse_BackGround.mse_Background_WindowsMessage)
+            _mse_control_ShadowBlack = skin.GetSkinSelectedLoadoutShadowBlack
             ' The coloured shadow is built from the Skin_LightColor of the user's first settings
             ' entry and faded to 0.2 opacity by the filter.
-            _mse_control_ShadowColor = o.ExecuteFilter(x.GetSkinSelectedLoadoutShadowColor(CType(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_ShadowColor = o.ExecuteFilter(skin.GetSkinSelectedLoadoutShadowColor(CType(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
             o.Dispose()
             o = Nothing
-            x.Dispose()
-            x = Nothing
+            skin.Dispose()
+            skin = Nothing
             Invalidate()
         Catch ex As Exception
         End Try
