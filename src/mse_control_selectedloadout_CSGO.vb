@@ -175,8 +175,7 @@ Public Class mse_control_selectedloadout_CSGO
             ' Looks up the weapon whose Id equals the loadout's Primary_Id in the parent's weapon
             ' list.
             Dim x = From q In CType(Parent, mse_main_Configure_CSGO)._mseCSGOWeapons Where q.Id = _loadoutmacro.Primary_Id
-            Dim w = From q In x Select q
-            Dim t = w.FirstOrDefault
+            Dim t = x.FirstOrDefault
             ' With no match, the label keeps its previous text, initially "weapon name".
             If Not t Is Nothing Then
                 lbl_weapon_name.Text = t.Weapon_Name
