@@ -74,29 +74,29 @@ Public Class mse_control_weaponselector_BF1
     End Sub
 
     Private Sub SetSkinImages()
-        Dim DB As mse_SkinProvider = Nothing
+        Dim skin As mse_SkinProvider = Nothing
         Dim fltrOpac As OpacityFilter = Nothing
         Try
-            DB = New mse_SkinProvider
+            skin = New mse_SkinProvider
             fltrOpac = New OpacityFilter
             fltrOpac.opacityvalue = 0.2
 
             ' If ParentForm is not an mse_Main_1024, the cast on the next lines throws. The Catch
             ' then leaves the images as they were, which is Nothing on a first call.
-            _mse_control_Background = DB.GetBackGround(mse_BackGround.mse_menupopup)
-            _mse_control_ShadowBlack = DB.GetSkinwSelectorShadowBlack
-            _mse_control_ShadowColor = fltrOpac.ExecuteFilter(DB.GetSkinwSelectorShadowColor(DirectCast(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_Background = skin.GetBackGround(mse_BackGround.mse_menupopup)
+            _mse_control_ShadowBlack = skin.GetSkinwSelectorShadowBlack
+            _mse_control_ShadowColor = fltrOpac.ExecuteFilter(skin.GetSkinwSelectorShadowColor(DirectCast(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
 
             fltrOpac.Dispose()
             fltrOpac = Nothing
-            DB.Dispose()
-            DB = Nothing
+            skin.Dispose()
+            skin = Nothing
             Invalidate()
         Catch ex As Exception
 
         Finally
             If fltrOpac IsNot Nothing Then fltrOpac.Dispose()
-            If DB IsNot Nothing Then DB.Dispose()
+            If skin IsNot Nothing Then skin.Dispose()
         End Try
     End Sub
 
