@@ -131,18 +131,18 @@ Public Class mse_control_UserOptions_BF4
     ''' </summary>
     Private Sub SetSkinImages()
         Try
-            Dim RandomSkinImage As New mse_SkinProvider
+            Dim skin As New mse_SkinProvider
             Dim Filter As New OpacityFilter With {.opacityvalue = 0.2F}
 
-            _mse_control_Background = RandomSkinImage.GetBackGround(mse_BackGround.bf4)
+            _mse_control_Background = skin.GetBackGround(mse_BackGround.bf4)
 
-            _mse_control_ShadowBlack = RandomSkinImage.GetSkinextra2ShadowBlack
-            _mse_control_ShadowColor = Filter.ExecuteFilter(RandomSkinImage.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_ShadowBlack = skin.GetSkinextra2ShadowBlack
+            _mse_control_ShadowColor = Filter.ExecuteFilter(skin.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
 
             Filter.Dispose()
             Filter = Nothing
-            RandomSkinImage.Dispose()
-            RandomSkinImage = Nothing
+            skin.Dispose()
+            skin = Nothing
 
             Invalidate()
 
