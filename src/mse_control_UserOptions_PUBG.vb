@@ -96,18 +96,18 @@ Public Class mse_control_UserOptions_PUBG
 #Region "Drawing"
     Private Sub SetSkinImages()
         Try
-            Dim image As New Mse_LocalDB.mse_SkinProvider
+            Dim skin As New Mse_LocalDB.mse_SkinProvider
             Dim Filter As New Mse_LocalDB.OpacityFilter
             Filter.opacityvalue = 0.2
-            _mse_control_Background = image.GetBackGround(Mse_LocalDB.mse_BackGround.bg_mse_orbit)
-            _mse_control_ShadowBlack = image.GetSkinextra2ShadowBlack()
+            _mse_control_Background = skin.GetBackGround(Mse_LocalDB.mse_BackGround.bg_mse_orbit)
+            _mse_control_ShadowBlack = skin.GetSkinextra2ShadowBlack()
             ' The hover shadow is tinted with the user's skin light color and then passed through
             ' the opacity filter at 0.2.
-            _mse_control_ShadowColor = Filter.ExecuteFilter(image.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_ShadowColor = Filter.ExecuteFilter(skin.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
             Filter.Dispose()
             Filter = Nothing
-            image.Dispose()
-            image = Nothing
+            skin.Dispose()
+            skin = Nothing
             Me.Invalidate()
         Catch ex As Exception
         End Try
