@@ -80,19 +80,19 @@ Public Class mse_control_Keybinding_wasd_BF3
 
     Private Sub SetSkinImages()
         Try
-            Dim objUCP As New mse_SkinProvider
+            Dim skin As New mse_SkinProvider
             Dim opacity As New OpacityFilter
             opacity.opacityvalue = 0.2F
-            _mse_control_Background = objUCP.GetBackGround(mse_BackGround.background_wasd)
-            _mse_control_ShadowBlack = objUCP.GetSkinWasdShadowBlack
+            _mse_control_Background = skin.GetBackGround(mse_BackGround.background_wasd)
+            _mse_control_ShadowBlack = skin.GetSkinWasdShadowBlack
             ' The hover shadow is tinted from the first user setting's Skin_LightColor and faded
             ' to 20% opacity; the cast needs ParentForm to be mse_Main_1024, otherwise the catch
             ' leaves the images unchanged.
-            _mse_control_ShadowColor = opacity.ExecuteFilter(objUCP.GetSkinWasdShadowColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_ShadowColor = opacity.ExecuteFilter(skin.GetSkinWasdShadowColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
             opacity.Dispose()
             opacity = Nothing
-            objUCP.Dispose()
-            objUCP = Nothing
+            skin.Dispose()
+            skin = Nothing
             Me.Invalidate()
         Catch ex As Exception
 
