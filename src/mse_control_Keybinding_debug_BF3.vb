@@ -74,17 +74,17 @@ Public Class mse_control_Keybinding_debug_BF3
     Private Sub SetSkinImages()
         Try
             Dim skin As New mse_SkinProvider
-            Dim valeursattribut As New OpacityFilter()
+            Dim filter As New OpacityFilter()
             ' The 0.2 opacity applies only to the coloured hover shadow. The black shadow and the
             ' background are used as returned.
-            valeursattribut.opacityvalue = 0.2F
+            filter.opacityvalue = 0.2F
             _mse_control_Background = skin.GetBackGround(mse_BackGround.Background_control_key_binding)
             _mse_control_ShadowBlack = skin.GetSkinDebugShadowBlack
             ' The hover colour comes from the first user-settings entry. If ParentForm is not a
             ' mse_Main_1024, the cast throws, and the catch leaves the images unchanged.
-            _mse_control_ShadowColor = valeursattribut.ExecuteFilter(skin.GetSkinDebugShadowColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
-            valeursattribut.Dispose()
-            valeursattribut = Nothing
+            _mse_control_ShadowColor = filter.ExecuteFilter(skin.GetSkinDebugShadowColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor))
+            filter.Dispose()
+            filter = Nothing
             skin.Dispose()
             skin = Nothing
             Me.Invalidate()
