@@ -100,17 +100,17 @@ Public Class mse_control_Revive_BF1
         Try
 
             Dim mse_SkinProvider As New Mse_LocalDB.mse_SkinProvider()
-            Dim blackair As New Mse_LocalDB.OpacityFilter()
-            blackair.opacityvalue = 0.2F
+            Dim filter As New Mse_LocalDB.OpacityFilter()
+            filter.opacityvalue = 0.2F
 
             _mse_control_Background = mse_SkinProvider.GetBackGround(Mse_LocalDB.mse_BackGround.ClientArea)
             _mse_control_ShadowBlack = mse_SkinProvider.GetSkinextra2ShadowBlack()
             ' The coloured shadow uses the user's skin light colour, passed through the 0.2
             ' opacity filter, so the hover glow stays faint.
-            _mse_control_ShadowColor = blackair.ExecuteFilter(mse_SkinProvider.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
+            _mse_control_ShadowColor = filter.ExecuteFilter(mse_SkinProvider.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
 
-            blackair.Dispose()
-            blackair = Nothing
+            filter.Dispose()
+            filter = Nothing
             mse_SkinProvider.Dispose()
             mse_SkinProvider = Nothing
             Me.Invalidate()
