@@ -47,13 +47,13 @@ Public Class mse_control_bursted_macro_PUBG
         Try
             '/// obtencion de la skin
             Dim _skinProvider As New mse_SkinProvider
-            Dim mse_value As New OpacityFilter
-            mse_value.opacityvalue = 0.2
+            Dim filter As New OpacityFilter
+            filter.opacityvalue = 0.2
             _mse_control_Background = _skinProvider.GetBackGround(mse_BackGround.mse_4_Square_BackGround_selected)
             _mse_control_ShadowBlack = _skinProvider.GetSkinwSelectorShadowBlack
-            _mse_control_ShadowColor = mse_value.ExecuteFilter(_skinProvider.GetSkinwSelectorShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
-            mse_value.Dispose()
-            mse_value = Nothing
+            _mse_control_ShadowColor = filter.ExecuteFilter(_skinProvider.GetSkinwSelectorShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
+            filter.Dispose()
+            filter = Nothing
             _skinProvider.Dispose()
             _skinProvider = Nothing
             Me.Invalidate()
