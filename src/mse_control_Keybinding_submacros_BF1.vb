@@ -239,27 +239,27 @@ Public Class mse_control_Keybinding_submacros_BF1
 
             ' Requires Parent to be an mse_submain_KeySubMacro_BF1 holding the options; any other
             ' parent makes the cast throw.
-            Dim keybindingsxbox As MseService.mseBF1UserOptionDto = (CType(Me.Parent, mse_submain_KeySubMacro_BF1))._mseBF1UserOptions
+            Dim userOptions As MseService.mseBF1UserOptionDto = (CType(Me.Parent, mse_submain_KeySubMacro_BF1))._mseBF1UserOptions
 
             ' Value, then on state, then CheckStateON, in the same order the copy-to-all handler
             ' uses.
-            normal_color.numericValue = keybindingsxbox.Macro_Normal_Color : normal_color._stateON = keybindingsxbox.Macro_Normal_Color_ON : normal_color.CheckStateON()
-            normal_key.key = keybindingsxbox.Macro_Normal_Key
+            normal_color.numericValue = userOptions.Macro_Normal_Color : normal_color._stateON = userOptions.Macro_Normal_Color_ON : normal_color.CheckStateON()
+            normal_key.key = userOptions.Macro_Normal_Key
 
-            bursted_color.numericValue = keybindingsxbox.Macro_NormalBurst_Color : bursted_color._stateON = keybindingsxbox.Macro_NormalBurst_Color_ON : bursted_color.CheckStateON()
-            bursted_key.key = keybindingsxbox.Macro_NormalBurst_Key
+            bursted_color.numericValue = userOptions.Macro_NormalBurst_Color : bursted_color._stateON = userOptions.Macro_NormalBurst_Color_ON : bursted_color.CheckStateON()
+            bursted_key.key = userOptions.Macro_NormalBurst_Key
 
-            Autoburst1_color.numericValue = keybindingsxbox.Macro_Autoburst1_Color : Autoburst1_color._stateON = keybindingsxbox.Macro_Autoburst1_Color_ON : Autoburst1_color.CheckStateON()
-            Autoburst1_key.key = keybindingsxbox.Macro_Autoburst1_Key
+            Autoburst1_color.numericValue = userOptions.Macro_Autoburst1_Color : Autoburst1_color._stateON = userOptions.Macro_Autoburst1_Color_ON : Autoburst1_color.CheckStateON()
+            Autoburst1_key.key = userOptions.Macro_Autoburst1_Key
 
-            Autoburst2_color.numericValue = keybindingsxbox.Macro_Autoburst2_Color : Autoburst2_color._stateON = keybindingsxbox.Macro_Autoburst2_Color_ON : Autoburst2_color.CheckStateON()
-            Autoburst2_key.key = keybindingsxbox.Macro_Autoburst2_Key
+            Autoburst2_color.numericValue = userOptions.Macro_Autoburst2_Color : Autoburst2_color._stateON = userOptions.Macro_Autoburst2_Color_ON : Autoburst2_color.CheckStateON()
+            Autoburst2_key.key = userOptions.Macro_Autoburst2_Key
 
-            ExpertMacro_Color.numericValue = keybindingsxbox.Macro_Expert_Color : ExpertMacro_Color._stateON = keybindingsxbox.Macro_Expert_Color_ON : ExpertMacro_Color.CheckStateON()
-            ExpertMacro_Key.key = keybindingsxbox.Macro_Expert_Key
+            ExpertMacro_Color.numericValue = userOptions.Macro_Expert_Color : ExpertMacro_Color._stateON = userOptions.Macro_Expert_Color_ON : ExpertMacro_Color.CheckStateON()
+            ExpertMacro_Key.key = userOptions.Macro_Expert_Key
 
-            AimMacro_Color.numericValue = keybindingsxbox.Macro_Aim_Color : AimMacro_Color._stateON = keybindingsxbox.Macro_Aim_Color_ON : AimMacro_Color.CheckStateON()
-            AimMacro_Key.key = keybindingsxbox.Macro_Aim_Key
+            AimMacro_Color.numericValue = userOptions.Macro_Aim_Color : AimMacro_Color._stateON = userOptions.Macro_Aim_Color_ON : AimMacro_Color.CheckStateON()
+            AimMacro_Key.key = userOptions.Macro_Aim_Key
 
             ' Cleared here when every assignment succeeds, and again in Finally if an assignment
             ' above throws.
