@@ -131,29 +131,29 @@ Public Class mse_control_classes_BF4
             Dim skinprovider = New Mse_LocalDB.mse_SkinProvider
             ' Selected halos use the fixed 180 value; hover halos use the user's Skin_LightColor
             ' setting.
-            Dim LightGreen As Integer = 180
-            Dim LightBlue As Integer = DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor
+            Dim colorSelected As Integer = 180
+            Dim colorHover As Integer = DirectCast(ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor
             Dim size_classbg As Size = New Size(24, 24)
             Dim size_ShadowClass As Size = New Size(26, 26)
             ' With an empty list every icon stays Nothing, so OnPaint stops at the first icon
             ' draw.
             If _mse_classes.Count > 0 Then
                 _mse_control_ImageAssault = skinprovider.GetClassImage(_mse_classes(0).mse_image, size_classbg)
-                _mse_control_ImageAssault_Shadow = skinprovider.GetClassImageShadow(_mse_classes(0).mse_image, LightBlue, size_ShadowClass)
+                _mse_control_ImageAssault_Shadow = skinprovider.GetClassImageShadow(_mse_classes(0).mse_image, colorHover, size_ShadowClass)
 
                 _mse_control_ImageMedic = skinprovider.GetClassImage(_mse_classes(1).mse_image, size_classbg)
-                _mse_control_ImageMedic_Shadow = skinprovider.GetClassImageShadow(_mse_classes(1).mse_image, LightBlue, size_ShadowClass)
+                _mse_control_ImageMedic_Shadow = skinprovider.GetClassImageShadow(_mse_classes(1).mse_image, colorHover, size_ShadowClass)
 
                 _mse_control_ImageSupport = skinprovider.GetClassImage(_mse_classes(2).mse_image, size_classbg)
-                _mse_control_ImageSupport_Shadow = skinprovider.GetClassImageShadow(_mse_classes(2).mse_image, LightBlue, size_ShadowClass)
+                _mse_control_ImageSupport_Shadow = skinprovider.GetClassImageShadow(_mse_classes(2).mse_image, colorHover, size_ShadowClass)
 
                 _mse_control_ImageSniper = skinprovider.GetClassImage(_mse_classes(3).mse_image, size_classbg)
-                _mse_control_ImageSniper_Shadow = skinprovider.GetClassImageShadow(_mse_classes(3).mse_image, LightBlue, size_ShadowClass)
+                _mse_control_ImageSniper_Shadow = skinprovider.GetClassImageShadow(_mse_classes(3).mse_image, colorHover, size_ShadowClass)
 
-                _mse_control_ImageAssault_Selected = skinprovider.GetClassImageShadow(_mse_classes(0).mse_image, LightGreen, size_ShadowClass)
-                _mse_control_ImageMedic_Selected = skinprovider.GetClassImageShadow(_mse_classes(1).mse_image, LightGreen, size_ShadowClass)
-                _mse_control_ImageSupport_Selected = skinprovider.GetClassImageShadow(_mse_classes(2).mse_image, LightGreen, size_ShadowClass)
-                _mse_control_ImageSniper_Selected = skinprovider.GetClassImageShadow(_mse_classes(3).mse_image, LightGreen, size_ShadowClass)
+                _mse_control_ImageAssault_Selected = skinprovider.GetClassImageShadow(_mse_classes(0).mse_image, colorSelected, size_ShadowClass)
+                _mse_control_ImageMedic_Selected = skinprovider.GetClassImageShadow(_mse_classes(1).mse_image, colorSelected, size_ShadowClass)
+                _mse_control_ImageSupport_Selected = skinprovider.GetClassImageShadow(_mse_classes(2).mse_image, colorSelected, size_ShadowClass)
+                _mse_control_ImageSniper_Selected = skinprovider.GetClassImageShadow(_mse_classes(3).mse_image, colorSelected, size_ShadowClass)
             End If
 
             ' The selected halo follows the selected label, whose row _selectedPointClass_y already
