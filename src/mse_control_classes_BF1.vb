@@ -182,38 +182,38 @@ Public Class mse_control_classes_BF1
             Dim colorHover As Integer = CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings.Item(0).Skin_LightColor
             ' Icons are 24x24. Shadows and selected variants are 26x26 and drawn at the same
             ' point, so they stick out 2 pixels to the right and bottom.
-            Dim imagess As New Size(24, 24)
-            Dim imagessh As New Size(26, 26)
+            Dim imageSize As New Size(24, 24)
+            Dim imageShadowSize As New Size(26, 26)
 
             ' Items 0 to 5 are taken by position as Assault, Medic, Support, Sniper, Tanker Pilot
             ' and Elite. An empty list skips the loading. A list with fewer than six items throws
             ' partway through, leaving only the earlier images set.
             If Not _mse_classes.Count = 0 Then
-                _mse_control_ImageAssault = _sp.GetClassImage(_mse_classes.Item(0).mse_image, imagess)
-                _mse_control_ImageAssault_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(0).mse_image, colorHover, imagessh)
+                _mse_control_ImageAssault = _sp.GetClassImage(_mse_classes.Item(0).mse_image, imageSize)
+                _mse_control_ImageAssault_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(0).mse_image, colorHover, imageShadowSize)
 
-                _mse_control_ImageMedic = _sp.GetClassImage(_mse_classes.Item(1).mse_image, imagess)
-                _mse_control_ImageMedic_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(1).mse_image, colorHover, imagessh)
+                _mse_control_ImageMedic = _sp.GetClassImage(_mse_classes.Item(1).mse_image, imageSize)
+                _mse_control_ImageMedic_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(1).mse_image, colorHover, imageShadowSize)
 
-                _mse_control_ImageSupport = _sp.GetClassImage(_mse_classes.Item(2).mse_image, imagess)
-                _mse_control_ImageSupport_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(2).mse_image, colorHover, imagessh)
+                _mse_control_ImageSupport = _sp.GetClassImage(_mse_classes.Item(2).mse_image, imageSize)
+                _mse_control_ImageSupport_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(2).mse_image, colorHover, imageShadowSize)
 
-                _mse_control_ImageSniper = _sp.GetClassImage(_mse_classes.Item(3).mse_image, imagess)
-                _mse_control_ImageSniper_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(3).mse_image, colorHover, imagessh)
+                _mse_control_ImageSniper = _sp.GetClassImage(_mse_classes.Item(3).mse_image, imageSize)
+                _mse_control_ImageSniper_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(3).mse_image, colorHover, imageShadowSize)
 
-                _mse_control_ImageTankerPilot = _sp.GetClassImage(_mse_classes.Item(4).mse_image, imagess)
-                _mse_control_ImageTankerPilot_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(4).mse_image, colorHover, imagessh)
+                _mse_control_ImageTankerPilot = _sp.GetClassImage(_mse_classes.Item(4).mse_image, imageSize)
+                _mse_control_ImageTankerPilot_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(4).mse_image, colorHover, imageShadowSize)
 
-                _mse_control_ImageElite = _sp.GetClassImage(_mse_classes.Item(5).mse_image, imagess)
-                _mse_control_ImageElite_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(5).mse_image, colorHover, imagessh)
+                _mse_control_ImageElite = _sp.GetClassImage(_mse_classes.Item(5).mse_image, imageSize)
+                _mse_control_ImageElite_Shadow = _sp.GetClassImageShadow(_mse_classes.Item(5).mse_image, colorHover, imageShadowSize)
 
 
-                _mse_control_ImageAssault_Selected = _sp.GetClassImageShadow(_mse_classes.Item(0).mse_image, colorSelected, imagessh)
-                _mse_control_ImageMedic_Selected = _sp.GetClassImageShadow(_mse_classes.Item(1).mse_image, colorSelected, imagessh)
-                _mse_control_ImageSupport_Selected = _sp.GetClassImageShadow(_mse_classes.Item(2).mse_image, colorSelected, imagessh)
-                _mse_control_ImageSniper_Selected = _sp.GetClassImageShadow(_mse_classes.Item(3).mse_image, colorSelected, imagessh)
-                _mse_control_ImageTankerPilot_Selected = _sp.GetClassImageShadow(_mse_classes.Item(4).mse_image, colorSelected, imagessh)
-                _mse_control_ImageElite_Selected = _sp.GetClassImageShadow(_mse_classes.Item(5).mse_image, colorSelected, imagessh)
+                _mse_control_ImageAssault_Selected = _sp.GetClassImageShadow(_mse_classes.Item(0).mse_image, colorSelected, imageShadowSize)
+                _mse_control_ImageMedic_Selected = _sp.GetClassImageShadow(_mse_classes.Item(1).mse_image, colorSelected, imageShadowSize)
+                _mse_control_ImageSupport_Selected = _sp.GetClassImageShadow(_mse_classes.Item(2).mse_image, colorSelected, imageShadowSize)
+                _mse_control_ImageSniper_Selected = _sp.GetClassImageShadow(_mse_classes.Item(3).mse_image, colorSelected, imageShadowSize)
+                _mse_control_ImageTankerPilot_Selected = _sp.GetClassImageShadow(_mse_classes.Item(4).mse_image, colorSelected, imageShadowSize)
+                _mse_control_ImageElite_Selected = _sp.GetClassImageShadow(_mse_classes.Item(5).mse_image, colorSelected, imageShadowSize)
 
             End If
 
