@@ -404,7 +404,7 @@ Public Class mse_control_selectedclass_BF3
     End Sub
 
     ''' <summary>
-    ''' Toggles the clicked label: ski starts False, so the result is True only when the text was
+    ''' Toggles the clicked label: _isOn starts False, so the result is True only when the text was
     ''' "false". For example, "True" becomes "False", and "False" becomes "True".
     ''' </summary>
     Private Sub Push_value_Click(sender As Object, e As EventArgs) Handles lbl_class_ski.Click, lbl_class_smwi.Click
@@ -413,10 +413,10 @@ Public Class mse_control_selectedclass_BF3
 
             Dim y As mseLabel = CType(sender, mseLabel)
             Dim x As String = CType(sender, mseLabel).Text.ToLower
-            Dim ski As Boolean = False
+            Dim _isOn As Boolean = False
 
-            ski = (x = ski.ToString.ToLower)
-            y.Text = ski.ToString
+            _isOn = (x = _isOn.ToString.ToLower)
+            y.Text = _isOn.ToString
             ' Shown even while loading, unlike the TextChanged path, because a click is always a
             ' user edit.
             button_save.Visible = True
