@@ -359,10 +359,10 @@ Public Class mse_control_loadout_BF1
         Try
             ' DoubleBuffered is protected, so reflection sets it on each child label; the inner
             ' Try lets one failing child skip without stopping the rest.
-            Dim pCollection As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim pi As Reflection.PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             For Each cControl As Control In Me.Controls
                 Try
-                    pCollection.SetValue(cControl, True, Nothing)
+                    pi.SetValue(cControl, True, Nothing)
                 Catch ex As Exception
                 End Try
             Next
