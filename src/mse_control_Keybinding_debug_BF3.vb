@@ -274,14 +274,14 @@ Public Class mse_control_Keybinding_debug_BF3
 
     Private Sub mse_control_Keybinding_debug_BF3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            Dim m_Methode As Reflection.PropertyInfo
+            Dim pi As Reflection.PropertyInfo
             ' DoubleBuffered is protected on Control, so it is set through reflection with
             ' NonPublic on each direct child only. The inner try lets one failing child not stop
             ' the rest.
-            m_Methode = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
+            pi = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
             For Each c As Control In Me.Controls
                 Try
-                    m_Methode.SetValue(c, True, Nothing)
+                    pi.SetValue(c, True, Nothing)
                 Catch ex As Exception
 
                 End Try
