@@ -140,7 +140,7 @@ Public Class mse_control_AutoTurn_BF1
             ' black shadow is used as the provider returns it.
             opacity.opacityvalue = 0.2
 
-            _mse_control_Background = mse_Skins_Main.GetBackGround(15)
+            _mse_control_Background = mse_Skins_Main.GetBackGround(mse_BackGround.submain)
 
             _mse_control_ShadowBlack = mse_Skins_Main.GetSkinextra2ShadowBlack
             _mse_control_ShadowColor = opacity.ExecuteFilter(mse_Skins_Main.GetSkinextra2ShadowColor(_clientuser.mseUserSettings(0).Skin_LightColor))
