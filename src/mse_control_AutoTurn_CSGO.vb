@@ -93,7 +93,7 @@ Public Class mse_control_AutoTurn_CSGO
             Dim skinProvider As New Mse_LocalDB.mse_SkinProvider
             Dim opacityFilter As New Mse_LocalDB.OpacityFilter
             opacityFilter.opacityvalue = 0.2
-            _mse_control_Background = skinProvider.GetBackGround(15)
+            _mse_control_Background = skinProvider.GetBackGround(mse_BackGround.submain)
             _mse_control_ShadowBlack = skinProvider.GetSkinextra2ShadowBlack()
             ' The hover shadow is the light-color shadow passed through the opacity filter with
             ' opacityvalue 0.2.
