@@ -98,7 +98,7 @@ Public Class mse_control_UserOptions_BF1
             Dim mse_Skin As New mse_SkinProvider
             Dim OpacityFilter As New Mse_LocalDB.OpacityFilter
             OpacityFilter.opacityvalue = 0.2
-            _mse_control_Background = mse_Skin.GetBackGround(15)
+            _mse_control_Background = mse_Skin.GetBackGround(mse_BackGround.submain)
             _mse_control_ShadowBlack = mse_Skin.GetSkinextra2ShadowBlack
             ' The coloured shadow is built from the user's Skin_LightColor and run through the
             ' filter at opacity 0.2. The providers are disposed, but the images they returned are
