@@ -221,7 +221,7 @@ Public Class mse_control_loadout_CSGO
             Dim _opacityfilter = New OpacityFilter
             _opacityfilter.opacityvalue = 0.2
 
-            Me._mse_control_Background = ImageProvider.GetBackGround(4)
+            Me._mse_control_Background = ImageProvider.GetBackGround(mse_BackGround.BF4_Loadout)
             Me._mse_control_ShadowBlack = ImageProvider.GetSkinWeaponLoadoutShadowBlack()
             ' The colored shadow depends on mse_light_color and is faded to 20% opacity before it
             ' is stored.
