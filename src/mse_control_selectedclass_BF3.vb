@@ -116,7 +116,7 @@ Public Class mse_control_selectedclass_BF3
             Dim _FilterOpacity As New OpacityFilter With {.opacityvalue = 0.2}
 
             'ControlBackgrounds
-            _mse_control_Background = _mse_skin.GetBackGround(7)
+            _mse_control_Background = _mse_skin.GetBackGround(mse_BackGround.blank)
             _mse_control_ShadowBlack = _mse_skin.GetSkinSelectedClassShadowBlack
             ' Any failure here, such as a missing parent form, is caught silently and leaves the
             ' background images Nothing.
