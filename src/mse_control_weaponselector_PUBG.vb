@@ -85,7 +85,7 @@ Public Class mse_control_weaponselector_PUBG
       Dim tmp_skinProvider As New Mse_LocalDB.mse_SkinProvider
       Dim filter_op As New Mse_LocalDB.OpacityFilter
       filter_op.opacityvalue = 0.2
-      _mse_control_Background = tmp_skinProvider.GetBackGround(16)
+      _mse_control_Background = tmp_skinProvider.GetBackGround(mse_BackGround._435x100Control_16)
       _mse_control_ShadowBlack = tmp_skinProvider.GetSkinwSelectorShadowBlack()
       ' ParentForm must be an mse_Main_1024 with at least one settings entry; otherwise the cast
       ' or index throws, the catch swallows it and the images stay Nothing, so OnPaint draws only
