@@ -289,11 +289,11 @@ Public Class mse_control_UserOptions_CSGO
 
             If _clientuser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("click", False)
 
-            getSecondary.Text = CBool(getSecondary.Text.ToLower = False.ToString.ToLower)
+            getSecondary.Text = (getSecondary.Text.ToLower = False.ToString.ToLower)
             ' Primary is set to the opposite of the new secondary value, so exactly one is "True":
             ' primary "true", secondary "false", click here, gives secondary "True", primary
             ' "False".
-            getPrimary.Text = CBool(getSecondary.Text.ToLower = False.ToString.ToLower)
+            getPrimary.Text = (getSecondary.Text.ToLower = False.ToString.ToLower)
             If _loading = False Then RaiseEvent Value_Changed(sender)
         Catch ex As Exception
 
@@ -305,10 +305,10 @@ Public Class mse_control_UserOptions_CSGO
         Try
             If _clientuser.mseUserSettings(0).Sound_Interface Then AudioProvider.Sound.PlayResource("click", False)
 
-            getPrimary.Text = CBool(getPrimary.Text.ToLower = False.ToString.ToLower)
+            getPrimary.Text = (getPrimary.Text.ToLower = False.ToString.ToLower)
             ' Mirrors getSecondary_Click, so clicking either weapon label keeps the pair mutually
             ' exclusive.
-            getSecondary.Text = CBool(getPrimary.Text.ToLower = False.ToString.ToLower)
+            getSecondary.Text = (getPrimary.Text.ToLower = False.ToString.ToLower)
             If _loading = False Then RaiseEvent Value_Changed(sender)
         Catch ex As Exception
 
