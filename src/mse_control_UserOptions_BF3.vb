@@ -339,8 +339,8 @@ Public Class mse_control_UserOptions_BF3
             ' Flips the secondary value. The primary value is then set to the opposite of the new
             ' secondary value. For example, secondary "true" becomes "False", and primary becomes
             ' "True". This keeps exactly one of the two labels reading true.
-            Me.getSecondary.Text = getSecondary.Text.ToLower = CType(False, Boolean).ToString.ToLower
-            Me.getPrimary.Text = getSecondary.Text.ToLower = CType(False, Boolean).ToString.ToLower
+            Me.getSecondary.Text = getSecondary.Text.ToLower = False.ToString.ToLower
+            Me.getPrimary.Text = getSecondary.Text.ToLower = False.ToString.ToLower
             If Me._loading = False Then
                 RaiseEvent Value_Changed(sender)
             End If
@@ -356,8 +356,8 @@ Public Class mse_control_UserOptions_BF3
             End If
             ' This mirrors getSecondary_Click: the primary value flips, and the secondary value is
             ' set to its opposite.
-            Me.getPrimary.Text = getPrimary.Text.ToLower = CType(False, Boolean).ToString.ToLower
-            Me.getSecondary.Text = getPrimary.Text.ToLower = CType(False, Boolean).ToString.ToLower
+            Me.getPrimary.Text = getPrimary.Text.ToLower = False.ToString.ToLower
+            Me.getSecondary.Text = getPrimary.Text.ToLower = False.ToString.ToLower
             If Me._loading = False Then
                 RaiseEvent Value_Changed(sender)
             End If
