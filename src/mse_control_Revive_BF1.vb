@@ -263,7 +263,7 @@ Public Class mse_control_Revive_BF1
             ' The new value is True exactly when the old text, lowercased, equals "false". For
             ' example, "true" becomes "False" and "False" becomes "True". Any unexpected text also
             ' becomes "False", and clicked text is capitalised, unlike loaded text.
-            CType(sender, mseLabel).Text = CType(CType(sender, mseLabel).Text.ToLower = CType(False, Boolean).ToString.ToLower, Boolean).ToString
+            CType(sender, mseLabel).Text = (CType(sender, mseLabel).Text.ToLower = False.ToString.ToLower).ToString
             If Not _loading Then RaiseEvent Value_Changed(sender)
         Catch ex As Exception
 
