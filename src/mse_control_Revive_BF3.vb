@@ -201,7 +201,7 @@ Public Class mse_control_Revive_BF3
             ' Flips the text. For example, "false" equals the lowercase of False, so the result is
             ' True and the text becomes "True"; any other text becomes "False". TextChanged then
             ' updates the glow colour.
-            CType(sender, mseLabel).Text = CBool(CType(sender, mseLabel).Text.ToLower = CBool(False).ToString.ToLower).ToString
+            CType(sender, mseLabel).Text = (CType(sender, mseLabel).Text.ToLower = False.ToString.ToLower).ToString
             If _loading = False Then RaiseEvent Value_Changed(sender)
         Catch ex As Exception
 
