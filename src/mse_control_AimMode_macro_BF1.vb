@@ -207,7 +207,7 @@ Public Class mse_control_AimMode_macro_BF1
             ' Flips the text: it becomes the string of whether the current text is "false". So
             ' "false" gives "True", and "True" or any other text gives "False". The capitalised
             ' result still works because the glow handler lower-cases it.
-            DirectCast(sender, mseLabel).Text = (DirectCast(sender, mseLabel).Text.ToLower = CBool(False).ToString.ToLower).ToString
+            DirectCast(sender, mseLabel).Text = (DirectCast(sender, mseLabel).Text.ToLower = False.ToString.ToLower).ToString
 
             If Not _loading Then RaiseEvent Value_Changed(sender)
         Catch ex As Exception
