@@ -295,7 +295,7 @@ Public Class mse_control_AimMode_macro_BF3
                 ' The label reads "True" only when its current text equals "false", ignoring case.
                 ' For example, "false" becomes "True", and "True" or any other text becomes
                 ' "False".
-                .Text = (.Text.ToLower = CBool(False).ToString.ToLower).ToString
+                .Text = (.Text.ToLower = False.ToString.ToLower).ToString
             End With
 
             ' The text flips even while loading; only the notification to the host is held back.
