@@ -420,7 +420,7 @@ Public Class mse_control_AutoTurn_BF4
             ' The new value is True only if the current text is "false". So "true" becomes
             ' "False", "False" becomes "True", and any other text becomes "False". After a click
             ' the text is capitalised, while after loading it is lowercase.
-            CType(sender, mseLabel).Text = (CType(sender, mseLabel).Text.ToLower = CBool(False).ToString.ToLower).ToString
+            CType(sender, mseLabel).Text = (CType(sender, mseLabel).Text.ToLower = False.ToString.ToLower).ToString
 
             ' Clicks are only forwarded to the host when no load is running.
             If _loading Then
