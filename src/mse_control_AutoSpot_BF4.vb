@@ -246,7 +246,7 @@ Public Class mse_control_AutoSpot_BF4
             Dim _state As Boolean = False
             ' The result is True only when the current text is "false" in any case: "false"
             ' becomes True and "true" becomes False.
-            _state = CBool(CType(sender, mseLabel).Text.ToLower = _state.ToString.ToLower)
+            _state = (CType(sender, mseLabel).Text.ToLower = _state.ToString.ToLower)
             ' Writes "True" or "False" with a capital letter, which push_TextChanged accepts
             ' because it compares in lower case.
             _input.Text = _state.ToString
