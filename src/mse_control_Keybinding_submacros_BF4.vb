@@ -118,10 +118,10 @@ Public Class mse_control_Keybinding_submacros_BF4
                     End If
                     .DrawImage(_mse_control_Background, backgroundControlRect)
 
-                    .DrawImage(_mse_TopLeft_Corner, CInt(backgroundControlRect.Left + _marginCorner_small), CInt(backgroundControlRect.Top + _marginCorner_small), _cornerWidth, _cornerHeight)
-                    .DrawImage(_mse_TopRight_Corner, CInt(backgroundControlRect.Right - _cornerWidth - _marginCorner_large), CInt(backgroundControlRect.Top + _marginCorner_small), _cornerWidth, _cornerHeight)
-                    .DrawImage(_mse_BottomLeft_Corner, CInt(backgroundControlRect.Left + _marginCorner_small), CInt(backgroundControlRect.Bottom - _cornerHeight - _marginCorner_large), _cornerWidth, _cornerHeight)
-                    .DrawImage(_mse_BottomRight_Corner, CInt(backgroundControlRect.Right - _cornerWidth - _marginCorner_large), CInt(backgroundControlRect.Bottom - _cornerHeight - _marginCorner_large), _cornerWidth, _cornerHeight)
+                    .DrawImage(_mse_TopLeft_Corner, backgroundControlRect.Left + _marginCorner_small, backgroundControlRect.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
+                    .DrawImage(_mse_TopRight_Corner, backgroundControlRect.Right - _cornerWidth - _marginCorner_large, backgroundControlRect.Top + _marginCorner_small, _cornerWidth, _cornerHeight)
+                    .DrawImage(_mse_BottomLeft_Corner, backgroundControlRect.Left + _marginCorner_small, backgroundControlRect.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
+                    .DrawImage(_mse_BottomRight_Corner, backgroundControlRect.Right - _cornerWidth - _marginCorner_large, backgroundControlRect.Bottom - _cornerHeight - _marginCorner_large, _cornerWidth, _cornerHeight)
 
                 Catch ex As Exception
 
