@@ -96,7 +96,7 @@ Public Class mse_control_selectedloadout_BF1
             ' swallowed exception then leaves the images Nothing. The colour shadow comes from the
             ' first user setting's Skin_LightColor and is passed through the 0.2 opacity filter.
             _mse_control_ShadowColor = _opacity.ExecuteFilter(_mse_SkinProvider.GetSkinSelectedLoadoutShadowColor(DirectCast(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings.Item(0).Skin_LightColor))
-            DirectCast(_opacity, Mse_LocalDB.BasicFilter).Dispose()
+            _opacity.Dispose()
             _opacity = Nothing
             _mse_SkinProvider.Dispose()
             _mse_SkinProvider = Nothing
