@@ -149,8 +149,7 @@ Public Class mse_control_AutoSpot_BF1
             light_enabled.Text = _localAutoSpotMacro.LightEffect_Autospot_Enable.ToString.ToLower
             ' The stored integer is cast to the enum and shown by its member name. A value with no
             ' defined member shows as its number and matches no case in effect_type_Click.
-            Dim _strText As String = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
-            effect_type.Text = _strText.ToString
+            effect_type.Text = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
         Catch ex As Exception
 
         Finally
