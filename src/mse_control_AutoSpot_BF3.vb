@@ -192,9 +192,7 @@ Public Class mse_control_AutoSpot_BF3
             ' The stored integer is cast to mse_LightEffects and its member name is shown. A
             ' number with no matching member shows as digits, which effect_type_Click then never
             ' advances.
-            Dim Convertedinteger = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects)
-            Dim LightEffectString As String = Convertedinteger.ToString()
-            effect_type.Text = LightEffectString.ToString
+            effect_type.Text = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString()
 
             _loading = False
         Catch ex As Exception
