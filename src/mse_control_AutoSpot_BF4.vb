@@ -179,8 +179,7 @@ Public Class mse_control_AutoSpot_BF4
             ' The stored integer is cast to mse_LightEffects and its member name is shown; a value
             ' that matches no member shows as its digits, and effect_type_Click then leaves it
             ' unchanged.
-            Dim _effectname As String = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
-            effect_type.Text = _effectname.ToString
+            effect_type.Text = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
 
         Catch ex As Exception
 
