@@ -209,8 +209,7 @@ Public Class mse_control_AutoSpot_CSGO
             light_enabled.Text = _localAutoSpotMacro.LightEffect_Autospot_Enable.ToString.ToLower
             ' Converting the stored number to the mse_LightEffects enum yields the member name,
             ' which is the same text effect_type_Click matches on.
-            Dim tempString = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
-            effect_type.Text = tempString.ToString
+            effect_type.Text = CType(_localAutoSpotMacro.LightEffect_Autospot_Type, mse_LightEffects).ToString
         Catch ex As Exception
         Finally
             _loading = False
