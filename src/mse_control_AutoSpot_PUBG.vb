@@ -149,8 +149,7 @@ Public Class mse_control_AutoSpot_PUBG
             ' The stored integer is cast to mse_LightEffects so the label shows the member name
             ' that effect_type_Click cycles through. An integer with no named member shows as
             ' digits, and the cycle then leaves it unchanged.
-            Dim type As String = CType(CInt(_localAutoSpotMacro.LightEffect_Autospot_Type), mse_LightEffects).ToString
-            effect_type.Text = type.ToString
+            effect_type.Text = CType(CInt(_localAutoSpotMacro.LightEffect_Autospot_Type), mse_LightEffects).ToString
             ' Cleared only after every control is set, so any Value_Changed that the numeric
             ' assignments above trigger is not passed on.
             _loading = False
