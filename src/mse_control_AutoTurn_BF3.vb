@@ -167,13 +167,10 @@ Public Class mse_control_AutoTurn_BF3
             autoturn_isenabled.Text = _localTurnMacro.Turn_isEnabled.ToString.ToLower
             ' The enum name becomes the label text that turn_mode_Click matches on. A value
             ' outside the enum prints as a number and will not cycle.
-            Dim t_mode = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
-            turn_mode.Text = t_mode.ToString
+            turn_mode.Text = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
             light_enabled.Text = _localTurnMacro.LightEffect_Turn_Enable.ToString.ToLower
-            Dim l_mode = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
-            effect_type.Text = l_mode.ToString
-            Dim a_mode = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
-            aim_mode.Text = a_mode.ToString
+            effect_type.Text = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
+            aim_mode.Text = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
             sniperassault_value.Text = _localUserOptions.SniperAssult_isEnabled.ToString.ToLower
             ' Any Value_Changed that this assignment raises is ignored, because _loading is still
             ' True.
