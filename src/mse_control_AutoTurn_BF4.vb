@@ -263,16 +263,13 @@ Public Class mse_control_AutoTurn_BF4
             ' The stored number is shown by its enum name, and that name is the text
             ' turn_mode_Click matches. A value with no enum member shows as digits, which no Case
             ' matches, so clicks then leave the text unchanged.
-            Dim oks_turn As String = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
-            turn_mode.Text = oks_turn.ToString
+            turn_mode.Text = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
 
             light_enabled.Text = _localTurnMacro.LightEffect_Turn_Enable.ToString.ToLower
 
-            Dim oks_light As String = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
-            effect_type.Text = oks_light.ToString
+            effect_type.Text = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
 
-            Dim oks_aim As String = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
-            aim_mode.Text = oks_aim.ToString
+            aim_mode.Text = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
 
             sniperassault_value.Text = _localUserOptions.SniperAssult_isEnabled.ToString.ToLower
             ' If this assignment raises quickscope_ms.Value_Changed, _loading keeps the change
