@@ -172,16 +172,13 @@ Public Class mse_control_AutoTurn_CSGO
             ' The numeric DTO value is cast to the enum and shown by member name, which is what
             ' the click handlers compare against. A value outside the enum shows as digits,
             ' matches no Case, and clicking then leaves the text as it is.
-            Dim _str As String = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString()
-            turn_mode.Text = _str.ToString
+            turn_mode.Text = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString()
 
             light_enabled.Text = _localTurnMacro.LightEffect_Turn_Enable.ToString.ToLower
 
-            Dim _str2 As String = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString()
-            effect_type.Text = _str2.ToString
+            effect_type.Text = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString()
 
-            Dim _str3 As String = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString()
-            aim_mode.Text = _str3.ToString
+            aim_mode.Text = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString()
 
             sniperassault_value.Text = _localUserOptions.SniperAssult_isEnabled.ToString.ToLower
 
