@@ -239,16 +239,13 @@ Public Class mse_control_AutoTurn_PUBG
             _loading = True
 
             autoturn_isenabled.Text = _localTurnMacro.Turn_isEnabled.ToString.ToLower()
-            Dim turnMacro As String = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
-            turn_mode.Text = turnMacro.ToString
+            turn_mode.Text = CType(_localTurnMacro.Turn_mode, TurnMacroMode).ToString
 
             light_enabled.Text = _localTurnMacro.LightEffect_Turn_Enable.ToString.ToLower()
-            Dim effect As String = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
-            effect_type.Text = effect.ToString
+            effect_type.Text = CType(_localTurnMacro.LightEffect_Turn_Type, mse_LightEffects).ToString
 
 
-            Dim AimMode As String = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
-            aim_mode.Text = AimMode.ToString
+            aim_mode.Text = CType(_localUserOptions.Macro_Aim_Mode, mse_AimMode).ToString
 
 
             sniperassault_value.Text = _localUserOptions.SniperAssult_isEnabled.ToString.ToLower
