@@ -141,8 +141,7 @@ Public Class mse_control_BunnyHop_CSGO
             light_enabled.Text = _localBunnyHopMacro.LightEffect_BunnyHop_Enable.ToString.ToLower
             ' The stored number is converted to its mse_LightEffects name, which is the text that
             ' effect_type_Click matches.
-            Dim _duplicatElement As String = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
-            effect_type.Text = _duplicatElement.ToString
+            effect_type.Text = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
         Catch ex As Exception
         Finally
             _loading = False
