@@ -159,8 +159,7 @@ Class mse_control_BunnyHop_PUBG
             light_enabled.Text = _localBunnyHopMacro.LightEffect_BunnyHop_Enable.ToString.ToLower
             ' The stored number is shown as its mse_LightEffects name; a value with no defined
             ' member shows as digits, which effect_type_Click's cycle does not match.
-            Dim effect As String = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
-            effect_type.Text = effect.ToString
+            effect_type.Text = CType(_localBunnyHopMacro.LightEffect_BunnyHop_Type, mse_LightEffects).ToString
         Catch ex As Exception
         Finally
             _loading = False
