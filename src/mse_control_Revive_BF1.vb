@@ -192,8 +192,7 @@ Public Class mse_control_Revive_BF1
             light_enabled.Text = _localReviveMacro.LightEffect_Revive_Enable.ToString.ToLower()
             ' The stored number is cast to mse_LightEffects and shown by member name, which is the
             ' same text effect_type_Click matches against.
-            Dim _LightEffect As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
-            effect_type.Text = _LightEffect.ToString
+            effect_type.Text = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
 
         Catch ex As Exception
 
