@@ -138,8 +138,7 @@ Public Class mse_control_Revive_BF3
             ' The stored type is cast to mse_LightEffects and shown by its member name. A value
             ' with no defined member shows as a number, which matches none of the cases in
             ' effect_type_Click, so clicking it will not cycle.
-            Dim _string As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString()
-            effect_type.Text = _string.ToString
+            effect_type.Text = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString()
         Catch ex As Exception
 
         Finally
