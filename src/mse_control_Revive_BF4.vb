@@ -335,8 +335,7 @@ Public Class mse_control_Revive_BF4
             light_enabled.Text = _localReviveMacro.LightEffect_Revive_Enable.ToString.ToLower
             ' The stored number is shown as its mse_LightEffects name, which is exactly the text
             ' effect_type_Click compares against when cycling.
-            Dim effect As String = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
-            effect_type.Text = effect.ToString
+            effect_type.Text = CType(_localReviveMacro.LightEffect_Revive_Type, mse_LightEffects).ToString
 
         Catch ex As Exception
         Finally
