@@ -185,8 +185,7 @@ Public Class mse_control_UserOptions_BF1
             ' The stored number is cast to mse_LightEffects and named, which matches the cases in
             ' effect_type_Click. A number with no enum member yields digits, and clicking leaves
             ' those unchanged.
-            Dim lt = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
-            effect_type.Text = lt.ToString
+            effect_type.Text = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
         Catch ex As Exception
 
