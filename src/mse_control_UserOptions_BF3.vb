@@ -229,8 +229,7 @@ Public Class mse_control_UserOptions_BF3
             light_enabled.Text = _localUserOptions.LightEffect_OneStart_Enable.ToString.ToLower
             ' The stored number is shown as its mse_LightEffects name. effect_type_Click can only
             ' cycle from one of the four names it compares against.
-            Dim effectType As String = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
-            effect_type.Text = effectType.ToString
+            effect_type.Text = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
         Catch ex As Exception
 
