@@ -214,8 +214,7 @@ Public Class mse_control_UserOptions_BF4
             ' The stored number becomes the name of an enum member, for example the Pulse_AK value
             ' gives "Pulse_AK". A number outside the enum gives its digits, which the effect_type
             ' cycle cannot match.
-            Dim ll = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
-            effect_type.Text = ll.ToString
+            effect_type.Text = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
         Catch ex As Exception
