@@ -196,8 +196,7 @@ Public Class mse_control_UserOptions_CSGO
             light_enabled.Text = _localUserOptions.LightEffect_OneStart_Enable.ToString.ToLower
             ' The stored number is shown by its enum name; a number with no matching member shows
             ' as digits, which the effect cycle never matches.
-            Dim effectname As String = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
-            effect_type.Text = effectname.ToString
+            effect_type.Text = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
         Catch ex As Exception
