@@ -175,9 +175,7 @@ Public Class mse_control_UserOptions_PUBG
             ' The stored number is cast to mse_LightEffects, and its member name becomes the text
             ' that effect_type_Click cycles through. A number that is not a defined member shows
             ' as digits and never advances.
-            Dim lightEffect = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects)
-            Dim FromElement As String = lightEffect.ToString()
-            effect_type.Text = FromElement.ToString
+            effect_type.Text = CType(_localUserOptions.LightEffect_OneStart_Type, mse_LightEffects).ToString()
             shoot_the_thrill.Text = _localUserOptions.LighEffect_ShootTheThrill_Enabled.ToString.ToLower
 
         Catch ex As Exception
