@@ -92,8 +92,6 @@ Public Class mse_control_GraphRecoil_BF1
                 .SmoothingMode = SmoothingMode.HighQuality
                 .CompositingQuality = CompositingQuality.HighSpeed
 
-                Dim garratixRectangle As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
-
                 .DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
                 SyncLock _bulletsLock
