@@ -75,7 +75,6 @@ Public Class mse_control_GraphRecoil_BF3
             Dim G As Graphics = e.Graphics
             G.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             G.CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
-            Dim shape As New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
             G.DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
             SyncLock _bulletsLock
