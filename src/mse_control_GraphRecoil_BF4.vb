@@ -109,7 +109,6 @@ Public Class mse_control_GraphRecoil_BF4
 
             skinG.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
             skinG.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighSpeed
-            Dim canvaslocation As New System.Drawing.Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
 
             ' Drawn at the image's own size from the origin. Each bullet is then drawn at its own
