@@ -79,7 +79,6 @@ Public Class mse_control_GraphRecoil_PUBG
             Dim g As Graphics = e.Graphics
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             g.CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
-            Dim _area As Rectangle = New Rectangle(0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
             '/// background
             g.DrawImage(_mse_control_Background, 0, 0, _mse_control_Background.Width, _mse_control_Background.Height)
 
