@@ -267,7 +267,7 @@ Public Class mse_control_Keybinding_wasd_BF1
     End Sub
     Private Sub mse_control_Keybinding_wasd_BF1_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            'Fixed: The problem was that the properties DoubleBuffer of each item wasn't on true.
+            'Turns DoubleBuffered on for each child control; the property is protected, so reflection sets it.
             Dim doubleBufferedInfo As PropertyInfo = GetType(Control).GetProperty("DoubleBuffered", BindingFlags.NonPublic Or BindingFlags.Instance)
             For Each ctr As Control In Me.Controls
                 Try
