@@ -312,16 +312,15 @@ Public Class mse_control_classes_BF3
 
                 With DirectCast(Parent, mse_main_Configure_BF3).Mse_control_Keyboard1
 
-                    ' The local _hk hides the field of the same name; Me._hk below is the field.
                     ' With no profile for the class, reading Class_Key throws, and the glow and
                     ' sound below are skipped.
-                    Dim _hk = (From _hh In DirectCast(Parent, mse_main_Configure_BF3)._mseBF3Profiles
-                               Where _hh.Class_Id = _ip.Id
-                               Select _hh).FirstOrDefault()
+                    Dim profile = (From _hh In DirectCast(Parent, mse_main_Configure_BF3)._mseBF3Profiles
+                                   Where _hh.Class_Id = _ip.Id
+                                   Select _hh).FirstOrDefault()
 
                     ' Stored in the field so that MouseLeave can stop the same key's pulse.
                     Me._hk = (From _k In .HighLightedKey
-                              Where _k.msekeyCode = _hk.Class_Key).FirstOrDefault()
+                              Where _k.msekeyCode = profile.Class_Key).FirstOrDefault()
 
 
                     .PulseKey(Me._hk)
