@@ -283,39 +283,39 @@ Public Class mse_control_classes_BF3
                                                                                 lblAssault.MouseEnter
         Try
 
-            Dim _ip As mseBF3ClassDto = Nothing
+            Dim _class As mseBF3ClassDto = Nothing
 
             Select Case sender.name
 
                 Case lblAssault.Name
                     _hoverImageClass = _mse_control_ImageAssault_Shadow
                     _hoverPointClass_y = _imagesclasses_y_assult
-                    _ip = _mse_classes(0)
+                    _class = _mse_classes(0)
                 Case lblEngineer.Name
                     _hoverImageClass = _mse_control_ImageMedic_Shadow
                     _hoverPointClass_y = _imagesclasses_y_medic
-                    _ip = _mse_classes(1)
+                    _class = _mse_classes(1)
                 Case lblSupport.Name
                     _hoverImageClass = _mse_control_ImageSupport_Shadow
                     _hoverPointClass_y = _imagesclasses_y_support
-                    _ip = _mse_classes(2)
+                    _class = _mse_classes(2)
                 Case lblSniper.Name
                     _hoverImageClass = _mse_control_ImageSniper_Shadow
                     _hoverPointClass_y = _imagesclasses_y_sniper
-                    _ip = _mse_classes(3)
+                    _class = _mse_classes(3)
 
             End Select
 
             ' The parent must be mse_main_Configure_BF3. The class's profile gives its key, and
             ' the matching key on the parent's keyboard is pulsed.
-            If (_ip IsNot Nothing) Then
+            If (_class IsNot Nothing) Then
 
                 With DirectCast(Parent, mse_main_Configure_BF3).Mse_control_Keyboard1
 
                     ' With no profile for the class, reading Class_Key throws, and the glow and
                     ' sound below are skipped.
                     Dim profile = (From _hh In DirectCast(Parent, mse_main_Configure_BF3)._mseBF3Profiles
-                                   Where _hh.Class_Id = _ip.Id
+                                   Where _hh.Class_Id = _class.Id
                                    Select _hh).FirstOrDefault()
 
                     ' Stored in the field so that MouseLeave can stop the same key's pulse.
