@@ -62,12 +62,12 @@ Public Class mse_control_GraphRecoil_PUBG
         Try
             '/// obtencion de la skin
             Dim _skinProvider As New mse_SkinProvider
-            Dim mse_value As New OpacityFilter
-            mse_value.opacityvalue = 0.2
+            Dim filter As New OpacityFilter
+            filter.opacityvalue = 0.2
             _mse_control_Background = _skinProvider.GetBackGround(mse_BackGround.mse_10_Graphic_Backgorund)
             _mse_control_Bullet = _skinProvider.GetGridBulletColor(CType(Me.ParentForm, mse_Main_1024).clientUser.mseUserSettings(0).Skin_LightColor)
-            mse_value.Dispose()
-            mse_value = Nothing
+            filter.Dispose()
+            filter = Nothing
             _skinProvider.Dispose()
             _skinProvider = Nothing
             Me.Invalidate()
