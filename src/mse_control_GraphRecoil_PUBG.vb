@@ -116,8 +116,8 @@ Public Class mse_control_GraphRecoil_PUBG
             Dim posXprevious As Integer = 0
             Dim posYprevious As Integer = 0
 
-            Dim Recoil As Integer = 15
-            Dim recoilXleft As Integer = 20
+            Dim recoilupfactor As Integer = 15
+            Dim recoilsidefactor As Integer = 20
 
             Dim previusBullet As New Graph_bullet
             Dim rnd As New Random()
@@ -130,12 +130,12 @@ Public Class mse_control_GraphRecoil_PUBG
                     bullet.graph_point = New Point(Me.Width / 2, Me.Height - _mse_control_Bullet.Height)
                 ElseIf index = 2 Then
                     '/// Second shot ///
-                    posYprevious = _weapon.RecoilUp * _weapon.RecoilFirstShot * Recoil + _mse_control_Bullet.Height
-                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posYprevious = _weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor + _mse_control_Bullet.Height
+                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 Else
-                    posYprevious = _weapon.RecoilUp * Recoil + _mse_control_Bullet.Height
-                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilXleft, _weapon.RecoilRight * recoilXleft)
+                    posYprevious = _weapon.RecoilUp * recoilupfactor + _mse_control_Bullet.Height
+                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
                     If previusBullet.graph_point.Y - posYprevious < 0 Then Exit For
                     bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
                 End If
