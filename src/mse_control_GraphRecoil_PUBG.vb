@@ -113,8 +113,8 @@ Public Class mse_control_GraphRecoil_PUBG
         Try
             _loading = True
             Dim built As New List(Of Graph_bullet)
-            Dim posXprevious As Integer = 0
-            Dim posYprevious As Integer = 0
+            Dim plus_X As Integer = 0
+            Dim plus_Y As Integer = 0
 
             Dim recoilupfactor As Integer = 15
             Dim recoilsidefactor As Integer = 20
@@ -130,14 +130,14 @@ Public Class mse_control_GraphRecoil_PUBG
                     bullet.graph_point = New Point(Me.Width / 2, Me.Height - _mse_control_Bullet.Height)
                 ElseIf index = 2 Then
                     '/// Second shot ///
-                    posYprevious = _weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor + _mse_control_Bullet.Height
-                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
-                    bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
+                    plus_Y = _weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor + _mse_control_Bullet.Height
+                    plus_X = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
+                    bullet.graph_point = New Point(previusBullet.graph_point.X + plus_X, previusBullet.graph_point.Y - plus_Y)
                 Else
-                    posYprevious = _weapon.RecoilUp * recoilupfactor + _mse_control_Bullet.Height
-                    posXprevious = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
-                    If previusBullet.graph_point.Y - posYprevious < 0 Then Exit For
-                    bullet.graph_point = New Point(previusBullet.graph_point.X + posXprevious, previusBullet.graph_point.Y - posYprevious)
+                    plus_Y = _weapon.RecoilUp * recoilupfactor + _mse_control_Bullet.Height
+                    plus_X = rnd.Next(_weapon.RecoilLeft * -recoilsidefactor, _weapon.RecoilRight * recoilsidefactor)
+                    If previusBullet.graph_point.Y - plus_Y < 0 Then Exit For
+                    bullet.graph_point = New Point(previusBullet.graph_point.X + plus_X, previusBullet.graph_point.Y - plus_Y)
                 End If
                 bullet.isVisible = True
                 previusBullet = bullet
