@@ -166,8 +166,8 @@ Public Class mse_control_GraphRecoil_BF4
 
             Dim built As New List(Of Graph_bullet)
 
-            Dim bulletheight As Integer = 0
-            Dim bulletwidth As Integer = 0
+            Dim plus_Y As Integer = 0
+            Dim plus_X As Integer = 0
             Dim recoilupfactor As Integer = 15
             Dim recoilsidefactor As Integer = 20
 
@@ -182,15 +182,15 @@ Public Class mse_control_GraphRecoil_BF4
                 If index = 1 Then
                     thisbullet.graph_point = New Point(CInt(Me.Width / 2), Me.Height - _mse_control_Bullet.Height)
                 ElseIf index = 2 Then
-                    bulletheight = (_weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor) + _mse_control_Bullet.Height
-                    bulletwidth = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
-                    thisbullet.graph_point = New Point(anchorBullet.graph_point.X + bulletwidth, anchorBullet.graph_point.Y - bulletheight)
+                    plus_Y = (_weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor) + _mse_control_Bullet.Height
+                    plus_X = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
+                    thisbullet.graph_point = New Point(anchorBullet.graph_point.X + plus_X, anchorBullet.graph_point.Y - plus_Y)
                 Else
-                    bulletheight = CInt((_weapon.RecoilUp * recoilupfactor) + _mse_control_Bullet.Height)
-                    bulletwidth = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
+                    plus_Y = CInt((_weapon.RecoilUp * recoilupfactor) + _mse_control_Bullet.Height)
+                    plus_X = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
                     ''is this bullet on the height of the grid? 
-                    If anchorBullet.graph_point.Y - bulletheight < 0 Then Exit For
-                    thisbullet.graph_point = New Point(anchorBullet.graph_point.X + bulletwidth, anchorBullet.graph_point.Y - bulletheight)
+                    If anchorBullet.graph_point.Y - plus_Y < 0 Then Exit For
+                    thisbullet.graph_point = New Point(anchorBullet.graph_point.X + plus_X, anchorBullet.graph_point.Y - plus_Y)
                 End If
                 ' Every bullet added here is visible. The isVisible test in OnPaint only filters
                 ' lists assigned through Bullets.
