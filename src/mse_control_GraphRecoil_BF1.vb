@@ -135,9 +135,9 @@ Public Class mse_control_GraphRecoil_BF1
             Dim X As Integer = 0
             Dim Y As Integer = 0
 
-            ' factorFirst scales upward recoil into pixels, and factorAll scales sideways recoil.
-            Dim factorFirst As Integer = 15
-            Dim factorAll As Integer = 20
+            ' recoilupfactor scales upward recoil into pixels, and recoilsidefactor scales sideways recoil.
+            Dim recoilupfactor As Integer = 15
+            Dim recoilsidefactor As Integer = 20
 
             Dim oLastbullet As New Graph_bullet
             Dim rnd As New Random()
@@ -154,15 +154,15 @@ Public Class mse_control_GraphRecoil_BF1
                     ' The second shot's rise is RecoilUp * RecoilFirstShot * 15 plus the bullet
                     ' height, converted to Integer. For example, RecoilUp 1 and RecoilFirstShot 2
                     ' give 1*2*15+10 = 40, so the point moves from Y 290 to Y 250.
-                    Y = _weapon.RecoilUp * _weapon.RecoilFirstShot * factorFirst + _mse_control_Bullet.Height
+                    Y = _weapon.RecoilUp * _weapon.RecoilFirstShot * recoilupfactor + _mse_control_Bullet.Height
                     ' Random.Next excludes its upper bound. With RecoilLeft 1 and RecoilRight 1,
                     ' the drift falls in -20..19. If the lower bound exceeds the upper one, Next
                     ' throws and the handler ends the load.
-                    X = rnd.Next((_weapon.RecoilLeft * -factorAll), (_weapon.RecoilRight * factorAll))
+                    X = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
                     tmpReturn.graph_point = New Point(oLastbullet.graph_point.X + X, oLastbullet.graph_point.Y - Y)
                 Else
-                    Y = _weapon.RecoilUp * factorFirst + _mse_control_Bullet.Height
-                    X = rnd.Next((_weapon.RecoilLeft * -factorAll), (_weapon.RecoilRight * factorAll))
+                    Y = _weapon.RecoilUp * recoilupfactor + _mse_control_Bullet.Height
+                    X = rnd.Next((_weapon.RecoilLeft * -recoilsidefactor), (_weapon.RecoilRight * recoilsidefactor))
 
                     ' The loop stops without adding this shot when the previous Y minus this step
                     ' is below zero. Otherwise MagSize bounds the count.
