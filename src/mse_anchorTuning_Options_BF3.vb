@@ -65,7 +65,7 @@ Public Class mse_anchorTuning_Options_BF3
             ' coordinates. Moving then keeps that grab point under the cursor.
             mousex = MousePosition.X - Me.Left
             mousey = MousePosition.Y - Me.Top
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -77,14 +77,14 @@ Public Class mse_anchorTuning_Options_BF3
                 Me.Top = MousePosition.Y - mousey
                 Me.Left = MousePosition.X - mousex
             End If
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
         Try
             drag = False
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -111,7 +111,7 @@ Public Class mse_anchorTuning_Options_BF3
 
 
 
-        Catch fault As Exception
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -127,10 +127,10 @@ Public Class mse_anchorTuning_Options_BF3
             For Each ctrl As Control In Me.Controls
                 Try
                     propInfo.SetValue(ctrl, True, Nothing)
-                Catch fault As Exception
+                Catch ex As Exception
                 End Try
             Next
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
 
     End Sub
@@ -176,7 +176,7 @@ Public Class mse_anchorTuning_Options_BF3
                 ctrl.Cursor = Cursors.Hand
             Next
             PlayAnimationMain()
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
     End Sub
     Public Sub SetSkinImages()
@@ -368,7 +368,7 @@ Public Class mse_anchorTuning_Options_BF3
                 Sound.PlayResource("LiveShutdownLOW", False)
             End If
             Me.Close()
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
 
     End Sub
@@ -379,7 +379,7 @@ Public Class mse_anchorTuning_Options_BF3
     Public Sub Value_Changed(ByVal sender As Object)
         Try
             lbl_Accept.Visible = True
-        Catch fault As Exception
+        Catch ex As Exception
         End Try
 
     End Sub
