@@ -350,16 +350,16 @@ Partial Public Class mse_main_Live_BF1
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
                 Dim c2 As UInt32
-                Dim ccc As System.Drawing.Color
+                Dim _color As System.Drawing.Color
                 Dim key As Corale.Colore.Razer.Keyboard.Key
                 Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If _oldProfile.Class_Color_ON = True Then
                     key = m_helper.getRazerKey(_oldProfile.Class_Key)
-                    ccc = _Skinprovider.ColorFromHSV(_oldProfile.Class_Color + 180, 1, 1)
+                    _color = _Skinprovider.ColorFromHSV(_oldProfile.Class_Color + 180, 1, 1)
                     ' Packs the channels as RRGGBB for Core.Color.FromRgb. For example, R=255,
                     ' G=128, B=0 gives 16711680+32768+0 = 16744448, which is 0xFF8000.
-                    c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                    c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                     n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     keyboardRz.SetKey(key, n_color)
                 End If
@@ -388,55 +388,55 @@ Partial Public Class mse_main_Live_BF1
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
                 Dim c2 As UInt32
-                Dim ccc As System.Drawing.Color
+                Dim _color As System.Drawing.Color
                 Dim key_Active As Corale.Colore.Razer.Keyboard.Key
                 Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If OldSkiPosition = 1 Then
                     If _mseBF1KeyBinding.Primary_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Primary_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 2 Then
                     If _mseBF1KeyBinding.Secondary_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Secondary_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 3 Then
                     If _mseBF1KeyBinding.GadgetOne_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetOne_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 4 Then
                     If _mseBF1KeyBinding.GadgetTwo_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetTwo_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 5 Then
                     If _mseBF1KeyBinding.Grenade_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf OldSkiPosition = 6 Then
                     If _mseBF1KeyBinding.Knife_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Knife_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 180, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 180, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
@@ -446,48 +446,48 @@ Partial Public Class mse_main_Live_BF1
                 If ActiveSkiPosition = 1 Then
                     If _mseBF1KeyBinding.Primary_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Primary_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Primary_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 2 Then
                     If _mseBF1KeyBinding.Secondary_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Secondary_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Secondary_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 3 Then
                     If _mseBF1KeyBinding.GadgetOne_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetOne_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetOne_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 4 Then
                     If _mseBF1KeyBinding.GadgetTwo_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.GadgetTwo_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.GadgetTwo_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 5 Then
                     If _mseBF1KeyBinding.Grenade_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Grenade_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Grenade_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
                 ElseIf ActiveSkiPosition = 6 Then
                     If _mseBF1KeyBinding.Knife_Color_ON = True Then
                         key_Active = m_helper.getRazerKey(_mseBF1KeyBinding.Knife_Key)
-                        ccc = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 360, 1, 1)
-                        c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                        _color = _Skinprovider.ColorFromHSV(_mseBF1KeyBinding.Knife_Color + 360, 1, 1)
+                        c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                         n_color = Corale.Colore.Core.Color.FromRgb(c2)
                         keyboardRz.SetKey(key_Active, n_color)
                     End If
@@ -520,7 +520,7 @@ Partial Public Class mse_main_Live_BF1
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
                 Dim c2 As UInt32
-                Dim ccc As System.Drawing.Color
+                Dim _color As System.Drawing.Color
                 ' The d1/d2 pair swaps with Active, so the strip for the selected weapon gets one
                 ' offset and the other strip gets the other. For example, with Active True and
                 ' slot 1, primary uses +360 and secondary uses +180. With Active False the offsets
@@ -558,8 +558,8 @@ Partial Public Class mse_main_Live_BF1
                 ' every LED makes the colour appear to travel down the strip, and it blocks this
                 ' thread for 7 × speedRazerAnimation per strip.
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
-                    ccc = color_Active
-                    c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                    _color = color_Active
+                    c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                     n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Left1, n_color)
                     Threading.Thread.Sleep(speedRazerAnimation)
@@ -579,8 +579,8 @@ Partial Public Class mse_main_Live_BF1
                 End If
 
                 If _selectedLoadout.Loadout_Secondary_Color_ON = True Then
-                    ccc = color_Active2
-                    c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                    _color = color_Active2
+                    c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                     n_color2 = Corale.Colore.Core.Color.FromRgb(c2)
                     mouseRz.SetLed(Corale.Colore.Razer.Mouse.Led.Right1, n_color2)
                     Threading.Thread.Sleep(speedRazerAnimation)
@@ -623,7 +623,7 @@ Partial Public Class mse_main_Live_BF1
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
                 Dim n_color As Corale.Colore.Core.Color
-                Dim ccc As System.Drawing.Color
+                Dim _color As System.Drawing.Color
                 Dim _lightCrossOne_d1 As Integer = 180
 
                 ' Unlike the mouse, the pad has a single offset: +360 when Active is True,
@@ -645,8 +645,8 @@ Partial Public Class mse_main_Live_BF1
                     color_Active = _Skinprovider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
 
-                ccc = color_Active
-                Dim c2 As UInt32 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                _color = color_Active
+                Dim c2 As UInt32 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                 n_color = Corale.Colore.Core.Color.FromRgb(c2)
                 ' SetAll paints every pad LED the same colour, so no sweep takes place here.
                 PAdRz.SetAll(n_color)
@@ -671,14 +671,14 @@ Partial Public Class mse_main_Live_BF1
                 Dim m_helper As New mse_core_razer
                 Dim _Skinprovider As New mse_SkinProvider
                 Dim c2 As UInt32
-                Dim ccc As System.Drawing.Color
+                Dim _color As System.Drawing.Color
                 Dim key As Corale.Colore.Razer.Keyboard.Key
                 Dim n_color As Corale.Colore.Core.Color
                 Dim keyboardRz = Chroma.Instance.Keyboard
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
                     key = m_helper.getRazerKey(_selectedLoadout.Loadout_Key)
-                    ccc = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
-                    c2 = CType(ccc.R * 65536 + ccc.G * 256 + ccc.B, UInt32)
+                    _color = _Skinprovider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
+                    c2 = CType(_color.R * 65536 + _color.G * 256 + _color.B, UInt32)
                     n_color = Corale.Colore.Core.Color.FromRgb(c2)
                     keyboardRz.SetKey(key, n_color)
                 End If
