@@ -503,12 +503,12 @@ Partial Public Class mse_main_Live_CSGO
             ' takes over.
             unistallHook()
 
-            Dim di As New mse_Main_1024(clientUser)
+            Dim frm As New mse_Main_1024(clientUser)
             ' _configure and _configuregame are set before Show, so the new window has the game to
             ' open with at its first display.
-            di._configure = True
-            di._configuregame = _msegame
-            di.Show()
+            frm._configure = True
+            frm._configuregame = _msegame
+            frm.Show()
             Me.Close()
         Catch ex As Exception
 
