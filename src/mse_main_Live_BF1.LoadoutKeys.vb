@@ -30,7 +30,7 @@ Partial Public Class mse_main_Live_BF1
             ' When Chroma is not initialised there is no keyboard write, but the mouse and pad
             ' steps below still run; each of them checks Initialized itself.
             If Chroma.Instance.Initialized Then
-                Dim core_logi As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
@@ -40,7 +40,7 @@ Partial Public Class mse_main_Live_BF1
                 ' Only a loadout whose primary colour flag is set gets its key repainted;
                 ' otherwise the key keeps its current colour.
                 If _oldLoadout.Loadout_Primary_Color_ON Then
-                    lc_profile_key = core_logi.getRazerKey(_oldLoadout.Loadout_Key)
+                    lc_profile_key = mse_core_razer_class.getRazerKey(_oldLoadout.Loadout_Key)
                     ' Disable states use the stored hue plus 180 and enable states use it plus
                     ' 360. On the HSV hue circle the two states are half a turn apart, both at
                     ' full saturation and value.
@@ -56,8 +56,8 @@ Partial Public Class mse_main_Live_BF1
                 keysAltEnter = Nothing
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
-                core_logi.Dispose()
-                core_logi = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
             End If
             ' When the mouse is Razer, the mouse step also writes the pad. The pad is
             ' therefore called directly below only when the mouse is not Razer, so it is never
@@ -87,7 +87,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             If Chroma.Instance.Initialized Then
-                Dim core_logi As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
@@ -144,8 +144,8 @@ Partial Public Class mse_main_Live_BF1
                 Finally
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
-                core_logi.Dispose()
-                core_logi = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
                 End Try
             End If
             ' This runs after the sweep whether or not Chroma was initialised; the pad method
@@ -168,7 +168,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             If Chroma.Instance.Initialized Then
-                Dim core_logi As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
@@ -213,8 +213,8 @@ Partial Public Class mse_main_Live_BF1
                 mouseRazer = Nothing
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
-                core_logi.Dispose()
-                core_logi = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
             End If
             ' The pad follows the mouse here. This is why LightRazerDisableLoadoutKey calls
             ' the pad directly only when the mouse is not Razer.
@@ -236,7 +236,7 @@ Partial Public Class mse_main_Live_BF1
         Try
 
             If Chroma.Instance.Initialized Then
-                Dim core_logi As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim _colorDevice As Corale.Colore.Core.Color 'Actually Razer use an UInt32 under the hood for its Color class...
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
@@ -251,8 +251,8 @@ Partial Public Class mse_main_Live_BF1
                 padRazer = Nothing
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
-                core_logi.Dispose()
-                core_logi = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
             End If
         Catch ex As Exception
 
@@ -269,7 +269,7 @@ Partial Public Class mse_main_Live_BF1
 
 
             If Chroma.Instance.Initialized Then
-                Dim core_logi As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim _colorDevice As Corale.Colore.Core.Color 'Actually Razer use an UInt32 under the hood for its Color class...
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
@@ -282,8 +282,8 @@ Partial Public Class mse_main_Live_BF1
                 padRazer = Nothing
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
-                core_logi.Dispose()
-                core_logi = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
             End If
         Catch ex As Exception
 
@@ -358,7 +358,7 @@ Partial Public Class mse_main_Live_BF1
 
             If _modeKeyboard = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim core_logi As New mse_core_razer
+                    Dim mse_core_razer_class As New mse_core_razer
                     Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                     Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                     Dim _color As Drawing.Color
@@ -370,7 +370,7 @@ Partial Public Class mse_main_Live_BF1
                     If _profile.Class_Color_ON Then
                         ' getRazerKey turns the profile's key setting into a Colore Key. If it
                         ' throws, the mouse and pad steps below are skipped as well.
-                        lc_profile_key = core_logi.getRazerKey(_profile.Class_Key)
+                        lc_profile_key = mse_core_razer_class.getRazerKey(_profile.Class_Key)
                         _color = _skin_provider.ColorFromHSV(_profile.Class_Color + 360, 1, 1)
                         _colorDevice = CType(_color.R * 65536 + _color.G * &H100 + _color.B, UInt32)
                         keysAltEnter.SetKey(lc_profile_key, Color.FromRgb(_colorDevice), False)
@@ -379,8 +379,8 @@ Partial Public Class mse_main_Live_BF1
                     keysAltEnter = Nothing
                     _skin_provider.Dispose()
                     _skin_provider = Nothing
-                    core_logi.Dispose()
-                    core_logi = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End If
             Else
                 If _modeKeyboard = ModeDevice.Logitech Then
@@ -388,7 +388,7 @@ Partial Public Class mse_main_Live_BF1
             End If
             If _modeMouse = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim core_logi As New mse_core_razer
+                    Dim mse_core_razer_class As New mse_core_razer
                     Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                     Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                     Dim _color As Drawing.Color
@@ -444,8 +444,8 @@ Partial Public Class mse_main_Live_BF1
                     mouseRazer = Nothing
                     _skin_provider.Dispose()
                     _skin_provider = Nothing
-                    core_logi.Dispose()
-                    core_logi = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End If
             Else
                 If _modeMouse = ModeDevice.Logitech Then
@@ -471,7 +471,7 @@ Partial Public Class mse_main_Live_BF1
             ' flag is not checked, as in LightRazerPadEnableLoadoutKey.
             If _modePad = ModeDevice.Razer Then
                 If Chroma.Instance.Initialized Then
-                    Dim core_logi As New mse_core_razer
+                    Dim mse_core_razer_class As New mse_core_razer
                     Dim _colorDevice As UInt32 'Actually Razer use an UInt32 under the hood for its Color class...
                     Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                     Dim _color As Drawing.Color
@@ -484,8 +484,8 @@ Partial Public Class mse_main_Live_BF1
                     padRazer = Nothing
                     _skin_provider.Dispose()
                     _skin_provider = Nothing
-                    core_logi.Dispose()
-                    core_logi = Nothing
+                    mse_core_razer_class.Dispose()
+                    mse_core_razer_class = Nothing
                 End If
             End If
         Catch ex As Exception
