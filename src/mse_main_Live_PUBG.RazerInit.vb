@@ -605,9 +605,7 @@ Partial Public Class mse_main_Live_PUBG
 
 
             If _selectedprofile.Class_Color_ON Then
-                ' Despite its name, classColor holds the Logitech key name for the class key, not
-                ' a colour.
-                Dim classColor As keyboardNames = Act.getLogitechKey(_selectedprofile.Class_Key)
+                Dim targetKey As keyboardNames = Act.getLogitechKey(_selectedprofile.Class_Key)
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_selectedprofile.Class_Color + 360, 1, 1)
                 ' The selected loadout's normal hue is read here on every path, so
                 ' _selectedLoadout must be non-Nothing even when only the whole-device branch
@@ -632,7 +630,7 @@ Partial Public Class mse_main_Live_PUBG
 
                     ' The class key uses the plus-360 hue, the same highlight rule the Razer pass
                     ' uses for the selected class key.
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(classColor, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(targetKey, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
 
                 Else
 
@@ -669,7 +667,7 @@ Partial Public Class mse_main_Live_PUBG
             ' The guard checks the new loadout's own flag, so switching to a loadout with its
             ' colour off leaves no highlight at all.
             If _selectedLoadout.Loadout_Primary_Color_ON Then
-                Dim loadoutColor As keyboardNames = Act.getLogitechKey(_selectedLoadout.Loadout_Key)
+                Dim targetKey As keyboardNames = Act.getLogitechKey(_selectedLoadout.Loadout_Key)
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
 
                 ' Per-key keyboards first tint every RGB device when the mouse is Logitech, then
@@ -687,7 +685,7 @@ Partial Public Class mse_main_Live_PUBG
                     ' The target has to be switched to per-key before the keyed call, because the
                     ' previous call may have left ALL_RGB selected.
                     mse_core_Logitech.LogiLedSetTargetDevice(mse_core_Logitech.TargetDevice.PER_DEVICE_TARGET_PERKEY_RGB)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(loadoutColor, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(targetKey, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
 
                 Else
 
@@ -726,7 +724,7 @@ Partial Public Class mse_main_Live_PUBG
             ' on its key stays.
             If _oldLoadout.Loadout_Primary_Color_ON Then
 
-                Dim loadoutColor As keyboardNames = Act.getLogitechKey(_oldLoadout.Loadout_Key)
+                Dim targetKey As keyboardNames = Act.getLogitechKey(_oldLoadout.Loadout_Key)
                 ' Plus 180 matches the hue the Razer keyboard pass uses for every non-selected
                 ' loadout key, so the restored key matches the initial layout.
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_oldLoadout.Loadout_Primary_Color + 180, 1, 1)
@@ -747,7 +745,7 @@ Partial Public Class mse_main_Live_PUBG
                     ' InitLightForLogitech_RGBxKey or the call above may have left a different
                     ' target active.
                     mse_core_Logitech.LogiLedSetTargetDevice(mse_core_Logitech.TargetDevice.PER_DEVICE_TARGET_PERKEY_RGB)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(loadoutColor, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(targetKey, theColor.R * 100 \ 255, theColor.G * 100 \ 255, theColor.B * 100 \ 255)
 
                 Else
 
