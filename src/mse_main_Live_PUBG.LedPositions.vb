@@ -364,7 +364,7 @@ Partial Public Class mse_main_Live_PUBG
                     ActiveSkiPositionValue = 180
                 End If
 
-                Dim mousepad As Corale.Colore.Core.IMouse = Corale.Colore.Core.Chroma.Instance.Mouse
+                Dim mouse As Corale.Colore.Core.IMouse = Corale.Colore.Core.Chroma.Instance.Mouse
 
                 Dim ActiveCo As Drawing.Color
                 Dim OldCo As Drawing.Color
@@ -391,42 +391,42 @@ Partial Public Class mse_main_Live_PUBG
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
                     color = ActiveCo
                     newColorint = color.R * 256 * 256 + color.G * 256 + color.B
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
                     ' Every LED write is followed by a pause, so a full run blocks the caller for
                     ' 14 × speedRazerAnimation ms (280 ms at 20 ms), plus the pad routine's pause.
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide2, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide2, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide3, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide3, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide4, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide4, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide5, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide5, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide6, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide6, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide7, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide7, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
                 End If
                 If _selectedLoadout.Loadout_Secondary_Color_ON = True Then
                     color = OldCo
                     newColorint = color.R * 256 * 256 + color.G * 256 + color.B
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide2, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide2, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide3, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide3, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide4, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide4, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide5, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide5, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide6, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide6, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
-                    mousepad.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide7, Corale.Colore.Core.Color.FromRgb(newColorint))
+                    mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide7, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
                 End If
-                mousepad = Nothing
+                mouse = Nothing
 
                 mseSkinProvider.Dispose()
                 mseSkinProvider = Nothing
