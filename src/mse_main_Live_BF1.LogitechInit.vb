@@ -467,10 +467,10 @@ Partial Public Class mse_main_Live_BF1
 
                 'MACRO AUTOBURST 2
                 If _mseBF1UserOptions.Macro_Autoburst2_Color_ON = True Then
-                    Dim macroautoburst1_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1UserOptions.Macro_Autoburst2_Key)
+                    Dim macroautoburst2_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1UserOptions.Macro_Autoburst2_Key)
 
                     color = provider.ColorFromHSV(_mseBF1UserOptions.Macro_Autoburst2_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(macroautoburst1_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(macroautoburst2_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
@@ -496,11 +496,10 @@ Partial Public Class mse_main_Live_BF1
                 '' MACRO MODE NORMALBURST
 
                 If _mseBF1UserOptions.Macro_NormalBurst_Color_ON = True Then
-                    ' Reads the NormalBurst fields despite the local variable's name.
-                    Dim macrotacticalbrust_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1UserOptions.Macro_NormalBurst_Key)
+                    Dim macronormalburst_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1UserOptions.Macro_NormalBurst_Key)
 
                     color = provider.ColorFromHSV(_mseBF1UserOptions.Macro_NormalBurst_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(macrotacticalbrust_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(macronormalburst_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
@@ -692,11 +691,10 @@ Partial Public Class mse_main_Live_BF1
 
                 'JUMP
                 If _mseBF1KeyBinding.Jump_Color_ON = True Then
-                    ' Reads the Jump fields despite the reused local variable name.
-                    Dim steadyscope_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Jump_Key)
+                    Dim jump_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Jump_Key)
 
                     color = provider.ColorFromHSV(_mseBF1KeyBinding.Jump_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(steadyscope_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(jump_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
@@ -705,29 +703,29 @@ Partial Public Class mse_main_Live_BF1
                 If _mseBF1KeyBinding.Debug_Color_ON = True Then
                     ' The three debug bindings are coloured last, so any of them overrides an
                     ' earlier binding on the same key.
-                    Dim reload_enable As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Key)
+                    Dim debug_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Key)
 
                     color = provider.ColorFromHSV(_mseBF1KeyBinding.Debug_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(reload_enable, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(debug_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
                 'DEBUG MODIFIER KEY
                 If _mseBF1KeyBinding.Debug_Modifier_Color_ON = True Then
-                    Dim reload_enable As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Modifier_Key)
+                    Dim debugmodifier_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Modifier_Key)
 
                     color = provider.ColorFromHSV(_mseBF1KeyBinding.Debug_Modifier_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(reload_enable, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(debugmodifier_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
 
                 'DEBUG CLOSE KEY
                 If _mseBF1KeyBinding.Debug_Close_Color_ON = True Then
-                    Dim reload_enable As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Close_Key)
+                    Dim debugclose_ENABLE As keyboardNames = helperfunction.getLogitechKey(_mseBF1KeyBinding.Debug_Close_Key)
 
                     color = provider.ColorFromHSV(_mseBF1KeyBinding.Debug_Close_Color + 180, 1.0, 1.0)
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(reload_enable, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(debugclose_ENABLE, (CInt(color.R) * 100) \ 255, (CInt(color.G) * 100) \ 255, (CInt(color.B) * 100) \ 255)
                     Threading.Thread.Sleep(speedLogitechAnimation)
                 End If
 
