@@ -769,7 +769,7 @@ Partial Public Class mse_main_Live_BF1
             helperfunction.Dispose()
             helperfunction = Nothing
 
-        Catch exw As Exception
+        Catch ex As Exception
 
         End Try
     End Sub
