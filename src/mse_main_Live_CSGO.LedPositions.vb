@@ -32,9 +32,8 @@ Partial Public Class mse_main_Live_CSGO
     ''' </summary>
     Private Sub LightLogitechKeyboardLedSkiPosition()
         ' NewColor is reused: it first holds the restore colour for the old key and is then
-        ' overwritten with the highlight colour. OldColor is the mouse colour, not the old key's
-        ' colour.
-        Dim NewColor, OldColor As Color
+        ' overwritten with the highlight colour.
+        Dim NewColor, mouseColor As Color
         Try
             Dim mseCoreHelper As New mse_core_helper
             Dim mse_Color As New Mse_LocalDB.mse_SkinProvider
@@ -98,9 +97,9 @@ Partial Public Class mse_main_Live_CSGO
                 ' For primary and secondary, the mouse colour follows Active: the loadout hue
                 ' +360 when True, +180 when False.
                 If Active Then
-                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
+                    mouseColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
                 Else
-                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
+                    mouseColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 2 Then 'SECONDARY
                 If _mseCSGOKeyBinding.Secondary_Color_ON Then
@@ -108,9 +107,9 @@ Partial Public Class mse_main_Live_CSGO
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Secondary_Color + 360, 1, 1)
                 End If
                 If Active Then
-                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
+                    mouseColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 360, 1, 1)
                 Else
-                    OldColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
+                    mouseColor = mse_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + 180, 1, 1)
                 End If
             ElseIf ActiveSkiPosition = 3 Then 'gadget1
                 If _mseCSGOKeyBinding.GadgetOne_Color_ON Then
@@ -119,25 +118,25 @@ Partial Public Class mse_main_Live_CSGO
                 End If
                 ' Gadget, grenade and knife slots have no loadout hue, so the mouse falls back
                 ' to mse_light_color +180 whatever Active holds.
-                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                mouseColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 4 Then 'gadget2
                 If _mseCSGOKeyBinding.GadgetTwo_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.GadgetTwo_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.GadgetTwo_Color + 360, 1, 1)
                 End If
-                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                mouseColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 5 Then 'grenade
                 If _mseCSGOKeyBinding.Grenade_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.Grenade_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Grenade_Color + 360, 1, 1)
                 End If
-                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                mouseColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             ElseIf ActiveSkiPosition = 6 Then 'knife
                 If _mseCSGOKeyBinding.Knife_Color_ON Then
                     mse_LogitechKey = (mseCoreHelper.getLogitechKey(_mseCSGOKeyBinding.Knife_Key))
                     NewColor = mse_Color.ColorFromHSV(_mseCSGOKeyBinding.Knife_Color + 360, 1, 1)
                 End If
-                OldColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                mouseColor = mse_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
             End If
             'EXECUTION
             'SWITCH TARGET KEYBOARD
@@ -146,7 +145,7 @@ Partial Public Class mse_main_Live_CSGO
                 ' thread sleeps speedLogitechAnimation before the key is set.
                 If _modeMouse = ModeDevice.Logitech Then
                     Call mse_core_Logitech.LogiLedSetTargetDevice(3)
-                    Call mse_core_Logitech.LogiLedSetLighting((OldColor.R * 100) \ 255, (OldColor.G * 100) \ 255, (OldColor.B * 100) \ 255)
+                    Call mse_core_Logitech.LogiLedSetLighting((mouseColor.R * 100) \ 255, (mouseColor.G * 100) \ 255, (mouseColor.B * 100) \ 255)
                     System.Threading.Thread.Sleep(Me.speedLogitechAnimation)
                 End If
                 ' The target has to go back to 4 because the mouse branch switched it to 3.
@@ -170,10 +169,10 @@ Partial Public Class mse_main_Live_CSGO
                         tLogitechLCD.Start()
                     End If
                 End If
-                ' On this path only the whole-device colour (OldColor, the loadout or default hue)
+                ' On this path only the whole-device colour (mouseColor, the loadout or default hue)
                 ' is shown; no key is restored or highlighted.
                 Call mse_core_Logitech.LogiLedSetTargetDevice(3)
-                Call mse_core_Logitech.LogiLedSetLighting((OldColor.R * 100) \ 255, (OldColor.G * 100) \ 255, (OldColor.B * 100) \ 255)
+                Call mse_core_Logitech.LogiLedSetLighting((mouseColor.R * 100) \ 255, (mouseColor.G * 100) \ 255, (mouseColor.B * 100) \ 255)
             End If
             ' Cleanup runs only if nothing above threw. Any exception goes to the empty Catch, so
             ' the caller gets no sign of failure.
@@ -369,24 +368,22 @@ Partial Public Class mse_main_Live_CSGO
                 End If
                 Dim _mouse As Corale.Colore.Core.IMouse = Corale.Colore.Core.Chroma.Instance.Mouse
 
-                Dim NewColor, OldColor As Color
+                Dim leftColor, rightColor As Color
                 ' Worked case with Active False, primary hue 120 and secondary hue 240. Slot 1
                 ' asks for left 120+180=300 and right 240+360=600. Slot 2 asks for left
                 ' 120+360=480 and right 240+180=420.
                 If Me.ActiveSkiPosition = 1 Then
-                    NewColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + shift1, 1, 1)
-                    OldColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + shift2, 1, 1)
+                    leftColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + shift1, 1, 1)
+                    rightColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + shift2, 1, 1)
                 ElseIf Me.ActiveSkiPosition = 2 Then
-                    NewColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + shift2, 1, 1)
-                    OldColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + shift1, 1, 1)
+                    leftColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + shift2, 1, 1)
+                    rightColor = mse_LocalBdd_Color.ColorFromHSV(_selectedLoadout.Loadout_Secondary_Color + shift1, 1, 1)
                 Else
-                    NewColor = mse_LocalBdd_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
-                    OldColor = mse_LocalBdd_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                    leftColor = mse_LocalBdd_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
+                    rightColor = mse_LocalBdd_Color.ColorFromHSV(mse_light_color + 180, 1, 1)
                 End If
-                ' NewColor always feeds the left strip and OldColor the right, whatever the names
-                ' suggest.
                 If _selectedLoadout.Loadout_Primary_Color_ON Then
-                    DesiredColor = NewColor
+                    DesiredColor = leftColor
                     decimal_value = (DesiredColor.R * &H10000) + (DesiredColor.G * &H100) + DesiredColor.B
                     ' Each LED is set and then followed by a sleep, so the colour runs along the
                     ' strip from LED 1 to LED 7 over 7 × speedRazerAnimation.
@@ -408,7 +405,7 @@ Partial Public Class mse_main_Live_CSGO
                 ' The right strip is gated by the secondary flag on its own, so either side can
                 ' keep its previous colour.
                 If _selectedLoadout.Loadout_Secondary_Color_ON Then
-                    DesiredColor = OldColor
+                    DesiredColor = rightColor
                     decimal_value = (DesiredColor.R * &H10000) + (DesiredColor.G * &H100) + DesiredColor.B
                     _mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide1, Corale.Colore.Core.Color.FromRgb(decimal_value), False)
                     System.Threading.Thread.Sleep(Me.speedRazerAnimation)
