@@ -338,8 +338,8 @@ Partial Public Class mse_main_Live_PUBG
 
     End Sub
     ''' <summary>
-    ''' Animates the Razer mouse side strips. The left seven LEDs get ActiveCo when
-    ''' Loadout_Primary_Color_ON is True, and the right seven get OldCo when
+    ''' Animates the Razer mouse side strips. The left seven LEDs get leftColor when
+    ''' Loadout_Primary_Color_ON is True, and the right seven get rightColor when
     ''' Loadout_Secondary_Color_ON is True, one LED at a time with a speedRazerAnimation pause after
     ''' each. It then chains to the pad routine if the pad mode is Razer.
     ''' </summary>
@@ -366,30 +366,30 @@ Partial Public Class mse_main_Live_PUBG
 
                 Dim mouse As Corale.Colore.Core.IMouse = Corale.Colore.Core.Chroma.Instance.Mouse
 
-                Dim ActiveCo As Drawing.Color
-                Dim OldCo As Drawing.Color
+                Dim leftColor As Drawing.Color
+                Dim rightColor As Drawing.Color
                 If ActiveSkiPosition = 1 Then
                     ' Example with Active False, a stored primary of 30 and a secondary of 200:
-                    ' position 1 gives ActiveCo from 210 and OldCo from 560, and position 2 gives
-                    ' ActiveCo from 390 and OldCo from 380.
-                    ActiveCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + OldSkiPositionValue), 1, 1)
-                    OldCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + ActiveSkiPositionValue), 1, 1)
+                    ' position 1 gives leftColor from 210 and rightColor from 560, and position 2 gives
+                    ' leftColor from 390 and rightColor from 380.
+                    leftColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + OldSkiPositionValue), 1, 1)
+                    rightColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + ActiveSkiPositionValue), 1, 1)
                 ElseIf ActiveSkiPosition = 2 Then
-                    ActiveCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + ActiveSkiPositionValue), 1, 1)
-                    OldCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + OldSkiPositionValue), 1, 1)
+                    leftColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Primary_Color + ActiveSkiPositionValue), 1, 1)
+                    rightColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_Secondary_Color + OldSkiPositionValue), 1, 1)
                 ElseIf ActiveSkiPosition = 3 Then
-                    ActiveCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + ActiveSkiPositionValue), 1, 1)
-                    OldCo = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + OldSkiPositionValue), 1, 1)
+                    leftColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + ActiveSkiPositionValue), 1, 1)
+                    rightColor = mseSkinProvider.ColorFromHSV(CDbl(_selectedLoadout.Loadout_SideArm_Color + OldSkiPositionValue), 1, 1)
                 Else
                     ' Knife, grenade and any other position paint both strips with mse_light_color
                     ' plus 180.
-                    ActiveCo = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
-                    OldCo = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
+                    leftColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
+                    rightColor = mseSkinProvider.ColorFromHSV(CDbl(mse_light_color + 180), 1, 1)
                 End If
                 ' Each strip is gated by a different loadout flag; a False flag leaves that strip
                 ' as it was and skips its seven pauses.
                 If _selectedLoadout.Loadout_Primary_Color_ON = True Then
-                    color = ActiveCo
+                    color = leftColor
                     newColorint = color.R * 256 * 256 + color.G * 256 + color.B
                     mouse.SetLed(Corale.Colore.Razer.Mouse.Led.LeftSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
                     ' Every LED write is followed by a pause, so a full run blocks the caller for
@@ -409,7 +409,7 @@ Partial Public Class mse_main_Live_PUBG
                     Thread.Sleep(speedRazerAnimation)
                 End If
                 If _selectedLoadout.Loadout_Secondary_Color_ON = True Then
-                    color = OldCo
+                    color = rightColor
                     newColorint = color.R * 256 * 256 + color.G * 256 + color.B
                     mouse.SetLed(Corale.Colore.Razer.Mouse.Led.RightSide1, Corale.Colore.Core.Color.FromRgb(newColorint))
                     Thread.Sleep(speedRazerAnimation)
