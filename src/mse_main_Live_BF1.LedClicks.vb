@@ -103,7 +103,7 @@ Partial Public Class mse_main_Live_BF1
                 ' window. With Left 800, Width 200 and _maxSizeWidth 400, x = 800 + (200 - 400) /
                 ' 2 = 700. Because "/" yields a Double, CInt rounds halves to even, so -99.5
                 ' becomes -100.
-                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), CInt(Me.Top))
+                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), Me.Top)
                 _local_anchorTuning_Options._startposition = mse_Orientation.ABOVE
                 ' The panel opens with zero height at this window's top, and _startposition
                 ' records ABOVE for the panel.
@@ -115,7 +115,7 @@ Partial Public Class mse_main_Live_BF1
                     ' exceeds the panel's full width. The panel's origin is this window's left
                     ' edge, with RIGHT stored. It is centered vertically: Top 300, Height 100 and
                     ' _maxSizeHeight 500 give y = 300 + (100 - 500) / 2 = 100.
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.RIGHT
                     ' Zero width here, where the ABOVE case used zero height, so the panel starts
                     ' collapsed along the axis it was placed on.
@@ -124,7 +124,7 @@ Partial Public Class mse_main_Live_BF1
                     ' This is the fallback when there is room neither above nor to the left. The
                     ' panel's x is this window's right edge (Left + Width), with LEFT stored and
                     ' the same vertical centering as the branch before.
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + Me.Width), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left + Me.Width, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.LEFT
                     _local_anchorTuning_Options.Width = 0
                 End If
@@ -212,17 +212,17 @@ Partial Public Class mse_main_Live_BF1
 
             'Check if this window is far beyond the bottom of the screen throw it Above (Portrait)
             If Me.Location.Y > _local_anchorTuning_Options._maxSizeHeight Then
-                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), CInt(Me.Top))
+                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), Me.Top)
                 _local_anchorTuning_Options._startposition = mse_Orientation.ABOVE
                 _local_anchorTuning_Options.Height = 0
             Else
                 'Check if this window is far beyond the right of the screen throw it Left (Landscape)
                 If Me.Left > _local_anchorTuning_Options._maxSizeWidth Then
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.RIGHT
                     _local_anchorTuning_Options.Width = 0
                 Else
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + Me.Width), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left + Me.Width, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.LEFT
                     _local_anchorTuning_Options.Width = 0
                 End If
@@ -282,17 +282,17 @@ Partial Public Class mse_main_Live_BF1
 
             'Check if this window is far beyond the bottom of the screen throw it Above (Portrait)
             If Me.Location.Y > _local_anchorTuning_Options._maxSizeHeight Then
-                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), CInt(Me.Top))
+                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), Me.Top)
                 _local_anchorTuning_Options._startposition = mse_Orientation.ABOVE
                 _local_anchorTuning_Options.Height = 0
             Else
                 'Check if this window is far beyond the right of the screen throw it Left (Landscape)
                 If Me.Left > _local_anchorTuning_Options._maxSizeWidth Then
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.RIGHT
                     _local_anchorTuning_Options.Width = 0
                 Else
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + Me.Width), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left + Me.Width, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.LEFT
                     _local_anchorTuning_Options.Width = 0
                 End If
@@ -351,17 +351,17 @@ Partial Public Class mse_main_Live_BF1
 
             'Check if this window is far beyond the bottom of the screen throw it Above (Portrait)
             If Me.Location.Y > _local_anchorTuning_Options._maxSizeHeight Then
-                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), CInt(Me.Top))
+                _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + (Me.Width - _local_anchorTuning_Options._maxSizeWidth) / 2), Me.Top)
                 _local_anchorTuning_Options._startposition = mse_Orientation.ABOVE
                 _local_anchorTuning_Options.Height = 0
             Else
                 'Check if this window is far beyond the right of the screen throw it Left (Landscape)
                 If Me.Left > _local_anchorTuning_Options._maxSizeWidth Then
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.RIGHT
                     _local_anchorTuning_Options.Width = 0
                 Else
-                    _local_anchorTuning_Options.Location = New Point(CInt(Me.Left + Me.Width), CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
+                    _local_anchorTuning_Options.Location = New Point(Me.Left + Me.Width, CInt(Me.Top + (Me.Height - _local_anchorTuning_Options._maxSizeHeight) / 2))
                     _local_anchorTuning_Options._startposition = mse_Orientation.LEFT
                     _local_anchorTuning_Options.Width = 0
                 End If
