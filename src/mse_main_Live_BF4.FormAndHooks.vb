@@ -250,7 +250,7 @@ Partial Public Class mse_main_Live_BF4
     Private Sub DisplayPrimaryWeapon()
         Try
             Dim Provider As New mse_SkinProvider
-            lbl_Key_name.Text = CType(_macros.SlotKey(ActiveSkiPosition), Keys).ToString
+            lbl_Key_name.Text = _macros.SlotKey(ActiveSkiPosition).ToString
             If ActiveSkiPosition <= 2 Then
                 If ActiveSkiPosition = 1 Then
                     _selectedweapon = (From w In _mseBF4Weapons Where w.Id = _selectedLoadout.Primary_Id).First

@@ -212,7 +212,7 @@ Partial Public Class mse_main_Live_CSGO
                     lbl_smoothlevel.Text = "s" & _selectedLoadout.Secondary_Autoburst1_SmoothLevel
                 End If
                 lbl_weapon_name.Text = _selectedweapon.Weapon_Name
-                lbl_Key_name.Text = CType(_macros.SlotKey(ActiveSkiPosition), Keys).ToString
+                lbl_Key_name.Text = _macros.SlotKey(ActiveSkiPosition).ToString
                 lbl_rpm_value.Text = _selectedweapon.FireRate
                 MseLabel1.Text = _selectedweapon.FireMode
                 _mse_control_weapon_image = Provider.GetLoadoutImage(_selectedweapon.mse_image, New Size(120, 29))
@@ -229,7 +229,7 @@ Partial Public Class mse_main_Live_CSGO
                 DisplayKnives()
             Else
                 lbl_weapon_name.Text = If(ActiveSkiPosition = 3, "Gadget One", "Gadget Two")
-                lbl_Key_name.Text = CType(_macros.SlotKey(ActiveSkiPosition), Keys).ToString
+                lbl_Key_name.Text = _macros.SlotKey(ActiveSkiPosition).ToString
                 _mse_control_weapon_image = Nothing
             End If
 
