@@ -528,7 +528,7 @@ Partial Public Class mse_main_Live_BF4
                     If _modeMouse = ModeDevice.Logitech Then
                         ' Sets every LED to the loadout colour first, as a base for the per-key
                         ' steps that follow.
-                        mse_core_Logitech.LogiLedSetLighting(CInt(_color_Burst.R * 100 \ 255), CInt(_color_Burst.G * 100 \ 255), CInt(_color_Burst.B * 100 \ 255))
+                        mse_core_Logitech.LogiLedSetLighting(_color_Burst.R * 100 \ 255, _color_Burst.G * 100 \ 255, _color_Burst.B * 100 \ 255)
                         Thread.Sleep(speedLogitechAnimation)
                         ' Runs before the class key is set, so the class key's per-key colour
                         ' below is the last write and is not overwritten by this call.
@@ -536,11 +536,11 @@ Partial Public Class mse_main_Live_BF4
                     End If
                     ' Uses the same 0–100 scaling as the mouse flash; e.g. a class colour of (255,
                     ' 0, 64) becomes (100, 0, 25).
-                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(_class_key, CInt(_color.R * 100 \ 255), CInt(_color.G * 100 \ 255), CInt(_color.B * 100 \ 255))
+                    mse_core_Logitech.LogiLedSetLightingForKeyWithKeyName(_class_key, _color.R * 100 \ 255, _color.G * 100 \ 255, _color.B * 100 \ 255)
                 Else
                     ' Other device types get a single whole-device colour: the class colour, not
                     ' the loadout colour.
-                    mse_core_Logitech.LogiLedSetLighting(CInt(_color.R * 100 \ 255), CInt(_color.G * 100 \ 255), CInt(_color.B * 100 \ 255))
+                    mse_core_Logitech.LogiLedSetLighting(_color.R * 100 \ 255, _color.G * 100 \ 255, _color.B * 100 \ 255)
                 End If
             End If
 
