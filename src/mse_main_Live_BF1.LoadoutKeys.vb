@@ -478,7 +478,7 @@ Partial Public Class mse_main_Live_BF1
                     Dim padRazer = Chroma.Instance.Mousepad
                     _color = _skin_provider.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
                     _colorDevice = CType(_color.R * 65536 + _color.G * &H100 + _color.B, UInt32)
-                    padRazer.SetAll(Color.FromRgb(CType(_colorDevice, UInteger)))
+                    padRazer.SetAll(Color.FromRgb(_colorDevice))
                     Threading.Thread.Sleep(speedRazerAnimation)
 
                     padRazer = Nothing
