@@ -435,13 +435,13 @@ Public Class mse_anchorTuning_Options_BF1
                     ' 2, Flash_AK 3. Text that matches none leaves the previous type unchanged.
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = 2
+                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = 3
+                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = 0
+                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = 1
+                            _localMain._mseBF1UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                     End Select
                     _localMain._mseBF1UserOptions.LighEffect_ShootTheThrill_Enabled = CBool(.shoot_the_thrill.Text.ToString.ToLower)
                 End With
@@ -466,13 +466,13 @@ Public Class mse_anchorTuning_Options_BF1
 
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = 2
+                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = 3
+                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = 0
+                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = 1
+                            _localMain._mseBF1ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
                     End Select
 
                 End With
@@ -493,13 +493,13 @@ Public Class mse_anchorTuning_Options_BF1
 
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 2
+                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 3
+                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 0
+                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = 1
+                            _localMain._mseBF1AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
 
@@ -515,41 +515,41 @@ Public Class mse_anchorTuning_Options_BF1
                     ' Right_180 5, Back_360 6. Unknown text keeps the old mode.
                     Select Case .turn_mode.Text
                         Case TurnMacroMode.Left_45.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 0
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_45
                         Case TurnMacroMode.Right_45.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 2
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_45
                         Case TurnMacroMode.Right_90.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 3
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_90
                         Case TurnMacroMode.Left_90.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 1
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_90
                         Case TurnMacroMode.Right_180.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 5
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Right_180
                         Case TurnMacroMode.Left_180.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 4
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Left_180
                         Case TurnMacroMode.Back_360.ToString
-                            _localMain._mseBF1TurnMacro.Turn_mode = 6
+                            _localMain._mseBF1TurnMacro.Turn_mode = TurnMacroMode.Back_360
                     End Select
 
                     _localMain._mseBF1TurnMacro.LightEffect_Turn_Enable = CBool(.light_enabled.Text.ToString.ToLower)
 
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = 2
+                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = 3
+                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = 0
+                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = 1
+                            _localMain._mseBF1TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                     End Select
 
                     ' Aim mode and the sniper-assault values are stored in the user options rather
                     ' than the turn macro, which is why this branch saves two objects.
                     Select Case .aim_mode.Text
                         Case mse_AimMode.hold.ToString
-                            _localMain._mseBF1UserOptions.Macro_Aim_Mode = 0
+                            _localMain._mseBF1UserOptions.Macro_Aim_Mode = mse_AimMode.hold
                         Case mse_AimMode.pressed.ToString
-                            _localMain._mseBF1UserOptions.Macro_Aim_Mode = 1
+                            _localMain._mseBF1UserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                     End Select
 
                     _localMain._mseBF1UserOptions.SniperAssult_isEnabled = CBool(.sniperassault_value.Text.ToString.ToLower)
