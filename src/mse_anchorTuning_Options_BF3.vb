@@ -411,13 +411,13 @@ Public Class mse_anchorTuning_Options_BF3
                     ' place.
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = 2
+                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = 3
+                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = 0
+                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = 1
+                            _localMain._mseBF3UserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                     End Select
                     _localMain._mseBF3UserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
                 End With
@@ -438,13 +438,13 @@ Public Class mse_anchorTuning_Options_BF3
                     _localMain._mseBF3ReviveMacro.LightEffect_Revive_Enable = .light_enabled.Text.ToString.ToLower
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = 2
+                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = 3
+                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = 0
+                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = 1
+                            _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
                 _localMain._mseBF3ReviveMacro = serviceClient.LiveUpdatemseBF3ReviveMacro(clientuser, _localMain._mseBF3ReviveMacro)
@@ -461,13 +461,13 @@ Public Class mse_anchorTuning_Options_BF3
                     _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Enable = .light_enabled.Text.ToString.ToLower
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 2
+                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 3
+                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 0
+                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = 1
+                            _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
                 _localMain._mseBF3AutoSpotMacro = serviceClient.LiveUpdatemseBF3AutoSpotMacro(clientuser, _localMain._mseBF3AutoSpotMacro)
@@ -482,40 +482,40 @@ Public Class mse_anchorTuning_Options_BF3
                     ' Right_180 5, Back_360 6. Unmatched text keeps the old mode.
                     Select Case .turn_mode.Text
                         Case TurnMacroMode.Left_45.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 0
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_45
                         Case TurnMacroMode.Right_45.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 2
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_45
                         Case TurnMacroMode.Right_90.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 3
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_90
                         Case TurnMacroMode.Left_90.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 1
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_90
                         Case TurnMacroMode.Right_180.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 5
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Right_180
                         Case TurnMacroMode.Left_180.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 4
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Left_180
                         Case TurnMacroMode.Back_360.ToString
-                            _localMain._mseBF3TurnMacro.Turn_mode = 6
+                            _localMain._mseBF3TurnMacro.Turn_mode = TurnMacroMode.Back_360
                     End Select
 
                     _localMain._mseBF3TurnMacro.LightEffect_Turn_Enable = .light_enabled.Text.ToString.ToLower
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = 2
+                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = 3
+                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = 0
+                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = 1
+                            _localMain._mseBF3TurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                     End Select
 
                     ' Aim mode and sniper-assault fields belong to the user options object, not
                     ' the turn macro. This is why this branch saves two objects.
                     Select Case .aim_mode.Text
                         Case mse_AimMode.hold.ToString
-                            _localMain._mseBF3UserOptions.Macro_Aim_Mode = 0
+                            _localMain._mseBF3UserOptions.Macro_Aim_Mode = mse_AimMode.hold
                         Case mse_AimMode.pressed.ToString
-                            _localMain._mseBF3UserOptions.Macro_Aim_Mode = 1
+                            _localMain._mseBF3UserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                     End Select
                     _localMain._mseBF3UserOptions.SniperAssult_isEnabled = .sniperassault_value.Text.ToString.ToLower
                     _localMain._mseBF3UserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
