@@ -457,13 +457,13 @@ Public Class mse_anchorTuning_Options_CSGO
                     ' 2, Flash_AK 3. Text matching none of them keeps the previous type.
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = 2
+                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = 3
+                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = 0
+                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = 1
+                            _localMain._mseCSGOUserOptions.LightEffect_OneStart_Type = mse_LightEffects.Pulse_AK
                     End Select
                     _localMain._mseCSGOUserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
 
@@ -485,13 +485,13 @@ Public Class mse_anchorTuning_Options_CSGO
                     _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Enable = .light_enabled.Text.ToString.ToLower
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 2
+                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 3
+                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 0
+                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = 1
+                            _localMain._mseCSGOBunnyHop.LightEffect_BunnyHop_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
 
@@ -511,36 +511,36 @@ Public Class mse_anchorTuning_Options_CSGO
                     ' Left_180 4, Right_180 5, Back_360 6; unmatched text keeps the old mode.
                     Select Case .turn_mode.Text
                         Case TurnMacroMode.Left_45.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 0
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_45
                         Case TurnMacroMode.Right_45.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 2
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_45
                         Case TurnMacroMode.Right_90.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 3
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_90
                         Case TurnMacroMode.Left_90.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 1
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_90
                         Case TurnMacroMode.Right_180.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 5
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Right_180
                         Case TurnMacroMode.Left_180.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 4
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Left_180
                         Case TurnMacroMode.Back_360.ToString
-                            _localMain._mseCSGOTurnMacro.Turn_mode = 6
+                            _localMain._mseCSGOTurnMacro.Turn_mode = TurnMacroMode.Back_360
                     End Select
                     _localMain._mseCSGOTurnMacro.LightEffect_Turn_Enable = .light_enabled.Text.ToString.ToLower
                     Select Case .effect_type.Text
                         Case mse_LightEffects.Flash_1K.ToString
-                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = 2
+                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_1K
                         Case mse_LightEffects.Flash_AK.ToString
-                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = 3
+                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Flash_AK
                         Case mse_LightEffects.Pulse_1K.ToString
-                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = 0
+                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_1K
                         Case mse_LightEffects.Pulse_AK.ToString
-                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = 1
+                            _localMain._mseCSGOTurnMacro.LightEffect_Turn_Type = mse_LightEffects.Pulse_AK
                     End Select
                     Select Case .aim_mode.Text
                         Case mse_AimMode.hold.ToString
-                            _localMain._mseCSGOUserOptions.Macro_Aim_Mode = 0
+                            _localMain._mseCSGOUserOptions.Macro_Aim_Mode = mse_AimMode.hold
                         Case mse_AimMode.pressed.ToString
-                            _localMain._mseCSGOUserOptions.Macro_Aim_Mode = 1
+                            _localMain._mseCSGOUserOptions.Macro_Aim_Mode = mse_AimMode.pressed
                     End Select
                     _localMain._mseCSGOUserOptions.SniperAssult_isEnabled = .sniperassault_value.Text.ToString.ToLower
                     _localMain._mseCSGOUserOptions.SniperAssult_QuickScope = .quickscope_ms.numericValue
