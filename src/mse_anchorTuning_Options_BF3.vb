@@ -228,7 +228,7 @@ Public Class mse_anchorTuning_Options_BF3
     ''' Chooses the slide direction read by PlayAnimationMain and the timer tick. Callers set it
     ''' before the form is shown.
     ''' </summary>
-    Public _startposition As mse_Orientation = 0
+    Public _startposition As mse_Orientation = mse_Orientation.vertical
     ''' <summary>
     ''' Pixels added per tick. The tick halves it near the target so the last steps land exactly on
     ''' the maximum.
