@@ -119,7 +119,7 @@ Public Class mse_anchorTuning_Options_CSGO
     ''' Chooses the animation branch in PlayAnimationMain and the Tick handler; a value matching
     ''' none of the three leaves the size unchanged, so the timer restarts on every tick.
     ''' </summary>
-    Public _startposition As Mse_LocalDB.mse_Orientation = 0
+    Public _startposition As Mse_LocalDB.mse_Orientation = Mse_LocalDB.mse_Orientation.HORIZONTAL
     ''' <summary>
     ''' Pixels added per tick; the Tick handler halves it near the target and it never grows back.
     ''' </summary>
