@@ -70,7 +70,7 @@ Partial Public Class mse_main_Live_PUBG
             ' Nothing is drawn, and the mouse and pad are not reached, unless the Colore Chroma
             ' instance reports itself initialized.
             If (Corale.Colore.Core.Chroma.Instance.Initialized) Then
-                Dim ActRazer As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim tmp As UInteger
                 Dim _skin As New mse_SkinProvider
                 Dim theKey As Corale.Colore.Razer.Keyboard.Key
@@ -103,7 +103,7 @@ Partial Public Class mse_main_Live_PUBG
 
                     If myProfile.Class_Color_ON Then
 
-                        theKey = ActRazer.getRazerKey(myProfile.Class_Key)
+                        theKey = mse_core_razer_class.getRazerKey(myProfile.Class_Key)
                         c = _skin.ColorFromHSV(myProfile.Class_Color + 180, 1, 1)
                         tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                         Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -118,7 +118,7 @@ Partial Public Class mse_main_Live_PUBG
                 ' first, the loop would paint over it again with the plus-180 hue.
                 If _selectedprofile.Class_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_selectedprofile.Class_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_selectedprofile.Class_Key)
                     c = _skin.ColorFromHSV(_selectedprofile.Class_Color + 360, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -134,7 +134,7 @@ Partial Public Class mse_main_Live_PUBG
                     If myLoadout.Loadout_Primary_Color_ON Then
 
 
-                        theKey = ActRazer.getRazerKey(myLoadout.Loadout_Key)
+                        theKey = mse_core_razer_class.getRazerKey(myLoadout.Loadout_Key)
                         c = _skin.ColorFromHSV(myLoadout.Loadout_Primary_Color + 180, 1, 1)
                         tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                         Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -149,7 +149,7 @@ Partial Public Class mse_main_Live_PUBG
                     ' Key bindings follow the same pattern, and because they come later, any
                     ' binding that shares a key with a class or loadout key takes that key's final
                     ' colour.
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Foward_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Foward_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Foward_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -159,7 +159,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Backward_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Backward_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Backward_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Backward_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -169,7 +169,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.StrafeLeft_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.StrafeLeft_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.StrafeLeft_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.StrafeLeft_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -180,7 +180,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.StrafeRight_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.StrafeRight_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.StrafeRight_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.StrafeRight_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -190,7 +190,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Primary_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Primary_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Primary_Key)
                     ' Primary uses plus 360 like the selected class key, unlike the other
                     ' weapon-slot bindings below.
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Primary_Color + 360, 1, 1)
@@ -202,7 +202,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Secondary_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Secondary_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Secondary_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Secondary_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -212,7 +212,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.SideArm_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.SideArm_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.SideArm_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.SideArm_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -222,7 +222,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Knife_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Knife_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Knife_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Knife_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -232,7 +232,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Grenade_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Grenade_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Grenade_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Grenade_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -246,7 +246,7 @@ Partial Public Class mse_main_Live_PUBG
 
                     ' User-option macro keys come next, each gated by its own _Color_ON flag and
                     ' read from _msePUBGUserOptions.
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_Aim_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_Aim_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_Aim_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -256,7 +256,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_Autoburst1_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_Autoburst1_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_Autoburst1_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_Autoburst1_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -266,7 +266,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_Autoburst2_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_Autoburst2_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_Autoburst2_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_Autoburst2_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -276,7 +276,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_Expert_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_Expert_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_Expert_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_Expert_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -287,7 +287,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_Normal_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_Normal_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_Normal_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_Normal_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -297,7 +297,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_NormalBurst_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_NormalBurst_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_NormalBurst_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_NormalBurst_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -307,7 +307,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Macro_OneKeyStart_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Macro_OneKeyStart_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Macro_OneKeyStart_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Macro_OneKeyStart_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -317,7 +317,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGUserOptions.Keyboard_FireButton_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGUserOptions.Keyboard_FireButton_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGUserOptions.Keyboard_FireButton_Key)
                     c = _skin.ColorFromHSV(_msePUBGUserOptions.Keyboard_FireButton_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -330,7 +330,7 @@ Partial Public Class mse_main_Live_PUBG
 
                     ' Bunny hop and turn macro keys come from their own DTOs but follow the same
                     ' gate-map-colour-set-sleep steps.
-                    theKey = ActRazer.getRazerKey(_msePUBGBunnyHop.BunnyHop_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGBunnyHop.BunnyHop_Key)
                     c = _skin.ColorFromHSV(_msePUBGBunnyHop.BunnyHop_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -341,7 +341,7 @@ Partial Public Class mse_main_Live_PUBG
                 'Turn Macro
                 If _msePUBGTurnMacro.Turn_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGTurnMacro.Turn_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGTurnMacro.Turn_Key)
                     c = _skin.ColorFromHSV(_msePUBGTurnMacro.Turn_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -354,7 +354,7 @@ Partial Public Class mse_main_Live_PUBG
                 ' earlier key in this pass that maps to the same Razer key.
                 If _msePUBGKeyBinding.Crouch_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Crouch_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Crouch_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Crouch_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -364,7 +364,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Prone_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Prone_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Prone_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Prone_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -374,7 +374,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Reload_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Reload_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Reload_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Reload_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -385,7 +385,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.EAction_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.EAction_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.EAction_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.EAction_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -395,7 +395,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Scoreboard_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.ScoreBoard_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.ScoreBoard_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.ScoreBoard_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -405,7 +405,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Menu_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Menu_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Menu_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Menu_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -415,7 +415,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.FireMode_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.FireMode_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.FireMode_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.FireMode_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -425,7 +425,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Walk_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Walk_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Walk_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Walk_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -436,7 +436,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Jump_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Jump_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Jump_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Jump_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -446,7 +446,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Debug_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Debug_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Debug_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Debug_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -456,7 +456,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Debug_Modifier_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Debug_Modifier_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Debug_Modifier_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Debug_Modifier_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -466,7 +466,7 @@ Partial Public Class mse_main_Live_PUBG
 
                 If _msePUBGKeyBinding.Debug_Close_Color_ON Then
 
-                    theKey = ActRazer.getRazerKey(_msePUBGKeyBinding.Debug_Close_Key)
+                    theKey = mse_core_razer_class.getRazerKey(_msePUBGKeyBinding.Debug_Close_Key)
                     c = _skin.ColorFromHSV(_msePUBGKeyBinding.Debug_Close_Color + 180, 1, 1)
                     tmp = CUInt(c.R * 65536 + c.G * 256 + c.B)
                     Keyboard.SetKey(theKey, Color.FromRgb(tmp), False)
@@ -497,8 +497,8 @@ Partial Public Class mse_main_Live_PUBG
                 _skin.Dispose()
                 _skin = Nothing
 
-                ActRazer.Dispose()
-                ActRazer = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
 
             End If
         Catch ex As Exception
@@ -514,7 +514,7 @@ Partial Public Class mse_main_Live_PUBG
     Private Sub InitLightForMouseRazer()
         Try
             If (Corale.Colore.Core.Chroma.Instance.Initialized) Then
-                Dim ActRazer As New mse_core_razer
+                Dim mse_core_razer_class As New mse_core_razer
                 Dim tmp As UInteger
                 Dim _skin As New mse_SkinProvider
                 Dim theKey As Corale.Colore.Razer.Mouse.Led
@@ -542,8 +542,8 @@ Partial Public Class mse_main_Live_PUBG
                 _skin.Dispose()
                 _skin = Nothing
 
-                ActRazer.Dispose()
-                ActRazer = Nothing
+                mse_core_razer_class.Dispose()
+                mse_core_razer_class = Nothing
 
             End If
         Catch ex As Exception
@@ -565,7 +565,7 @@ Partial Public Class mse_main_Live_PUBG
     Private Sub InitLightForMouseLogitech()
         Try
 
-            Dim Act As New mse_core_helper
+            Dim helper As New mse_core_helper
             Dim _skin As New mse_SkinProvider
 
             If Not _modeKeyboard = ModeDevice.Logitech Then
@@ -583,8 +583,8 @@ Partial Public Class mse_main_Live_PUBG
             _skin.Dispose()
             _skin = Nothing
 
-            Act.Dispose()
-            Act = Nothing
+            helper.Dispose()
+            helper = Nothing
 
         Catch ex As Exception
 
@@ -600,12 +600,12 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightThreadEnableClassKey()
         Try
-            Dim Act As New mse_core_helper
+            Dim helper As New mse_core_helper
             Dim _skin As New mse_SkinProvider
 
 
             If _selectedprofile.Class_Color_ON Then
-                Dim targetKey As keyboardNames = Act.getLogitechKey(_selectedprofile.Class_Key)
+                Dim targetKey As keyboardNames = helper.getLogitechKey(_selectedprofile.Class_Key)
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_selectedprofile.Class_Color + 360, 1, 1)
                 ' The selected loadout's normal hue is read here on every path, so
                 ' _selectedLoadout must be non-Nothing even when only the whole-device branch
@@ -645,8 +645,8 @@ Partial Public Class mse_main_Live_PUBG
             _skin.Dispose()
             _skin = Nothing
 
-            Act.Dispose()
-            Act = Nothing
+            helper.Dispose()
+            helper = Nothing
 
         Catch ex As Exception
 
@@ -660,14 +660,14 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightLogitechEnableLoadoutKey()
         Try
-            Dim Act As New mse_core_helper
+            Dim helper As New mse_core_helper
             Dim _skin As New mse_SkinProvider
 
 
             ' The guard checks the new loadout's own flag, so switching to a loadout with its
             ' colour off leaves no highlight at all.
             If _selectedLoadout.Loadout_Primary_Color_ON Then
-                Dim targetKey As keyboardNames = Act.getLogitechKey(_selectedLoadout.Loadout_Key)
+                Dim targetKey As keyboardNames = helper.getLogitechKey(_selectedLoadout.Loadout_Key)
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1, 1)
 
                 ' Per-key keyboards first tint every RGB device when the mouse is Logitech, then
@@ -701,8 +701,8 @@ Partial Public Class mse_main_Live_PUBG
             _skin.Dispose()
             _skin = Nothing
 
-            Act.Dispose()
-            Act = Nothing
+            helper.Dispose()
+            helper = Nothing
 
         Catch ex As Exception
 
@@ -716,7 +716,7 @@ Partial Public Class mse_main_Live_PUBG
     ''' </summary>
     Private Sub LightLogitechDisableLoadoutKey()
         Try
-            Dim Act As New mse_core_helper
+            Dim helper As New mse_core_helper
             Dim _skin As New mse_SkinProvider
 
 
@@ -724,7 +724,7 @@ Partial Public Class mse_main_Live_PUBG
             ' on its key stays.
             If _oldLoadout.Loadout_Primary_Color_ON Then
 
-                Dim targetKey As keyboardNames = Act.getLogitechKey(_oldLoadout.Loadout_Key)
+                Dim targetKey As keyboardNames = helper.getLogitechKey(_oldLoadout.Loadout_Key)
                 ' Plus 180 matches the hue the Razer keyboard pass uses for every non-selected
                 ' loadout key, so the restored key matches the initial layout.
                 Dim theColor As System.Drawing.Color = _skin.ColorFromHSV(_oldLoadout.Loadout_Primary_Color + 180, 1, 1)
@@ -759,8 +759,8 @@ Partial Public Class mse_main_Live_PUBG
             _skin.Dispose()
             _skin = Nothing
 
-            Act.Dispose()
-            Act = Nothing
+            helper.Dispose()
+            helper = Nothing
 
         Catch ex As Exception
 
