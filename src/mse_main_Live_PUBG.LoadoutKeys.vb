@@ -390,7 +390,7 @@ Partial Public Class mse_main_Live_PUBG
             ElseIf _modeMouse = ModeDevice.Logitech Then
                 ' A Logitech mouse gets only the class colour in one call, and only when the
                 ' keyboard is not Logitech.
-                Dim g As New mse_core_helper
+                Dim h As New mse_core_helper
                 Dim sp As New mse_SkinProvider
                 Dim skincolor As System.Drawing.Color
                 ' Not binds to the comparison, and And evaluates both sides.
@@ -402,8 +402,8 @@ Partial Public Class mse_main_Live_PUBG
                 End If
                 sp.Dispose()
                 sp = Nothing
-                g.Dispose()
-                g = Nothing
+                h.Dispose()
+                h = Nothing
 
             End If
             ' The pad is lit whenever it is Razer, even when the mouse already covered it
