@@ -322,54 +322,54 @@ Partial Public Class mse_main_Live_BF4
                 Dim u As UInteger
                 Dim Skin As New mse_SkinProvider()
                 Dim Color As Color
-                Dim Keyboard As Razer.Keyboard.Key
+                Dim key As Razer.Keyboard.Key
                 Dim MyChromaK As IKeyboard = Chroma.Instance.Keyboard
                 ' Each SetKey updates one key and leaves the rest of the keyboard's current colors
                 ' as they are.
                 If OldSkiPosition = 1 Then
                     If (_mseBF4KeyBinding.Primary_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Primary_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Primary_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Primary_Color + 180, 1.0, 1.0)
                         ' Packs the color into 0xRRGGBB for Color.FromRgb: R = 255, G = 128, B = 0
                         ' gives 255 * 65536 + 128 * 256 + 0 = 16744448, which is &HFF8000.
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
 
                     End If
                 ElseIf OldSkiPosition = 2 Then
                     If (_mseBF4KeyBinding.Secondary_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Secondary_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Secondary_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Secondary_Color + 180, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf OldSkiPosition = 3 Then
                     If (_mseBF4KeyBinding.GadgetOne_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetOne_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetOne_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetOne_Color + 180, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf OldSkiPosition = 4 Then
                     If (_mseBF4KeyBinding.GadgetTwo_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetTwo_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetTwo_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetTwo_Color + 180, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf OldSkiPosition = 5 Then
                     If (_mseBF4KeyBinding.Grenade_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Grenade_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Grenade_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Grenade_Color + 180, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf OldSkiPosition = 6 Then
                     If (_mseBF4KeyBinding.Knife_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Knife_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Knife_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Knife_Color + 180, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 End If
 
@@ -377,45 +377,45 @@ Partial Public Class mse_main_Live_BF4
                 ' key the bright hue is what remains.
                 If ActiveSkiPosition = 1 Then
                     If (_mseBF4KeyBinding.Primary_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Primary_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Primary_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Primary_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf ActiveSkiPosition = 2 Then
                     If (_mseBF4KeyBinding.Secondary_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Secondary_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Secondary_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Secondary_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf ActiveSkiPosition = 3 Then
                     If (_mseBF4KeyBinding.GadgetOne_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetOne_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetOne_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetOne_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf ActiveSkiPosition = 4 Then
                     If (_mseBF4KeyBinding.GadgetTwo_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetTwo_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.GadgetTwo_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.GadgetTwo_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf ActiveSkiPosition = 5 Then
                     If (_mseBF4KeyBinding.Grenade_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Grenade_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Grenade_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Grenade_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 ElseIf ActiveSkiPosition = 6 Then
                     If (_mseBF4KeyBinding.Knife_Color_ON) Then
-                        Keyboard = CoreRazer.getRazerKey(_mseBF4KeyBinding.Knife_Key)
+                        key = CoreRazer.getRazerKey(_mseBF4KeyBinding.Knife_Key)
                         Color = Skin.ColorFromHSV(_mseBF4KeyBinding.Knife_Color + 360, 1.0, 1.0)
                         u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                        MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                        MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                     End If
                 End If
                 MyChromaK = Nothing
@@ -628,15 +628,15 @@ Partial Public Class mse_main_Live_BF4
                 Dim u As UInteger
                 Dim Skin As New mse_SkinProvider()
                 Dim Color As Color
-                Dim Keyboard As Razer.Keyboard.Key
+                Dim key As Razer.Keyboard.Key
                 Dim MyChromaK As IKeyboard = Chroma.Instance.Keyboard
                 ' A class flag that is off leaves the old key as it was; no other color is written
                 ' in its place.
                 If (_oldProfile.Class_Color_ON) Then
-                    Keyboard = CoreRazer.getRazerKey(_oldProfile.Class_Key)
+                    key = CoreRazer.getRazerKey(_oldProfile.Class_Key)
                     Color = Skin.ColorFromHSV(_oldProfile.Class_Color + 180, 1.0, 1.0)
                     u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                    MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                    MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                 End If
                 MyChromaK = Nothing
                 Skin.Dispose()
@@ -660,16 +660,16 @@ Partial Public Class mse_main_Live_BF4
                 Dim u As UInteger
                 Dim Skin As New mse_SkinProvider()
                 Dim Color As Color
-                Dim Keyboard As Razer.Keyboard.Key
+                Dim key As Razer.Keyboard.Key
                 Dim MyChromaK As IKeyboard = Chroma.Instance.Keyboard
 
                 ' The key is drawn only when the loadout's primary color flag is on; the secondary
                 ' flag is not consulted for the keyboard.
                 If (_selectedLoadout.Loadout_Primary_Color_ON) Then
-                    Keyboard = CoreRazer.getRazerKey(_selectedLoadout.Loadout_Key)
+                    key = CoreRazer.getRazerKey(_selectedLoadout.Loadout_Key)
                     Color = Skin.ColorFromHSV(_selectedLoadout.Loadout_Primary_Color + 360, 1.0, 1.0)
                     u = (Color.R * &H10000) + (Color.G * &H100) + (Color.B)
-                    MyChromaK.SetKey(Keyboard, Corale.Colore.Core.Color.FromRgb(u), False)
+                    MyChromaK.SetKey(key, Corale.Colore.Core.Color.FromRgb(u), False)
                 End If
                 MyChromaK = Nothing
                 Skin.Dispose()
