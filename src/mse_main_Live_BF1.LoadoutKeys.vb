@@ -35,7 +35,7 @@ Partial Public Class mse_main_Live_BF1
                 Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim _color As Drawing.Color
                 Dim lc_profile_key As Key
-                Dim keysAltEnter = Chroma.Instance.Keyboard
+                Dim keyboardRz = Chroma.Instance.Keyboard
 
                 ' Only a loadout whose primary colour flag is set gets its key repainted;
                 ' otherwise the key keeps its current colour.
@@ -50,10 +50,10 @@ Partial Public Class mse_main_Live_BF1
                     ' Byte channels are widened to Integer in these products, and the largest
                     ' result, 16777215, fits, so nothing overflows.
                     _colorDevice = CType(_color.R * 65536 + _color.G * &H100 + _color.B, UInt32)
-                    keysAltEnter.SetKey(lc_profile_key, Color.FromRgb(_colorDevice), False)
+                    keyboardRz.SetKey(lc_profile_key, Color.FromRgb(_colorDevice), False)
                 End If
 
-                keysAltEnter = Nothing
+                keyboardRz = Nothing
                 _skin_provider.Dispose()
                 _skin_provider = Nothing
                 mse_core_razer_class.Dispose()
@@ -363,7 +363,7 @@ Partial Public Class mse_main_Live_BF1
                     Dim _skin_provider As New Mse_LocalDB.mse_SkinProvider
                     Dim _color As Drawing.Color
                     Dim lc_profile_key As Key
-                    Dim keysAltEnter = Chroma.Instance.Keyboard
+                    Dim keyboardRz = Chroma.Instance.Keyboard
 
                     ' The keyboard key and hue come from the _profile argument, while the
                     ' mouse steps below read the _selectedprofile and _selectedLoadout fields.
@@ -373,10 +373,10 @@ Partial Public Class mse_main_Live_BF1
                         lc_profile_key = mse_core_razer_class.getRazerKey(_profile.Class_Key)
                         _color = _skin_provider.ColorFromHSV(_profile.Class_Color + 360, 1, 1)
                         _colorDevice = CType(_color.R * 65536 + _color.G * &H100 + _color.B, UInt32)
-                        keysAltEnter.SetKey(lc_profile_key, Color.FromRgb(_colorDevice), False)
+                        keyboardRz.SetKey(lc_profile_key, Color.FromRgb(_colorDevice), False)
                     End If
 
-                    keysAltEnter = Nothing
+                    keyboardRz = Nothing
                     _skin_provider.Dispose()
                     _skin_provider = Nothing
                     mse_core_razer_class.Dispose()
