@@ -485,20 +485,20 @@ Partial Public Class mse_main_Live_BF3
                 Dim mse_skin_provider As New Mse_LocalDB.mse_SkinProvider
                 Dim colorrvb As System.Drawing.Color
                 Dim uintcolor As UInteger
-                Dim devicefc As Corale.Colore.Core.IMouse
-                devicefc = Chroma.Instance.Mouse
+                Dim mouse As Corale.Colore.Core.IMouse
+                mouse = Chroma.Instance.Mouse
                 ' Clearing first turns off any LED other than the one set below.
-                devicefc.Clear()
+                mouse.Clear()
                 Dim led_razer As Corale.Colore.Razer.Mouse.Led
                 ' Fixed value of the Colore Mouse.Led enum, lit in mse_light_color. Passing True
                 ' clears the other LEDs as this one is set.
                 led_razer = 2
                 colorrvb = mse_skin_provider.ColorFromHSV(mse_light_color + 180, 1, 1)
                 uintcolor = ((colorrvb.R * 65536 + colorrvb.G * 256 + colorrvb.B))
-                devicefc.SetLed(led_razer, Color.FromRgb(uintcolor), True)
+                mouse.SetLed(led_razer, Color.FromRgb(uintcolor), True)
                 System.Threading.Thread.Sleep(speedRazerAnimation)
 
-                devicefc = Nothing
+                mouse = Nothing
 
                 ' In a setup with a Razer mouse, this is where the pad routine runs. The matching
                 ' check in InitLightForRazer_Chroma skips the pad in that case.
