@@ -367,8 +367,8 @@ Namespace MseService
         
         ''' <summary>
         ''' Returns the ArrayOfMseSupportedControllerDto from the reply. Together with the keyboard,
-        ''' mouse and pad queries, this makes four independent calls, and the shown code has none of
-        ''' them depend on another.
+        ''' mouse and pad queries, this makes four independent calls; none of
+        ''' them depends on another.
         ''' </summary>
         Public Function getMseSupportedControllers(ByVal clientUserDto As mseUserDto) As ArrayOfMseSupportedControllerDto
             Dim inValue As getMseSupportedControllersRequest = New getMseSupportedControllersRequest()
