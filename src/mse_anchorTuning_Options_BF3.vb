@@ -421,10 +421,11 @@ Public Class mse_anchorTuning_Options_BF3
                     End Select
                     _localMain._mseBF3UserOptions.LighEffect_ShootTheThrill_Enabled = .shoot_the_thrill.Text.ToString.ToLower
                 End With
-                ' The service result replaces the owner's cached object, so a failed save leaves
-                ' the owner holding Nothing rather than the edited values.
-                _localMain._mseBF3UserOptions = serviceClient.LiveUpdatemseBF3UserOption(clientuser, _localMain._mseBF3UserOptions)
-                lbl_Accept.Visible = _localMain._mseBF3UserOptions Is Nothing
+                ' The service result replaces the owner's cached object; a Nothing result (a failed
+                ' save) leaves the edited values in place for the retry.
+                Dim _savedOptions As MseService.mseBF3UserOptionDto = serviceClient.LiveUpdatemseBF3UserOption(clientuser, _localMain._mseBF3UserOptions)
+                If _savedOptions IsNot Nothing Then _localMain._mseBF3UserOptions = _savedOptions
+                lbl_Accept.Visible = _savedOptions Is Nothing
 
             ElseIf senderLive.Name = _localMain.revive_led.Name Then
 
@@ -447,8 +448,9 @@ Public Class mse_anchorTuning_Options_BF3
                             _localMain._mseBF3ReviveMacro.LightEffect_Revive_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
-                _localMain._mseBF3ReviveMacro = serviceClient.LiveUpdatemseBF3ReviveMacro(clientuser, _localMain._mseBF3ReviveMacro)
-                lbl_Accept.Visible = _localMain._mseBF3ReviveMacro Is Nothing
+                Dim _savedRevive As MseService.mseBF3ReviveMacroDto = serviceClient.LiveUpdatemseBF3ReviveMacro(clientuser, _localMain._mseBF3ReviveMacro)
+                If _savedRevive IsNot Nothing Then _localMain._mseBF3ReviveMacro = _savedRevive
+                lbl_Accept.Visible = _savedRevive Is Nothing
 
             ElseIf senderLive.Name = _localMain.autospot_led.Name Then
 
@@ -470,8 +472,9 @@ Public Class mse_anchorTuning_Options_BF3
                             _localMain._mseBF3AutoSpotMacro.LightEffect_Autospot_Type = mse_LightEffects.Pulse_AK
                     End Select
                 End With
-                _localMain._mseBF3AutoSpotMacro = serviceClient.LiveUpdatemseBF3AutoSpotMacro(clientuser, _localMain._mseBF3AutoSpotMacro)
-                lbl_Accept.Visible = _localMain._mseBF3AutoSpotMacro Is Nothing
+                Dim _savedAutoSpot As MseService.mseBF3AutoSpotMacroDto = serviceClient.LiveUpdatemseBF3AutoSpotMacro(clientuser, _localMain._mseBF3AutoSpotMacro)
+                If _savedAutoSpot IsNot Nothing Then _localMain._mseBF3AutoSpotMacro = _savedAutoSpot
+                lbl_Accept.Visible = _savedAutoSpot Is Nothing
 
             ElseIf senderLive.Name = _localMain.turnmacro_led.Name Or senderLive.Name = _localMain.sniperassault_led.Name Then
 
@@ -522,10 +525,13 @@ Public Class mse_anchorTuning_Options_BF3
                 End With
 
                 ' Both saves run in sequence. If the first returns Nothing the second is still
-                ' attempted, and either result being Nothing keeps Accept visible.
-                _localMain._mseBF3TurnMacro = serviceClient.LiveUpdatemseBF3TurnMacro(clientuser, _localMain._mseBF3TurnMacro)
-                _localMain._mseBF3UserOptions = serviceClient.LiveUpdatemseBF3UserOption(clientuser, _localMain._mseBF3UserOptions)
-                lbl_Accept.Visible = _localMain._mseBF3UserOptions Is Nothing Or _localMain._mseBF3TurnMacro Is Nothing
+                ' attempted, and either result being Nothing keeps Accept visible; a Nothing result
+                ' leaves the owner's edited object in place.
+                Dim _savedTurn As MseService.mseBF3TurnMacroDto = serviceClient.LiveUpdatemseBF3TurnMacro(clientuser, _localMain._mseBF3TurnMacro)
+                Dim _savedOptions As MseService.mseBF3UserOptionDto = serviceClient.LiveUpdatemseBF3UserOption(clientuser, _localMain._mseBF3UserOptions)
+                If _savedTurn IsNot Nothing Then _localMain._mseBF3TurnMacro = _savedTurn
+                If _savedOptions IsNot Nothing Then _localMain._mseBF3UserOptions = _savedOptions
+                lbl_Accept.Visible = _savedOptions Is Nothing Or _savedTurn Is Nothing
             End If
 
 

@@ -6,7 +6,10 @@
 Public Class BF3Tests
     Implements IClassFixture(Of ServiceFixture)
 
+    Private ReadOnly _service As ServiceFixture
+
     Public Sub New(service As ServiceFixture)
+        _service = service
     End Sub
 
     ''' <summary>The macro page of the user's favourite loadout (Id 11), as the main window opens it.</summary>
@@ -75,6 +78,16 @@ Public Class BF3Tests
             Dim reloads As Integer = Sent("KeyDown R device")
             CType(Member(live, "_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(x:=True)
             Assert.True(Sent("KeyDown R device") > reloads)
+        End Using
+    End Sub
+
+    ''' <summary>An options save the service answers with no result shows ERROR and leaves the window its options for the retry.</summary>
+    <Fact>
+    Public Sub AnOptionsSaveTheServiceAnswersWithNothingKeepsTheWindowsOptions()
+        Using live As New mse_main_Live_BF3(LiveUser())
+            ShowLive(live)
+            Assert.Equal("ERROR", AcceptAnsweredWithNothing(_service, live, "primary_led"))
+            Assert.NotNull(live._mseBF3UserOptions)
         End Using
     End Sub
 

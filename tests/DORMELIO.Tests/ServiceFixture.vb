@@ -7,7 +7,8 @@ Public Class ServiceFixture
     Implements IDisposable
 
     Private ReadOnly _data As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
-    Private ReadOnly _host As ServiceModel.ServiceHost
+    Private ReadOnly _address As Uri
+    Private _host As ServiceModel.ServiceHost
 
     Public Sub New()
         ' The tests make their windows on their own thread, which runs no message loop: the
@@ -18,8 +19,22 @@ Public Class ServiceFixture
         IO.File.WriteAllText(keyboards, IO.File.ReadAllText(keyboards).Replace("Generic</Keyboard_Manufacturer><Keyboard_Model>RGB", "Razer</Keyboard_Manufacturer><Keyboard_Model>RGB"))
         Dim config As New Xml.XmlDocument()
         config.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        Dim address As New Uri(config.SelectSingleNode("/configuration/system.serviceModel/client/endpoint/@address").Value)
-        _host = HostService(address, _data)
+        _address = New Uri(config.SelectSingleNode("/configuration/system.serviceModel/client/endpoint/@address").Value)
+        _host = HostService(_address, _data)
+    End Sub
+
+    ''' <summary>
+    ''' What answers on the address from now on: the stand-in again, no one (as when the network fails), or a
+    ''' service whose every reply holds no result (as the service answers a save it could not make).
+    ''' </summary>
+    Public Sub AnswerWith(answer As Answering)
+        _host.Close()
+        If answer = Answering.StandIn Then _host = HostService(_address, _data)
+        If answer = Answering.EmptyResults Then
+            _host = New ServiceModel.ServiceHost(GetType(EmptyResults), _address)
+            _host.AddServiceEndpoint(GetType(IEmptyResults), New ServiceModel.BasicHttpBinding, "")
+            _host.Open()
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -27,6 +42,29 @@ Public Class ServiceFixture
         IO.Directory.Delete(_data, True)
     End Sub
 
+End Class
+
+Public Enum Answering
+    StandIn
+    NoOne
+    EmptyResults
+End Enum
+
+<ServiceModel.ServiceContract>
+Public Interface IEmptyResults
+    <ServiceModel.OperationContract(Action:="*", ReplyAction:="*")>
+    Function Answer(request As ServiceModel.Channels.Message) As ServiceModel.Channels.Message
+End Interface
+
+''' <summary>Answers each of the program's calls with its reply element, empty: the client reads a result of Nothing.</summary>
+Public Class EmptyResults
+    Implements IEmptyResults
+
+    Public Function Answer(request As ServiceModel.Channels.Message) As ServiceModel.Channels.Message Implements IEmptyResults.Answer
+        Dim reply As String = request.Headers.Action.Substring("http://tempuri.org/".Length) & "Response"
+        Return ServiceModel.Channels.Message.CreateMessage(request.Version, request.Headers.Action & "Response",
+                                                           Xml.XmlReader.Create(New IO.StringReader("<" & reply & " xmlns=""http://tempuri.org/""/>")))
+    End Function
 End Class
 
 ''' <summary>What the tests against the service stand-in share.</summary>
@@ -103,6 +141,30 @@ Public Module ServiceHelpers
     Public Sub Click(target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' The user clicking the live window's LED and, in the tuning dialog it opens, Accept while the service
+    ''' answers no result, then Accept again once the stand-in answers (Cancel if the dialog is still open).
+    ''' What Accept read after the first save.
+    ''' </summary>
+    Public Function AcceptAnsweredWithNothing(service As ServiceFixture, live As Form, led As String) As String
+        Dim accept As String = Nothing
+        Dim save As New Timer With {.Interval = 200}
+        AddHandler save.Tick, Sub()
+                                  save.Stop()
+                                  Dim dialog As Form = Application.OpenForms.OfType(Of Form).Single(Function(f) f.Owner Is live)
+                                  service.AnswerWith(Answering.EmptyResults)
+                                  Click(dialog.Controls("lbl_Accept"))
+                                  service.AnswerWith(Answering.StandIn)
+                                  accept = dialog.Controls("lbl_Accept").Text
+                                  Click(dialog.Controls("lbl_Accept"))
+                                  If dialog.Visible Then Click(dialog.Controls("lbl_Cancel"))
+                              End Sub
+        save.Start()
+        Click(live.Controls.Find(led, True).Single())
+        save.Dispose()
+        Return accept
+    End Function
 
     ''' <summary>A WithEvents member of a window that the tests cannot name (the hooks and the controller).</summary>
     Public Function Member(owner As Object, name As String) As Object
