@@ -406,7 +406,7 @@ Public Class mse_anchorTuning_Options_BF1
     ''' <summary>
     ''' Copies the panel's values into the owner's option object for the selected LED, sends that
     ''' object to the service and stores what the service returns back on the owner. A Nothing
-    ''' result keeps Accept visible, and the end of the method treats that as failure.
+    ''' result is not stored; it keeps Accept visible, and the end of the method treats that as failure.
     ''' </summary>
     Private Sub lbl_Accept_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Accept.Click
         Dim DBOptionsService As WebServiceSoapClient = Nothing
@@ -446,11 +446,12 @@ Public Class mse_anchorTuning_Options_BF1
                     _localMain._mseBF1UserOptions.LighEffect_ShootTheThrill_Enabled = CBool(.shoot_the_thrill.Text.ToString.ToLower)
                 End With
 
-                ' The returned object replaces the owner's copy, so a Nothing result also leaves
-                ' the owner holding Nothing for these options.
-                _localMain._mseBF1UserOptions = DBOptionsService.LiveUpdatemseBF1UserOption(clientuser, _localMain._mseBF1UserOptions)
+                ' The returned object replaces the owner's copy; a Nothing result (a failed save)
+                ' leaves the edited values in place for the retry.
+                Dim _savedOptions As MseService.mseBF1UserOptionDto = DBOptionsService.LiveUpdatemseBF1UserOption(clientuser, _localMain._mseBF1UserOptions)
+                If _savedOptions IsNot Nothing Then _localMain._mseBF1UserOptions = _savedOptions
 
-                lbl_Accept.Visible = _localMain._mseBF1UserOptions Is Nothing
+                lbl_Accept.Visible = _savedOptions Is Nothing
 
             ElseIf senderLive.Name = _localMain.revive_led.Name Then
                 ' write me a revive_Led config
@@ -476,9 +477,10 @@ Public Class mse_anchorTuning_Options_BF1
                     End Select
 
                 End With
-                _localMain._mseBF1ReviveMacro = DBOptionsService.LiveUpdatemseBF1ReviveMacro(clientuser, _localMain._mseBF1ReviveMacro)
+                Dim _savedRevive As MseService.mseBF1ReviveMacroDto = DBOptionsService.LiveUpdatemseBF1ReviveMacro(clientuser, _localMain._mseBF1ReviveMacro)
+                If _savedRevive IsNot Nothing Then _localMain._mseBF1ReviveMacro = _savedRevive
 
-                lbl_Accept.Visible = _localMain._mseBF1ReviveMacro Is Nothing
+                lbl_Accept.Visible = _savedRevive Is Nothing
 
             ElseIf senderLive.Name = _localMain.autospot_led.Name Then
                 ' write me a autospot_Led config
@@ -503,8 +505,9 @@ Public Class mse_anchorTuning_Options_BF1
                     End Select
                 End With
 
-                _localMain._mseBF1AutoSpotMacro = DBOptionsService.LiveUpdatemseBF1AutoSpotMacro(clientuser, _localMain._mseBF1AutoSpotMacro)
-                lbl_Accept.Visible = _localMain._mseBF1AutoSpotMacro Is Nothing
+                Dim _savedAutoSpot As MseService.mseBF1AutoSpotMacroDto = DBOptionsService.LiveUpdatemseBF1AutoSpotMacro(clientuser, _localMain._mseBF1AutoSpotMacro)
+                If _savedAutoSpot IsNot Nothing Then _localMain._mseBF1AutoSpotMacro = _savedAutoSpot
+                lbl_Accept.Visible = _savedAutoSpot Is Nothing
 
             ElseIf senderLive.Name = _localMain.turnmacro_led.Name Or senderLive.Name = _localMain.sniperassault_led.Name Then
                 ' write me a turnmacro_Led config
@@ -558,21 +561,24 @@ Public Class mse_anchorTuning_Options_BF1
 
                 End With
 
-                ' The two saves run one after the other; the second runs and its result is stored
-                ' even if the first returned Nothing.
-                _localMain._mseBF1TurnMacro = DBOptionsService.LiveUpdatemseBF1TurnMacro(clientuser, _localMain._mseBF1TurnMacro)
-                _localMain._mseBF1UserOptions = DBOptionsService.LiveUpdatemseBF1UserOption(clientuser, _localMain._mseBF1UserOptions)
+                ' The two saves run one after the other; the second runs even if the first
+                ' returned Nothing, and a Nothing result leaves the owner's edited object in place.
+                Dim _savedTurn As MseService.mseBF1TurnMacroDto = DBOptionsService.LiveUpdatemseBF1TurnMacro(clientuser, _localMain._mseBF1TurnMacro)
+                Dim _savedOptions As MseService.mseBF1UserOptionDto = DBOptionsService.LiveUpdatemseBF1UserOption(clientuser, _localMain._mseBF1UserOptions)
+                If _savedTurn IsNot Nothing Then _localMain._mseBF1TurnMacro = _savedTurn
+                If _savedOptions IsNot Nothing Then _localMain._mseBF1UserOptions = _savedOptions
 
                 ' Or evaluates both sides, so Accept stays visible if either save returned
                 ' Nothing. Example: the turn save succeeds and the options save returns Nothing,
                 ' so ERROR is shown and the window stays open.
-                lbl_Accept.Visible = _localMain._mseBF1UserOptions Is Nothing Or _localMain._mseBF1TurnMacro Is Nothing
+                lbl_Accept.Visible = _savedOptions Is Nothing Or _savedTurn Is Nothing
 
             ElseIf senderLive.Name = _localMain.btnTuning.Name Or senderLive.Name = _localMain.aimmode_led.Name Then
                 ' write me the loadout's macro, for the weapon the control shows
                 mse_core_LiveMacros.StoreMacroControl(_maincontrol, _localMain._selectedLoadout, If(_maincontrol._isPrimary, "Primary_", "Secondary_"))
-                _localMain._selectedLoadout = DBOptionsService.LiveUpdatemseBF1Macro(clientuser, _localMain._selectedLoadout)
-                lbl_Accept.Visible = _localMain._selectedLoadout Is Nothing
+                Dim _savedLoadout As MseService.mseBF1MacroDto = DBOptionsService.LiveUpdatemseBF1Macro(clientuser, _localMain._selectedLoadout)
+                If _savedLoadout IsNot Nothing Then _localMain._selectedLoadout = _savedLoadout
+                lbl_Accept.Visible = _savedLoadout Is Nothing
 
             End If
 
