@@ -6,7 +6,10 @@
 Public Class BF1Tests
     Implements IClassFixture(Of ServiceFixture)
 
+    Private ReadOnly _service As ServiceFixture
+
     Public Sub New(service As ServiceFixture)
+        _service = service
     End Sub
 
     <Fact>
@@ -89,6 +92,16 @@ Public Class BF1Tests
         SyncLock Core.InputLog.Sent
             Assert.Equal("ButtonUp Left device", Core.InputLog.Sent.Last())
         End SyncLock
+    End Sub
+
+    ''' <summary>An options save the service answers with no result shows ERROR and leaves the window its options for the retry.</summary>
+    <Fact>
+    Public Sub AnOptionsSaveTheServiceAnswersWithNothingKeepsTheWindowsOptions()
+        Using live As New mse_main_Live_BF1(LiveUser())
+            ShowLive(live)
+            Assert.Equal("ERROR", AcceptAnsweredWithNothing(_service, live, "primary_led"))
+            Assert.NotNull(live._mseBF1UserOptions)
+        End Using
     End Sub
 
     <Fact>
