@@ -93,8 +93,9 @@ Partial Public Class mse_main_Live_BF4
             Dim _control As New mse_control_UserOptions_BF4 With {._localUserOptions = _mseBF4UserOptions}
             ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
                                      mse_submain_Options_BF4.ReadUserOptions(_control, _mseBF4UserOptions)
-                                     _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
-                                     Return _mseBF4UserOptions IsNot Nothing
+                                     Dim _savedOptions As MseService.mseBF4UserOptionDto = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                     If _savedOptions IsNot Nothing Then _mseBF4UserOptions = _savedOptions
+                                     Return _savedOptions IsNot Nothing
                                  End Function)
         Catch ex As Exception
         End Try
@@ -108,9 +109,11 @@ Partial Public Class mse_main_Live_BF4
             Dim _control As New mse_control_AutoTurn_BF4 With {._localTurnMacro = _mseBF4TurnMacro, ._localUserOptions = _mseBF4UserOptions}
             ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
                                      mse_submain_Options_BF4.ReadTurnMacro(_control, _mseBF4TurnMacro, _mseBF4UserOptions)
-                                     _mseBF4TurnMacro = client.LiveUpdatemseBF4TurnMacro(_clientuser, _mseBF4TurnMacro)
-                                     _mseBF4UserOptions = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
-                                     Return _mseBF4TurnMacro IsNot Nothing And _mseBF4UserOptions IsNot Nothing
+                                     Dim _savedTurn As MseService.mseBF4TurnMacroDto = client.LiveUpdatemseBF4TurnMacro(_clientuser, _mseBF4TurnMacro)
+                                     Dim _savedOptions As MseService.mseBF4UserOptionDto = client.LiveUpdatemseBF4UserOption(_clientuser, _mseBF4UserOptions)
+                                     If _savedTurn IsNot Nothing Then _mseBF4TurnMacro = _savedTurn
+                                     If _savedOptions IsNot Nothing Then _mseBF4UserOptions = _savedOptions
+                                     Return _savedTurn IsNot Nothing And _savedOptions IsNot Nothing
                                  End Function)
         Catch ex As Exception
         End Try
@@ -121,8 +124,9 @@ Partial Public Class mse_main_Live_BF4
             Dim _control As New mse_control_Revive_BF4 With {._localReviveMacro = _mseBF4ReviveMacro}
             ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
                                      mse_submain_Options_BF4.ReadReviveMacro(_control, _mseBF4ReviveMacro)
-                                     _mseBF4ReviveMacro = client.LiveUpdatemseBF4ReviveMacro(_clientuser, _mseBF4ReviveMacro)
-                                     Return _mseBF4ReviveMacro IsNot Nothing
+                                     Dim _savedRevive As MseService.mseBF4ReviveMacroDto = client.LiveUpdatemseBF4ReviveMacro(_clientuser, _mseBF4ReviveMacro)
+                                     If _savedRevive IsNot Nothing Then _mseBF4ReviveMacro = _savedRevive
+                                     Return _savedRevive IsNot Nothing
                                  End Function)
         Catch ex As Exception
         End Try
@@ -133,8 +137,9 @@ Partial Public Class mse_main_Live_BF4
             Dim _control As New mse_control_AutoSpot_BF4 With {._localAutoSpotMacro = _mseBF4AutoSpotMacro}
             ShowTuning(_control, Function(client As MseService.WebServiceSoapClient)
                                      mse_submain_Options_BF4.ReadAutoSpotMacro(_control, _mseBF4AutoSpotMacro)
-                                     _mseBF4AutoSpotMacro = client.LiveUpdatemseBF4AutoSpotMacro(_clientuser, _mseBF4AutoSpotMacro)
-                                     Return _mseBF4AutoSpotMacro IsNot Nothing
+                                     Dim _savedAutoSpot As MseService.mseBF4AutoSpotMacroDto = client.LiveUpdatemseBF4AutoSpotMacro(_clientuser, _mseBF4AutoSpotMacro)
+                                     If _savedAutoSpot IsNot Nothing Then _mseBF4AutoSpotMacro = _savedAutoSpot
+                                     Return _savedAutoSpot IsNot Nothing
                                  End Function)
         Catch ex As Exception
         End Try
