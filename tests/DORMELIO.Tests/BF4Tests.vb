@@ -6,7 +6,10 @@
 Public Class BF4Tests
     Implements IClassFixture(Of ServiceFixture)
 
+    Private ReadOnly _service As ServiceFixture
+
     Public Sub New(service As ServiceFixture)
+        _service = service
     End Sub
 
     ''' <summary>The macro page of the user's first loadout, with the data the loadout page hands it.</summary>
@@ -157,6 +160,16 @@ Public Class BF4Tests
             Dim reloads As Integer = Sent(reload)
             CType(Member(live, "_selectedController"), Mse.Net.XInputWrapper.XboxController).SetState(x:=True)
             Assert.Equal(reloads + 1, Sent(reload))
+        End Using
+    End Sub
+
+    ''' <summary>An options save the service answers with no result shows ERROR and leaves the window its options for the retry.</summary>
+    <Fact>
+    Public Sub AnOptionsSaveTheServiceAnswersWithNothingKeepsTheWindowsOptions()
+        Using live As New mse_main_Live_BF4(LiveUser())
+            ShowLive(live)
+            Assert.Equal("ERROR", AcceptAnsweredWithNothing(_service, live, "primary_led"))
+            Assert.NotNull(live._mseBF4UserOptions)
         End Using
     End Sub
 
