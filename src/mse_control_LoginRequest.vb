@@ -234,7 +234,7 @@ Public Class mse_control_LoginRequest
             _fingerprint.Dispose()
             _fingerprint = Nothing
             _currentClientUser.UserPassword = txtPassword.Text
-            _currentClientUser = _mseWebservice.Login(_currentClientUser)
+            _currentClientUser = If(_mseWebservice.Login(_currentClientUser), New MseService.mseUserDto With {.Response_Server = "No answer from the server!"})
             clientUser = _currentClientUser
 
 
@@ -245,6 +245,7 @@ Public Class mse_control_LoginRequest
 
         Catch ex As Exception
             If _mseWebservice IsNot Nothing Then _mseWebservice.Abort()
+            RaiseEvent Login_Response(New MseService.mseUserDto With {.Response_Server = ex.Message})
 
         Finally
             Cursor = Cursors.Default

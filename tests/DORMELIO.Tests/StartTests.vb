@@ -9,8 +9,10 @@ Public Class StartTests
 
     Private ReadOnly _before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
     Private ReadOnly _login As New mse_Login
+    Private ReadOnly _service As ServiceFixture
 
     Public Sub New(service As ServiceFixture)
+        _service = service
         _login.Show()
     End Sub
 
@@ -54,6 +56,25 @@ Public Class StartTests
         Assert.False(Shown(Of mse_control_LoginRequest)(_login).Visible)
         Assert.Equal("Wrong user name or password!", response.Controls("mse_label_Server_Response").Text)
         Assert.Empty(Opened())
+    End Sub
+
+    <Fact>
+    Public Sub ALoginNoOneOrNothingAnswersShowsWhyAndBackWorks()
+        Dim response = Shown(Of mse_control_LoginResponse)(_login)
+        Try
+            _service.AnswerWith(Answering.NoOne)
+            LogIn("demo", "demo1234")
+            Assert.True(response.Visible)
+            Assert.NotEmpty(response.Controls("mse_label_Server_Response").Text)
+            Click(response.Controls.Find("mse_button_back", True).Single())
+            Assert.True(Shown(Of mse_control_LoginRequest)(_login).Visible)
+            _service.AnswerWith(Answering.EmptyResults)
+            LogIn("demo", "demo1234")
+            Assert.True(response.Visible)
+            Assert.Empty(Opened())
+        Finally
+            _service.AnswerWith(Answering.StandIn)
+        End Try
     End Sub
 
     <Fact>
