@@ -469,11 +469,12 @@ Public Class mse_anchorTuning_Options_CSGO
 
                 End With
 
-                ' The service reply replaces the owner's object, so a Nothing reply also clears
-                ' the owner's copy.
-                _localMain._mseCSGOUserOptions = gameService.LiveUpdatemseCSGOUserOption(clientuser, _localMain._mseCSGOUserOptions)
+                ' The service reply replaces the owner's object; a Nothing reply (a failed save)
+                ' leaves the edited values in place for the retry.
+                Dim _savedOptions As MseService.mseCSGOUserOptionDto = gameService.LiveUpdatemseCSGOUserOption(clientuser, _localMain._mseCSGOUserOptions)
+                If _savedOptions IsNot Nothing Then _localMain._mseCSGOUserOptions = _savedOptions
 
-                lbl_Accept.Visible = If(_localMain._mseCSGOUserOptions Is Nothing, True, False)
+                lbl_Accept.Visible = If(_savedOptions Is Nothing, True, False)
 
             ElseIf senderLive.Name = _localMain.bunnyhop_led.Name Then
 
@@ -495,9 +496,10 @@ Public Class mse_anchorTuning_Options_CSGO
                     End Select
                 End With
 
-                _localMain._mseCSGOBunnyHop = gameService.LiveUpdatemseCSGOBunnyHop(clientuser, _localMain._mseCSGOBunnyHop)
+                Dim _savedBunnyHop As MseService.mseCSGOBunnyHopDto = gameService.LiveUpdatemseCSGOBunnyHop(clientuser, _localMain._mseCSGOBunnyHop)
+                If _savedBunnyHop IsNot Nothing Then _localMain._mseCSGOBunnyHop = _savedBunnyHop
 
-                lbl_Accept.Visible = If(_localMain._mseCSGOBunnyHop Is Nothing, True, False)
+                lbl_Accept.Visible = If(_savedBunnyHop Is Nothing, True, False)
 
             ElseIf senderLive.Name = _localMain.Switch_led.Name Then
 
@@ -547,13 +549,16 @@ Public Class mse_anchorTuning_Options_CSGO
                 End With
 
                 ' Two separate service calls are made; if either reply is Nothing the check below
-                ' counts the save as failed, even when the other one succeeded.
-                _localMain._mseCSGOTurnMacro = gameService.LiveUpdatemseCSGOTurnMacro(clientuser, _localMain._mseCSGOTurnMacro)
-                _localMain._mseCSGOUserOptions = gameService.LiveUpdatemseCSGOUserOption(clientuser, _localMain._mseCSGOUserOptions)
+                ' counts the save as failed, even when the other one succeeded. A Nothing reply
+                ' leaves the owner's edited object in place.
+                Dim _savedTurn As MseService.mseCSGOTurnMacroDto = gameService.LiveUpdatemseCSGOTurnMacro(clientuser, _localMain._mseCSGOTurnMacro)
+                Dim _savedOptions As MseService.mseCSGOUserOptionDto = gameService.LiveUpdatemseCSGOUserOption(clientuser, _localMain._mseCSGOUserOptions)
+                If _savedTurn IsNot Nothing Then _localMain._mseCSGOTurnMacro = _savedTurn
+                If _savedOptions IsNot Nothing Then _localMain._mseCSGOUserOptions = _savedOptions
 
                 ' Or evaluates both sides here; with two plain Is Nothing tests that only matters
                 ' for the result, not for side effects.
-                lbl_Accept.Visible = If((_localMain._mseCSGOUserOptions Is Nothing) Or (_localMain._mseCSGOTurnMacro Is Nothing), True, False)
+                lbl_Accept.Visible = If((_savedOptions Is Nothing) Or (_savedTurn Is Nothing), True, False)
 
             End If
 
