@@ -7,8 +7,10 @@ Public Class CSGOTests
     Implements IClassFixture(Of ServiceFixture)
 
     Private ReadOnly _user As MseService.mseUserDto = Login()
+    Private ReadOnly _service As ServiceFixture
 
     Public Sub New(service As ServiceFixture)
+        _service = service
     End Sub
 
     ''' <summary>The page as the main window opens it.</summary>
@@ -71,6 +73,19 @@ Public Class CSGOTests
             pad.SetState(x:=True)
             Assert.True(Sent("KeyDown R device") > reloads)
             live.Close()
+        End Using
+    End Sub
+
+    ''' <summary>An options or turn macro save the service answers with no result shows ERROR and leaves the window its objects for the retry.</summary>
+    <Fact>
+    Public Sub ASaveTheServiceAnswersWithNothingKeepsTheWindowsOptionsAndTurnMacro()
+        Using live As New mse_main_Live_CSGO(LiveUser())
+            ShowLive(live)
+            Assert.Equal("ERROR", AcceptAnsweredWithNothing(_service, live, "primary_led"))
+            Assert.NotNull(live._mseCSGOUserOptions)
+            Assert.Equal("ERROR", AcceptAnsweredWithNothing(_service, live, "turnmacro_led"))
+            Assert.NotNull(live._mseCSGOTurnMacro)
+            Assert.NotNull(live._mseCSGOUserOptions)
         End Using
     End Sub
 
